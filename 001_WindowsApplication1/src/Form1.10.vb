@@ -1,0 +1,621 @@
+Partial Public Class Form1
+    Inherits System.Windows.Forms.Form
+
+    ''' <summary>
+    ''' Sets the arc's START_UHOL, its rozstupovy_uhol and the four entries of
+    ''' KRESLENIE_KRUZNICE_KONTROLNY_SUCET. Inputs are the quadrants K and K2 (1 to 4) and the
+    ''' angles in degrees of the two end points. Start angles are stored as 360 minus the input
+    ''' angle, so 30 becomes 330. Nothing is returned; results go only to form fields.
+    ''' </summary>
+    Public Sub PROCEDURA_VERIFIKACIE_2(ByVal K As Integer, ByVal K2 As Integer, ByVal ALFA_DEFAULT As Double, ByVal ALFA_AKTUALNY As Double)
+
+        If K = 1 And K2 = 1 Then
+            ' Exact Double comparison: only identical angles count as a full circle. 45 against
+            ' 45.0000001 gives a sweep of about 0.0000001 instead of 360.
+            If ALFA_DEFAULT = ALFA_AKTUALNY Then KRESLENIE_KRUZNICE_ROVNOST = True Else KRESLENIE_KRUZNICE_ROVNOST = False
+
+            If KRESLENIE_KRUZNICE_ROVNOST = True Then GoTo KRESLENIE_ROVNE
+            ' Reached only when the angles differ, so True here means ALFA_DEFAULT is strictly
+            ' smaller.
+            If ALFA_DEFAULT < ALFA_AKTUALNY Then KRESLENIE_KRUZNICE_KVADRANT_PREKLAPAC = True Else KRESLENIE_KRUZNICE_KVADRANT_PREKLAPAC = False
+
+            'TU SI ZACINAM NANOVO
+
+            If KONTROLNY_SUCET_K_K() = 4 And KRESLENIE_KRUZNICE_KVADRANT_PREKLAPAC = False Then
+                ' KONTROLNY_SUCET_K_K is evaluated before any entry of
+                ' KRESLENIE_KRUZNICE_KONTROLNY_SUCET is written in this call. A result of 4 with
+                ' ALFA_DEFAULT above ALFA_AKTUALNY takes the long way round: 60 and 20 give
+                ' START_UHOL 340 and rozstupovy_uhol 360 - 60 + 20 = 320 instead of 40.
+                KRESLENIE_KRUZNICE_KRUZNICA.START_UHOL = 360 - ALFA_AKTUALNY
+                KRESLENIE_KRUZNICE_KRUZNICA.rozstupovy_uhol = 360 - ALFA_DEFAULT + ALFA_AKTUALNY
+
+                ' Every branch writes all four entries, so no entry from an earlier arc survives
+                ' into this one.
+                KRESLENIE_KRUZNICE_KONTROLNY_SUCET(0) = 1
+                KRESLENIE_KRUZNICE_KONTROLNY_SUCET(1) = 1
+                KRESLENIE_KRUZNICE_KONTROLNY_SUCET(2) = 1
+                KRESLENIE_KRUZNICE_KONTROLNY_SUCET(3) = 1
+
+                ' This block always leaves by a GoTo, because the flag set above is either True or
+                ' False and the last two branches cover both values.
+                GoTo KONCIME
+            End If
+
+            If KONTROLNY_SUCET_K_K() = 3 And KRESLENIE_KRUZNICE_KVADRANT_PREKLAPAC = True Then
+                ' A result of 3 with ALFA_DEFAULT below ALFA_AKTUALNY also takes the long arc,
+                ' measured from the other end: 20 and 60 give START_UHOL 340 and rozstupovy_uhol
+                ' 360 - 60 + 20 = 320.
+                KRESLENIE_KRUZNICE_KRUZNICA.START_UHOL = 360 - ALFA_DEFAULT
+                KRESLENIE_KRUZNICE_KRUZNICA.rozstupovy_uhol = 360 - ALFA_AKTUALNY + ALFA_DEFAULT
+
+                KRESLENIE_KRUZNICE_KONTROLNY_SUCET(0) = 0
+                KRESLENIE_KRUZNICE_KONTROLNY_SUCET(1) = 1
+                KRESLENIE_KRUZNICE_KONTROLNY_SUCET(2) = 1
+                KRESLENIE_KRUZNICE_KONTROLNY_SUCET(3) = 1
+
+                GoTo KONCIME
+            End If
+
+            If KRESLENIE_KRUZNICE_KVADRANT_PREKLAPAC = True Then
+                ' Short arc when ALFA_DEFAULT is smaller: 20 and 60 give START_UHOL 300 and
+                ' rozstupovy_uhol 40.
+                KRESLENIE_KRUZNICE_KRUZNICA.START_UHOL = 360 - ALFA_AKTUALNY
+                KRESLENIE_KRUZNICE_KRUZNICA.rozstupovy_uhol = ALFA_AKTUALNY - ALFA_DEFAULT
+
+                KRESLENIE_KRUZNICE_KONTROLNY_SUCET(0) = 1
+                KRESLENIE_KRUZNICE_KONTROLNY_SUCET(1) = 0
+                KRESLENIE_KRUZNICE_KONTROLNY_SUCET(2) = 0
+                KRESLENIE_KRUZNICE_KONTROLNY_SUCET(3) = 0
+                GoTo KONCIME
+            End If
+
+            If KRESLENIE_KRUZNICE_KVADRANT_PREKLAPAC = False Then
+                ' In quadrant 1 this sweep is negative: 60 and 20 give START_UHOL 340 and
+                ' rozstupovy_uhol -40. Quadrants 2 to 4 instead start at 360 - ALFA_DEFAULT with a
+                ' positive sweep.
+                KRESLENIE_KRUZNICE_KRUZNICA.START_UHOL = 360 - ALFA_AKTUALNY
+                KRESLENIE_KRUZNICE_KRUZNICA.rozstupovy_uhol = ALFA_AKTUALNY - ALFA_DEFAULT
+
+                KRESLENIE_KRUZNICE_KONTROLNY_SUCET(0) = 0
+                KRESLENIE_KRUZNICE_KONTROLNY_SUCET(1) = 0
+                KRESLENIE_KRUZNICE_KONTROLNY_SUCET(2) = 0
+                KRESLENIE_KRUZNICE_KONTROLNY_SUCET(3) = 0
+
+                GoTo KONCIME
+            End If
+        End If
+
+        ' Same steps as quadrant 1; only the last branch differs, starting at 360 - ALFA_DEFAULT
+        ' with a positive sweep of ALFA_DEFAULT - ALFA_AKTUALNY.
+        If K = 2 And K2 = 2 Then
+            If ALFA_DEFAULT = ALFA_AKTUALNY Then KRESLENIE_KRUZNICE_ROVNOST = True Else KRESLENIE_KRUZNICE_ROVNOST = False
+
+            If KRESLENIE_KRUZNICE_ROVNOST = True Then GoTo KRESLENIE_ROVNE
+            If ALFA_DEFAULT < ALFA_AKTUALNY Then KRESLENIE_KRUZNICE_KVADRANT_PREKLAPAC = True Else KRESLENIE_KRUZNICE_KVADRANT_PREKLAPAC = False
+
+            'TU SI ZACINAM NANOVO
+
+            If KONTROLNY_SUCET_K_K() = 4 And KRESLENIE_KRUZNICE_KVADRANT_PREKLAPAC = False Then
+                KRESLENIE_KRUZNICE_KRUZNICA.START_UHOL = 360 - ALFA_AKTUALNY
+                ' 360 - (ALFA_DEFAULT - ALFA_AKTUALNY) equals the quadrant 1 form 360 -
+                ' ALFA_DEFAULT + ALFA_AKTUALNY.
+                KRESLENIE_KRUZNICE_KRUZNICA.rozstupovy_uhol = 360 - (ALFA_DEFAULT - ALFA_AKTUALNY)
+
+                KRESLENIE_KRUZNICE_KONTROLNY_SUCET(0) = 1
+                KRESLENIE_KRUZNICE_KONTROLNY_SUCET(1) = 1
+                KRESLENIE_KRUZNICE_KONTROLNY_SUCET(2) = 1
+                KRESLENIE_KRUZNICE_KONTROLNY_SUCET(3) = 1
+
+                GoTo KONCIME2
+            End If
+
+            If KONTROLNY_SUCET_K_K() = 3 And KRESLENIE_KRUZNICE_KVADRANT_PREKLAPAC = True Then
+                KRESLENIE_KRUZNICE_KRUZNICA.START_UHOL = 360 - ALFA_DEFAULT
+                KRESLENIE_KRUZNICE_KRUZNICA.rozstupovy_uhol = 360 - ALFA_AKTUALNY + ALFA_DEFAULT
+
+                KRESLENIE_KRUZNICE_KONTROLNY_SUCET(0) = 0
+                KRESLENIE_KRUZNICE_KONTROLNY_SUCET(1) = 1
+                KRESLENIE_KRUZNICE_KONTROLNY_SUCET(2) = 1
+                KRESLENIE_KRUZNICE_KONTROLNY_SUCET(3) = 1
+
+                GoTo KONCIME2
+            End If
+
+            If KRESLENIE_KRUZNICE_KVADRANT_PREKLAPAC = True Then
+                KRESLENIE_KRUZNICE_KRUZNICA.START_UHOL = 360 - ALFA_AKTUALNY
+                KRESLENIE_KRUZNICE_KRUZNICA.rozstupovy_uhol = ALFA_AKTUALNY - ALFA_DEFAULT
+
+                KRESLENIE_KRUZNICE_KONTROLNY_SUCET(0) = 1
+                KRESLENIE_KRUZNICE_KONTROLNY_SUCET(1) = 0
+                KRESLENIE_KRUZNICE_KONTROLNY_SUCET(2) = 0
+                KRESLENIE_KRUZNICE_KONTROLNY_SUCET(3) = 0
+                GoTo KONCIME2
+            End If
+
+            If KRESLENIE_KRUZNICE_KVADRANT_PREKLAPAC = False Then
+                ' 60 and 20 give START_UHOL 300 and rozstupovy_uhol 40.
+                KRESLENIE_KRUZNICE_KRUZNICA.START_UHOL = 360 - ALFA_DEFAULT
+                KRESLENIE_KRUZNICE_KRUZNICA.rozstupovy_uhol = ALFA_DEFAULT - ALFA_AKTUALNY
+
+                KRESLENIE_KRUZNICE_KONTROLNY_SUCET(0) = 0
+                KRESLENIE_KRUZNICE_KONTROLNY_SUCET(1) = 0
+                KRESLENIE_KRUZNICE_KONTROLNY_SUCET(2) = 0
+                KRESLENIE_KRUZNICE_KONTROLNY_SUCET(3) = 0
+
+                GoTo KONCIME2
+            End If
+        End If
+
+        If K = 3 And K2 = 3 Then
+            If ALFA_DEFAULT = ALFA_AKTUALNY Then KRESLENIE_KRUZNICE_ROVNOST = True Else KRESLENIE_KRUZNICE_ROVNOST = False
+
+            If KRESLENIE_KRUZNICE_ROVNOST = True Then GoTo KRESLENIE_ROVNE
+            If ALFA_DEFAULT < ALFA_AKTUALNY Then KRESLENIE_KRUZNICE_KVADRANT_PREKLAPAC = True Else KRESLENIE_KRUZNICE_KVADRANT_PREKLAPAC = False
+
+            'TU SI ZACINAM NANOVO
+
+            If KONTROLNY_SUCET_K_K() = 4 And KRESLENIE_KRUZNICE_KVADRANT_PREKLAPAC = False Then
+                KRESLENIE_KRUZNICE_KRUZNICA.START_UHOL = 360 - ALFA_AKTUALNY
+                KRESLENIE_KRUZNICE_KRUZNICA.rozstupovy_uhol = 360 - (ALFA_DEFAULT - ALFA_AKTUALNY)
+
+                KRESLENIE_KRUZNICE_KONTROLNY_SUCET(0) = 1
+                KRESLENIE_KRUZNICE_KONTROLNY_SUCET(1) = 1
+                KRESLENIE_KRUZNICE_KONTROLNY_SUCET(2) = 1
+                KRESLENIE_KRUZNICE_KONTROLNY_SUCET(3) = 1
+
+                GoTo KONCIME3
+            End If
+
+            If KONTROLNY_SUCET_K_K() = 3 And KRESLENIE_KRUZNICE_KVADRANT_PREKLAPAC = True Then
+                KRESLENIE_KRUZNICE_KRUZNICA.START_UHOL = 360 - ALFA_DEFAULT
+                KRESLENIE_KRUZNICE_KRUZNICA.rozstupovy_uhol = 360 - ALFA_AKTUALNY + ALFA_DEFAULT
+
+                KRESLENIE_KRUZNICE_KONTROLNY_SUCET(0) = 0
+                KRESLENIE_KRUZNICE_KONTROLNY_SUCET(1) = 1
+                KRESLENIE_KRUZNICE_KONTROLNY_SUCET(2) = 1
+                KRESLENIE_KRUZNICE_KONTROLNY_SUCET(3) = 1
+
+                GoTo KONCIME3
+            End If
+
+            If KRESLENIE_KRUZNICE_KVADRANT_PREKLAPAC = True Then
+                KRESLENIE_KRUZNICE_KRUZNICA.START_UHOL = 360 - ALFA_AKTUALNY
+                KRESLENIE_KRUZNICE_KRUZNICA.rozstupovy_uhol = ALFA_AKTUALNY - ALFA_DEFAULT
+
+                KRESLENIE_KRUZNICE_KONTROLNY_SUCET(0) = 1
+                KRESLENIE_KRUZNICE_KONTROLNY_SUCET(1) = 0
+                KRESLENIE_KRUZNICE_KONTROLNY_SUCET(2) = 0
+                KRESLENIE_KRUZNICE_KONTROLNY_SUCET(3) = 0
+                GoTo KONCIME3
+            End If
+
+            If KRESLENIE_KRUZNICE_KVADRANT_PREKLAPAC = False Then
+                KRESLENIE_KRUZNICE_KRUZNICA.START_UHOL = 360 - ALFA_DEFAULT
+                KRESLENIE_KRUZNICE_KRUZNICA.rozstupovy_uhol = ALFA_DEFAULT - ALFA_AKTUALNY
+
+                KRESLENIE_KRUZNICE_KONTROLNY_SUCET(0) = 0
+                KRESLENIE_KRUZNICE_KONTROLNY_SUCET(1) = 0
+                KRESLENIE_KRUZNICE_KONTROLNY_SUCET(2) = 0
+                KRESLENIE_KRUZNICE_KONTROLNY_SUCET(3) = 0
+
+                GoTo KONCIME3
+            End If
+        End If
+
+        If K = 4 And K2 = 4 Then
+            If ALFA_DEFAULT = ALFA_AKTUALNY Then KRESLENIE_KRUZNICE_ROVNOST = True Else KRESLENIE_KRUZNICE_ROVNOST = False
+
+            If KRESLENIE_KRUZNICE_ROVNOST = True Then GoTo KRESLENIE_ROVNE
+            If ALFA_DEFAULT < ALFA_AKTUALNY Then KRESLENIE_KRUZNICE_KVADRANT_PREKLAPAC = True Else KRESLENIE_KRUZNICE_KVADRANT_PREKLAPAC = False
+
+            'TU SI ZACINAM NANOVO
+
+            If KONTROLNY_SUCET_K_K() = 4 And KRESLENIE_KRUZNICE_KVADRANT_PREKLAPAC = False Then
+                KRESLENIE_KRUZNICE_KRUZNICA.START_UHOL = 360 - ALFA_AKTUALNY
+                KRESLENIE_KRUZNICE_KRUZNICA.rozstupovy_uhol = 360 - (ALFA_DEFAULT - ALFA_AKTUALNY)
+
+                KRESLENIE_KRUZNICE_KONTROLNY_SUCET(0) = 1
+                KRESLENIE_KRUZNICE_KONTROLNY_SUCET(1) = 1
+                KRESLENIE_KRUZNICE_KONTROLNY_SUCET(2) = 1
+                KRESLENIE_KRUZNICE_KONTROLNY_SUCET(3) = 1
+
+                GoTo KONCIME4
+            End If
+
+            If KONTROLNY_SUCET_K_K() = 3 And KRESLENIE_KRUZNICE_KVADRANT_PREKLAPAC = True Then
+                KRESLENIE_KRUZNICE_KRUZNICA.START_UHOL = 360 - ALFA_DEFAULT
+                KRESLENIE_KRUZNICE_KRUZNICA.rozstupovy_uhol = 360 - ALFA_AKTUALNY + ALFA_DEFAULT
+
+                KRESLENIE_KRUZNICE_KONTROLNY_SUCET(0) = 0
+                KRESLENIE_KRUZNICE_KONTROLNY_SUCET(1) = 1
+                KRESLENIE_KRUZNICE_KONTROLNY_SUCET(2) = 1
+                KRESLENIE_KRUZNICE_KONTROLNY_SUCET(3) = 1
+
+                GoTo KONCIME4
+            End If
+
+            If KRESLENIE_KRUZNICE_KVADRANT_PREKLAPAC = True Then
+                KRESLENIE_KRUZNICE_KRUZNICA.START_UHOL = 360 - ALFA_AKTUALNY
+                KRESLENIE_KRUZNICE_KRUZNICA.rozstupovy_uhol = ALFA_AKTUALNY - ALFA_DEFAULT
+
+                KRESLENIE_KRUZNICE_KONTROLNY_SUCET(0) = 1
+                KRESLENIE_KRUZNICE_KONTROLNY_SUCET(1) = 0
+                KRESLENIE_KRUZNICE_KONTROLNY_SUCET(2) = 0
+                KRESLENIE_KRUZNICE_KONTROLNY_SUCET(3) = 0
+                GoTo KONCIME4
+            End If
+
+            If KRESLENIE_KRUZNICE_KVADRANT_PREKLAPAC = False Then
+                KRESLENIE_KRUZNICE_KRUZNICA.START_UHOL = 360 - ALFA_DEFAULT
+                KRESLENIE_KRUZNICE_KRUZNICA.rozstupovy_uhol = ALFA_DEFAULT - ALFA_AKTUALNY
+
+                KRESLENIE_KRUZNICE_KONTROLNY_SUCET(0) = 0
+                KRESLENIE_KRUZNICE_KONTROLNY_SUCET(1) = 0
+                KRESLENIE_KRUZNICE_KONTROLNY_SUCET(2) = 0
+                KRESLENIE_KRUZNICE_KONTROLNY_SUCET(3) = 0
+
+                GoTo KONCIME4
+            End If
+        End If
+
+        ' From here on K and K2 differ, and KRESLENIE_KRUZNICE_KVADRANT_PREKLAPAC is read without
+        ' being set in this call, so it must already hold the wanted direction on entry. A value
+        ' left by an earlier call, such as the False written for a full circle, is used as it
+        ' stands. Each pair splits on that flag alone, never on which angle is larger.
+        If K = 1 And K2 = 2 And KRESLENIE_KRUZNICE_KVADRANT_PREKLAPAC = True Then
+            ' K 1, K2 2, ALFA_DEFAULT 30 and ALFA_AKTUALNY 120 give START_UHOL 240 and
+            ' rozstupovy_uhol 90.
+            KRESLENIE_KRUZNICE_KRUZNICA.START_UHOL = 360 - ALFA_AKTUALNY
+            KRESLENIE_KRUZNICE_KRUZNICA.rozstupovy_uhol = ALFA_AKTUALNY - ALFA_DEFAULT
+
+            KRESLENIE_KRUZNICE_KONTROLNY_SUCET(0) = 1
+            KRESLENIE_KRUZNICE_KONTROLNY_SUCET(1) = 1
+            KRESLENIE_KRUZNICE_KONTROLNY_SUCET(2) = 0
+            KRESLENIE_KRUZNICE_KONTROLNY_SUCET(3) = 0
+            GoTo KONCIME4NEW
+        End If
+        If K = 1 And K2 = 2 And KRESLENIE_KRUZNICE_KVADRANT_PREKLAPAC = False Then
+            ' With the flag False the same points give START_UHOL 330 and rozstupovy_uhol 30 + 360
+            ' - 120 = 270, the other way round the circle.
+            KRESLENIE_KRUZNICE_KRUZNICA.START_UHOL = 360 - ALFA_DEFAULT
+            KRESLENIE_KRUZNICE_KRUZNICA.rozstupovy_uhol = ALFA_DEFAULT + (360 - ALFA_AKTUALNY)
+
+            KRESLENIE_KRUZNICE_KONTROLNY_SUCET(0) = 0
+            KRESLENIE_KRUZNICE_KONTROLNY_SUCET(1) = 1
+            KRESLENIE_KRUZNICE_KONTROLNY_SUCET(2) = 1
+            KRESLENIE_KRUZNICE_KONTROLNY_SUCET(3) = 1
+            GoTo KONCIME4NEW
+        End If
+
+        If K = 1 And K2 = 3 And KRESLENIE_KRUZNICE_KVADRANT_PREKLAPAC = True Then
+            KRESLENIE_KRUZNICE_KRUZNICA.START_UHOL = 360 - ALFA_AKTUALNY
+            KRESLENIE_KRUZNICE_KRUZNICA.rozstupovy_uhol = ALFA_AKTUALNY - ALFA_DEFAULT
+
+            KRESLENIE_KRUZNICE_KONTROLNY_SUCET(0) = 1
+            KRESLENIE_KRUZNICE_KONTROLNY_SUCET(1) = 1
+            KRESLENIE_KRUZNICE_KONTROLNY_SUCET(2) = 1
+            KRESLENIE_KRUZNICE_KONTROLNY_SUCET(3) = 0
+            GoTo KONCIME4NEW
+        End If
+        If K = 1 And K2 = 3 And KRESLENIE_KRUZNICE_KVADRANT_PREKLAPAC = False Then
+            KRESLENIE_KRUZNICE_KRUZNICA.START_UHOL = 360 - ALFA_DEFAULT
+            KRESLENIE_KRUZNICE_KRUZNICA.rozstupovy_uhol = ALFA_DEFAULT + (360 - ALFA_AKTUALNY)
+
+            KRESLENIE_KRUZNICE_KONTROLNY_SUCET(0) = 0
+            KRESLENIE_KRUZNICE_KONTROLNY_SUCET(1) = 1
+            KRESLENIE_KRUZNICE_KONTROLNY_SUCET(2) = 1
+            KRESLENIE_KRUZNICE_KONTROLNY_SUCET(3) = 0
+            GoTo KONCIME4NEW
+        End If
+
+        If K = 1 And K2 = 4 And KRESLENIE_KRUZNICE_KVADRANT_PREKLAPAC = True Then
+            KRESLENIE_KRUZNICE_KRUZNICA.START_UHOL = 360 - ALFA_AKTUALNY
+            KRESLENIE_KRUZNICE_KRUZNICA.rozstupovy_uhol = ALFA_AKTUALNY - ALFA_DEFAULT
+
+            KRESLENIE_KRUZNICE_KONTROLNY_SUCET(0) = 1
+            KRESLENIE_KRUZNICE_KONTROLNY_SUCET(1) = 1
+            KRESLENIE_KRUZNICE_KONTROLNY_SUCET(2) = 1
+            KRESLENIE_KRUZNICE_KONTROLNY_SUCET(3) = 1
+            GoTo KONCIME4NEW
+        End If
+        If K = 1 And K2 = 4 And KRESLENIE_KRUZNICE_KVADRANT_PREKLAPAC = False Then
+            KRESLENIE_KRUZNICE_KRUZNICA.START_UHOL = 360 - ALFA_DEFAULT
+            KRESLENIE_KRUZNICE_KRUZNICA.rozstupovy_uhol = ALFA_DEFAULT + (360 - ALFA_AKTUALNY)
+
+            KRESLENIE_KRUZNICE_KONTROLNY_SUCET(0) = 0
+            KRESLENIE_KRUZNICE_KONTROLNY_SUCET(1) = 1
+            KRESLENIE_KRUZNICE_KONTROLNY_SUCET(2) = 0
+            KRESLENIE_KRUZNICE_KONTROLNY_SUCET(3) = 0
+            GoTo KONCIME4NEW
+        End If
+
+        If K = 2 And K2 = 2 And KRESLENIE_KRUZNICE_KVADRANT_PREKLAPAC = True Then
+            KRESLENIE_KRUZNICE_KRUZNICA.START_UHOL = 360 - ALFA_AKTUALNY
+            KRESLENIE_KRUZNICE_KRUZNICA.rozstupovy_uhol = ALFA_AKTUALNY - ALFA_DEFAULT
+
+            KRESLENIE_KRUZNICE_KONTROLNY_SUCET(0) = 1
+            KRESLENIE_KRUZNICE_KONTROLNY_SUCET(1) = 0
+            KRESLENIE_KRUZNICE_KONTROLNY_SUCET(2) = 0
+            KRESLENIE_KRUZNICE_KONTROLNY_SUCET(3) = 0
+            GoTo KONCIME4NEW
+        End If
+        If K = 2 And K2 = 2 And KRESLENIE_KRUZNICE_KVADRANT_PREKLAPAC = False Then
+            KRESLENIE_KRUZNICE_KRUZNICA.START_UHOL = 360 - ALFA_DEFAULT
+            KRESLENIE_KRUZNICE_KRUZNICA.rozstupovy_uhol = ALFA_DEFAULT - ALFA_AKTUALNY
+
+            KRESLENIE_KRUZNICE_KONTROLNY_SUCET(0) = 0
+            KRESLENIE_KRUZNICE_KONTROLNY_SUCET(1) = 0
+            KRESLENIE_KRUZNICE_KONTROLNY_SUCET(2) = 0
+            KRESLENIE_KRUZNICE_KONTROLNY_SUCET(3) = 0
+            GoTo KONCIME4NEW
+        End If
+        If K = 2 And K2 = 3 And KRESLENIE_KRUZNICE_KVADRANT_PREKLAPAC = True Then
+            KRESLENIE_KRUZNICE_KRUZNICA.START_UHOL = 360 - ALFA_AKTUALNY
+            KRESLENIE_KRUZNICE_KRUZNICA.rozstupovy_uhol = ALFA_AKTUALNY - ALFA_DEFAULT
+
+            KRESLENIE_KRUZNICE_KONTROLNY_SUCET(0) = 1
+            KRESLENIE_KRUZNICE_KONTROLNY_SUCET(1) = 1
+            KRESLENIE_KRUZNICE_KONTROLNY_SUCET(2) = 0
+            KRESLENIE_KRUZNICE_KONTROLNY_SUCET(3) = 0
+            GoTo KONCIME4NEW
+        End If
+        If K = 2 And K2 = 3 And KRESLENIE_KRUZNICE_KVADRANT_PREKLAPAC = False Then
+            KRESLENIE_KRUZNICE_KRUZNICA.START_UHOL = 360 - ALFA_DEFAULT
+            ' ALFA_DEFAULT 100 and ALFA_AKTUALNY 200 give START_UHOL 260 and rozstupovy_uhol 360 -
+            ' 200 + 100 = 260.
+            KRESLENIE_KRUZNICE_KRUZNICA.rozstupovy_uhol = 360 - ALFA_AKTUALNY + ALFA_DEFAULT
+
+            KRESLENIE_KRUZNICE_KONTROLNY_SUCET(0) = 0
+            KRESLENIE_KRUZNICE_KONTROLNY_SUCET(1) = 1
+            KRESLENIE_KRUZNICE_KONTROLNY_SUCET(2) = 1
+            KRESLENIE_KRUZNICE_KONTROLNY_SUCET(3) = 1
+            GoTo KONCIME4NEW
+        End If
+
+        If K = 2 And K2 = 4 And KRESLENIE_KRUZNICE_KVADRANT_PREKLAPAC = True Then
+            KRESLENIE_KRUZNICE_KRUZNICA.START_UHOL = 360 - ALFA_AKTUALNY
+            KRESLENIE_KRUZNICE_KRUZNICA.rozstupovy_uhol = ALFA_AKTUALNY - ALFA_DEFAULT
+
+            KRESLENIE_KRUZNICE_KONTROLNY_SUCET(0) = 1
+            KRESLENIE_KRUZNICE_KONTROLNY_SUCET(1) = 1
+            KRESLENIE_KRUZNICE_KONTROLNY_SUCET(2) = 1
+            KRESLENIE_KRUZNICE_KONTROLNY_SUCET(3) = 0
+            GoTo KONCIME4NEW
+        End If
+        If K = 2 And K2 = 4 And KRESLENIE_KRUZNICE_KVADRANT_PREKLAPAC = False Then
+            KRESLENIE_KRUZNICE_KRUZNICA.START_UHOL = 360 - ALFA_DEFAULT
+            KRESLENIE_KRUZNICE_KRUZNICA.rozstupovy_uhol = 360 - ALFA_AKTUALNY + ALFA_DEFAULT
+
+            KRESLENIE_KRUZNICE_KONTROLNY_SUCET(0) = 0
+            KRESLENIE_KRUZNICE_KONTROLNY_SUCET(1) = 1
+            KRESLENIE_KRUZNICE_KONTROLNY_SUCET(2) = 1
+            KRESLENIE_KRUZNICE_KONTROLNY_SUCET(3) = 0
+            GoTo KONCIME4NEW
+        End If
+
+        If K = 2 And K2 = 1 And KRESLENIE_KRUZNICE_KVADRANT_PREKLAPAC = True Then
+            KRESLENIE_KRUZNICE_KRUZNICA.START_UHOL = 360 - ALFA_AKTUALNY
+            KRESLENIE_KRUZNICE_KRUZNICA.rozstupovy_uhol = 360 - (ALFA_DEFAULT - ALFA_AKTUALNY)
+
+            KRESLENIE_KRUZNICE_KONTROLNY_SUCET(0) = 1
+            KRESLENIE_KRUZNICE_KONTROLNY_SUCET(1) = 1
+            KRESLENIE_KRUZNICE_KONTROLNY_SUCET(2) = 1
+            KRESLENIE_KRUZNICE_KONTROLNY_SUCET(3) = 1
+            GoTo KONCIME4NEW
+        End If
+        If K = 2 And K2 = 1 And KRESLENIE_KRUZNICE_KVADRANT_PREKLAPAC = False Then
+            KRESLENIE_KRUZNICE_KRUZNICA.START_UHOL = 360 - ALFA_DEFAULT
+            KRESLENIE_KRUZNICE_KRUZNICA.rozstupovy_uhol = ALFA_DEFAULT - ALFA_AKTUALNY
+
+            KRESLENIE_KRUZNICE_KONTROLNY_SUCET(0) = 0
+            KRESLENIE_KRUZNICE_KONTROLNY_SUCET(1) = 1
+            KRESLENIE_KRUZNICE_KONTROLNY_SUCET(2) = 0
+            KRESLENIE_KRUZNICE_KONTROLNY_SUCET(3) = 0
+            GoTo KONCIME4NEW
+        End If
+
+        If K = 3 And K2 = 3 And KRESLENIE_KRUZNICE_KVADRANT_PREKLAPAC = True Then
+            KRESLENIE_KRUZNICE_KRUZNICA.START_UHOL = 360 - ALFA_AKTUALNY
+            KRESLENIE_KRUZNICE_KRUZNICA.rozstupovy_uhol = ALFA_AKTUALNY - ALFA_DEFAULT
+
+            KRESLENIE_KRUZNICE_KONTROLNY_SUCET(0) = 1
+            KRESLENIE_KRUZNICE_KONTROLNY_SUCET(1) = 0
+            KRESLENIE_KRUZNICE_KONTROLNY_SUCET(2) = 0
+            KRESLENIE_KRUZNICE_KONTROLNY_SUCET(3) = 0
+            GoTo KONCIME4NEW
+        End If
+        If K = 3 And K2 = 3 And KRESLENIE_KRUZNICE_KVADRANT_PREKLAPAC = False Then
+            KRESLENIE_KRUZNICE_KRUZNICA.START_UHOL = 360 - ALFA_DEFAULT
+            KRESLENIE_KRUZNICE_KRUZNICA.rozstupovy_uhol = ALFA_DEFAULT - ALFA_AKTUALNY
+
+            KRESLENIE_KRUZNICE_KONTROLNY_SUCET(0) = 0
+            KRESLENIE_KRUZNICE_KONTROLNY_SUCET(1) = 0
+            KRESLENIE_KRUZNICE_KONTROLNY_SUCET(2) = 0
+            KRESLENIE_KRUZNICE_KONTROLNY_SUCET(3) = 0
+            GoTo KONCIME4NEW
+        End If
+        If K = 3 And K2 = 4 And KRESLENIE_KRUZNICE_KVADRANT_PREKLAPAC = True Then
+            KRESLENIE_KRUZNICE_KRUZNICA.START_UHOL = 360 - ALFA_AKTUALNY
+            KRESLENIE_KRUZNICE_KRUZNICA.rozstupovy_uhol = ALFA_AKTUALNY - ALFA_DEFAULT
+
+            KRESLENIE_KRUZNICE_KONTROLNY_SUCET(0) = 1
+            KRESLENIE_KRUZNICE_KONTROLNY_SUCET(1) = 1
+            KRESLENIE_KRUZNICE_KONTROLNY_SUCET(2) = 0
+            KRESLENIE_KRUZNICE_KONTROLNY_SUCET(3) = 0
+            GoTo KONCIME4NEW
+        End If
+        If K = 3 And K2 = 4 And KRESLENIE_KRUZNICE_KVADRANT_PREKLAPAC = False Then
+            KRESLENIE_KRUZNICE_KRUZNICA.START_UHOL = 360 - ALFA_DEFAULT
+            ' ALFA_DEFAULT 200 and ALFA_AKTUALNY 300 give START_UHOL 160 and rozstupovy_uhol 360 -
+            ' 100 = 260.
+            KRESLENIE_KRUZNICE_KRUZNICA.rozstupovy_uhol = 360 - (ALFA_AKTUALNY - ALFA_DEFAULT)
+
+            KRESLENIE_KRUZNICE_KONTROLNY_SUCET(0) = 0
+            KRESLENIE_KRUZNICE_KONTROLNY_SUCET(1) = 1
+            KRESLENIE_KRUZNICE_KONTROLNY_SUCET(2) = 1
+            KRESLENIE_KRUZNICE_KONTROLNY_SUCET(3) = 1
+            GoTo KONCIME4NEW
+        End If
+        If K = 3 And K2 = 1 And KRESLENIE_KRUZNICE_KVADRANT_PREKLAPAC = True Then
+            KRESLENIE_KRUZNICE_KRUZNICA.START_UHOL = 360 - ALFA_AKTUALNY
+            KRESLENIE_KRUZNICE_KRUZNICA.rozstupovy_uhol = 360 - (ALFA_DEFAULT - ALFA_AKTUALNY)
+
+            KRESLENIE_KRUZNICE_KONTROLNY_SUCET(0) = 1
+            KRESLENIE_KRUZNICE_KONTROLNY_SUCET(1) = 1
+            KRESLENIE_KRUZNICE_KONTROLNY_SUCET(2) = 1
+            KRESLENIE_KRUZNICE_KONTROLNY_SUCET(3) = 0
+            GoTo KONCIME4NEW
+        End If
+        If K = 3 And K2 = 1 And KRESLENIE_KRUZNICE_KVADRANT_PREKLAPAC = False Then
+            KRESLENIE_KRUZNICE_KRUZNICA.START_UHOL = 360 - ALFA_DEFAULT
+            KRESLENIE_KRUZNICE_KRUZNICA.rozstupovy_uhol = ALFA_DEFAULT - ALFA_AKTUALNY
+
+            KRESLENIE_KRUZNICE_KONTROLNY_SUCET(0) = 0
+            KRESLENIE_KRUZNICE_KONTROLNY_SUCET(1) = 1
+            KRESLENIE_KRUZNICE_KONTROLNY_SUCET(2) = 1
+            KRESLENIE_KRUZNICE_KONTROLNY_SUCET(3) = 0
+            GoTo KONCIME4NEW
+        End If
+        If K = 3 And K2 = 2 And KRESLENIE_KRUZNICE_KVADRANT_PREKLAPAC = True Then
+            KRESLENIE_KRUZNICE_KRUZNICA.START_UHOL = 360 - ALFA_AKTUALNY
+            KRESLENIE_KRUZNICE_KRUZNICA.rozstupovy_uhol = 360 - (ALFA_DEFAULT - ALFA_AKTUALNY)
+
+            KRESLENIE_KRUZNICE_KONTROLNY_SUCET(0) = 1
+            KRESLENIE_KRUZNICE_KONTROLNY_SUCET(1) = 1
+            KRESLENIE_KRUZNICE_KONTROLNY_SUCET(2) = 1
+            KRESLENIE_KRUZNICE_KONTROLNY_SUCET(3) = 1
+            GoTo KONCIME4NEW
+        End If
+        If K = 3 And K2 = 2 And KRESLENIE_KRUZNICE_KVADRANT_PREKLAPAC = False Then
+            KRESLENIE_KRUZNICE_KRUZNICA.START_UHOL = 360 - ALFA_DEFAULT
+            KRESLENIE_KRUZNICE_KRUZNICA.rozstupovy_uhol = ALFA_DEFAULT - ALFA_AKTUALNY
+
+            KRESLENIE_KRUZNICE_KONTROLNY_SUCET(0) = 0
+            KRESLENIE_KRUZNICE_KONTROLNY_SUCET(1) = 1
+            KRESLENIE_KRUZNICE_KONTROLNY_SUCET(2) = 0
+            KRESLENIE_KRUZNICE_KONTROLNY_SUCET(3) = 0
+            GoTo KONCIME4NEW
+        End If
+
+        If K = 4 And K2 = 4 And KRESLENIE_KRUZNICE_KVADRANT_PREKLAPAC = True Then
+            KRESLENIE_KRUZNICE_KRUZNICA.START_UHOL = 360 - ALFA_AKTUALNY
+            KRESLENIE_KRUZNICE_KRUZNICA.rozstupovy_uhol = ALFA_AKTUALNY - ALFA_DEFAULT
+
+            KRESLENIE_KRUZNICE_KONTROLNY_SUCET(0) = 1
+            KRESLENIE_KRUZNICE_KONTROLNY_SUCET(1) = 0
+            KRESLENIE_KRUZNICE_KONTROLNY_SUCET(2) = 0
+            KRESLENIE_KRUZNICE_KONTROLNY_SUCET(3) = 0
+            GoTo KONCIME4NEW
+        End If
+        If K = 4 And K2 = 4 And KRESLENIE_KRUZNICE_KVADRANT_PREKLAPAC = False Then
+            KRESLENIE_KRUZNICE_KRUZNICA.START_UHOL = 360 - ALFA_DEFAULT
+            KRESLENIE_KRUZNICE_KRUZNICA.rozstupovy_uhol = ALFA_DEFAULT - ALFA_AKTUALNY
+
+            KRESLENIE_KRUZNICE_KONTROLNY_SUCET(0) = 0
+            KRESLENIE_KRUZNICE_KONTROLNY_SUCET(1) = 0
+            KRESLENIE_KRUZNICE_KONTROLNY_SUCET(2) = 0
+            KRESLENIE_KRUZNICE_KONTROLNY_SUCET(3) = 0
+            GoTo KONCIME4NEW
+        End If
+        If K = 4 And K2 = 1 And KRESLENIE_KRUZNICE_KVADRANT_PREKLAPAC = True Then
+            KRESLENIE_KRUZNICE_KRUZNICA.START_UHOL = 360 - ALFA_AKTUALNY
+            ' Wraps past 0: ALFA_DEFAULT 300 and ALFA_AKTUALNY 30 give START_UHOL 330 and
+            ' rozstupovy_uhol 360 - 300 + 30 = 90.
+            KRESLENIE_KRUZNICE_KRUZNICA.rozstupovy_uhol = 360 - ALFA_DEFAULT + ALFA_AKTUALNY
+
+            KRESLENIE_KRUZNICE_KONTROLNY_SUCET(0) = 1
+            KRESLENIE_KRUZNICE_KONTROLNY_SUCET(1) = 1
+            KRESLENIE_KRUZNICE_KONTROLNY_SUCET(2) = 0
+            KRESLENIE_KRUZNICE_KONTROLNY_SUCET(3) = 0
+            GoTo KONCIME4NEW
+        End If
+        If K = 4 And K2 = 1 And KRESLENIE_KRUZNICE_KVADRANT_PREKLAPAC = False Then
+            KRESLENIE_KRUZNICE_KRUZNICA.START_UHOL = 360 - ALFA_DEFAULT
+            KRESLENIE_KRUZNICE_KRUZNICA.rozstupovy_uhol = ALFA_DEFAULT - ALFA_AKTUALNY
+
+            KRESLENIE_KRUZNICE_KONTROLNY_SUCET(0) = 0
+            KRESLENIE_KRUZNICE_KONTROLNY_SUCET(1) = 1
+            KRESLENIE_KRUZNICE_KONTROLNY_SUCET(2) = 1
+            KRESLENIE_KRUZNICE_KONTROLNY_SUCET(3) = 1
+            GoTo KONCIME4NEW
+        End If
+        If K = 4 And K2 = 2 And KRESLENIE_KRUZNICE_KVADRANT_PREKLAPAC = True Then
+            KRESLENIE_KRUZNICE_KRUZNICA.START_UHOL = 360 - ALFA_AKTUALNY
+            KRESLENIE_KRUZNICE_KRUZNICA.rozstupovy_uhol = 360 - ALFA_DEFAULT + ALFA_AKTUALNY
+
+            KRESLENIE_KRUZNICE_KONTROLNY_SUCET(0) = 1
+            KRESLENIE_KRUZNICE_KONTROLNY_SUCET(1) = 1
+            KRESLENIE_KRUZNICE_KONTROLNY_SUCET(2) = 1
+            KRESLENIE_KRUZNICE_KONTROLNY_SUCET(3) = 0
+            GoTo KONCIME4NEW
+        End If
+        If K = 4 And K2 = 2 And KRESLENIE_KRUZNICE_KVADRANT_PREKLAPAC = False Then
+            KRESLENIE_KRUZNICE_KRUZNICA.START_UHOL = 360 - ALFA_DEFAULT
+            KRESLENIE_KRUZNICE_KRUZNICA.rozstupovy_uhol = ALFA_DEFAULT - ALFA_AKTUALNY
+
+            KRESLENIE_KRUZNICE_KONTROLNY_SUCET(0) = 0
+            KRESLENIE_KRUZNICE_KONTROLNY_SUCET(1) = 1
+            KRESLENIE_KRUZNICE_KONTROLNY_SUCET(2) = 1
+            KRESLENIE_KRUZNICE_KONTROLNY_SUCET(3) = 0
+            GoTo KONCIME4NEW
+        End If
+        If K = 4 And K2 = 3 And KRESLENIE_KRUZNICE_KVADRANT_PREKLAPAC = True Then
+            KRESLENIE_KRUZNICE_KRUZNICA.START_UHOL = 360 - ALFA_AKTUALNY
+            KRESLENIE_KRUZNICE_KRUZNICA.rozstupovy_uhol = 360 - ALFA_DEFAULT + ALFA_AKTUALNY
+
+            KRESLENIE_KRUZNICE_KONTROLNY_SUCET(0) = 1
+            KRESLENIE_KRUZNICE_KONTROLNY_SUCET(1) = 1
+            KRESLENIE_KRUZNICE_KONTROLNY_SUCET(2) = 1
+            KRESLENIE_KRUZNICE_KONTROLNY_SUCET(3) = 1
+            GoTo KONCIME4NEW
+        End If
+        If K = 4 And K2 = 3 And KRESLENIE_KRUZNICE_KVADRANT_PREKLAPAC = False Then
+            KRESLENIE_KRUZNICE_KRUZNICA.START_UHOL = 360 - ALFA_DEFAULT
+            KRESLENIE_KRUZNICE_KRUZNICA.rozstupovy_uhol = ALFA_DEFAULT - ALFA_AKTUALNY
+
+            KRESLENIE_KRUZNICE_KONTROLNY_SUCET(0) = 0
+            KRESLENIE_KRUZNICE_KONTROLNY_SUCET(1) = 1
+            KRESLENIE_KRUZNICE_KONTROLNY_SUCET(2) = 0
+            KRESLENIE_KRUZNICE_KONTROLNY_SUCET(3) = 0
+            GoTo KONCIME4NEW
+        End If
+
+' Also reached by falling through when no quadrant pair matched, which happens only when K or K2
+' is outside 1 to 4. KRESLENIE_KRUZNICE_ROVNOST then still holds its value from an earlier call,
+' and if that is False the arc keeps its previous angles and quadrant entries.
+KRESLENIE_ROVNE:
+
+        If KRESLENIE_KRUZNICE_ROVNOST = True Then
+            ' A 360 sweep covers the whole circle from any start, so ALFA_DEFAULT is used without
+            ' the 360 minus step the arcs get.
+            KRESLENIE_KRUZNICE_KRUZNICA.START_UHOL = ALFA_DEFAULT
+            KRESLENIE_KRUZNICE_KRUZNICA.rozstupovy_uhol = 360
+
+            ' A full circle leaves all four quadrant entries at 0.
+            KRESLENIE_KRUZNICE_KONTROLNY_SUCET(0) = 0
+
+            KRESLENIE_KRUZNICE_KONTROLNY_SUCET(1) = 0
+            KRESLENIE_KRUZNICE_KONTROLNY_SUCET(2) = 0
+            KRESLENIE_KRUZNICE_KONTROLNY_SUCET(3) = 0
+            ' Reset because the cross-quadrant checks read this flag on a later call without
+            ' setting it.
+            KRESLENIE_KRUZNICE_KVADRANT_PREKLAPAC = False
+        End If
+
+' All five labels mark the same spot, so every branch above exits through the same final steps.
+KONCIME:
+KONCIME2:
+KONCIME3:
+KONCIME4:
+KONCIME4NEW:
+        ' An input angle of 0 gives 360 - 0 = 360; mapping it to 0 keeps START_UHOL below 360 when
+        ' the input angles lie in 0 to 360.
+        If KRESLENIE_KRUZNICE_KRUZNICA.START_UHOL = 360 Then
+            KRESLENIE_KRUZNICE_KRUZNICA.START_UHOL = 0
+        End If
+
+        ' Set on every path, including the fall-through where no angle was computed.
+        KRESLENIE_KRUZNICE_KRESLENIE_OK = True
+
+    End Sub
+End Class

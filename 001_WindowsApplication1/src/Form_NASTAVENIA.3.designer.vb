@@ -1,0 +1,4 @@
+Partial Class Form_NASTAVENIA
+    Inherits System.Windows.Forms.Form
+
+End Class

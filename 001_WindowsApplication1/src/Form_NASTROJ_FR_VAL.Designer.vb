@@ -1,0 +1,240 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Class Form_NASTROJ_FR_VAL
+    Inherits System.Windows.Forms.Form
+
+    'Form overrides dispose to clean up the component list.
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        Try
+            If disposing AndAlso components IsNot Nothing Then
+                components.Dispose()
+            End If
+        Finally
+            MyBase.Dispose(disposing)
+        End Try
+    End Sub
+
+    'Required by the Windows Form Designer
+    Private components As System.ComponentModel.IContainer
+
+    'NOTE: The following procedure is required by the Windows Form Designer
+    'It can be modified using the Windows Form Designer.  
+    'Do not modify it using the code editor.
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+        Me.TextBox_popis = New System.Windows.Forms.TextBox()
+        Me.Label_nazov = New System.Windows.Forms.Label()
+        Me.Button_zrusit = New System.Windows.Forms.Button()
+        Me.Panel1 = New System.Windows.Forms.Panel()
+        Me.Panel2 = New System.Windows.Forms.Panel()
+        Me.Button_ok = New System.Windows.Forms.Button()
+        Me.Label_zmysel_otacania_vretena = New System.Windows.Forms.Label()
+        Me.NumericUpDown_PRIEMER = New System.Windows.Forms.NumericUpDown()
+        Me.ComboBox_OTACANIE_VRETENA = New System.Windows.Forms.ComboBox()
+        Me.Label_priemer = New System.Windows.Forms.Label()
+        Me.ComboBox_CHLADENIE = New System.Windows.Forms.ComboBox()
+        Me.Label_pozicia = New System.Windows.Forms.Label()
+        Me.Label_chladenie = New System.Windows.Forms.Label()
+        Me.NumericUpDown_POZICIA = New System.Windows.Forms.NumericUpDown()
+        Me.NumericUpDown_radius = New System.Windows.Forms.NumericUpDown()
+        Me.Label_radius = New System.Windows.Forms.Label()
+        CType(Me.NumericUpDown_PRIEMER, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.NumericUpDown_POZICIA, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.NumericUpDown_radius, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.SuspendLayout()
+        '
+        'TextBox_popis
+        '
+        Me.TextBox_popis.Location = New System.Drawing.Point(81, 35)
+        Me.TextBox_popis.Name = "TextBox_popis"
+        Me.TextBox_popis.Size = New System.Drawing.Size(101, 20)
+        Me.TextBox_popis.TabIndex = 33
+        Me.TextBox_popis.Text = "FR VAL"
+        '
+        'Label_nazov
+        '
+        Me.Label_nazov.AutoSize = True
+        Me.Label_nazov.Location = New System.Drawing.Point(13, 37)
+        Me.Label_nazov.Name = "Label_nazov"
+        Me.Label_nazov.Size = New System.Drawing.Size(36, 13)
+        Me.Label_nazov.TabIndex = 32
+        Me.Label_nazov.Text = "Popis:"
+        '
+        'Button_zrusit
+        '
+        Me.Button_zrusit.Location = New System.Drawing.Point(16, 289)
+        Me.Button_zrusit.Name = "Button_zrusit"
+        Me.Button_zrusit.Size = New System.Drawing.Size(58, 28)
+        Me.Button_zrusit.TabIndex = 31
+        Me.Button_zrusit.Text = "Zrusiť"
+        Me.Button_zrusit.UseVisualStyleBackColor = True
+        '
+        'Panel1
+        '
+        Me.Panel1.Location = New System.Drawing.Point(16, 176)
+        Me.Panel1.Name = "Panel1"
+        Me.Panel1.Size = New System.Drawing.Size(16, 16)
+        Me.Panel1.TabIndex = 30
+        '
+        'Panel2
+        '
+        Me.Panel2.Location = New System.Drawing.Point(16, 236)
+        Me.Panel2.Name = "Panel2"
+        Me.Panel2.Size = New System.Drawing.Size(16, 16)
+        Me.Panel2.TabIndex = 29
+        '
+        'Button_ok
+        '
+        Me.Button_ok.Location = New System.Drawing.Point(114, 289)
+        Me.Button_ok.Name = "Button_ok"
+        Me.Button_ok.Size = New System.Drawing.Size(68, 28)
+        Me.Button_ok.TabIndex = 26
+        Me.Button_ok.Text = "Ok"
+        Me.Button_ok.UseVisualStyleBackColor = True
+        '
+        'Label_zmysel_otacania_vretena
+        '
+        Me.Label_zmysel_otacania_vretena.AutoSize = True
+        Me.Label_zmysel_otacania_vretena.Location = New System.Drawing.Point(13, 157)
+        Me.Label_zmysel_otacania_vretena.Name = "Label_zmysel_otacania_vretena"
+        Me.Label_zmysel_otacania_vretena.Size = New System.Drawing.Size(87, 13)
+        Me.Label_zmysel_otacania_vretena.TabIndex = 28
+        Me.Label_zmysel_otacania_vretena.Text = "Zmysel otačania:"
+        '
+        'NumericUpDown_PRIEMER
+        '
+        Me.NumericUpDown_PRIEMER.DecimalPlaces = 3
+        Me.NumericUpDown_PRIEMER.Location = New System.Drawing.Point(81, 87)
+        Me.NumericUpDown_PRIEMER.Maximum = New Decimal(New Integer() {1000, 0, 0, 0})
+        Me.NumericUpDown_PRIEMER.Name = "NumericUpDown_PRIEMER"
+        Me.NumericUpDown_PRIEMER.Size = New System.Drawing.Size(101, 20)
+        Me.NumericUpDown_PRIEMER.TabIndex = 20
+        Me.NumericUpDown_PRIEMER.Value = New Decimal(New Integer() {10, 0, 0, 0})
+        '
+        'ComboBox_OTACANIE_VRETENA
+        '
+        Me.ComboBox_OTACANIE_VRETENA.DrawMode = System.Windows.Forms.DrawMode.OwnerDrawFixed
+        Me.ComboBox_OTACANIE_VRETENA.FormattingEnabled = True
+        Me.ComboBox_OTACANIE_VRETENA.ItemHeight = 18
+        Me.ComboBox_OTACANIE_VRETENA.Items.AddRange(New Object() {"Dopredu", "Dozadu"})
+        Me.ComboBox_OTACANIE_VRETENA.Location = New System.Drawing.Point(43, 173)
+        Me.ComboBox_OTACANIE_VRETENA.Name = "ComboBox_OTACANIE_VRETENA"
+        Me.ComboBox_OTACANIE_VRETENA.Size = New System.Drawing.Size(139, 24)
+        Me.ComboBox_OTACANIE_VRETENA.TabIndex = 27
+        '
+        'Label_priemer
+        '
+        Me.Label_priemer.AutoSize = True
+        Me.Label_priemer.Location = New System.Drawing.Point(13, 89)
+        Me.Label_priemer.Name = "Label_priemer"
+        Me.Label_priemer.Size = New System.Drawing.Size(45, 13)
+        Me.Label_priemer.TabIndex = 21
+        Me.Label_priemer.Text = "Priemer:"
+        '
+        'ComboBox_CHLADENIE
+        '
+        Me.ComboBox_CHLADENIE.DrawMode = System.Windows.Forms.DrawMode.OwnerDrawFixed
+        Me.ComboBox_CHLADENIE.FormattingEnabled = True
+        Me.ComboBox_CHLADENIE.ItemHeight = 18
+        Me.ComboBox_CHLADENIE.Items.AddRange(New Object() {"Ziadne", "Voda", "Vnutorne", "Vzduch"})
+        Me.ComboBox_CHLADENIE.Location = New System.Drawing.Point(43, 232)
+        Me.ComboBox_CHLADENIE.Name = "ComboBox_CHLADENIE"
+        Me.ComboBox_CHLADENIE.Size = New System.Drawing.Size(139, 24)
+        Me.ComboBox_CHLADENIE.TabIndex = 22
+        '
+        'Label_pozicia
+        '
+        Me.Label_pozicia.AutoSize = True
+        Me.Label_pozicia.Location = New System.Drawing.Point(13, 63)
+        Me.Label_pozicia.Name = "Label_pozicia"
+        Me.Label_pozicia.Size = New System.Drawing.Size(54, 13)
+        Me.Label_pozicia.TabIndex = 25
+        Me.Label_pozicia.Text = "Pozicia T:"
+        '
+        'Label_chladenie
+        '
+        Me.Label_chladenie.AutoSize = True
+        Me.Label_chladenie.Location = New System.Drawing.Point(13, 216)
+        Me.Label_chladenie.Name = "Label_chladenie"
+        Me.Label_chladenie.Size = New System.Drawing.Size(57, 13)
+        Me.Label_chladenie.TabIndex = 23
+        Me.Label_chladenie.Text = "Chladenie:"
+        '
+        'NumericUpDown_POZICIA
+        '
+        Me.NumericUpDown_POZICIA.Location = New System.Drawing.Point(81, 61)
+        Me.NumericUpDown_POZICIA.Name = "NumericUpDown_POZICIA"
+        Me.NumericUpDown_POZICIA.Size = New System.Drawing.Size(45, 20)
+        Me.NumericUpDown_POZICIA.TabIndex = 24
+        Me.NumericUpDown_POZICIA.Value = New Decimal(New Integer() {1, 0, 0, 0})
+        '
+        'NumericUpDown_radius
+        '
+        Me.NumericUpDown_radius.DecimalPlaces = 3
+        Me.NumericUpDown_radius.Location = New System.Drawing.Point(81, 113)
+        Me.NumericUpDown_radius.Maximum = New Decimal(New Integer() {1000, 0, 0, 0})
+        Me.NumericUpDown_radius.Name = "NumericUpDown_radius"
+        Me.NumericUpDown_radius.Size = New System.Drawing.Size(101, 20)
+        Me.NumericUpDown_radius.TabIndex = 34
+        Me.NumericUpDown_radius.Value = New Decimal(New Integer() {1, 0, 0, 0})
+        '
+        'Label_radius
+        '
+        Me.Label_radius.AutoSize = True
+        Me.Label_radius.Location = New System.Drawing.Point(13, 115)
+        Me.Label_radius.Name = "Label_radius"
+        Me.Label_radius.Size = New System.Drawing.Size(43, 13)
+        Me.Label_radius.TabIndex = 35
+        Me.Label_radius.Text = "Radius:"
+        '
+        'Form_NASTROJ_FR_VAL
+        '
+        Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.ClientSize = New System.Drawing.Size(198, 328)
+        Me.Controls.Add(Me.NumericUpDown_radius)
+        Me.Controls.Add(Me.Label_radius)
+        Me.Controls.Add(Me.TextBox_popis)
+        Me.Controls.Add(Me.Label_nazov)
+        Me.Controls.Add(Me.Button_zrusit)
+        Me.Controls.Add(Me.Panel1)
+        Me.Controls.Add(Me.Panel2)
+        Me.Controls.Add(Me.Button_ok)
+        Me.Controls.Add(Me.Label_zmysel_otacania_vretena)
+        Me.Controls.Add(Me.NumericUpDown_PRIEMER)
+        Me.Controls.Add(Me.ComboBox_OTACANIE_VRETENA)
+        Me.Controls.Add(Me.Label_priemer)
+        Me.Controls.Add(Me.ComboBox_CHLADENIE)
+        Me.Controls.Add(Me.Label_pozicia)
+        Me.Controls.Add(Me.Label_chladenie)
+        Me.Controls.Add(Me.NumericUpDown_POZICIA)
+        Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedToolWindow
+        Me.MinimizeBox = False
+        Me.Name = "Form_NASTROJ_FR_VAL"
+        Me.StartPosition = System.Windows.Forms.FormStartPosition.Manual
+        Me.Text = "Form_NASTROJ_FR_VAL"
+        Me.TopMost = True
+        CType(Me.NumericUpDown_PRIEMER, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.NumericUpDown_POZICIA, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.NumericUpDown_radius, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.ResumeLayout(False)
+        Me.PerformLayout()
+
+    End Sub
+    Friend WithEvents TextBox_popis As System.Windows.Forms.TextBox
+    Friend WithEvents Label_nazov As System.Windows.Forms.Label
+    Friend WithEvents Button_zrusit As System.Windows.Forms.Button
+    Friend WithEvents Panel1 As System.Windows.Forms.Panel
+    Friend WithEvents Panel2 As System.Windows.Forms.Panel
+    Friend WithEvents Button_ok As System.Windows.Forms.Button
+    Friend WithEvents Label_zmysel_otacania_vretena As System.Windows.Forms.Label
+    Friend WithEvents NumericUpDown_PRIEMER As System.Windows.Forms.NumericUpDown
+    Friend WithEvents ComboBox_OTACANIE_VRETENA As System.Windows.Forms.ComboBox
+    Friend WithEvents Label_priemer As System.Windows.Forms.Label
+    Friend WithEvents ComboBox_CHLADENIE As System.Windows.Forms.ComboBox
+    Friend WithEvents Label_pozicia As System.Windows.Forms.Label
+    Friend WithEvents Label_chladenie As System.Windows.Forms.Label
+    Friend WithEvents NumericUpDown_POZICIA As System.Windows.Forms.NumericUpDown
+    Friend WithEvents NumericUpDown_radius As System.Windows.Forms.NumericUpDown
+    Friend WithEvents Label_radius As System.Windows.Forms.Label
+End Class

@@ -1,0 +1,212 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Class Form_NASTROJ_VRTAK
+    Inherits System.Windows.Forms.Form
+
+    'Form overrides dispose to clean up the component list.
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        Try
+            If disposing AndAlso components IsNot Nothing Then
+                components.Dispose()
+            End If
+        Finally
+            MyBase.Dispose(disposing)
+        End Try
+    End Sub
+
+    'Required by the Windows Form Designer
+    Private components As System.ComponentModel.IContainer
+
+    'NOTE: The following procedure is required by the Windows Form Designer
+    'It can be modified using the Windows Form Designer.  
+    'Do not modify it using the code editor.
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+        Me.Panel1 = New System.Windows.Forms.Panel()
+        Me.Panel2 = New System.Windows.Forms.Panel()
+        Me.Label_zmysel_otacanie_vretena = New System.Windows.Forms.Label()
+        Me.ComboBox_OTACANIE_VRETENA = New System.Windows.Forms.ComboBox()
+        Me.Button_ok = New System.Windows.Forms.Button()
+        Me.Label_pozicia = New System.Windows.Forms.Label()
+        Me.NumericUpDown_POZICIA = New System.Windows.Forms.NumericUpDown()
+        Me.Label_chladenie = New System.Windows.Forms.Label()
+        Me.ComboBox_CHLADENIE = New System.Windows.Forms.ComboBox()
+        Me.Label_priemer = New System.Windows.Forms.Label()
+        Me.NumericUpDown_PRIEMER = New System.Windows.Forms.NumericUpDown()
+        Me.Button_zrusit = New System.Windows.Forms.Button()
+        Me.Label_nazov = New System.Windows.Forms.Label()
+        Me.TextBox_popis = New System.Windows.Forms.TextBox()
+        CType(Me.NumericUpDown_POZICIA, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.NumericUpDown_PRIEMER, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.SuspendLayout()
+        '
+        'Panel1
+        '
+        Me.Panel1.Location = New System.Drawing.Point(15, 117)
+        Me.Panel1.Name = "Panel1"
+        Me.Panel1.Size = New System.Drawing.Size(16, 16)
+        Me.Panel1.TabIndex = 16
+        '
+        'Panel2
+        '
+        Me.Panel2.Location = New System.Drawing.Point(15, 177)
+        Me.Panel2.Name = "Panel2"
+        Me.Panel2.Size = New System.Drawing.Size(16, 16)
+        Me.Panel2.TabIndex = 15
+        '
+        'Label_zmysel_otacanie_vretena
+        '
+        Me.Label_zmysel_otacanie_vretena.AutoSize = True
+        Me.Label_zmysel_otacanie_vretena.Location = New System.Drawing.Point(12, 98)
+        Me.Label_zmysel_otacanie_vretena.Name = "Label_zmysel_otacanie_vretena"
+        Me.Label_zmysel_otacanie_vretena.Size = New System.Drawing.Size(87, 13)
+        Me.Label_zmysel_otacanie_vretena.TabIndex = 14
+        Me.Label_zmysel_otacanie_vretena.Text = "Zmysel otačania:"
+        '
+        'ComboBox_OTACANIE_VRETENA
+        '
+        Me.ComboBox_OTACANIE_VRETENA.DrawMode = System.Windows.Forms.DrawMode.OwnerDrawFixed
+        Me.ComboBox_OTACANIE_VRETENA.FormattingEnabled = True
+        Me.ComboBox_OTACANIE_VRETENA.ItemHeight = 18
+        Me.ComboBox_OTACANIE_VRETENA.Location = New System.Drawing.Point(42, 114)
+        Me.ComboBox_OTACANIE_VRETENA.Name = "ComboBox_OTACANIE_VRETENA"
+        Me.ComboBox_OTACANIE_VRETENA.Size = New System.Drawing.Size(151, 24)
+        Me.ComboBox_OTACANIE_VRETENA.TabIndex = 13
+        '
+        'Button_ok
+        '
+        Me.Button_ok.Location = New System.Drawing.Point(125, 218)
+        Me.Button_ok.Name = "Button_ok"
+        Me.Button_ok.Size = New System.Drawing.Size(68, 29)
+        Me.Button_ok.TabIndex = 12
+        Me.Button_ok.Text = "Ok"
+        Me.Button_ok.UseVisualStyleBackColor = True
+        '
+        'Label_pozicia
+        '
+        Me.Label_pozicia.AutoSize = True
+        Me.Label_pozicia.Location = New System.Drawing.Point(12, 42)
+        Me.Label_pozicia.Name = "Label_pozicia"
+        Me.Label_pozicia.Size = New System.Drawing.Size(54, 13)
+        Me.Label_pozicia.TabIndex = 11
+        Me.Label_pozicia.Text = "Pozicia T:"
+        '
+        'NumericUpDown_POZICIA
+        '
+        Me.NumericUpDown_POZICIA.Location = New System.Drawing.Point(80, 40)
+        Me.NumericUpDown_POZICIA.Name = "NumericUpDown_POZICIA"
+        Me.NumericUpDown_POZICIA.Size = New System.Drawing.Size(52, 20)
+        Me.NumericUpDown_POZICIA.TabIndex = 10
+        Me.NumericUpDown_POZICIA.Value = New Decimal(New Integer() {1, 0, 0, 0})
+        '
+        'Label_chladenie
+        '
+        Me.Label_chladenie.AutoSize = True
+        Me.Label_chladenie.Location = New System.Drawing.Point(12, 157)
+        Me.Label_chladenie.Name = "Label_chladenie"
+        Me.Label_chladenie.Size = New System.Drawing.Size(57, 13)
+        Me.Label_chladenie.TabIndex = 5
+        Me.Label_chladenie.Text = "Chladenie:"
+        '
+        'ComboBox_CHLADENIE
+        '
+        Me.ComboBox_CHLADENIE.DrawMode = System.Windows.Forms.DrawMode.OwnerDrawFixed
+        Me.ComboBox_CHLADENIE.FormattingEnabled = True
+        Me.ComboBox_CHLADENIE.ItemHeight = 18
+        Me.ComboBox_CHLADENIE.Items.AddRange(New Object() {"Ziadne", "Voda", "Vnutorne", "Vzduch"})
+        Me.ComboBox_CHLADENIE.Location = New System.Drawing.Point(42, 173)
+        Me.ComboBox_CHLADENIE.Name = "ComboBox_CHLADENIE"
+        Me.ComboBox_CHLADENIE.Size = New System.Drawing.Size(151, 24)
+        Me.ComboBox_CHLADENIE.TabIndex = 4
+        '
+        'Label_priemer
+        '
+        Me.Label_priemer.AutoSize = True
+        Me.Label_priemer.Location = New System.Drawing.Point(12, 68)
+        Me.Label_priemer.Name = "Label_priemer"
+        Me.Label_priemer.Size = New System.Drawing.Size(45, 13)
+        Me.Label_priemer.TabIndex = 3
+        Me.Label_priemer.Text = "Priemer:"
+        '
+        'NumericUpDown_PRIEMER
+        '
+        Me.NumericUpDown_PRIEMER.DecimalPlaces = 3
+        Me.NumericUpDown_PRIEMER.Location = New System.Drawing.Point(80, 66)
+        Me.NumericUpDown_PRIEMER.Name = "NumericUpDown_PRIEMER"
+        Me.NumericUpDown_PRIEMER.Size = New System.Drawing.Size(113, 20)
+        Me.NumericUpDown_PRIEMER.TabIndex = 2
+        Me.NumericUpDown_PRIEMER.Value = New Decimal(New Integer() {85, 0, 0, 65536})
+        '
+        'Button_zrusit
+        '
+        Me.Button_zrusit.Location = New System.Drawing.Point(12, 218)
+        Me.Button_zrusit.Name = "Button_zrusit"
+        Me.Button_zrusit.Size = New System.Drawing.Size(58, 28)
+        Me.Button_zrusit.TabIndex = 17
+        Me.Button_zrusit.Text = "Zrusiť"
+        Me.Button_zrusit.UseVisualStyleBackColor = True
+        '
+        'Label_nazov
+        '
+        Me.Label_nazov.AutoSize = True
+        Me.Label_nazov.Location = New System.Drawing.Point(12, 16)
+        Me.Label_nazov.Name = "Label_nazov"
+        Me.Label_nazov.Size = New System.Drawing.Size(36, 13)
+        Me.Label_nazov.TabIndex = 18
+        Me.Label_nazov.Text = "Popis:"
+        '
+        'TextBox_popis
+        '
+        Me.TextBox_popis.Location = New System.Drawing.Point(80, 14)
+        Me.TextBox_popis.Name = "TextBox_popis"
+        Me.TextBox_popis.Size = New System.Drawing.Size(113, 20)
+        Me.TextBox_popis.TabIndex = 19
+        Me.TextBox_popis.Text = "VRTAK"
+        '
+        'Form_NASTROJ_VRTAK
+        '
+        Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.ClientSize = New System.Drawing.Size(205, 259)
+        Me.Controls.Add(Me.TextBox_popis)
+        Me.Controls.Add(Me.Label_nazov)
+        Me.Controls.Add(Me.Button_zrusit)
+        Me.Controls.Add(Me.Panel1)
+        Me.Controls.Add(Me.Panel2)
+        Me.Controls.Add(Me.Button_ok)
+        Me.Controls.Add(Me.Label_zmysel_otacanie_vretena)
+        Me.Controls.Add(Me.NumericUpDown_PRIEMER)
+        Me.Controls.Add(Me.ComboBox_OTACANIE_VRETENA)
+        Me.Controls.Add(Me.Label_priemer)
+        Me.Controls.Add(Me.ComboBox_CHLADENIE)
+        Me.Controls.Add(Me.Label_pozicia)
+        Me.Controls.Add(Me.Label_chladenie)
+        Me.Controls.Add(Me.NumericUpDown_POZICIA)
+        Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedToolWindow
+        Me.MaximizeBox = False
+        Me.MinimizeBox = False
+        Me.Name = "Form_NASTROJ_VRTAK"
+        Me.StartPosition = System.Windows.Forms.FormStartPosition.Manual
+        Me.Text = "Nástroj:"
+        Me.TopMost = True
+        CType(Me.NumericUpDown_POZICIA, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.NumericUpDown_PRIEMER, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.ResumeLayout(False)
+        Me.PerformLayout()
+
+    End Sub
+    Friend WithEvents Panel1 As System.Windows.Forms.Panel
+    Friend WithEvents Panel2 As System.Windows.Forms.Panel
+    Friend WithEvents Label_zmysel_otacanie_vretena As System.Windows.Forms.Label
+    Friend WithEvents ComboBox_OTACANIE_VRETENA As System.Windows.Forms.ComboBox
+    Friend WithEvents Button_ok As System.Windows.Forms.Button
+    Friend WithEvents Label_pozicia As System.Windows.Forms.Label
+    Friend WithEvents NumericUpDown_POZICIA As System.Windows.Forms.NumericUpDown
+    Friend WithEvents Label_chladenie As System.Windows.Forms.Label
+    Friend WithEvents ComboBox_CHLADENIE As System.Windows.Forms.ComboBox
+    Friend WithEvents Label_priemer As System.Windows.Forms.Label
+    Friend WithEvents NumericUpDown_PRIEMER As System.Windows.Forms.NumericUpDown
+    Friend WithEvents Button_zrusit As System.Windows.Forms.Button
+    Friend WithEvents Label_nazov As System.Windows.Forms.Label
+    Friend WithEvents TextBox_popis As System.Windows.Forms.TextBox
+End Class

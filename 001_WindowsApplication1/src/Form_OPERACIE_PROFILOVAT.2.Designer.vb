@@ -1,0 +1,49 @@
+Partial Class Form_OPERACIE_PROFILOVAT
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents CheckBox_s_korekciou As System.Windows.Forms.CheckBox
+    Friend WithEvents RadioButton_strana_B As System.Windows.Forms.RadioButton
+    Friend WithEvents RadioButton_strana_A As System.Windows.Forms.RadioButton
+    Friend WithEvents Label_nazov_operacie As System.Windows.Forms.Label
+    Friend WithEvents TextBox_nazov_operacie As System.Windows.Forms.TextBox
+    Friend WithEvents NumericUpDown_register_korekcie As System.Windows.Forms.NumericUpDown
+    Friend WithEvents Label_register_korekcie As System.Windows.Forms.Label
+    Friend WithEvents ListBox_profilovanie_profily As System.Windows.Forms.ListBox
+    Friend WithEvents Button_pridaj_profil As System.Windows.Forms.Button
+    Friend WithEvents Button_zmazaz As System.Windows.Forms.Button
+    Friend WithEvents CheckBox_susledne As System.Windows.Forms.CheckBox
+    Friend WithEvents Label_otacky As System.Windows.Forms.Label
+    Friend WithEvents Label_posuv As System.Windows.Forms.Label
+    Friend WithEvents Label_prisuv As System.Windows.Forms.Label
+    Friend WithEvents NumericUpDown_otacky As System.Windows.Forms.NumericUpDown
+    Friend WithEvents NumericUpDown_posuv As System.Windows.Forms.NumericUpDown
+    Friend WithEvents NumericUpDown_prisuv As System.Windows.Forms.NumericUpDown
+    Friend WithEvents Button_OK As System.Windows.Forms.Button
+    Friend WithEvents Button_ZRUSIT As System.Windows.Forms.Button
+    Friend WithEvents NumericUpDown_priemer_nastroja As System.Windows.Forms.NumericUpDown
+    Friend WithEvents Label_priemer_nastroja As System.Windows.Forms.Label
+    Friend WithEvents CheckBox_po_spirale As System.Windows.Forms.CheckBox
+    Friend WithEvents TabControl1 As System.Windows.Forms.TabControl
+    Friend WithEvents TabPage1 As System.Windows.Forms.TabPage
+    Friend WithEvents TabPage2 As System.Windows.Forms.TabPage
+    Friend WithEvents Label_draha_vybeh As System.Windows.Forms.Label
+    Friend WithEvents NumericUpDown_kolme_priblizenie_vybeh As System.Windows.Forms.NumericUpDown
+    Friend WithEvents NumericUpDown_dlzka_vybehu As System.Windows.Forms.NumericUpDown
+    Friend WithEvents NumericUpDown_uhol_vybehu As System.Windows.Forms.NumericUpDown
+    Friend WithEvents NumericUpDown_vybeh_R As System.Windows.Forms.NumericUpDown
+    Friend WithEvents Label_vybeh_kolme_priblizenie As System.Windows.Forms.Label
+    Friend WithEvents Label_vybeh_dlzka_usecky As System.Windows.Forms.Label
+    Friend WithEvents Label_vybeh_uhol As System.Windows.Forms.Label
+    Friend WithEvents Label_vybeh_R As System.Windows.Forms.Label
+    Friend WithEvents Label_draha_nabeh As System.Windows.Forms.Label
+    Friend WithEvents NumericUpDown_kolme_priblizenie_nabeh As System.Windows.Forms.NumericUpDown
+    Friend WithEvents NumericUpDown_dlzka_nabehu As System.Windows.Forms.NumericUpDown
+    Friend WithEvents NumericUpDown_uhol_nabehu As System.Windows.Forms.NumericUpDown
+    Friend WithEvents NumericUpDown_nabeh_R As System.Windows.Forms.NumericUpDown
+    Friend WithEvents Label_nabeh_kolme_priblizenie As System.Windows.Forms.Label
+    Friend WithEvents Label_nabeh_dlzka_usecky As System.Windows.Forms.Label
+    Friend WithEvents Label_nabeh_uhol As System.Windows.Forms.Label
+    Friend WithEvents Label_nabeh_R As System.Windows.Forms.Label
+    Friend WithEvents TabPage3 As System.Windows.Forms.TabPage
+    Friend WithEvents Label_z_do_zaberu As System.Windows.Forms.Label
+End Class

@@ -1,0 +1,49 @@
+Partial Class Form_OPERACIE_ZAPICH
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents TabControl1 As System.Windows.Forms.TabControl
+    Friend WithEvents TabPage1 As System.Windows.Forms.TabPage
+    Friend WithEvents Label_strategia As System.Windows.Forms.Label
+    Friend WithEvents ComboBox_strategia As System.Windows.Forms.ComboBox
+    Friend WithEvents NumericUpDown_pridavok_XY As System.Windows.Forms.NumericUpDown
+    Friend WithEvents Label_pridavok_XY As System.Windows.Forms.Label
+    Friend WithEvents Label_nazov_operacie As System.Windows.Forms.Label
+    Friend WithEvents RadioButton_strana_B As System.Windows.Forms.RadioButton
+    Friend WithEvents CheckBox_s_korekciou As System.Windows.Forms.CheckBox
+    Friend WithEvents TextBox_nazov_operacie As System.Windows.Forms.TextBox
+    Friend WithEvents RadioButton_strana_A As System.Windows.Forms.RadioButton
+    Friend WithEvents NumericUpDown_register_korekcie As System.Windows.Forms.NumericUpDown
+    Friend WithEvents Label_register_korekcie As System.Windows.Forms.Label
+    Friend WithEvents ListBox_zapich_profily As System.Windows.Forms.ListBox
+    Friend WithEvents Button_pridaj_profil As System.Windows.Forms.Button
+    Friend WithEvents Button_zmazaz As System.Windows.Forms.Button
+    Friend WithEvents CheckBox_susledne As System.Windows.Forms.CheckBox
+    Friend WithEvents Label_otacky As System.Windows.Forms.Label
+    Friend WithEvents NumericUpDown_priemer_nastroja As System.Windows.Forms.NumericUpDown
+    Friend WithEvents Label_posuv As System.Windows.Forms.Label
+    Friend WithEvents Label_priemer_nastroja As System.Windows.Forms.Label
+    Friend WithEvents Label_prisuv As System.Windows.Forms.Label
+    Friend WithEvents NumericUpDown_otacky As System.Windows.Forms.NumericUpDown
+    Friend WithEvents NumericUpDown_posuv As System.Windows.Forms.NumericUpDown
+    Friend WithEvents NumericUpDown_prisuv As System.Windows.Forms.NumericUpDown
+    Friend WithEvents TabPage3 As System.Windows.Forms.TabPage
+    Friend WithEvents Label_z_do_zaberu As System.Windows.Forms.Label
+    Friend WithEvents NumericUpDown_nabeh_Z_do_zaberu As System.Windows.Forms.NumericUpDown
+    Friend WithEvents Label_prejazd As System.Windows.Forms.Label
+    Friend WithEvents Label_odmeriavacia_z As System.Windows.Forms.Label
+    Friend WithEvents NumericUpDown_prejazd As System.Windows.Forms.NumericUpDown
+    Friend WithEvents NumericUpDown_odmeriavacia_z As System.Windows.Forms.NumericUpDown
+    Friend WithEvents TabPage2 As System.Windows.Forms.TabPage
+    Friend WithEvents Label_zaciatok_nabehu As System.Windows.Forms.Label
+    Friend WithEvents ComboBox_zaciatok_nabehu As System.Windows.Forms.ComboBox
+    Friend WithEvents Label_typ_nabehu As System.Windows.Forms.Label
+    Friend WithEvents ComboBox_typ_nabehu As System.Windows.Forms.ComboBox
+    Friend WithEvents CheckBox_rovnaky_nabeh_vybeh As System.Windows.Forms.CheckBox
+    Friend WithEvents NumericUpDown_prejazd_cez_uzatvorenie As System.Windows.Forms.NumericUpDown
+    Friend WithEvents Label_prejazd_cez_uzatvorenie As System.Windows.Forms.Label
+    Friend WithEvents NumericUpDown_predlz_koniec As System.Windows.Forms.NumericUpDown
+    Friend WithEvents NumericUpDown_predlz_zaciatok As System.Windows.Forms.NumericUpDown
+    Friend WithEvents Label_predlz_koniec As System.Windows.Forms.Label
+    Friend WithEvents Label_predlz_zaciatok As System.Windows.Forms.Label
+    Friend WithEvents Label_vybeh As System.Windows.Forms.Label
+End Class

@@ -1,0 +1,4 @@
+Partial Class Moznosti_stroja
+    Inherits System.Windows.Forms.Form
+
+End Class
