@@ -84,6 +84,7 @@ Partial Public Class Form1
 
     End Function
 
+#If ZDVOJENA_DEKLARACIA Then
     Public Structure PARAMETRE_ZAREZAT_A_ROZIST_PO_SPIRALE
         Public VH As VYSKY_HLBKY
         Public OPZ As OSOVY_PROFIL_PARAMETRE_ZAREZANIE_STR
@@ -246,6 +247,7 @@ Partial Public Class Form1
 
 
     End Function
+#End If
 
     Public Function CIELOVE_PROFILY_A_POLOMERY(ByVal VH As VYSKY_HLBKY)
 

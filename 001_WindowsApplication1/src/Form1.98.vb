@@ -429,11 +429,13 @@ Partial Public Class Form1
         Dim NEDOLEZITE_POMOCNE_INDIKATOR_POCTU As Integer
     End Structure
 
+#If ZDVOJENA_DEKLARACIA Then
     Structure CIELOVE_PARAMETRE_Z_STR
         Dim BEZPECNY_Z_ZAREZANIA As Double
         Dim START_Z As Double
         Dim CIEL_Z As Double
     End Structure
+#End If
 
 
     ''' <summary>
@@ -955,10 +957,12 @@ Partial Public Class Form1
     ''' X holds points, not coordinates, despite its name. It starts as Nothing, and FARBA starts as
     ''' Color.Empty.
     ''' </summary>
+#If ZDVOJENA_DEKLARACIA Then
     Structure MINI_SIPKA_STR
         Dim X() As B
         Dim FARBA As Color
     End Structure
+#End If
 
     Structure HRANA_SIMULATOR_STR
         Dim INDEX As Integer

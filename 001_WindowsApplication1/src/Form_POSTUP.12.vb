@@ -2,6 +2,7 @@ Imports System.Management
 Partial Public Class Form_POSTUP
     Inherits System.Windows.Forms.Form
 
+#If ZDVOJENA_DEKLARACIA Then
     Structure PREDOSLI_NASTROJ
         Dim ZNAK_PREDOSLEHO As Integer
         Dim INDEX_V_LISTBOXE As Integer
@@ -11,6 +12,7 @@ Partial Public Class Form_POSTUP
         Dim VYSKA_OSTRIA_T_FREZY As Double
         Dim RADIUS_PREDOSLEHO As Double
     End Structure
+#End If
 
   ''' <summary>
   ''' Checks every tool and operation dialog by its two flags and brings each open one to the front.
