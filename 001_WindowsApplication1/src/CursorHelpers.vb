@@ -1,86 +1,59 @@
-Imports System.ComponentModel
 Imports System.Drawing.Imaging
-Imports System.Runtime.InteropServices
 
 Module CursorHelpers
 
     ''' <summary>
-    ''' SetLastError lets GetLastWin32Error read the failure code of this call.
-    ''' </summary>
-    <DllImport("user32.dll", EntryPoint:="CreateIconIndirect", SetLastError:=True)>
-    Private Function CreateIconIndirect(ByRef ii As ICONINFO) As IntPtr
-    End Function
-
-    <DllImport("gdi32.dll", EntryPoint:="DeleteObject", SetLastError:=True)>
-    Private Function DeleteObject(hObject As IntPtr) As Boolean
-    End Function
-
-    <DllImport("user32.dll", EntryPoint:="DestroyIcon", SetLastError:=True)>
-    Private Function DestroyIcon(hIcon As IntPtr) As Boolean
-    End Function
-
-    ''' <summary>
     ''' The caller keeps ownership of src. The hotspot is in pixels from the top-left corner. Null
-    ''' or zero-size input throws ArgumentException.
+    ''' or zero-size input throws ArgumentException. The cursor is read from a .cur file written in
+    ''' memory, which Cursor reads itself on every platform, with no native call.
     ''' </summary>
     Public Function CursorFromBitmapWithHotspot(src As Bitmap, hotspotX As Integer, hotspotY As Integer) As Cursor
         If src Is Nothing OrElse src.Width = 0 OrElse src.Height = 0 Then
             Throw New ArgumentException("Bitmap is null or empty.")
         End If
 
-        ' Redraw into 32bpp ARGB so every source pixel format reaches GetHbitmap the same way.
+        ' Redraw into 32bpp ARGB so every source pixel format is read the same way.
         Dim bmp As New Bitmap(src.Width, src.Height, PixelFormat.Format32bppArgb)
         Using g As Graphics = Graphics.FromImage(bmp)
             g.DrawImageUnscaled(src, 0, 0)
         End Using
 
-        Dim hColor As IntPtr = IntPtr.Zero
-        Dim hMask As IntPtr = IntPtr.Zero
-        Dim hIcon As IntPtr = IntPtr.Zero
-        Dim result As Cursor = Nothing
+        Dim w As Integer = bmp.Width
+        Dim h As Integer = bmp.Height
+        ' Each row of the 1 bpp AND mask is padded to whole 32-bit words.
+        Dim riadokMasky As Integer = ((w + 31) \ 32) * 4
+        Dim ms As New IO.MemoryStream()
+        Dim bw As New IO.BinaryWriter(ms)
 
-        Try
-            hColor = bmp.GetHbitmap()
-            hMask = New Bitmap(bmp.Width, bmp.Height, PixelFormat.Format1bppIndexed).GetHbitmap()
+        ' Header: reserved, type 2 (cursor), one image. Its entry: width and height (0 means 256),
+        ' no palette, the hotspot, the length of the image data and its offset (6 + 16 bytes).
+        bw.Write(CShort(0)) : bw.Write(CShort(2)) : bw.Write(CShort(1))
+        bw.Write(CByte(w And 255)) : bw.Write(CByte(h And 255)) : bw.Write(CByte(0)) : bw.Write(CByte(0))
+        bw.Write(CShort(hotspotX)) : bw.Write(CShort(hotspotY))
+        bw.Write(40 + (w * 4 + riadokMasky) * h) : bw.Write(22)
 
-            Dim ii As ICONINFO = New ICONINFO()
-            ' False makes CreateIconIndirect build a cursor. An icon would ignore the hotspot and
-            ' use the centre.
-            ii.fIcon = False
-            ii.xHotspot = hotspotX
-            ii.yHotspot = hotspotY
-            ii.hbmColor = hColor
-            ii.hbmMask = hMask
+        ' BITMAPINFOHEADER: its height counts the colour rows and the mask rows.
+        bw.Write(40) : bw.Write(w) : bw.Write(h * 2) : bw.Write(CShort(1)) : bw.Write(CShort(32))
+        bw.Write(0) : bw.Write((w * 4 + riadokMasky) * h) : bw.Write(0) : bw.Write(0) : bw.Write(0) : bw.Write(0)
 
-            ' The system copies both bitmaps, so their handles are deleted in Finally whether or
-            ' not this succeeds.
-            hIcon = CreateIconIndirect(ii)
-            If hIcon = IntPtr.Zero Then
-                Throw New Win32Exception(Marshal.GetLastWin32Error())
-            End If
+        ' Colour rows bottom-up, each pixel as B, G, R, A (ToArgb in little-endian order).
+        For y = h - 1 To 0 Step -1
+            For x = 0 To w - 1
+                bw.Write(bmp.GetPixel(x, y).ToArgb())
+            Next
+        Next
+        ' Mask rows bottom-up: a set bit leaves the screen pixel, for the transparent pixels.
+        For y = h - 1 To 0 Step -1
+            Dim maska(riadokMasky - 1) As Byte
+            For x = 0 To w - 1
+                If bmp.GetPixel(x, y).A < 128 Then maska(x \ 8) = maska(x \ 8) Or CByte(&H80 >> (x Mod 8))
+            Next
+            bw.Write(maska)
+        Next
+        bmp.Dispose()
 
-            result = New Cursor(hIcon)
-            ' Clearing the handle keeps Finally from destroying the icon the Cursor now uses.
-            hIcon = IntPtr.Zero
-        Finally
-            If hIcon <> IntPtr.Zero Then DestroyIcon(hIcon)
-            If hColor <> IntPtr.Zero Then DeleteObject(hColor)
-            If hMask <> IntPtr.Zero Then DeleteObject(hMask)
-            bmp.Dispose()
-        End Try
-
-        Return result
+        ms.Position = 0
+        Return New Cursor(ms)
     End Function
-
-    ''' <summary>
-    ''' Field order and types must match Win32 ICONINFO. Boolean marshals as a 4-byte BOOL.
-    ''' </summary>
-    Private Structure ICONINFO
-        Public fIcon As Boolean
-        Public xHotspot As Integer
-        Public yHotspot As Integer
-        Public hbmMask As IntPtr
-        Public hbmColor As IntPtr
-    End Structure
 
 End Module

@@ -179,6 +179,21 @@ Partial Public Class Form1
     End Structure
 
 
+    ''' <summary>
+    ''' Chamfer shapes for ZRAZ_HRANU_PS.TYP_HRANY; 1 to 7 are the panels of Form_zraz_hranu, and
+    ''' PRAVA, the unset 0, is shown as DEFAULT_PRAVA.
+    ''' </summary>
+    Public Enum STRANA
+        PRAVA = 0
+        DEFAULT_PRAVA = 1
+        LAVA = 2
+        RADENA = 3
+        OBLUK = 4
+        ZAKRIVENA = 5
+        KRUHOVA_LAVA = 6
+        NATIAHNUTA = 7
+    End Enum
+
     <System.Runtime.InteropServices.StructLayout(LayoutKind.Sequential)>
     Public Structure ZRAZ_HRANU_PS
 

@@ -105,10 +105,12 @@ Partial Public Class Form1
         Cursor.Position = P
     End Sub
     Public KRESLENIE_USECKY_NX_POLE() As USECKA
+    Public KRESLENIE_USECKY_NX_POTVRDZUJEM As Boolean
     '
     '            PROCEDURY KRESLENIA KRUZNICE
     '
     Public KRESLENIE_KRUZNICE_DEFINOVANY_RADIUS As Boolean
+    Public KRESLENIE_KRUZNICE_ROVNOST As Boolean
     Public KRESLENIE_KRUZNICE_KONTROLNY_SUCET() As Integer
     Public KRESLENIE_KRUZNICE_KRESLENIE_OK As Boolean
 
@@ -117,8 +119,13 @@ Partial Public Class Form1
 
     '  Bitmapy ovládacích ikoniek a ikony
     Public IKONA_DRAW_LINE_XN As Bitmap
+    Public IKONA_DRAW_LINE_XN_OZNAC As Bitmap
+    Public IKONA_DRAW_TEXT_OFF As Bitmap
+    Public IKONA_DRAW_TEXT_ON As Bitmap
     Public IKONA_DRAW_CIRCLE As Bitmap
+    Public IKONA_DRAW_CIRCLE_OZNAC As Bitmap
     Public IKONA_DRAW_POINT As Bitmap
+    Public IKONA_DRAW_POINT_NX As Bitmap
 
     ''' <summary>
     ''' Gives the vector from point B to the mouse, its length and angle. The length is multiplied

@@ -55,6 +55,22 @@ Partial Public Class Form1
     End Function
 
     ''' <summary>
+    ''' Meets two segments. SKUTOCNE_SA_PRETINAJU is True only when the crossing of the two lines
+    ''' lies on both segments, ends included. Parallel or identical segments give False.
+    ''' </summary>
+    Public Function PRIESECNIK_NA_PRIAMKE_S_PRIAMKOV(ByVal L1 As USECKA, ByVal L2 As USECKA) As PRIESECNIK_PRIAM_PRIAM_STRIHANIE
+        PRIESECNIK_NA_PRIAMKE_S_PRIAMKOV.SKUTOCNE_SA_PRETINAJU = False
+        If ROVNOBEZNOST(L1, L2, 0.001) = True Then Exit Function
+
+        PRIESECNIK_NA_PRIAMKE_S_PRIAMKOV.PRIESECNIK_P_P = priesecnik(L1, L2)
+        If LEGITIMITA_BODU(PRIESECNIK_NA_PRIAMKE_S_PRIAMKOV.PRIESECNIK_P_P) = True Then
+            If BOD_NA_PRIAMKE(PRIESECNIK_NA_PRIAMKE_S_PRIAMKOV.PRIESECNIK_P_P, L1).VERIFIKATOR = True And BOD_NA_PRIAMKE(PRIESECNIK_NA_PRIAMKE_S_PRIAMKOV.PRIESECNIK_P_P, L2).VERIFIKATOR = True Then
+                PRIESECNIK_NA_PRIAMKE_S_PRIAMKOV.SKUTOCNE_SA_PRETINAJU = True
+            End If
+        End If
+    End Function
+
+    ''' <summary>
     ''' Meets two circles. The function name holds the result. Callers must read the flags
     ''' first, since unused points keep coordinates (0,0).
     ''' </summary>
@@ -239,6 +255,22 @@ Partial Public Class Form1
     End Function
 
     ''' <summary>
+    ''' The crossings of the full circles from PRIESECNIK_KRUZNICE, each flagged True only when it
+    ''' also lies on both drawn arcs. A touching pair gives one point: KK2 then repeats KK1 with
+    ''' its flag False. Concentric circles give NaN points and both flags False.
+    ''' </summary>
+    Public Function PRIESECNIK_KRUH_KRUH(ByVal K1 As KRUH, ByVal K2 As KRUH) As PRIESECNIK_KRUH_KRUH_STRIHANIE
+        Dim PK As PRIESECNIK_KRUZNICE_DVA_BODY = PRIESECNIK_KRUZNICE(K1, K2)
+
+        PRIESECNIK_KRUH_KRUH.KK1 = PK.B1
+        PRIESECNIK_KRUH_KRUH.KK2 = PK.B2
+        If PK.EXISTUJU_DVA_PRIESECNIKY = False Then PRIESECNIK_KRUH_KRUH.KK2 = PK.B1
+
+        PRIESECNIK_KRUH_KRUH.SKUTOCNE_SA_PRETINAJU_KK1 = PK.EXISTUJE_PRIESECNIK And BOD_NA_OBLUKU_ARC(PK.B1, K1) And BOD_NA_OBLUKU_ARC(PK.B1, K2)
+        PRIESECNIK_KRUH_KRUH.SKUTOCNE_SA_PRETINAJU_KK2 = PK.EXISTUJU_DVA_PRIESECNIKY And BOD_NA_OBLUKU_ARC(PK.B2, K1) And BOD_NA_OBLUKU_ARC(PK.B2, K2)
+    End Function
+
+    ''' <summary>
     ''' Angle at K1's centre, in degrees, between the line of centres and the line to an
     ''' intersection point, from the law of cosines with sides DLZKA, K1_POLOMER and K2_POLOMER.
     ''' </summary>
@@ -331,6 +363,80 @@ Partial Public Class Form1
                 End If
             Next
         End If
+        Return _PRIES
+    End Function
+
+    ''' <summary>
+    ''' Meets the full circle of K with the line through L. priesecnik_p1 and priesecnik_p2 lie
+    ''' abs_p1 and abs_p2 along L from its start, abs_p1 the smaller. p1_ok and p2_ok tell that the
+    ''' point lies on the segment L, p1_je_na_obluku and p2_je_na_obluku that it lies on the drawn
+    ''' arc of K. A line passing more than 0.001 off the circle sets priesecniky_neexistuju_urcite,
+    ''' and both points are then the foot of the perpendicular from the centre. A touching line
+    ''' gives one point: p2 repeats p1 with p2_ok False. Example: K at (0,0) with Polomer 5 and L
+    ''' from (-10,3) to (10,3) give (-4,3) and (4,3).
+    ''' </summary>
+    Public Function PRIESECNIK_MYS_KRUH_PRIAMKA(ByVal K As KRUH, ByVal L As USECKA) As PRIESECNIK_KRUZNICE_A_USECKY
+        Dim PK As PRIESECNIK_KRUZNICE_A_USECKY
+        PK.START_BOD = PARAMETER_L_X1Y1(L)
+        PK.END_BOD = PARAMETER_L_X2Y2(L)
+        PK.DLZKA_K_STRED_A_START_BOD_USECKA_P1 = DLZKA_USECKY(K.X, K.Y, L.X1, L.Y1)
+        PK.DLZKA_K_STRED_A_START_BOD_USECKA_P2 = DLZKA_USECKY(K.X, K.Y, L.X2, L.Y2)
+        PK.DLZKA_P1_P2 = DLZKA_USECKY(L)
+        PK.uhol_priamka_od_p1 = uhol_vektora_v_rovine360(L)
+        PK.uhol_priamka_od_p2 = PK.uhol_priamka_od_p1
+
+        ' PATA is the distance along L from its start to the foot of the perpendicular from the
+        ' centre, vyska the distance of the centre from the line. A zero-length L makes both NaN,
+        ' which counts as no crossing.
+        Dim PATA As Double = ((K.X - L.X1) * (L.X2 - L.X1) + (K.Y - L.Y1) * (L.Y2 - L.Y1)) / PK.DLZKA_P1_P2
+        PK.vyska_kp1 = Math.Abs((K.X - L.X1) * (L.Y2 - L.Y1) - (K.Y - L.Y1) * (L.X2 - L.X1)) / PK.DLZKA_P1_P2
+        PK.vyska_kp2 = PK.vyska_kp1
+        PK.priesecniky_neexistuju_urcite = Not (PK.vyska_kp1 <= Math.Abs(K.Polomer) + 0.001)
+
+        Dim POLOVICA_TETIVY As Double = 0
+        If PK.priesecniky_neexistuju_urcite = False Then POLOVICA_TETIVY = Math.Sqrt(Math.Max(K.Polomer ^ 2 - PK.vyska_kp1 ^ 2, 0))
+        PK.abs_p1 = PATA - POLOVICA_TETIVY
+        PK.abs_p2 = PATA + POLOVICA_TETIVY
+
+        PK.priesecnik_p1.X = L.X1 + (L.X2 - L.X1) * PK.abs_p1 / PK.DLZKA_P1_P2
+        PK.priesecnik_p1.Y = L.Y1 + (L.Y2 - L.Y1) * PK.abs_p1 / PK.DLZKA_P1_P2
+        PK.priesecnik_p1.Popis = "[" & K.nazov & "];[" & L.Nazov & "]"
+        PK.priesecnik_p2.X = L.X1 + (L.X2 - L.X1) * PK.abs_p2 / PK.DLZKA_P1_P2
+        PK.priesecnik_p2.Y = L.Y1 + (L.Y2 - L.Y1) * PK.abs_p2 / PK.DLZKA_P1_P2
+        PK.priesecnik_p2.Popis = PK.priesecnik_p1.Popis
+
+        PK.p1_is_nan = Double.IsNaN(PK.priesecnik_p1.X) Or Double.IsNaN(PK.priesecnik_p1.Y)
+        PK.p2_is_nan = Double.IsNaN(PK.priesecnik_p2.X) Or Double.IsNaN(PK.priesecnik_p2.Y)
+        PK.p1_ok = PK.priesecniky_neexistuju_urcite = False And BOD_NA_PRIAMKE(PK.priesecnik_p1, L).VERIFIKATOR
+        PK.p2_ok = PK.priesecniky_neexistuju_urcite = False And POLOVICA_TETIVY > 0 And BOD_NA_PRIAMKE(PK.priesecnik_p2, L).VERIFIKATOR
+        PK.p1_je_na_obluku = BOD_NA_OBLUKU_ARC(PK.priesecnik_p1, K)
+        PK.p2_je_na_obluku = BOD_NA_OBLUKU_ARC(PK.priesecnik_p2, K)
+
+        Return PK
+    End Function
+
+    ''' <summary>
+    ''' Meets every arc of x with every segment of L. As in PRIES_MYS_K, a point is kept only when
+    ''' it lies on the segment and on the drawn arc and is near the pointer. The names are joined
+    ''' as they come; the caller has already put them in brackets.
+    ''' </summary>
+    Public Function PRIES_MYS_KRUH_PRIAMKA(x() As KRUH, L() As USECKA) As B()
+        Dim _PRIES(-1) As B
+        For C = 0 To x.Length - 1
+            For D = 0 To L.Length - 1
+                Dim PK As PRIESECNIK_KRUZNICE_A_USECKY = PRIESECNIK_MYS_KRUH_PRIAMKA(x(C), L(D))
+                If PK.p1_ok = True And PK.p1_je_na_obluku = True And L_BOD_A_MYS_POS(PK.priesecnik_p1.X, PK.priesecnik_p1.Y, SKUTOCNY_YX_Z_PANELU.X, SKUTOCNY_YX_Z_PANELU.Y).JUMPER = True Then
+                    ReDim Preserve _PRIES(_PRIES.Length)
+                    _PRIES(UBound(_PRIES)) = PK.priesecnik_p1
+                    _PRIES(UBound(_PRIES)).Popis = x(C).nazov & ";" & L(D).Nazov
+                End If
+                If PK.p2_ok = True And PK.p2_je_na_obluku = True And L_BOD_A_MYS_POS(PK.priesecnik_p2.X, PK.priesecnik_p2.Y, SKUTOCNY_YX_Z_PANELU.X, SKUTOCNY_YX_Z_PANELU.Y).JUMPER = True Then
+                    ReDim Preserve _PRIES(_PRIES.Length)
+                    _PRIES(UBound(_PRIES)) = PK.priesecnik_p2
+                    _PRIES(UBound(_PRIES)).Popis = x(C).nazov & ";" & L(D).Nazov
+                End If
+            Next
+        Next
         Return _PRIES
     End Function
 

@@ -543,7 +543,7 @@ Partial Public Class Form1
             MYS_A_KRUZNICA_POINT_IN_A_CYRCLE.Popis = "KLIK_BOD"
 
             ' A click off the arc only raises a message; the trim goes on with that point.
-            If BOD_NA_OBLUKU(KRUZNICA(X.VYBRANA_STRIHANA_KRUZNICA_INDEX), MYS_A_KRUZNICA_POINT_IN_A_CYRCLE) = True Then
+            If BOD_NA_OBLUKU_ARC(MYS_A_KRUZNICA_POINT_IN_A_CYRCLE, KRUZNICA(X.VYBRANA_STRIHANA_KRUZNICA_INDEX)) = True Then
             Else
                 MsgBox("VYBRANY BOD KLIK NIEJE NA OBLUKU")
             End If

@@ -1,6 +1,8 @@
 Imports System.Management
 Partial Public Class Form1
     Inherits Form
+    Public RIESENIE_AKTUALNE_CISLO_RIESENIA As String
+
 
     ''' <summary>
     ''' Trims circle C at the intersection points B, around the click point P. TYP True treats C as

@@ -13,7 +13,8 @@ Partial Public Class Form1
     Public ZRKADLENIE_PRVKOV_UDALOST As ZRKADLENIE_UDALOST
     Public LINEARNE_POLE As Boolean
     Public IKONA_MIROR_OFF As Bitmap
-    Public HYSTORIA() As HYSTORIA_OBJEKTY
+    Public IKONA_MIROR_ON As Bitmap
+    Public HYSTORIA() As HYSTORIA_OBJEKTY = {}
     Public HYSTORIA_AKTUALNA_POZICIA As Integer
 #Region "....FUNKCIA_ODSTRANOVANIE_DUPLICITNYCH_BODOV..."
     ''' <summary>
@@ -56,7 +57,7 @@ Partial Public Class Form1
         Dim i As Integer
         For i = 0 To n - 1
             If i >= INDEX Then 'vymazanie daneho elementu
-                VYMAZ_BOD_NA_INDEXE(i) = VYMAZ_BOD_NA_INDEXE(i + 1)
+                X(i) = X(i + 1)
             Else
             End If
         Next
@@ -190,7 +191,7 @@ Partial Public Class Form1
         Dim i As Integer
         For i = 0 To n - 1
             If i >= INDEX Then 'vymazanie daneho elementu
-                VYMAZ_DOUBLE_NA_INDEXE(i) = VYMAZ_DOUBLE_NA_INDEXE(i + 1)
+                X(i) = X(i + 1)
             Else
             End If
         Next

@@ -10,7 +10,11 @@ Partial Public Class Form1
     Public KRUHOVE_POLE As Boolean
     Public KRUHOVE_POLE_UDALOST As KRUHOVE_P_S
     Public IKONA_LINEAR_ARRAY_OFF As Bitmap
+    Public IKONA_LINEAR_ARRAY_ON As Bitmap
     Public IKONA_CIRCLE_ARRAY_OFF As Bitmap
+    Public IKONA_CIRCLE_ANGLE_NOT_OK As Bitmap
+    Public IKONA_CIRCLE_ANGLE_OK As Bitmap
+    Public IKONA_CIRCLE_ARRAY_ON As Bitmap
 
     '///LINEARNE POLE PRVKOV-ZACIATEK////////////
     Public Sub LINAERNE_POLE_AKTUALIZUJ(ROZSTUP As Double, MNOZSTVO As Integer)

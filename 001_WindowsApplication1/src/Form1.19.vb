@@ -11,9 +11,13 @@ Partial Public Class Form1
     Public ZAOBLENIE_HRANY As Boolean
     Public FORM_ZAOBLI_PRIAMKA_KRUH_ZOBRAZENY As Boolean
     Public ZAOBLENIE_HRANY_P_K As Boolean
+    Public ZAOBLENIE_HRANY_P_K_UDALOST As ZAOBLI_HRANU_OBLUK_PRIAMKA
+    Public ZAOBLENIE_HRANY_P_K_UZ_DEFINOVANY_VARIANT As Boolean
     Public MAGNET As Boolean
     Public ZACHYTAVANIE_BODU_PRE_POROVNANIE_A_BOD, ZACHYTAVANIE_BODU_PRE_POROVNANIE_B_BOD As B
     Public IKONA_MAGNET_ON, IKONA_MAGNET_OFF, IKONA_ZACHYT_BOD_NOT As Bitmap
+    Public IKONA_ZACHYT_BOD_OK As Bitmap
+    Public IKONA_ZACHYT_BOD_SELECT As Bitmap
     ''' <summary>
     ''' Chamfers the corner where L1 and L2 meet. TYP_HRANY picks how DLZKA, DLZKA2 and UHOL
     ''' (degrees) are read. The result holds both trimmed lines, the chamfer segment and the

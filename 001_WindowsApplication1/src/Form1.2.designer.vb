@@ -1,6 +1,12 @@
 Partial Class Form1
     Inherits System.Windows.Forms.Form
 
+    Private components As System.ComponentModel.IContainer
+
+    Public Sub New()
+        InitializeComponent()
+    End Sub
+
     Friend WithEvents Panel1 As System.Windows.Forms.Panel
     Friend WithEvents MenuStrip1 As System.Windows.Forms.MenuStrip
     Friend WithEvents SúborToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem

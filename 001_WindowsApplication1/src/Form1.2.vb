@@ -30,7 +30,7 @@ Partial Public Class Form1
     Public ekvidistanta_usecky_nazov As String
 
     Public INDEX_POHLADU As Integer
-    Public POHLAD() As B
+    Public POHLAD(2) As B
     Public BOD() As B
     Private S As B
     Public PRIAMKA() As USECKA

@@ -9,6 +9,9 @@ Partial Public Class Form1
     ''' Percentage from 0 to 100 that AKTUALIZUJ_POSUVNIK_STROMU uses to scale the tree offset.
     ''' </summary>
     Public POSUVNIK_STROMU_PERCENTUALNA_Y As Double
+    Public POSUVNIK_STROMU As Rectangle
+    Public POSUVNIK_STROMU_STVOREC_MINUS As Rectangle
+    Public POSUVNIK_STROMU_STVOREC_PLUS As Rectangle
     Public POCET_UZLOV_V_STROME As Integer
     Public INKREMENT_POSUNUTIA_STROMU As Double
     Public POSUVNIK_STROMU_PRAVE_SOM_ZABALIL_PRVOK As Boolean
@@ -22,7 +25,11 @@ Partial Public Class Form1
     Public ZACHYTAVANIE_BODU_PRE_POROVNANIE_A_BOD_ZACHYTENY As Boolean
     Public ZACHYTAVANIE_BODU_PRE_POROVNANIE_B_BOD_ZACHYTENY As Boolean
     Public KOLMICA_NA_PRIAMKU As Boolean
+    Public KOLMICA_NA_PRIAMKU_USECKA_PRE_KOLMICU As USECKA
+    Public KOLMICA_NA_PRIAMKU_USECKA_PRE_KOLMICU_SELEKTOVANA As Boolean
     Public KOLMICA_NA_PRIAMKU_VZHLADOM_KU_BODU_BOD As B
+    Public KOLMICA_NA_PRIAMKU_VZHLADOM_KU_BODU As Boolean
+    Public KOLMICA_NA_PRIAMKU_VZHLADOM_KU_BODU_BOD_SELEKTOVNY As Boolean
 
     Public Sub POROVNAJ_DVA_BODY_FORMULAR()
 
@@ -167,7 +174,7 @@ Partial Public Class Form1
     ''' DLZKA1 on the +90 or +270 side. TYP 2 spans both sides, 2 × DLZKA1 long, centred on the base
     ''' point.
     ''' </summary>
-    Public Function KOLMICA(ByVal L As USECKA, ByVal NA_ZAC As Boolean, ByVal NA_KON As Boolean, ByVal V_STREDE As Boolean, ByVal OD_ZAC As Boolean, ByVal OD_KON As Boolean, ByVal DO_BODU As Boolean, ByVal DLZKA1 As Double, ByVal DLZKA2 As Double, ByVal TYP As Integer) As USECKA
+    Public Function KOLMICA(ByVal L As USECKA, ByVal NA_ZAC As Boolean, ByVal NA_KON As Boolean, ByVal V_STREDE As Boolean, ByVal OD_ZAC As Boolean, ByVal OD_KON As Boolean, ByVal DO_BODU As Boolean, ByVal DLZKA1 As Double, Optional ByVal DLZKA2 As Double = 0, Optional ByVal TYP As Integer = 0) As USECKA
 
         Dim U, US As Double
         Dim B As B
@@ -513,9 +520,9 @@ Partial Public Class Form1
         Me.WindowState = FormWindowState.Minimized
     End Sub
 
-    Public STAVOVY_RIADOK_VYSKA As Integer
-    Public ODSADENIE_OD_FORMULARA As Integer
-    Public MAXIMIZED_FORM As Boolean
+    Public STAVOVY_RIADOK_VYSKA As Integer = 20
+    Public ODSADENIE_OD_FORMULARA As Integer = 200
+    Public MAXIMIZED_FORM As Boolean = True
     Public DEFAULT_FORM_LOCATION As Drawing.Point
     Public DEFAULT_FORM_SIZE As Drawing.Point
 
@@ -532,7 +539,7 @@ Partial Public Class Form1
 
     End Sub
 
-    Private Sub Form1_SizeChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub Form1_SizeChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.SizeChanged
 
         ' A maximize request is turned into a borderless Normal window that fills the primary
         ' screen's working area. MAXIMIZED_FORM is set before WindowState and Size change, so any

@@ -13,6 +13,8 @@ Partial Public Class Form1
 
     Public FORM_ZAOBLI_KRUH_KRUH_ZOBRAZENY As Boolean
     Public ZAOBLENIE_HRANY_K_K As Boolean
+    Public ZAOBLENIE_HRANY_K_K_UDALOST As ZAOBLI_HRANU_OBLUK_OBLUK
+    Public ZAOBLENIE_HRANY_K_K_UZ_DEFINOVANY_VARIANT As Boolean
 
     ''' <summary>
     ''' Builds a line parallel to L at distance ODSADENIE, drawn solid red, width 1, unanchored,

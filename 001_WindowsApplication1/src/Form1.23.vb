@@ -5,12 +5,25 @@ Partial Public Class Form1
     Inherits System.Windows.Forms.Form
 
     Public STRIHANIE_VYSEC_KRUH() As KRUH
+    Public STRIHANIE_VYSEC As USECKA
     ''' <summary>
     ''' Read and emptied by OREZ_KRUZNICU, and must hold an array, not Nothing, when that runs.
     ''' </summary>
     Public STRIHANIE_VYSEC_VYSLEDOK_STRIHANIA_KRUZNICA() As KRUH
+    Public STRIHANIE_VYSEC_VYSLEDOK_STRIHANIA() As USECKA
     Public EKVIDISTANTA_OPERACIA As Boolean
     Public VKLADANIE_TEXTU As Boolean
+    Public VKLADANIE_TEXTU_BOD As B
+    Public VKLADANIE_TEXTU_BOD_DEFINOVANY As Boolean
+    Public VKLADANIE_TEXTU_FONT As Font
+    Public VKLADANIE_TEXTU_FORM_ZOBRAZENY As Boolean
+    Public VKLADANIE_TEXTU_NAHLAD_HOTOVO As Boolean
+    Public VKLADANIE_TEXTU_POLE_BODOV() As PISMO_PRE_VKLADANIE
+    Public VKLADANIE_TEXTU_PROFIL As UNIVERZALNY_PROFIL_STR
+    Public VKLADANIE_TEXTU_PROFIL_DEFINOVANY As Boolean
+    Public VKLADANIE_TEXTU_TEXT As String
+    Public VKLADANIE_TEXTU_VYSTUP() As VYSTUP_PISMO
+    Public VKLADANIE_TEXTU_ZIADEN_TEXT As Boolean
     ''' <summary>
     ''' Law of cosines, in degrees, each angle opposite the side with its letter. Sides 3, 4, 5 give
     ''' ALFA 36.87 (32/40), BETA 53.13 (18/30) and GAMA 90 (0/24). A zero side makes the divisor

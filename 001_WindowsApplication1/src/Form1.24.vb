@@ -4,6 +4,7 @@ Partial Public Class Form1
     Inherits System.Windows.Forms.Form
 
     Public ZAOBLENIE_KRUH_PRIAMKA_VYSLEDOK() As KRUH_PRIAMKA_ZAOBLENIE_VYSLEDOK
+    Public ZAOBLENIE_KRUH_K_VYBRANE_ZAOBLENIE_V_LIST_BOXE As ZAOBLENIE_V_LISTBOXE
     Public ZAOBLENIE_KRUH_KRUH_VYSLEDOK() As KRUH_KRUH_ZAOBLENIE_VYSLEDOK
 
     Public ROZDELENIE_KRUZNIC As Boolean
@@ -278,6 +279,15 @@ Partial Public Class Form1
     End Function
 
     ''' <summary>
+    ''' An eight-digit ID for a new point, line or arc, from 10000000 to 99999999.
+    ''' </summary>
+    Public Function GENEROVANE_NAHODNE_OSEMIESTNE_CISLO() As Integer
+
+        GENEROVANE_NAHODNE_OSEMIESTNE_CISLO = CInt(Int(90000000 * Rnd())) + 10000000
+
+    End Function
+
+    ''' <summary>
     ''' The endpoints are swapped first, and the reversed line is then passed to
     ''' KOPIRUJ_VZHLAD_PRIAMKY_AJ_ID together with L.
     ''' </summary>
@@ -321,7 +331,7 @@ Partial Public Class Form1
 
         'prevert kopiu pola do vysledneho pola
         For i = 0 To PREVRAT_POLE_PRIAMOK.Length - 1
-            PREVRAT_POLE_PRIAMOK(i) = D(D.Length - 1 - i)
+            PREVRAT_POLE_PRIAMOK.SetValue(D(D.Length - 1 - i), i)
         Next
 
     End Function
@@ -563,6 +573,62 @@ Partial Public Class Form1
             PARAMETER_C_STRED_KRUZNICE.Y = 0
         End If
 
+
+    End Function
+
+    ''' <summary>
+    ''' The arc starts at the vector angle 360 - START_UHOL and runs counterclockwise by
+    ''' rozstupovy_uhol, as in BOD_NA_OBLUKU_ARC and PARAMETER_C_ROZBIT_NA_PRVKY. Example: center
+    ''' (0,0), Polomer 10, START_UHOL 90 gives the start (0,-10). The same origin snap as
+    ''' PARAMETER_L_X1Y1 is applied.
+    ''' </summary>
+    Public Function PARAMETER_C_START_P(ByVal K As KRUH) As B
+
+        PARAMETER_C_START_P.Popis = "START_C"
+        PARAMETER_C_START_P.X = K.X + COS_ALFA_ZMENENY(360 - K.START_UHOL, K.Polomer)
+        PARAMETER_C_START_P.Y = K.Y + SIN_ALFA_ZMENENY(360 - K.START_UHOL, K.Polomer)
+
+        'POROVNAJ, CI BOD ROVNAJ EDITOVANY BOD, AK ANO, NULUJ
+        If BODY_POROVNAJ_CI_SU_V_TOLERNACII(PARAMETER_C_START_P, New B, 0.00001) Then
+            PARAMETER_C_START_P.X = 0
+            PARAMETER_C_START_P.Y = 0
+        End If
+
+    End Function
+
+    ''' <summary>
+    ''' The end point lies rozstupovy_uhol past the start. Example: START_UHOL 90 and
+    ''' rozstupovy_uhol 180 give the vector angle 450, the same direction as 90.
+    ''' </summary>
+    Public Function PARAMETER_C_END_P(ByVal K As KRUH) As B
+
+        PARAMETER_C_END_P.Popis = "END_C"
+        PARAMETER_C_END_P.X = K.X + COS_ALFA_ZMENENY(360 - K.START_UHOL + K.rozstupovy_uhol, K.Polomer)
+        PARAMETER_C_END_P.Y = K.Y + SIN_ALFA_ZMENENY(360 - K.START_UHOL + K.rozstupovy_uhol, K.Polomer)
+
+        'POROVNAJ, CI BOD ROVNAJ EDITOVANY BOD, AK ANO, NULUJ
+        If BODY_POROVNAJ_CI_SU_V_TOLERNACII(PARAMETER_C_END_P, New B, 0.00001) Then
+            PARAMETER_C_END_P.X = 0
+            PARAMETER_C_END_P.Y = 0
+        End If
+
+    End Function
+
+    ''' <summary>
+    ''' The middle of the arc, half of rozstupovy_uhol past the start, on the arc itself (the
+    ''' center of the circle is PARAMETER_C_STRED_KRUZNICE).
+    ''' </summary>
+    Public Function PARAMETER_C_CENTER_P(ByVal K As KRUH) As B
+
+        PARAMETER_C_CENTER_P.Popis = "CENTER_C"
+        PARAMETER_C_CENTER_P.X = K.X + COS_ALFA_ZMENENY(360 - K.START_UHOL + K.rozstupovy_uhol / 2, K.Polomer)
+        PARAMETER_C_CENTER_P.Y = K.Y + SIN_ALFA_ZMENENY(360 - K.START_UHOL + K.rozstupovy_uhol / 2, K.Polomer)
+
+        'POROVNAJ, CI BOD ROVNAJ EDITOVANY BOD, AK ANO, NULUJ
+        If BODY_POROVNAJ_CI_SU_V_TOLERNACII(PARAMETER_C_CENTER_P, New B, 0.00001) Then
+            PARAMETER_C_CENTER_P.X = 0
+            PARAMETER_C_CENTER_P.Y = 0
+        End If
 
     End Function
 

@@ -16,7 +16,7 @@ Partial Public Class Form1
         Dim uhol As Double
         Dim NA As New BOD_NOVY
         uhol = uhol_vektora_v_rovine(x1 - x2, y1 - y2, x2 - x1, y2 - y1)
-        Dim bod As New BOD_NOVY
+        Dim bod As B
         bod = function_posun_do_stredu(x1, y1, x2, y2)
         Dim XX As Double = bod.X
         Dim YY As Double = bod.Y

@@ -3,6 +3,8 @@ Partial Public Class Form1
 
 
     Public PREKLAD_OBRABACI_POSTUP As String
+    Public PREKLAD_OBRABACI_POSTUP_NIEJE_NUL_BOD As String
+    Public PREKLAD_OBRABACI_POSTUP_NIEJE_ZIADEN_POSTUP_VYTVORIT As String
     Public PREKLAD_OBRABACI_TLAC_NOVY_OBR_POSTUP As String
     Public PREKLAD_OBRABACI_LABEL_AKTUALNY_POSTUP As String
     Public PREKLAD_OBRABACI_GROUP_BOX_NASTROJ As String
@@ -10,6 +12,8 @@ Partial Public Class Form1
     Public PREKLAD_OBRABACI_POSTUP_BUTTON_OK As String
 
     Public PREKLAD_NOVY_OBRABACI_POSTUP As String
+    Public PREKLAD_NOVY_OBRABACI_POSTUP_MSG_NAZOV_POSTUPU_UZ_EXISTUJE As String
+    Public PREKLAD_NOVY_OBRABACI_POSTUP_MSG_NIEJE_VYBER_NUL_BOD As String
     Public PREKLAD_NOVY_OBRABACI_POSTUP_LABEL_NAZOV As String
     Public PREKLAD_NOVY_OBRABACI_POSTUP_LABEL_NULOVY_BOD As String
     Public PREKLAD_NOVY_OBRABACI_POSTUP_BUTTON_OK As String
@@ -37,9 +41,12 @@ Partial Public Class Form1
 
 
     Public IKONA_NULOVY_BOD_ON As Bitmap
+    Public IKONA_NULOVY_BOD_OFF As Bitmap
 
     Public DEF_NUL_POINT_POCIATOK_OFF As Bitmap
+    Public DEF_NUL_POINT_POCIATOK_ON As Bitmap
     Public DEF_NUL_POINT_SMER_OFF As Bitmap
+    Public DEF_NUL_POINT_SMER_ON As Bitmap
 
 
     ''' <summary>
@@ -218,6 +225,19 @@ Partial Public Class Form1
             End If
         Next
         Return TMP
+    End Function
+    ''' <summary>
+    ''' The same removal by a list of indices, for points, lines and arcs. Example: 4 points and
+    ''' INDEXY {2, 0, 2} leave the old points 1 and 3.
+    ''' </summary>
+    Public Function VYMAZ_BODY(ByVal X() As B, ByVal INDEXY() As Integer) As B()
+        Return X.Where(Function(P, I) INDEXY.Contains(I) = False).ToArray()
+    End Function
+    Public Function VYMAZ_USEKCKI(ByVal X() As USECKA, ByVal INDEXY() As Integer) As USECKA()
+        Return X.Where(Function(P, I) INDEXY.Contains(I) = False).ToArray()
+    End Function
+    Public Function VYMAZ_KRUZNICE(ByVal X() As KRUH, ByVal INDEXY() As Integer) As KRUH()
+        Return X.Where(Function(P, I) INDEXY.Contains(I) = False).ToArray()
     End Function
     ''' <summary>
     ''' Expresses P in the coordinate system whose origin is NUL_BOD.POCIATOK and whose X axis

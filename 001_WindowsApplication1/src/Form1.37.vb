@@ -7,6 +7,8 @@ Partial Public Class Form1
     Inherits System.Windows.Forms.Form
 
     Public ROZDELENIE_PRIAMOK As Boolean
+    Public ROZDELENIE_PRIAMOK_PRIAMKA_INDEX As Integer
+    Public ROZDELENIE_PRIAMOK_VYSTUP As VYSTUP_ROZDELENIA_PRIAMOK
 
 #Region " ROZDEL PRIAMOK-1"
 

@@ -15,6 +15,10 @@ Imports Microsoft.VisualBasic.FileIO.FileSystem
 
 Partial Public Class Form1
     Inherits System.Windows.Forms.Form
+    Public KRESLENIE_USEKCY_NX_NAKRESLENA As Boolean
+    Public ROTACIA_POSUNUTIE_X As Double
+    Public ROTACIA_POSUNUTIE_Y As Double
+
 
     ' udalost pre pravko pravim tlacitkom mysi OK x (pre potvrdyovanie v specialnych funkciach) , pre rychle zrusenie pouzi pravo tlacitko mysi #####
     Private Sub Panel1_MouseUp(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Panel1.MouseUp

@@ -8,12 +8,32 @@ Partial Public Class Form1
     Inherits System.Windows.Forms.Form
 
     Public FORMULAR_GRID_SETTING As Boolean
+    Public FORMULAR_GRID_GRID_NAHLAD() As USECKA
+    Public FORMULAR_GRID_SETTING_BOD As B
+    Public FORMULAR_GRID_SETTING_BOD_DEFINOVANY As Boolean
+    Public FORMULAR_GRID_SETTING_BOD_DEFINUJ As Boolean
     Public ANTIALIAS As Boolean
     Public SMOT As SmoothingMode
 
     Public IKONA_VIEW_PORT_NO_AA As Bitmap
+    Public IKONA_VIEW_PORT As Bitmap
+    Public IKONA_VIEW_PORT_BC As Bitmap
+    Public IKONA_VIEW_PORT_MOVE_DOWN As Bitmap
+    Public IKONA_VIEW_PORT_MOVE_LEFT As Bitmap
+    Public IKONA_VIEW_PORT_MOVE_RIGHT As Bitmap
+    Public IKONA_VIEW_PORT_MOVE_UP As Bitmap
+    Public IKONA_VIEW_PORT_NEW As Bitmap
+    Public IKONA_VIEW_PORT_PLANE0 As Bitmap
+    Public IKONA_VIEW_PORT_R_L As Bitmap
+    Public IKONA_VIEW_PORT_R_R As Bitmap
+    Public IKONA_VIEW_PORT_ZOOM As Bitmap
+    Public IKONA_VIEW_PORT_ZOOM0 As Bitmap
+    Public IKONA_VIEW_PORT_ZOOM_IN As Bitmap
+    Public IKONA_VIEW_PORT_ZOOM_OUT As Bitmap
     Public IKONA_VIEW_PORT_AA As Bitmap
     Public IKONA_GRID_LOOK_ON As Bitmap
+    Public IKONA_GRID_LOOK_SET_OFF As Bitmap
+    Public IKONA_GRID_LOOK_SET_ON As Bitmap
     Public IKONA_GRID_LOOK_OFF As Bitmap
 
     Public Function BOD_NA_PROFILE(ByVal P As UNIVERZALNY_PROFIL_STR, ByVal OD_ZACIATKU As Double) As BOD_NA_PROFILE_VYSLEDOK

@@ -8,6 +8,7 @@ Partial Public Class Form1
   Inherits System.Windows.Forms.Form
 
   Public DETEKOVANE_BODY_DETEKCIA() As ZACHYTENY_BOD
+    Public DETEKOVANE_BODY_KOT_DETEKCIA() As ZACHYTENY_BOD
   Public DETEKOVANE_USECKY_DETEKCIA() As ZACHYTENA_USECKA
   Public DETEKOVANE_KRUZNICE_DETEKCIA() As ZACHYTENY_OBLUK
   Public PRIESECNIKI_DETEKOVANE() As B
@@ -25,6 +26,7 @@ Partial Public Class Form1
   Public FORMULAR_C_START_BODOM_A_STREDOM_VYSLEDOK As KRUH
 
   Public DRAW_CIRCLE_TWO_POINTS_OFF As Bitmap
+    Public DRAW_CIRCLE_TWO_POINTS_ON As Bitmap
 
   Private Sub Panel_MOVE_DOWN_Click(sender As Object, e As EventArgs) Handles Panel_MOVE_DOWN.Click
     ' Each click moves the current view by 10 units. INDEX_POHLADU must be a valid index into

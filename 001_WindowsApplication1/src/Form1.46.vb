@@ -87,7 +87,7 @@ Partial Public Class Form1
                         UBOUND1 = POINTER_1.POLE_OBJEKTOV.Length
                         ReDim Preserve POINTER_1.POLE_OBJEKTOV(POINTER_1.POLE_OBJEKTOV.Length - 1 + PREVRATENE2.POLE_OBJEKTOV.Length + 1)
                         Dim fg As Integer = -1
-                        For g2 = UBOUND1 To POINTER_1.POLE_OBJEKTOV.Length - 1
+                        For g2 As Integer = UBOUND1 To POINTER_1.POLE_OBJEKTOV.Length - 1
                             fg = fg + 1
                             POINTER_1.POLE_OBJEKTOV(g2) = PREVRATENE2.POLE_OBJEKTOV(fg)
                         Next
@@ -96,7 +96,7 @@ Partial Public Class Form1
                         UBOUND2 = POINTER_1.POLE_OBJEKTOV.Length
                         ReDim Preserve POINTER_1.POLE_OBJEKTOV(POINTER_1.POLE_OBJEKTOV.Length - 1 + PREVRATENE.POLE_OBJEKTOV.Length + 1)
                         Dim fg2 As Integer = -1
-                        For g2 = UBOUND2 To POINTER_1.POLE_OBJEKTOV.Length - 1
+                        For g2 As Integer = UBOUND2 To POINTER_1.POLE_OBJEKTOV.Length - 1
                             fg2 = fg2 + 1
                             POINTER_1.POLE_OBJEKTOV(g2) = PREVRATENE.POLE_OBJEKTOV(fg2)
                         Next

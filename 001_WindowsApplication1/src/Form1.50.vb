@@ -7,6 +7,10 @@ Partial Public Class Form1
     Inherits System.Windows.Forms.Form
 
     Public PREKLAD_DEFINICIA_BODU_PARAMETRAMI_MSG_NEPLATNA_HODNOTA_X As String
+    Public PREKLAD_DEFINICIA_BODU_PARAMETRAMI_GRAFIKA_TEXT_NAZOV_NOVY_BOD As String
+    Public PREKLAD_DEFINICIA_BODU_PARAMETRAMI_GRAFIKA_TEXT_NAZOV_REF_BODU As String
+    Public PREKLAD_DEFINICIA_BODU_PARAMETRAMI_GRAFIKA_TEXT_STLACENIM_KLAVES_XY_DEF_RUCNE As String
+    Public PREKLAD_DEFINICIA_BODU_PARAMETRAMI_MSG_NIEJE_ZIADEN_NULOVY_BOD As String
     Public PREKLAD_DEFINICIA_BODU_PARAMETRAMI_MSG_NEPLATNA_HODNOTA_Y As String
 
     Public Function PRIAMKY_Z_BODOV(ByVal P() As B, ByVal NAZOV_PRE_PRIEMKY As String, ByVal TC As TYP_CIARY, ByVal PRIAMKA_MEDZI_PRVYM_A_POSLEDNYM As Boolean) As USECKA()
@@ -184,6 +188,7 @@ Partial Public Class Form1
     Public FORMULAR_ZAREZANIE_PO_SROBOVICI_STRED_BOD_DEFINOVANY As Boolean
     Public FORMULAR_ZAREZANIE_PO_SROBOVICI_STRED_BOD As B 'stred, ktory definuje stred zakruhlenia, na ktorom sa bude vykonavat jedine zarezanie
     Public FORMULAR_ZAREZANIE_PO_SROBOVICI_VYSTUP() As OBJEKTY_PROFILU 'tu dam svoj vystuo z formulara
+    Public FORMULAR_ZAREZANIE_PO_SROBOVICI_VYSTUP_LEGITIMITA As Boolean
 
     Private Sub ŠpirálovéZarezanieZToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ŠpirálovéZarezanieZToolStripMenuItem.Click
         ' The shared state is reset before the window opens. The center counts as undefined, and

@@ -15,11 +15,17 @@ Partial Public Class Form1
 
 
     Public TOOL_VR As Bitmap
+    Public TOOL_VR_ON As Bitmap
     Public TOOL_ZAVITNIK As Bitmap
+    Public TOOL_ZAVITNIK_ON As Bitmap
     Public TOOL_FR As Bitmap
+    Public TOOL_FR_ON As Bitmap
     Public TOOL_FR_T As Bitmap
+    Public TOOL_FR_T_ON As Bitmap
     Public TOOL_FR_ZAV As Bitmap
+    Public TOOL_FR_ZAV_ON As Bitmap
     Public TOOL_POLOTOVAR As Bitmap
+    Public TOOL_POLOTOVAR_ON As Bitmap
 
     Public POSTUP_NUL_BOD As Bitmap
     Public POSTUP_DOWN_ARROW As Bitmap

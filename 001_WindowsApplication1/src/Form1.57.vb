@@ -10,6 +10,7 @@ Partial Public Class Form1
     ''' shows as an empty caption.
     ''' </summary>
     Public PREKLAD_ZAVADZAM_POSTUP As String
+    Public PREKLAD_ZAVADZAM_POSTUP_ZAVITOVANIE As String
 
     Public PREKLAD_ZAVADZAM_POSTUP_VRTACI_NASTROJ As String
     Public PREKLAD_ZAVADZAM_POSTUP_ZAVITNIK As String

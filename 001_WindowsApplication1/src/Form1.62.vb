@@ -215,8 +215,8 @@ Partial Public Class Form1
         Dim ROVNOBEZNE As Boolean = ROVNOBEZNOST(PRIAMKA1, PRIAMKA2, 0.001)
         POCIATOK1 = KOLMICA(PRIAMKA1, False, True, False, False, False, False, 20, 0, 2)
         POCIATOK2 = KOLMICA(PRIAMKA2, False, True, False, False, False, False, 20, 0, 2)
-        Dim PRIESECNIK As B = priesecnik(POCIATOK1, POCIATOK2)
-        Return PRIAMKA_Z_DVOCH_BODOV(POCIATOK, PRIESECNIK)
+        Dim PRIESECNIK_KOLMIC As B = priesecnik(POCIATOK1, POCIATOK2)
+        Return PRIAMKA_Z_DVOCH_BODOV(POCIATOK, PRIESECNIK_KOLMIC)
 
     End Function
 

@@ -482,6 +482,17 @@ Partial Public Class Form1
     End Function
 
     ''' <summary>
+    ''' Comparisons for Array.Sort: ascending by HODNOTA, so element 0 is the smallest distance.
+    ''' </summary>
+    Function POROVNAJ_DVOJ_INDEX(ByVal A As Form1.DOUBLE_A_INDEX, ByVal B As Form1.DOUBLE_A_INDEX) As Integer
+        Return A.HODNOTA.CompareTo(B.HODNOTA)
+    End Function
+
+    Function POROVNAJ_DVOJ_DOUBLE(ByVal A As Double, ByVal B As Double) As Integer
+        Return A.CompareTo(B)
+    End Function
+
+    ''' <summary>
     ''' Starts the command that offsets two connected lines. All of its state is reset, so a run
     ''' started earlier does not carry over.
     ''' </summary>

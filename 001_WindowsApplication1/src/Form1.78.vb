@@ -29,6 +29,7 @@ Partial Public Class Form1
     Public FORMULAR_KVADRATURA_HODNOTY_DOSADENE_DO_FORMULARU As Boolean
     'DEFINUJ NSTRENY VYSEC (nUholnik)
     Public FORMULAR_N_UHOLNIK As Boolean
+    Public FORMULAR_N_UHOLNIK_TYP As Integer
     Public FORMULAR_N_UHOLNIK_ZOBRAZENY As Boolean
 
     Public FORMULAR_N_UHOLNIK_STRED_BOD As B
@@ -44,6 +45,8 @@ Partial Public Class Form1
     Public FORMULAR_N_UHOLNIK_LEGITIMITA As Boolean
 
     Public FORMULAR_HYSTORIA As Boolean
+    Public FORMULAR_HYSTORIA_FORMULAR_ZOBRAZENY As Boolean
+    Public FORMULAR_HYSTORIA_SELEKTOVANY_INDEX_V_LISTBOXE As Integer
 
     'FORMULAR TYP CIARY
 
@@ -55,6 +58,7 @@ Partial Public Class Form1
     Public IKONA_KVADRATURA_OFF As Bitmap
 
     Public IKONA_FILE_NEW As Bitmap
+    Public IKONA_FILE_IMPORT_DXF As Bitmap
     Public IKONA_FILE_SAVE As Bitmap
     Public IKONA_FILE_OPEN As Bitmap
 
@@ -62,6 +66,7 @@ Partial Public Class Form1
 
 
     Public DRAW_CIRCLE_THRE_POINTS_OFF As Bitmap
+    Public DRAW_CIRCLE_THRE_POINTS_ON As Bitmap
     Public DRAW_N_HRAN_OFF As Bitmap
 
 

@@ -2,6 +2,8 @@ Imports System.Text
 
 Partial Public Class Form1
     Inherits System.Windows.Forms.Form
+    Public ULOZ_SUBOR_PROCEDURA As Boolean
+
 
     Public Function PRIPRAV_RETAZEC() As String
         'funkcia ktora vracia struktury v podobe textu
@@ -197,7 +199,7 @@ Partial Public Class Form1
                 ReDim Preserve P_ST_P_USED(P_ST_P_USED.Length - 1 + 1)
                 P_ST_P_USED(P_ST_P_USED.Length - 1) = ST_P_USD
                 '-------------------------------------------------------------------
-                Dim EN_P_USD As String = "ST_P_USED=:[" & UNIVERZALNY_PROFIL(i).POLE_OBJEKTOV(a).END_P_USED & "]"
+                Dim EN_P_USD As String = "EN_P_USED=:[" & UNIVERZALNY_PROFIL(i).POLE_OBJEKTOV(a).END_P_USED & "]"
                 ReDim Preserve P_EN_P_USED(P_EN_P_USED.Length - 1 + 1)
                 P_EN_P_USED(P_EN_P_USED.Length - 1) = EN_P_USD
                 '------------------------------------------------------------------------------

@@ -7,9 +7,22 @@ Partial Public Class Form1
 
     '///////////////////////////FORM POHLAD
     Public PREKLAD_NOVY_POHLAD As String
+    Public PREKLAD_NOVY_POHLAD_BUTTON_POTVRDIT As String
+    Public PREKLAD_NOVY_POHLAD_BUTTON_ZRUSIT As String
+    Public PREKLAD_NOVY_POHLAD_LABEL_NAZOV As String
+    Public PREKLAD_NOVY_POHLAD_MSG_UZ_EXISTUJE As String
+    Public PREKLAD_NOVY_POHLAD_TEXT_BOX_DEFAULT_STRING As String
 
     '//////////////////////////FORMULAR IMPORT DXF
     Public PREKLAD_DXF_IMPORT As String
+    Public PREKLAD_DXF_IMPORT_BUTTON_OK As String
+    Public PREKLAD_DXF_IMPORT_BUTTON_OTVORIT_DXF_SUBOR As String
+    Public PREKLAD_DXF_IMPORT_BUTTON_ZRUSIT As String
+    Public PREKLAD_DXF_IMPORT_GRAFIKA_TEXT_NIEJE_SUBOR_DXF As String
+    Public PREKLAD_DXF_IMPORT_GRAFIKA_TEXT_NIEJE_ZIADNA_GEOMETRIA As String
+    Public PREKLAD_DXF_IMPORT_LABEL_NAZOV_GEOMETRIE As String
+    Public PREKLAD_DXF_IMPORT_MSG_TEXT As String
+    Public PREKLAD_DXF_IMPORT_TEXTBOX_GEOMETRIA_NAZOV As String
 
     '/////////////////////////FORMULAR DEFINICIA BODU POMOCOU PARAMETROV
     Public PREKLAD_DEFINICIA_BODU_PARAMETRAMI_FORM_TEXT As String
@@ -85,6 +98,7 @@ Partial Public Class Form1
     'nech sa tato premmenne na vsetkych formularoch vyskytuje spolu s NULOVY_BOD
 
     Public IKONA_RADIUS_TWO_LINES_OFF As Bitmap
+    Public IKONA_RADIUS_TWO_LINES_ON As Bitmap
 
     ''' <summary>
     ''' Opens the dialog for entering a point by coordinates. All keyboard-entry state is cleared

@@ -2,6 +2,8 @@ Imports System.Math
 
 Partial Public Class Form1
     Inherits System.Windows.Forms.Form
+    Public FORMULAR_UNIVERZALNY_PROFIL_ZOBRAZENY As Boolean
+
 
     ''' <summary>
     ''' Starts text-to-geometry mode. The previous output is cleared, but the text box is refilled
@@ -107,6 +109,30 @@ Partial Public Class Form1
 
         STRIHANIE_PRVKOV = False
         Panel_CUTTING.BackgroundImage = IKONA_CUTT_DESELECT
+
+    End Sub
+
+    ''' <summary>
+    ''' Empties what one trim in OREZ_PRVKY gathered, so the next click starts clean. The trim
+    ''' mode itself stays on, and the point markers in ZNACKA_BODU that show the result are kept.
+    ''' </summary>
+    Sub VYNULUJ_STRIHANIE_PRVKOV()
+
+        STRIHANIE_PRVKOV_GRAFIKA_POCIATOK_STRIHANIA_KLIK = Nothing
+        STRIHANIE_PRVKOV_GRAFIKA_POCIATOK_STRIHANIA_KLIK_K = Nothing
+        STRIHANIE_VYSEC = Nothing
+        ReDim Preserve STRIHANIE_PRVKOV_GRAFIKA_LEFT_B_STRIHANIE_PRIAMKA(-1)
+        ReDim Preserve STRIHANIE_PRVKOV_GRAFIKA_RIGHT_B_STRIHANIE_PRIAMKA(-1)
+        ReDim Preserve STRIHANIE_PRVKOV_GRAFIKA_STRIHANIE_KRUZNICE_KONCOVE_BODY(-1)
+        ReDim Preserve STRIHANIE_PRVKOV_GRAFIKA_STRIHANIE_KRUZNICE_K_BODY(-1)
+        ReDim Preserve STRIHANIE_PRVKOV_GRAFIKA_STRIHANIE_KRUZNICE_U_BODY(-1)
+        ReDim Preserve STRIHANIE_PRVKOV_GRAFIKA_STRIHANIE_USECKY_K_BODY(-1)
+        ReDim Preserve STRIHANIE_PRVKOV_GRAFIKA_STRIHANIE_USECKY_U_BODY(-1)
+        ReDim Preserve STRIHANIE_PRVKOV_GRAFIKA_VSETKY_B_STRIHANIE_KRUZNICA(-1)
+        ReDim Preserve STRIHANIE_PRVKOV_GRAFIKA_VSETKY_B_STRIHANIE_PRIAMKA(-1)
+        ReDim Preserve STRIHANIE_VYSEC_KRUH(-1)
+        ReDim Preserve STRIHANIE_VYSEC_VYSLEDOK_STRIHANIA(-1)
+        ReDim Preserve STRIHANIE_VYSEC_VYSLEDOK_STRIHANIA_KRUZNICA(-1)
 
     End Sub
 

@@ -406,5 +406,19 @@ Partial Public Class Form1
         SELEKTOVANIE_PRVKOV = False
     End Sub
 
+    ''' <summary>
+    ''' Ends selection mode as Escape does: the mode is switched off and both selections, the
+    ''' clicked one and the Ctrl one, are emptied. Nothing is redrawn here.
+    ''' </summary>
+    Public Sub PROCEDURA_VYNULUJ_SELEKTOCANIE_PRVKOV()
+        ZRUS_INSTRUKCIU_SELEKTOVANIE_PRVKOV()
+        ReDim Preserve SELEKTOVANE_PRVKY_SELEKTOVANIE_MYSOU.BOD(-1)
+        ReDim Preserve SELEKTOVANE_PRVKY_SELEKTOVANIE_MYSOU.PRIAMKA(-1)
+        ReDim Preserve SELEKTOVANE_PRVKY_SELEKTOVANIE_MYSOU.KRUZNICA(-1)
+        ReDim Preserve SELEKTOVANE_PRVKY_SELEKTOVANIE_MYSOU_CTRL.BOD(-1)
+        ReDim Preserve SELEKTOVANE_PRVKY_SELEKTOVANIE_MYSOU_CTRL.PRIAMKA(-1)
+        ReDim Preserve SELEKTOVANE_PRVKY_SELEKTOVANIE_MYSOU_CTRL.KRUZNICA(-1)
+    End Sub
+
 
 End Class

@@ -2,6 +2,8 @@ Imports System.Math
 Imports System.Drawing.Drawing2D
 Partial Public Class Form1
     Inherits System.Windows.Forms.Form
+    Public G2 As Graphics
+
 
     Public MINI_SIPKA() As MINI_SIPKA_STR
     Public ZNACKA_OBYCAJNA_SIPKA() As ZNACKA_OBYCAJNA_SIPKA_STR

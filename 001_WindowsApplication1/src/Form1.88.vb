@@ -102,7 +102,7 @@ Partial Public Class Form1
         For Each I As Integer In POLE_INTGEROV
             If ODSTRAN_DUPLICITNE_INTEGRE.Contains(I) = False Then
                 ReDim Preserve ODSTRAN_DUPLICITNE_INTEGRE(ODSTRAN_DUPLICITNE_INTEGRE.Length - 1 + 1)
-                ODSTRAN_DUPLICITNE_INTEGRE(ODSTRAN_DUPLICITNE_INTEGRE.Length - 1) = I
+                ODSTRAN_DUPLICITNE_INTEGRE.SetValue(I, ODSTRAN_DUPLICITNE_INTEGRE.Length - 1)
             End If
         Next
     End Function

@@ -10,6 +10,7 @@ Partial Public Class Form1
     Inherits System.Windows.Forms.Form
 
     Public FORMULAR_VYBER_JAZYKA As Boolean
+    Public FORMULAR_VYBER_JAZYKA_ZOBRAZENY As Boolean
     Public DXF_IMPORT_STR As DXF_IMPORT
     Public Sub PRIPOJ_UNIVERZALNY_PROFIL(ByVal UP As UNIVERZALNY_PROFIL_STR, ByVal NAZOV As String)
         Dim X As UNIVERZALNY_PROFIL_STR

@@ -6,8 +6,9 @@ Partial Public Class Form1
     'MIESTO NA TVOJE GLOBALNE PREMENNE - T.J. PREMENNE KTORE SU DOSTUPNE ZO VSETKYCH PART-OV FORMU "Partial Public Class Form1"
 
     Public AKTIVOVANY_NEAKTIVOVANY As Boolean
-    Public HARDWARE_KEY As SystemIdentifier
+    Public HARDWARE_KEY As New SystemIdentifier
     Public FORMULAR_REGISTRACIA As Boolean
+    Public FORMULAR_REGISTRACIA_FORMULAR_ZOBRATENY As Boolean
     Public IKONA_LOCKED_KEY As Bitmap
     Public IKONA_UNLOCKED_KEY As Bitmap
 

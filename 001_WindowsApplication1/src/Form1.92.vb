@@ -6,8 +6,17 @@ Partial Public Class Form1
 
 
     Public FORMULAR_ZMENA_MIERKY As Boolean
+    Public FORMULAR_ZMENA_MIERKY_DATA_DOSADENE_DO_FORMUARU As Boolean
+    Public FORMULAR_ZMENA_MIERKY_FORMULAR_ZOBRAZENY As Boolean
+    Public FORMULAR_ZMENA_MIERKY_INDENTIFIKATORY_ID() As Integer
+    Public FORMULAR_ZMENA_MIERKY_POCIATOK As B
+    Public FORMULAR_ZMENA_MIERKY_POCIATOK_DEFINOVANY As Boolean
+    Public FORMULAR_ZMENA_MIERKY_VYSTUP_BOD() As B
+    Public FORMULAR_ZMENA_MIERKY_VYSTUP_KRUZNICA() As KRUH
+    Public FORMULAR_ZMENA_MIERKY_VYSTUP_USECKA() As USECKA
 
     Public FORMULAR_PARAMETRE_CYKLU_WAVE As Boolean
+    Public FORMULAR_PARAMETRE_CYKLU_WAVE_PROFILY() As String
 
     ''' <summary>
     ''' Builds an arc from its centre, start, end and turning direction. Two three-point arcs
@@ -735,7 +744,7 @@ Partial Public Class Form1
 
         Next
 
-        Array.Sort(ROTOVANE_BODY, New Comparison(Of B)(AddressOf s))
+        Array.Sort(ROTOVANE_BODY, New Comparison(Of B)(AddressOf s_X))
 
         Dim V_BOD As B
         Dim P_BOD As B
@@ -882,6 +891,16 @@ Partial Public Class Form1
         Return VYSLEDNY_POLOTOVAR_OBRYSU
 
 
+    End Function
+    ''' <summary>
+    ''' Comparisons for Array.Sort of points: s_X ascending by X, t ascending by Y. (The name s
+    ''' alone is taken by the field S, since VB names ignore case.)
+    ''' </summary>
+    Public Function s_X(ByVal A As Form1.B, ByVal C As Form1.B) As Integer
+        Return A.X.CompareTo(C.X)
+    End Function
+    Public Function t(ByVal A As Form1.B, ByVal C As Form1.B) As Integer
+        Return A.Y.CompareTo(C.Y)
     End Function
     ''' <summary>
     ''' The point's distance from the line start is turned by the angle on both sides of the line

@@ -10,9 +10,286 @@ Imports System.Math
 Imports System.Security.Cryptography
 Partial Public Class Form1
     Inherits System.Windows.Forms.Form
+    Public COMPUTER_ID As Bitmap
+    Public EMAIL As Bitmap
+    Public KEY As Bitmap
+    Public IKONA_MOUSE_ROTATE As Bitmap
+    Public IKONA_MOUSE_LEFT_CLICK As Bitmap
+    Public IKONA_MOUSE_MOVE As Bitmap
+    Public IKONA_MOUSE_RIGHT_CLICK As Bitmap
+    Public SCALE_ICON_OFF As Bitmap
+    Public SCALE_ICON_ON As Bitmap
+    Public IKONA_MOUSE_MOVE_ONLY As Bitmap
+    Public IKONA_KEYBOARD_ESC As Bitmap
+    Public IKONA_KEYBOARD_XY As Bitmap
+    Public IKONA_KEYBOARD_BACKSPACE As Bitmap
+    Public IKONA_KEYBOARD_DELETE As Bitmap
+    Public IKONA_KEYBOARD_C As Bitmap
+    Public IKONA_MOUSE_CURSOR_MAGNET As Bitmap
+    Public IKONA_MOUSE_CURSOR_END_POINT_LINE As Bitmap
+    Public IKONA_SELECTED_POINT As Bitmap
+    Public IKONA_SELECTED_LINE As Bitmap
+    Public IKONA_SELECTED_C As Bitmap
+    Public IKONA_START_POINT_LINE As Bitmap
+    Public IKONA_END_POINT_LINE As Bitmap
+    Public IKONA_CENTER_LINE_POINT As Bitmap
+    Public IKONA_C_CENTER_POINT As Bitmap
+    Public NULL_POINT_DETECTED As Bitmap
+    Public PLANE_POINT_DETECTED As Bitmap
+    Public IKONA_C_CENTER_POINT_ARC As Bitmap
+    Public IKONA_C_START_POINT As Bitmap
+    Public IKONA_C_END_POINT As Bitmap
+    Public IKONA_TWO_C_INTERSECTION_POINT As Bitmap
+    Public SPLINE_TYPE_A As Bitmap
+    Public SPLINE_TYPE_B As Bitmap
+    Public SPLINE_TYPE_C As Bitmap
+    Public IKONA_ROTACIA_LEFT As Bitmap
+    Public IKONA_ROTACIA_RIGHT As Bitmap
+    Public IKONA_PRIESECNIK_USECKA As Bitmap
+    Public IKONA_PRIESECNIK_USECKA_KRUZNICA As Bitmap
+    Public IKONA_CERVENA_KOTVA_BOD As Bitmap
+    Public IKONA_CERVENA_KOTVA_PRIAMKA As Bitmap
+    Public IKONA_CERVENA_KOTVA_KRUH As Bitmap
+    Public IKONA_ADD_ITEM As Bitmap
+    Public CURSOR_CUTTING As Bitmap
+    Public IKONA_BAC As Bitmap
+    Public IKONA_FOR As Bitmap
+    Public IKONA_HYSTORY_LIST_OFF As Bitmap
+    Public IKONA_HYSTORY_LIST_ON As Bitmap
+    Public IKONA_MIROR1 As Bitmap
+    Public IKONA_MIROR2 As Bitmap
+    Public IKONA_LINERNE_POLE_RIGHT As Bitmap
+    Public IKONA_LINERNE_POLE_LEFT As Bitmap
+    Public IKONA_LINERNE_POLE_CURSOR_1 As Bitmap
+    Public IKONA_LINERNE_POLE_CURSOR_2 As Bitmap
+    Public IKONA_KRUHOVE_POLE_CURSOR_1 As Bitmap
+    Public IKONA_KRUHOVE_POLE_CURSOR_2 As Bitmap
+    Public IKONA_KRUHOVE_POLE_RIGHT As Bitmap
+    Public IKONA_KRUHOVE_POLE_LEFT As Bitmap
+    Public KURZOR_ZRAZ_HRANU_STEP1 As Bitmap
+    Public KURZOR_ZRAZ_HRANU_STEP2 As Bitmap
+    Public KURZOR_KOTOVANIE As Bitmap
+    Public IKONA_ZAOBLIT_PRIAMKU_A_KRUZNICU_OFF As Bitmap
+    Public IKONA_ZAOBLIT_PRIAMKU_A_KRUZNICU_ON As Bitmap
+    Public IKONA_KOLMICA_NA_PRIAMKU_ON As Bitmap
+    Public IKONA_KOLMICA_NA_PRIAMKU_OFF As Bitmap
+    Public IKONA_CLOSE_APPLICATION As Bitmap
+    Public IKONA_MINIMIZE_APPLICATION As Bitmap
+    Public IKONA_WINDOWED_APPLICATION As Bitmap
+    Public IKONA_STROMOVY_UZOL_PLUS As Bitmap
+    Public IKONA_STROMOVY_UZOL_MINUS As Bitmap
+    Public OK_SMAL As Bitmap
+    Public NOT_OK_SMAL As Bitmap
+    Public ON_K_SMAL As Bitmap
+    Public NOT_ON_K_SMAL As Bitmap
+    Public ON_L_SMAL As Bitmap
+    Public NOT_ON_L_SMAL As Bitmap
+    Public IKONA_ZAOBLIT_KRUZNICU_A_KRUZNICU_OFF As Bitmap
+    Public TRIANGLE_LEGITIMITY_NOT_OK As Bitmap
+    Public TRIANGLE_LEGITIMITY_OK As Bitmap
+    Public CIRCLE_CENTER_LEGITIMITY_OK As Bitmap
+    Public CIRCLE_CENTER_LEGITIMITY_NOT As Bitmap
+    Public LINE_CUT_LEGITIMITY_OK As Bitmap
+    Public LINE_CUT_LEGITIMITY_NOT As Bitmap
+    Public CIRCLE_CUT_LEGITIMITY_OK As Bitmap
+    Public CIRCLE_CUT_LEGITIMITY_NOT As Bitmap
+    Public MOVE_ICON_ON As Bitmap
+    Public MOVE_ICON_OFF As Bitmap
+    Public IKONA_EKVIDISTANTA_ON As Bitmap
+    Public IKONA_EKVIDISTANTA_OFF As Bitmap
+    Public IKONA_PP As Bitmap
+    Public IKONA_PK As Bitmap
+    Public IKONA_KP As Bitmap
+    Public IKONA_KK As Bitmap
+    Public IKONA_P_END As Bitmap
+    Public IKONA_K_END As Bitmap
+    Public IKONA_180ST As Bitmap
+    Public LEGITIMITA_C_NA_P1_P2_OK As Bitmap
+    Public LEGITIMITA_C_NA_P1_P2_NOT_OK As Bitmap
+    Public IKONA_REVERSE_LINE_OK As Bitmap
+    Public IKONA_REVERSE_LINE_NOT_OK As Bitmap
+    Public IKONA_DLZKA_L_OK As Bitmap
+    Public IKONA_DLZKA_L_NOT_OK As Bitmap
+    Public EKVIDISTANTA_UZATVORENA_OK As Bitmap
+    Public EKVIDISTANTA_UZATVORENA_NOT_OK As Bitmap
+    Public EKVIDISTANTA_NEUZATVORENA_OK As Bitmap
+    Public EKVIDISTANTA_NEUZATVORENA_NOT_OK As Bitmap
+    Public IKONA_EDITOR_ON As Bitmap
+    Public IKONA_EDITOR_OFF As Bitmap
+    Public IKONA_PROFIL_OFF As Bitmap
+    Public IKONA_PROFIL_ON As Bitmap
+    Public IKONA_PROFIL_SETTING_OFF As Bitmap
+    Public IKONA_PROFIL_SETTING_ON As Bitmap
+    Public IKONA_PROFIL_SELECT As Bitmap
+    Public IKONA_UZOL As Bitmap
+    Public IKONA_NEKONECNY_PROFIL As Bitmap
+    Public IKONA_OBYCAJNY_PROFIL As Bitmap
+    Public IKONA_G02 As Bitmap
+    Public IKONA_G03 As Bitmap
+    Public IKONA_G40 As Bitmap
+    Public IKONA_G41 As Bitmap
+    Public IKONA_G42 As Bitmap
+    Public IKONA_POSTUP_ON As Bitmap
+    Public IKONA_POSTUP_OFF As Bitmap
+    Public CHLADENIE_ZIADNE As Bitmap
+    Public CHLADENIE_VODA As Bitmap
+    Public CHLADENIE_VZDUCH As Bitmap
+    Public CHLADENIE_VNUTORNE As Bitmap
+    Public OTACKY_PRAVE As Bitmap
+    Public OTACKY_LAVE As Bitmap
+    Public VRTANIE_NAVRTAT_ON_FRAME1 As Bitmap
+    Public VRTANIE_NAVRTAT_ON_FRAME2 As Bitmap
+    Public VRTANIE_NAVRTAT_ON_FRAME3 As Bitmap
+    Public VRTANIE_NAVRTAT_ON_FRAME4 As Bitmap
+    Public VRTANIE_DEGRES_ON_FRAME1 As Bitmap
+    Public VRTANIE_DEGRES_ON_FRAME2 As Bitmap
+    Public VRTANIE_DEGRES_ON_FRAME3 As Bitmap
+    Public VRTANIE_DEGRES_ON_FRAME4 As Bitmap
+    Public VRTANIE_DEGRES_ON_FRAME5 As Bitmap
+    Public VRTANIE_DEGRES_ON_FRAME6 As Bitmap
+    Public VRTANIE_DEGRES_ON_FRAME7 As Bitmap
+    Public VRTANIE_DEGRES_ON_FRAME8 As Bitmap
+    Public VRTANIE_DEGRES_ON_FRAME9 As Bitmap
+    Public VRTANIE_THREAD_ON_FRAME1 As Bitmap
+    Public VRTANIE_THREAD_ON_FRAME2 As Bitmap
+    Public VRTANIE_THREAD_ON_FRAME3 As Bitmap
+    Public VRTANIE_THREAD_ON_FRAME4 As Bitmap
+    Public VRTANIE_THREAD_ON_FRAME5 As Bitmap
+    Public VRTANIE_THREAD_ON_FRAME6 As Bitmap
+    Public VRTANIE_THREAD_ON_FRAME7 As Bitmap
+    Public VRTANIE_THREAD_ON_FRAME8 As Bitmap
+    Public VRTANIE_THREAD_ON_FRAME9 As Bitmap
+    Public VRTANIE_THREAD_ON_FRAME10 As Bitmap
+    Public VRTANIE_THREAD_ON_FRAME11 As Bitmap
+    Public VRTANIE_THREAD_ON_FRAME12 As Bitmap
+    Public VRTANIE_THREAD_ON_FRAME13 As Bitmap
+    Public VRTANIE_THREAD_ON_FRAME14 As Bitmap
+    Public VRTANIE_THREAD_ON_FRAME15 As Bitmap
+    Public VRTANIE_THREAD_ON_FRAME16 As Bitmap
+    Public VRTANIE_THREAD_ON_FRAME17 As Bitmap
+    Public VRTANIE_THREAD_ON_FRAME18 As Bitmap
+    Public VRTANIE_THREAD_ON_FRAME19 As Bitmap
+    Public VRTANIE_THREAD_ON_FRAME20 As Bitmap
+    Public VRTANIE_THREAD_ON_FRAME21 As Bitmap
+    Public VRTANIE_THREAD_ON_FRAME22 As Bitmap
+    Public VRTANIE_THREAD_ON_FRAME23 As Bitmap
+    Public VRTANIE_THREAD_ON_FRAME24 As Bitmap
+    Public VRTANIE_THREAD_ON_FRAME25 As Bitmap
+    Public VRTANIE_THREAD_ON_FRAME26 As Bitmap
+    Public VRTANIE_THREAD_ON_FRAME27 As Bitmap
+    Public FREZOVANIE_PLANE_ON_MILL1 As Bitmap
+    Public FREZOVANIE_PLANE_ON_MILL2 As Bitmap
+    Public FREZOVANIE_PLANE_ON_MILL3 As Bitmap
+    Public FREZOVANIE_PLANE_ON_MILL4 As Bitmap
+    Public FREZOVANIE_PLANE_ON_MILL5 As Bitmap
+    Public FREZOVANIE_PLANE_ON_MILL6 As Bitmap
+    Public FREZOVANIE_PLANE_ON_MILL7 As Bitmap
+    Public FREZOVANIE_PLANE_ON_MILL8 As Bitmap
+    Public FREZOVANIE_PLANE_ON_MILL9 As Bitmap
+    Public FREZOVANIE_PLANE_ON_MILL10 As Bitmap
+    Public FREZOVANIE_PLANE_ON_MILL11 As Bitmap
+    Public FREZOVANIE_PLANE_ON_MILL12 As Bitmap
+    Public MILL_ON_PROFIL_FRAME1 As Bitmap
+    Public MILL_ON_PROFIL_FRAME2 As Bitmap
+    Public MILL_ON_PROFIL_FRAME3 As Bitmap
+    Public MILL_ON_PROFIL_FRAME4 As Bitmap
+    Public MILL_ON_PROFIL_FRAME5 As Bitmap
+    Public MILL_ON_PROFIL_FRAME6 As Bitmap
+    Public MILL_ON_PROFIL_FRAME7 As Bitmap
+    Public MILL_ON_PROFIL_FRAME8 As Bitmap
+    Public MILL_ON_PROFIL_FRAME9 As Bitmap
+    Public MILL_ON_PROFIL_FRAME10 As Bitmap
+    Public MILL_ON_PROFIL_FRAME11 As Bitmap
+    Public MILL_ON_PROFIL_FRAME12 As Bitmap
+    Public MILL_ON_PROFIL_FRAME13 As Bitmap
+    Public MILL_ON_PROFIL_FRAME14 As Bitmap
+    Public MILL_ON_PROFIL_FRAME15 As Bitmap
+    Public MILL_DRAZKA_ON_FRAME1 As Bitmap
+    Public MILL_DRAZKA_ON_FRAME2 As Bitmap
+    Public MILL_DRAZKA_ON_FRAME3 As Bitmap
+    Public MILL_DRAZKA_ON_FRAME4 As Bitmap
+    Public MILL_DRAZKA_ON_FRAME5 As Bitmap
+    Public MILL_DRAZKA_ON_FRAME6 As Bitmap
+    Public MILL_DRAZKA_ON_FRAME7 As Bitmap
+    Public MILL_DRAZKA_ON_FRAME8 As Bitmap
+    Public MILL_DRAZKA_ON_FRAME9 As Bitmap
+    Public MILL_DRAZKA_ON_FRAME10 As Bitmap
+    Public MILL_DRAZKA_WAVE_ON_FRAME1 As Bitmap
+    Public POSTUP_NASTROJ_VRTAK As Bitmap
+    Public POSTUP_NASTROJ_FR_VAL As Bitmap
+    Public POSTUP_NASTROJ_FR_T As Bitmap
+    Public POSTUP_NASTROJ_FR_ZAV As Bitmap
+    Public POSTUP_NASTROJ_ZAVITNIK As Bitmap
+    Public NAPOVEDA_FR_T As Bitmap
+    Public NAPOVEDA_FR_ZAV As Bitmap
+    Public POSTUP_OPERACIA_NAVRTAT As Bitmap
+    Public POSTUP_OPERACIA_DEGRESIVNE_VRTAT As Bitmap
+    Public POSTUP_OPERACIA_ZAVITOVAT As Bitmap
+    Public POSTUP_OPERACIA_FREZOVAT_ROVINU As Bitmap
+    Public POSTUP_OPERACIA_FREZOVAT_PROFIL As Bitmap
+    Public POSTUP_OPERACIA_FREZOVAT_DRAZKU As Bitmap
+    Public POSTUP_OPERACIA_FREZOVAT_DRAZKU_WAVE As Bitmap
+    Public POSTUP_OPERACIA_FREZOVAT_ZAVIT As Bitmap
+    Public POSTUP_OPERACIA_FREZOVAT_ZAVIT_SMAL As Bitmap
+    Public POSTUP_OPERACIA_FREZOVAT_ZAPICH As Bitmap
+    Public POSTUP_OPERACIA_FREZOVAT_ZAPICH_SMAL As Bitmap
+    Public POSTUP_OPERACIA_RIADKOVAT_HRANU As Bitmap
+    Public POSTUP_OPERACIA_RIADKOVAT_HRANU_SMAL As Bitmap
+    Public POSTUP_OPERACIA_RIADKOVAT_ZAOBLENIE As Bitmap
+    Public POSTUP_OPERACIA_RIADKOVAT_ZAOBLENIE_SMAL As Bitmap
+    Public POSTUP_OPERACIA_PODSTROM As Bitmap
+    Public POSTUP_OPERACIA_PODSTROM_ALERT As Bitmap
+    Public POSTUP_OPERACIA_STROM As Bitmap
+    Public GRAFIKA_VRTAT As Bitmap
+    Public GRAFIKA_ZAVITOVAT As Bitmap
+    Public IKONA_MACHINE As Bitmap
+    Public POSTUP_POLOTOVAR_STROM As Bitmap
+    Public POSTUP_POLOTOVAR_STROM_ALERT As Bitmap
+    Public PROFIL_UZATVORENY As Bitmap
+    Public PROFIL_NEUZATVORENY As Bitmap
+    Public LEGITIMITA_PROFILU_NEUZATVORENEHO_OK As Bitmap
+    Public LEGITIMITA_PROFILU_NEUZATVORENEHO_NOT_OK As Bitmap
+    Public LEGITIMITA_PROFILU_UZATVORENEHO_OK As Bitmap
+    Public LEGITIMITA_PROFILU_UZATVORENEHO_NOT_OK As Bitmap
+    Public LEGITIMITA_PROFILU_KOREKCIA_OBLUKOV_NOT_OK As Bitmap
+    Public LEGITIMITA_PROFILU_KOREKCIA_OBLUKOV_OK As Bitmap
+    Public LEGITIMITA_PROFILU_POCET_N_NOT_OK As Bitmap
+    Public LEGITIMITA_PROFILU_POCET_N_OK As Bitmap
+    Public OPERACIA_ZAPICH_VYSKA_TYP_A As Bitmap
+    Public OPERACIA_ZAPICH_VYSKA_TYP_B As Bitmap
+    Public OPERACIA_ZAPICH_VYSKA_TYP_C As Bitmap
+    Public IKONA_OK_BUTTON_MOUSE_ON As Bitmap
+    Public IKONA_OK_BUTTON_MOUSE_OUT As Bitmap
+    Public IKONA_KOTA_SEARCHED_POINT As Bitmap
+    Public PRES As Integer
+    Public priesecnik_popis As String
+    Public ZAOBLENIE_PRIAMKA_K_VYBRANE_ZAOBLENIE_V_LIST_BOXE As ZAOBLENIE_V_LISTBOXE
+    Public NASTAVENIA_LANG() As RETAZEC_A_INDEX_STR
+    Public BMP2 As Bitmap
+    Public EKVIDISTANTA_LISTBOX_SELECTED_INDEX As Integer
+    Public EKVIDISTANTA_VYSTUP_LEFT_OK As Boolean
+    Public EKVIDISTANTA_VYSTUP_RIGHT_OK As Boolean
+    Public FORMULAR_HODNOTA_KOTY_RETAZEC_VSTUPU As String
+    Public FORMULAR_USECKA_SETTING_PREVRATENIE As Boolean
+    Public FORMULAR_USECKA_SETTING_VYKONAVAM_ZMENY As Boolean
+    Public FORMULAR_USECKA_SETTING_ZMENA_DLZKY As Boolean
+    Public FORMULAR_USECKA_SETTING_ZMENA_SUR_X1 As Boolean
+    Public FORMULAR_USECKA_SETTING_ZMENA_SUR_X2 As Boolean
+    Public FORMULAR_USECKA_SETTING_ZMENA_SUR_Y1 As Boolean
+    Public FORMULAR_USECKA_SETTING_ZMENA_SUR_Y2 As Boolean
+    Public FORMULAR_USECKA_SETTING_ZMENA_UHLA As Boolean
+    Public FORMULAR_USECKA_SETTING_ZOBRAZENY As Boolean
+    Public IKONA_ZAOBLIT_KRUZNICU_A_KRUZNICU_ON As Bitmap
+    Public KOLMICA_VYSLEDOK As USECKA
+    Public PROFIL_LISTBOX_SELEKTOVANY As Integer
+    Public ULOZ_SUBOR_BITMAPA As Bitmap
+    Public UZLY_PROFILU() As B
+    Public ZNACKA_IKONA() As ZNACKA_OBRAZOK
 
-    Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs)
 
+    Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+
+        ZAVED_NAHRADNE_IKONY()
         ULOZ_IDETIFIKATOR_KOMPU()
         ' The register panel gets the locked-key image before the registration check runs.
         ' IKONA_LOCKED_KEY is only made transparent much further down. That still shows on screen,
@@ -854,9 +1131,11 @@ Partial Public Class Form1
 
         ZACHYTAVANIE_BODU_PRE_POROVNANIE_A_BOD = Nothing
         ZACHYTAVANIE_BODU_PRE_POROVNANIE_B_BOD = Nothing
-        ' The window is made borderless and sized to the stored resolution instead of being
+        ' The window is made borderless and sized to the screen's working area instead of being
         ' maximized. It covers the screen from the top-left corner, and the three panels placed
         ' below take the place of the title-bar buttons.
+        ROZLISENIE_OBRAZOVKY_X = Screen.PrimaryScreen.WorkingArea.Width
+        ROZLISENIE_OBRAZOVKY_Y = Screen.PrimaryScreen.WorkingArea.Height
         Me.FormBorderStyle = FormBorderStyle.None
         Me.Location = New Point(0, 0)
         Me.Size = New Size(ROZLISENIE_OBRAZOVKY_X, ROZLISENIE_OBRAZOVKY_Y)
@@ -1054,5 +1333,65 @@ Partial Public Class Form1
 
 
     End Sub
+
+    ''' <summary>
+    ''' The program's art is missing. Every Bitmap or Image field of Form1 that is still Nothing gets
+    ''' a blank placeholder of one plain colour, not white, because Form1_Load makes white
+    ''' transparent. Its size is the one VELKOST_NAHRADNEJ_IKONY gives.
+    ''' </summary>
+    Public Sub ZAVED_NAHRADNE_IKONY()
+        For Each POLE In GetType(Form1).GetFields()
+            If GetType(Image).IsAssignableFrom(POLE.FieldType) AndAlso POLE.GetValue(Me) Is Nothing Then
+                Dim ROZMER As Size = VELKOST_NAHRADNEJ_IKONY(POLE.Name)
+                Dim OBR As New Bitmap(ROZMER.Width, ROZMER.Height)
+                Using g As Graphics = Graphics.FromImage(OBR)
+                    g.Clear(Color.LightSteelBlue)
+                End Using
+                POLE.SetValue(Me, OBR)
+            End If
+        Next
+    End Sub
+
+    ''' <summary>
+    ''' The size of the panel, list row or DrawImage call that shows the image; 32 x 32 where
+    ''' nothing else is implied. ULOZ_SUBOR_BITMAPA and BMP2 are the work surfaces of the file
+    ''' preview, the size of Form_OpenFile.Panel1.
+    ''' </summary>
+    Function VELKOST_NAHRADNEJ_IKONY(ByVal NAZOV As String) As Size
+        Select Case True
+            Case NAZOV = "ULOZ_SUBOR_BITMAPA", NAZOV = "BMP2"
+                Return New Size(300, 300)
+            Case NAZOV = "LOGO_GARLATIX"
+                Return New Size(180, 24)
+            Case NAZOV = "IKONA_CZ", NAZOV = "IKONA_DE", NAZOV = "IKONA_EN", NAZOV = "IKONA_FR", NAZOV = "IKONA_IT", NAZOV = "IKONA_PL", NAZOV = "IKONA_RU", NAZOV = "IKONA_SK", NAZOV = "IKONA_SP"
+                Return New Size(50, 32)
+            Case NAZOV Like "POSTUP_*_ARROW", NAZOV Like "POSTUP_*_ITEM"
+                Return New Size(17, 29)
+            Case NAZOV = "IKONA_KOS"
+                Return New Size(24, 24)
+            Case NAZOV = "IKONA_LINES_TWO_LINES"
+                Return New Size(64, 64)
+            Case NAZOV = "IKONA_MACHINE"
+                Return New Size(128, 64)
+            Case NAZOV = "IKONA_NABEH_VYBEH"
+                Return New Size(55, 32)
+            Case NAZOV Like "NAPOVEDA_FR_*"
+                Return New Size(70, 110)
+            Case NAZOV Like "OPERACIA_ZAPICH_VYSKA_TYP_?"
+                Return New Size(80, 160)
+            Case NAZOV Like "PROFIL_*UZATVORENY"
+                Return New Size(26, 15)
+            Case NAZOV Like "LEGITIMITA_PROFILU_*"
+                Return New Size(15, 15)
+            Case NAZOV = "POSTUP_OPERACIA_FREZOVAT_ZAPICH", NAZOV = "POSTUP_OPERACIA_FREZOVAT_ZAVIT", NAZOV = "POSTUP_OPERACIA_RIADKOVAT_HRANU", NAZOV = "POSTUP_OPERACIA_RIADKOVAT_ZAOBLENIE"
+                Return New Size(32, 32)
+            Case NAZOV Like "POSTUP_*", NAZOV Like "CHLADENIE_*", NAZOV Like "OTACKY_*", NAZOV Like "IKONA_SELECTED_*", NAZOV Like "IKONA_PRIESECNIK_USECKA*", NAZOV Like "*_POINT_DETECTED",
+                 NAZOV Like "IKONA_C_*_POINT*", NAZOV = "IKONA_START_POINT_LINE", NAZOV = "IKONA_END_POINT_LINE", NAZOV = "IKONA_CENTER_LINE_POINT", NAZOV = "IKONA_TWO_C_INTERSECTION_POINT"
+                Return New Size(16, 16)
+            Case NAZOV Like "*_SMAL", NAZOV Like "*_LEGITIMITY_*", NAZOV Like "IKONA_*_PROFIL"
+                Return New Size(13, 13)
+        End Select
+        Return New Size(32, 32)
+    End Function
 
 End Class

@@ -275,6 +275,260 @@ KONIEC:
     End Sub
 
     ''' <summary>
+    ''' Reads a project file written by Form1.PRIPRAV_RETAZEC into WP, WP_INDEX, B, L, C, NB, UP,
+    ''' POS, POLOT, P and G, draws its [@M] pixels into Form1.BMP2 and shows the counts. Each line
+    ''' is one record, told by its tag, and its values are read by position, with the current
+    ''' culture the writer used. A missing or empty file gives the empty project of NOVY_PROJEKT.
+    ''' </summary>
+    Public Sub NACITAJ_SUBOR(ByVal CESTA As String)
+        SUBOR_NACITANY = False
+        FULL_FILE_PATH = CESTA
+
+        ' New arrays each time, so Form1 never shares them with a later reading.
+        ReDim WP(-1)
+        WP_INDEX = 0
+        ReDim B(-1)
+        ReDim L(-1)
+        ReDim C(-1)
+        ReDim NB(-1)
+        ReDim UP(-1)
+        ReDim POS(-1)
+        ReDim POLOT(-1)
+        ' Colours the file does not hold stay as they are, as NOVY_PROJEKT leaves them.
+        P = Form1.FARBA_POZADIA
+        G(0) = Form1.GRID_FARBA_ZAMERIAVAC
+        G(1) = Form1.GRID_FARBA_TEXT
+        G(2) = Form1.GRID_FARBA_RAMCEK
+        G(3) = Form1.GRID_FARBA_POZADIE_RAMCEKU
+
+        Dim RIADKY() As String = {}
+        If My.Computer.FileSystem.FileExists(CESTA) Then RIADKY = My.Computer.FileSystem.ReadAllText(CESTA).Split(ControlChars.Lf)
+        Dim NAZVY_NUL_BODOV_POSTUPOV() As String = {}
+        Dim PIXELY As New List(Of String())
+
+        For Each RIADOK As String In RIADKY
+            If RIADOK.StartsWith("[@") = False Then Continue For
+            Dim H() As String = {}
+            If RIADOK.StartsWith("[@M]") = False Then H = EXTRAHUJ_PREMENNE("=:[", "]", RIADOK)
+
+            Select Case RIADOK.Substring(0, RIADOK.IndexOf("]") + 1)
+                Case "[@BOD]"
+                    ReDim Preserve B(B.Length - 1 + 1)
+                    B(B.Length - 1).X = CDbl(H(0))
+                    B(B.Length - 1).Y = CDbl(H(1))
+                    B(B.Length - 1).Popis = H(2)
+                    B(B.Length - 1).FARBA = Color.FromArgb(CInt(H(3)), CInt(H(4)), CInt(H(5)))
+                    B(B.Length - 1).X_Posun = CDbl(H(6))
+                    B(B.Length - 1).Y_Posun = CDbl(H(7))
+                    B(B.Length - 1).Mierka = CDbl(H(8))
+                    B(B.Length - 1).Uhol = CDbl(H(9))
+                    B(B.Length - 1).ID = CInt(H(10))
+                    B(B.Length - 1).KOTVA = CBool(H(11))
+                Case "[@USECKA]"
+                    ReDim Preserve L(L.Length - 1 + 1)
+                    L(L.Length - 1).X1 = CDbl(H(0))
+                    L(L.Length - 1).Y1 = CDbl(H(1))
+                    L(L.Length - 1).X2 = CDbl(H(2))
+                    L(L.Length - 1).Y2 = CDbl(H(3))
+                    L(L.Length - 1).Nazov = H(4)
+                    L(L.Length - 1).Typ_Ciary = CInt(H(5))
+                    L(L.Length - 1).Hrubka_Ciary = CInt(H(6))
+                    L(L.Length - 1).FARBA = Color.FromArgb(CInt(H(7)), CInt(H(8)), CInt(H(9)))
+                    L(L.Length - 1).ID = CInt(H(10))
+                    L(L.Length - 1).KOTVA = CBool(H(11))
+                Case "[@KRUZNICA]"
+                    ReDim Preserve C(C.Length - 1 + 1)
+                    C(C.Length - 1).X = CDbl(H(0))
+                    C(C.Length - 1).Y = CDbl(H(1))
+                    C(C.Length - 1).Polomer = CDbl(H(2))
+                    C(C.Length - 1).START_UHOL = CDbl(H(3))
+                    C(C.Length - 1).rozstupovy_uhol = CDbl(H(4))
+                    C(C.Length - 1).nazov = H(5)
+                    C(C.Length - 1).typ_ciary = CInt(H(6))
+                    C(C.Length - 1).hrubka_ciary = CInt(H(7))
+                    C(C.Length - 1).farba_ciary = Color.FromArgb(CInt(H(8)), CInt(H(9)), CInt(H(10)))
+                    C(C.Length - 1).ID = CInt(H(11))
+                    C(C.Length - 1).KOTVA = CBool(H(12))
+                Case "[@WIEVPORT]"
+                    ReDim Preserve WP(WP.Length - 1 + 1)
+                    WP(WP.Length - 1).Popis = H(0)
+                    WP(WP.Length - 1).X_Posun = CDbl(H(1))
+                    WP(WP.Length - 1).Y_Posun = CDbl(H(2))
+                    WP(WP.Length - 1).Mierka = CDbl(H(3))
+                    WP(WP.Length - 1).Uhol = CDbl(H(4))
+                Case "[@WIEVPORT_INDEX]"
+                    ' The index is a bare bracket after the tag, so it is the second bracketed text.
+                    WP_INDEX = CInt(EXTRAHUJ_PREMENNE("[", "]", RIADOK)(1))
+                Case "[@PROFIL]"
+                    ' After the name, each object is its type, 4 (line) or 5 (arc) geometry values,
+                    ' then 14 values: right and left normal, start and end point, and the two flags.
+                    Dim OBJEKTY() As Form1.OBJEKTY_PROFILU = {}
+                    Dim k As Integer = 1
+                    Do While k < H.Length
+                        Dim O As New Form1.OBJEKTY_PROFILU
+                        If H(k).StartsWith("OBJ_TRUE") Then
+                            O.JE_L = True
+                            O.L.X1 = CDbl(H(k + 1))
+                            O.L.Y1 = CDbl(H(k + 2))
+                            O.L.X2 = CDbl(H(k + 3))
+                            O.L.Y2 = CDbl(H(k + 4))
+                            k = k + 5
+                        Else
+                            O.JE_K = True
+                            O.K.X = CDbl(H(k + 1))
+                            O.K.Y = CDbl(H(k + 2))
+                            O.K.Polomer = CDbl(H(k + 3))
+                            O.K.START_UHOL = CDbl(H(k + 4))
+                            O.K.rozstupovy_uhol = CDbl(H(k + 5))
+                            k = k + 6
+                        End If
+                        O.NORMALA_RIGHT.X1 = CDbl(H(k))
+                        O.NORMALA_RIGHT.Y1 = CDbl(H(k + 1))
+                        O.NORMALA_RIGHT.X2 = CDbl(H(k + 2))
+                        O.NORMALA_RIGHT.Y2 = CDbl(H(k + 3))
+                        O.NORMALA_LEFT.X1 = CDbl(H(k + 4))
+                        O.NORMALA_LEFT.Y1 = CDbl(H(k + 5))
+                        O.NORMALA_LEFT.X2 = CDbl(H(k + 6))
+                        O.NORMALA_LEFT.Y2 = CDbl(H(k + 7))
+                        O.START_P.X = CDbl(H(k + 8))
+                        O.START_P.Y = CDbl(H(k + 9))
+                        O.END_P.X = CDbl(H(k + 10))
+                        O.END_P.Y = CDbl(H(k + 11))
+                        O.START_P_USED = CBool(H(k + 12))
+                        O.END_P_USED = CBool(H(k + 13))
+                        k = k + 14
+                        ReDim Preserve OBJEKTY(OBJEKTY.Length - 1 + 1)
+                        OBJEKTY(OBJEKTY.Length - 1) = O
+                    Loop
+                    ReDim Preserve UP(UP.Length - 1 + 1)
+                    UP(UP.Length - 1) = Form1.UNIVERZALNY_PROFIL_Z_POLA_OBJEKTOV(OBJEKTY)
+                    UP(UP.Length - 1).NAZOV = H(0)
+                Case "[@POCIATOK]"
+                    ' The origin comes first, then the direction, both under the keys X and Y.
+                    ReDim Preserve NB(NB.Length - 1 + 1)
+                    NB(NB.Length - 1).NAZOV = H(0)
+                    NB(NB.Length - 1).POCIATOK.X = CDbl(H(1))
+                    NB(NB.Length - 1).POCIATOK.Y = CDbl(H(2))
+                    NB(NB.Length - 1).SMER.X = CDbl(H(3))
+                    NB(NB.Length - 1).SMER.Y = CDbl(H(4))
+                Case "[@POLOTOVAR]"
+                    ' Only the input parameters are written; PREVEZMI_NACITANE_HODNOTY computes the rest.
+                    Dim V As Form1.PARAMETRE_POLOTOVARU
+                    V.NAZOV_POLOTOVARU = H(0)
+                    V.NAZOV_NUL_BODU = H(1)
+                    V.TYP = CBool(H(2))
+                    V.NAZOV_PROFILU = H(3)
+                    V.TYP_TRUE_PRIDAVOK_X = CDbl(H(4))
+                    V.TYP_TRUE_PRIDAVOK_Y = CDbl(H(5))
+                    V.TYP_FALSE_PARAMETER_X1 = CDbl(H(6))
+                    V.TYP_FALSE_PARAMETER_Y1 = CDbl(H(7))
+                    V.TYP_FALSE_PARAMETER_X2 = CDbl(H(8))
+                    V.TYP_FALSE_PARAMETER_Y2 = CDbl(H(9))
+                    V.PRIDAVOK_HORNY_Z = CDbl(H(10))
+                    V.PRIDAVOK_SPODNY_Z = CDbl(H(11))
+                    ReDim Preserve POLOT(POLOT.Length - 1 + 1)
+                    POLOT(POLOT.Length - 1).VSTUPNE_PARAMETRE_POLOTOVARU = V
+                Case "[@POZADIE]"
+                    P = FARBA_Z_HODNOTY(H(0))
+                Case "[@UKAZOVATEL]"
+                    G(0) = FARBA_Z_HODNOTY(H(0))
+                Case "[@FARBA_TEXTU]"
+                    G(1) = FARBA_Z_HODNOTY(H(0))
+                Case "[@FARBA_RAMCEK]"
+                    G(2) = FARBA_Z_HODNOTY(H(0))
+                Case "[@FARBA_POZADIE_RAMCEKU]"
+                    G(3) = FARBA_Z_HODNOTY(H(0))
+                Case "[@POSTUP]"
+                    ReDim Preserve POS(POS.Length - 1 + 1)
+                    POS(POS.Length - 1).NAZOV_POSTUPU = EXTRAHUJ_PREMENNE("NAZOV_POSTUPU[", "]NAZOV_NUL_BODU[", RIADOK)(0)
+                    ' The zero point is written by name only and is looked up once NB is complete.
+                    ReDim Preserve NAZVY_NUL_BODOV_POSTUPOV(POS.Length - 1)
+                    NAZVY_NUL_BODOV_POSTUPOV(POS.Length - 1) = EXTRAHUJ_PREMENNE("NAZOV_NUL_BODU[", "]OP=:[", RIADOK)(0)
+                    Dim OPERACIE() As String = EXTRAHUJ_PREMENNE("{", "}", RIADOK)
+                    ReDim POS(POS.Length - 1).OPERACIE_FREZA(OPERACIE.Length - 1)
+                    For j = 0 To OPERACIE.Length - 1
+                        ' Each operation is {code* followed by the sections the writer did not leave out.
+                        Dim F As New Form1.FREZOVACIE_OPERACIE
+                        F.OPERACIA = CInt(OPERACIE(j).Substring(0, OPERACIE(j).IndexOf("*")))
+                        Dim CH() As String = HODNOTY_SEKCIE(OPERACIE(j), "CH")
+                        If CH.Length = 4 Then
+                            F.CHLADENIE.ZIADNE = CBool(CH(0))
+                            F.CHLADENIE.VODA = CBool(CH(1))
+                            F.CHLADENIE.VNUTORNE = CBool(CH(2))
+                            F.CHLADENIE.VZDUCH = CBool(CH(3))
+                        End If
+                        Dim BD() As String = HODNOTY_SEKCIE(OPERACIE(j), "B")
+                        ReDim F.BODY(BD.Length \ 3 - 1)
+                        For i = 0 To F.BODY.Length - 1
+                            F.BODY(i).Popis = BD(3 * i)
+                            F.BODY(i).X = CDbl(BD(3 * i + 1))
+                            F.BODY(i).Y = CDbl(BD(3 * i + 2))
+                        Next
+                        F.PREPINAC = Array.ConvertAll(HODNOTY_SEKCIE(OPERACIE(j), "J"), Function(X As String) CBool(X))
+                        F.CELE_CISLO = Array.ConvertAll(HODNOTY_SEKCIE(OPERACIE(j), "I"), Function(X As String) CInt(X))
+                        F.PLAVAJUCE_CISLO = Array.ConvertAll(HODNOTY_SEKCIE(OPERACIE(j), "D"), Function(X As String) CDbl(X))
+                        F.RETAZEC = HODNOTY_SEKCIE(OPERACIE(j), "S")
+                        F.TVORIACE_PROFILY = HODNOTY_SEKCIE(OPERACIE(j), "P")
+                        ' The toolpaths are not written; ZAVED_POSTUP computes them again.
+                        ReDim F.PROFILY(-1)
+                        POS(POS.Length - 1).OPERACIE_FREZA(j) = F
+                    Next
+                Case "[@M]"
+                    PIXELY.Add(RIADOK.Split(":"c))
+            End Select
+        Next
+
+        For i = 0 To POS.Length - 1
+            POS(i).NUL_BOD = Form1.NULOVY_BOD_PODLA_NAZVU(NAZVY_NUL_BODOV_POSTUPOV(i), NB)
+        Next
+
+        If WP.Length = 0 Then
+            ' The single view of NOVY_PROJEKT.
+            ReDim WP(0)
+            WP(0).Popis = "WIEVPORT01"
+            WP(0).Mierka = 1
+        End If
+
+        ' The preview is drawn into a 300 x 300 BMP2, the size of Panel1, whatever size was saved.
+        ' The pixels are written row by row, so the last one gives the saved size.
+        Form1.BMP2 = New Bitmap(300, 300)
+        Form1.G2 = Graphics.FromImage(Form1.BMP2)
+        If PIXELY.Count > 0 Then
+            Dim NAHLAD As New Bitmap(CInt(PIXELY(PIXELY.Count - 1)(1)) + 1, CInt(PIXELY(PIXELY.Count - 1)(2)) + 1)
+            For Each PX As String() In PIXELY
+                NAHLAD.SetPixel(CInt(PX(1)), CInt(PX(2)), Color.FromArgb(CInt(PX(3)), CInt(PX(4)), CInt(PX(5))))
+            Next
+            Form1.G2.DrawImage(NAHLAD, 0, 0, 300, 300)
+        End If
+        Panel1.BackgroundImage = Form1.BMP2
+
+        ' The labels keep their translated caption up to the colon and show the count after it.
+        Label_points.Text = Label_points.Text.Split(":"c)(0) & ": " & B.Length
+        Label_lines.Text = Label_lines.Text.Split(":"c)(0) & ": " & L.Length
+        Label_circles.Text = Label_circles.Text.Split(":"c)(0) & ": " & C.Length
+
+        SUBOR_NACITANY = My.Computer.FileSystem.FileExists(CESTA)
+    End Sub
+
+    ''' <summary>
+    ''' Returns the values of the section /ZNACKA/…\ZNACKA\ of one operation, split at ":", or an
+    ''' empty array when the writer left the section out.
+    ''' </summary>
+    Private Function HODNOTY_SEKCIE(ByVal OPERACIA As String, ByVal ZNACKA As String) As String()
+        Dim S() As String = EXTRAHUJ_PREMENNE("/" & ZNACKA & "/", "\" & ZNACKA & "\", OPERACIA)
+        If S.Length = 0 Then Return S
+        Return Form1.EXTRAHUJ_RETAZCE_ODDELENE_SEPARATOROM(S(0), ":")
+    End Function
+
+    ''' <summary>
+    ''' Turns a colour written as "r:g:b" into an opaque Color.
+    ''' </summary>
+    Private Function FARBA_Z_HODNOTY(ByVal X As String) As Color
+        Dim RGB() As String = Form1.EXTRAHUJ_RETAZCE_ODDELENE_SEPARATOROM(X, ":")
+        Return Color.FromArgb(CInt(RGB(0)), CInt(RGB(1)), CInt(RGB(2)))
+    End Function
+
+    ''' <summary>
     ''' This returns the text between each START_CHAR and the first END_CHAR after it. For example,
     ''' "[" and "]" on "a[bc]d[e]" give {"bc", "e"}. A start with no later end adds nothing, and
     ''' "[[x]" gives {"[x", "x"}.

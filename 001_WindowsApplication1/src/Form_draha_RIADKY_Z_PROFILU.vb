@@ -3,16 +3,16 @@ Public Class Form_draha_RIADKY_Z_PROFILU
         Form1.FORMULAR_LIST_PROFILOV = True
         Form1.FORMULAR_LIST_PROFILOV_FORMULAR_ZOBRAZENY = True
         ' Refilled on every open so the list reflects the current UNIVERZALNY_PROFIL contents.
-        Form1.Form_LIST_PROFILOV.ComboBox1.Items.Clear()
+        Form_LIST_PROFILOV.ComboBox1.Items.Clear()
         For i = 0 To (Form1.UNIVERZALNY_PROFIL.Length - 1)
-            Form1.Form_LIST_PROFILOV.ComboBox1.Items.Add(Form1.UNIVERZALNY_PROFIL(i).NAZOV)
+            Form_LIST_PROFILOV.ComboBox1.Items.Add(Form1.UNIVERZALNY_PROFIL(i).NAZOV)
         Next
         Dim OUTLOC As New Point
         ' Places the list window 200 right and 150 below this dialog's top-left corner.
         OUTLOC.X = Me.Location.X + 200
         OUTLOC.Y = Me.Location.Y + 150
-        Form1.Form_LIST_PROFILOV.Location = New Point(OUTLOC)
-        Form1.Form_LIST_PROFILOV.Show()
+        Form_LIST_PROFILOV.Location = New Point(OUTLOC)
+        Form_LIST_PROFILOV.Show()
     End Sub
 
     Private Sub Form_draha_RIADKY_Z_PROFILU_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load

@@ -23,13 +23,13 @@ Public Class Form_obluk_start_bodom_a_stredom
 
         If (RadioButton_uhlom.Checked = True) Then
 
-            Label_typ.Text = My.Forms.Form1.PREKLAD_OBLUK_STREDOM_A_START_BODOM_RADIO_BUTTON_UHLOM()
+            Label_typ.Text = My.Forms.Form1.PREKLAD_OBLUK_STREDOM_A_START_BODOM_RADIO_BUTTON_UHLOM
 
         End If
 
         If (RadioButton_dlzkou.Checked = True) Then
 
-            Label_typ.Text = My.Forms.Form1.PREKLAD_OBLUK_STREDOM_A_START_BODOM_RADIO_BUTTON_DLZKOV()
+            Label_typ.Text = My.Forms.Form1.PREKLAD_OBLUK_STREDOM_A_START_BODOM_RADIO_BUTTON_DLZKOV
 
         End If
 
@@ -41,13 +41,13 @@ Public Class Form_obluk_start_bodom_a_stredom
 
         If (RadioButton_uhlom.Checked = True) Then
 
-            Label_typ.Text = My.Forms.Form1.PREKLAD_OBLUK_STREDOM_A_START_BODOM_RADIO_BUTTON_UHLOM()
+            Label_typ.Text = My.Forms.Form1.PREKLAD_OBLUK_STREDOM_A_START_BODOM_RADIO_BUTTON_UHLOM
 
         End If
 
         If (RadioButton_dlzkou.Checked = True) Then
 
-            Label_typ.Text = My.Forms.Form1.PREKLAD_OBLUK_STREDOM_A_START_BODOM_RADIO_BUTTON_DLZKOV()
+            Label_typ.Text = My.Forms.Form1.PREKLAD_OBLUK_STREDOM_A_START_BODOM_RADIO_BUTTON_DLZKOV
 
         End If
 
@@ -127,13 +127,13 @@ Public Class Form_obluk_start_bodom_a_stredom
 
         Dim kr As WindowsApplication1.Form1.KRUH
         ' The OK button takes the last stored preview result.
-        kr = My.Forms.Form1.FORMULAR_C_START_BODOM_A_STREDOM_VYSLEDOK()
+        kr = My.Forms.Form1.FORMULAR_C_START_BODOM_A_STREDOM_VYSLEDOK
 
-        kr.farba_ciary = My.Forms.Form1.REFERENCNA_CIARA.FARBA()
-        kr.hrubka_ciary = My.Forms.Form1.REFERENCNA_CIARA.HRUBKA()
+        kr.farba_ciary = My.Forms.Form1.REFERENCNA_CIARA.FARBA
+        kr.hrubka_ciary = My.Forms.Form1.REFERENCNA_CIARA.HRUBKA
         kr.ID = My.Forms.Form1.GENEROVANE_NAHODNE_OSEMIESTNE_CISLO()
-        kr.typ_ciary = My.Forms.Form1.REFERENCNA_CIARA.STYL()
-        kr.nazov = My.Forms.Form1.PREKLAD_OBLUK_STREDOM_A_START_BODOM()
+        kr.typ_ciary = My.Forms.Form1.REFERENCNA_CIARA.STYL
+        kr.nazov = My.Forms.Form1.PREKLAD_OBLUK_STREDOM_A_START_BODOM
 
         ' The append call takes an array, so the single arc is wrapped in a one-element array.
         Dim MKR(0) As WindowsApplication1.Form1.KRUH

@@ -479,6 +479,7 @@ Partial Public Class Form1
         penRed.DashStyle = DashStyle.Solid
 
         DRAHA_DO_Z.STYL = penRed
+        output.Add(DRAHA_DO_Z)
         '******************************************************************************
         '*************** Krok číslo 4 (rýchly posun na bod návratu)
         '******************************************************************************
@@ -594,6 +595,7 @@ Partial Public Class Form1
         penRed.DashStyle = DashStyle.Solid
 
         DRAHA_DO_Z.STYL = penRed
+        output.Add(DRAHA_DO_Z)
         '******************************************************************************
         '*************** Krok číslo 4 (rýchly posun na bod návratu)
         '******************************************************************************
@@ -709,6 +711,7 @@ Partial Public Class Form1
         penRed.DashStyle = DashStyle.Solid
 
         DRAHA_DO_Z.STYL = penRed
+        output.Add(DRAHA_DO_Z)
         '******************************************************************************
         '*************** Krok číslo 4 (rýchly posun na bod návratu)
         '******************************************************************************
@@ -908,7 +911,7 @@ Partial Public Class Form1
 #End Region
 
 #Region "MENU SAVE FILE AS"
-    Private Sub UlozitAkoToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles UlozitAkoToolStripMenuItem.Click
+    Private Sub UlozitAkoToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles UlozitAkoToolStripMenuItem.Click, UlozitToolStripMenuItem.Click, Panel_save_file.Click
         SAVE_FILE()
     End Sub
 
@@ -986,7 +989,7 @@ Partial Public Class Form1
 
     End Sub
 
-    Private Sub Form1_Shown(sender As Object, e As EventArgs)
+    Private Sub Form1_Shown(sender As Object, e As EventArgs) Handles MyBase.Shown
         ' The file from the command line is loaded before the scroll position and viewport are set
         ' and before anything is drawn.
         If DEFINOVANY_ARGUMENTOM = True Then NOVY_SUBOR_ARGUMENTOM(DEFINOVANY_ARGUMENTOM_FILE)
@@ -996,6 +999,7 @@ Partial Public Class Form1
         Panel_CODE.TabStop = True
 
         OBNOV_GRAFIKU()
+        SetupCameraToFitPoints_HardcodedAndWorking(WorldPoint, Panel_3DVIEW.Width, Panel_3DVIEW.Height)
         KRESLIC_3D()
         KRESLIC_EDITORA()
 

@@ -609,6 +609,8 @@ Partial Public Class Form1
                 ' The empty line goes before the cursor line, so the cursor's line index moves
                 ' down by one while the column is kept.
                 RETAZEC.Insert(CURSOR_LINE, PRVY_RIADOK)
+                ' The new line gets its address state, which the next line builds on.
+                ZVYRAZNI_RIADOK(CURSOR_LINE)
                 CURSOR_LINE += 1
 
                 NASTAV_SCROOL(VIEWPORT_POS.Y)
@@ -676,6 +678,16 @@ Partial Public Class Form1
             End If
             '''''''''BACK''''''''''
         ElseIf e.KeyCode = Keys.Back Then
+
+            ' A selection is deleted the same way as with Delete.
+            If SELECTED_AREA.VYBRANE = True Then
+                VYMAZ_VYBER(SELECTED_AREA)
+                ZVYRAZNI_RIADOK(CURSOR_LINE)
+                If ((VIEWPORT_POS.Y * -1) / VELKOST_TEXTU) > CURSOR_LINE Then VIEWPORT_POS.Y = (CURSOR_LINE * VELKOST_TEXTU) * -1
+                NASTAV_SCROOL(VIEWPORT_POS.Y)
+                KRESLIC_EDITORA()
+                Exit Sub
+            End If
 
             If SHIFT = False Then
                 ZRUS_VYBER()

@@ -44,7 +44,7 @@ Partial Public Class Form1
 
     'SCROOL PARAMETRE
 
-    Private Sub OtvoritToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles OtvoritToolStripMenuItem.Click
+    Private Sub OtvoritToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles OtvoritToolStripMenuItem.Click, Panel_open_file.Click
         OPEN_FILE()
     End Sub
 
@@ -96,6 +96,7 @@ Partial Public Class Form1
 
                 'preusste editor na prvy riadok 0
                 VIEWPORT_POS.Y = 0
+                CURSOR_LINE = 0 : CURSOR_POS_X = -1 : ZRUS_VYBER()
                 NASTAV_SCROOL(VIEWPORT_POS.Y)
                 KRESLIC_EDITORA()
                 OBNOV_GRAFIKU()
@@ -299,6 +300,7 @@ Partial Public Class Form1
 
         CURSOR_LINE = LINE
         CURSOR_POS_X = CHARAKTER_POS
+        If SHIFT = False Then ZRUS_VYBER()
 
         KRESLIC_EDITORA()
 

@@ -293,7 +293,7 @@ Partial Public Class Form1
         End If
     End Sub
 
-    Private Sub Form1_SizeChanged(sender As Object, e As EventArgs)
+    Private Sub Form1_SizeChanged(sender As Object, e As EventArgs) Handles MyBase.SizeChanged
         '#DYNAMICKA ZMENA VELKOSTI DIALOGU
         Dim CELKEM_WIDG_HEIGHT As Integer = Me.Height - 230
         ' Panel height snaps to whole lines plus one pixel: Me.Height 650 with VELKOST_TEXTU 20
@@ -423,14 +423,14 @@ Partial Public Class Form1
         If NA_POSUVNIKU_3DVIEW = True Then
             If NA_POSUVNIKU_3DVIEW_CLICK = True Then
                 NA_POSUVNIKU_3DVIEW_CLICK = False
-                NA_POSUVNIKU_CISEL_STARY_BOD = Nothing
+                NA_POSUVNIKU_3DVIEW_STARY_BOD = Nothing
             Else
                 NA_POSUVNIKU_3DVIEW_CLICK = True
 
-                NA_POSUVNIKU_CISEL_STARY_BOD = Nothing
+                NA_POSUVNIKU_3DVIEW_STARY_BOD = Nothing
                 ' The start point is the panel's location in form coordinates.
-                NA_POSUVNIKU_CISEL_STARY_BOD.X = Panel_3DVIEW.Location.X
-                NA_POSUVNIKU_CISEL_STARY_BOD.Y = Panel_3DVIEW.Location.Y
+                NA_POSUVNIKU_3DVIEW_STARY_BOD.X = Panel_3DVIEW.Location.X
+                NA_POSUVNIKU_3DVIEW_STARY_BOD.Y = Panel_3DVIEW.Location.Y
             End If
         Else
         End If
@@ -438,7 +438,7 @@ Partial Public Class Form1
     End Sub
 
 
-    Private Sub Form1_MouseMove(sender As Object, e As MouseEventArgs)
+    Private Sub Form1_MouseMove(sender As Object, e As MouseEventArgs) Handles MyBase.MouseMove
         '#TLACIDLO SCROOLU=====
         '#====NOVA GENERACIA=====
         If NA_POSUVNIKU_3DVIEW_CLICK = True Then
@@ -455,7 +455,7 @@ Partial Public Class Form1
         End If
     End Sub
 
-    Private Sub Form1_Click(sender As Object, e As EventArgs)
+    Private Sub Form1_Click(sender As Object, e As EventArgs) Handles MyBase.Click
         ' A click on the form ends a divider drag.
         If NA_POSUVNIKU_3DVIEW_CLICK = True Then
             NA_POSUVNIKU_3DVIEW = False

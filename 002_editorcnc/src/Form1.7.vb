@@ -233,7 +233,7 @@ Partial Public Class Form1
     '===================================================__________PODPROGRAMY__________===================================================
 
     'PROC. ivita FUNCKIE PODPLOGGRAMOV
-    Private Sub NovyToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NovyToolStripMenuItem.Click
+    Private Sub NovyToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NovyToolStripMenuItem.Click, Panel_new_file.Click
         NOVY_SUBOR()
     End Sub
 
@@ -252,6 +252,7 @@ Partial Public Class Form1
 
         CURSOR_LINE = 0
         CURSOR_POS_X = -1
+        ZRUS_VYBER()
         ' Removes the first element of row 0's RIADOK. This relies on row 0 having at least one
         ' element after the text load.
         RETAZEC(0).RIADOK.RemoveAt(0)

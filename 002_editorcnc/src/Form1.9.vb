@@ -166,7 +166,7 @@ Partial Public Class Form1
                 O_POLOMER = X(cc).PARAMETRE_KODU.R.PLAVAJUCE_C
                 O_POLOMER_JE_ZADANY_CEZ_R = True
             End If
-            If X(cc).PARAMETRE_KODU.R.LINE = cc Then
+            If X(cc).PARAMETRE_KODU.Q.LINE = cc Then
                 O_POLOMER_CEZ_Q_na_vrtacie_cykly = X(cc).PARAMETRE_KODU.Q.PLAVAJUCE_C
             End If
 #End Region

@@ -78,36 +78,37 @@ Partial Public Class Form1
 
     Public DEFINOVANY_ARGUMENTOM As Boolean
     Public DEFINOVANY_ARGUMENTOM_FILE As String
-    Public ICO_3D_REFRESH As Bitmap
-    Public ICO_SAVE_FILE As Bitmap
-    Public ICO_OPEN_FILE As Bitmap
-    Public ICO_NEW_FILE As Bitmap
-    Public ICO_VIEWPORT_KEY As Bitmap
-    Public ICO_VIEWPORT_MOUSE As Bitmap
+    Public ICO_3D_REFRESH As Bitmap = New System.ComponentModel.ComponentResourceManager(GetType(Form1)).GetObject("ICO_3D_REFRESH")
+    Public ICO_SAVE_FILE As Bitmap = New System.ComponentModel.ComponentResourceManager(GetType(Form1)).GetObject("ICO_SAVE_FILE")
+    Public ICO_OPEN_FILE As Bitmap = New System.ComponentModel.ComponentResourceManager(GetType(Form1)).GetObject("ICO_OPEN_FILE")
+    Public ICO_NEW_FILE As Bitmap = New System.ComponentModel.ComponentResourceManager(GetType(Form1)).GetObject("ICO_NEW_FILE")
+    Public ICO_VIEWPORT_KEY As Bitmap = New System.ComponentModel.ComponentResourceManager(GetType(Form1)).GetObject("ICO_VIEWPORT_KEY")
+    Public ICO_VIEWPORT_MOUSE As Bitmap = New System.ComponentModel.ComponentResourceManager(GetType(Form1)).GetObject("ICO_VIEWPORT_MOUSE")
 
     Private CASOVAC_VIZUALIZACIE_INT As Integer
     ' Poèet spustení metody na prekreslenie 3D grafiky
     Private POCET_VYKRESLENI_EDITORA As Integer
     Private POCET_KRESLENI As Integer
 
-    Private CameraPos, CameraTarget As Point3D
+    Private CameraPos As New Point3D(100, -100, 100), CameraTarget As New Point3D(0, 0, 0)
     Private ZoomFactor As Double
-    Private UpVector As Point3D
-    Private WorldPoint() As Point3D
-    Private WorldLine() As Line3D
+    Private UpVector As New Point3D(0, 0, 1)
+    Private WorldPoint() As Point3D = {}
+    ' osi X, Y, Z z nuly stroja
+    Private WorldLine() As Line3D = {New Line3D With {.X2 = 100, .FARBA = Color.Red}, New Line3D With {.Y2 = 100, .FARBA = Color.Green}, New Line3D With {.Z2 = 100, .FARBA = Color.Blue}}
 
-    Private BODYDRAHY As List(Of Point3D)
+    Private BODYDRAHY As New List(Of Point3D)
 
     ' lista bodov kliknutia - vykreslí hotovú traektóriu
-    Private MOUSE_POINTS As List(Of Point3D)
+    Private MOUSE_POINTS As New List(Of Point3D)
 
     ' lines of toolpath
     Private TOOLPATH() As Line3D
 
-    Private TOOLPATH_ERRORS() As String
+    Private TOOLPATH_ERRORS() As String = {}
 
     ' lines of Grid, XY, ... lines
-    Private gridlines() As Line3D
+    Private gridlines() As Line3D = VytvorGrid(New Point3D(0, 0, 0), 100, 5, Pens.LightGray, Color.LightGray).ToArray
 
     ' line for highliting under cursor or othe actions
     Private TOOLPATH_HIGLIGHTED() As Line3D
@@ -121,17 +122,17 @@ Partial Public Class Form1
     Private isPanning As Boolean : Private lastMouseX As Integer : Private lastMouseY As Integer
     Private isRotating As Boolean
 
-    Private CISLA() As String
-    Private PLAVAJUCE_CISLA() As String
-    Private SEPARATORY() As String
+    Private CISLA() As String = {"0", "1", "2", "3", "4", "5", "6", "7", "8", "9"}
+    Private PLAVAJUCE_CISLA() As String = {"0", "1", "2", "3", "4", "5", "6", "7", "8", "9", "-", "+"}
+    Private SEPARATORY() As String = {"."}
     Private MATEMATICKE_VYRAZY() As String
-    Private ZOZNAM_TYPOV_POSUVU() As Integer
-    Private ZOZNAM_ROVIN_FREZOVANIA() As Integer
-    Private ZOZNAM_TYPOV_KOREKCIE() As Integer
-    Private ZOZNAM_NULOVYCH_BODOV() As Integer
-    Private ZOZNAM_TYP_PROGRAMOVANIA_ABS_INC() As Integer
-    Private ZOZNAM_OVLADANIA_VRETENA() As Integer
-    Private ZOZNAM_OVLADANIA_CHLADENIA() As Integer
+    Private ZOZNAM_TYPOV_POSUVU(8) As Integer
+    Private ZOZNAM_ROVIN_FREZOVANIA(2) As Integer
+    Private ZOZNAM_TYPOV_KOREKCIE(2) As Integer
+    Private ZOZNAM_NULOVYCH_BODOV(4) As Integer
+    Private ZOZNAM_TYP_PROGRAMOVANIA_ABS_INC(1) As Integer
+    Private ZOZNAM_OVLADANIA_VRETENA(4) As Integer
+    Private ZOZNAM_OVLADANIA_CHLADENIA(2) As Integer
     Public HI_AR() As HIGHLIGHTING
     Public KONTROLNY_RETAZEC() As String
     Private VIEWPORT_POS As Point
@@ -148,8 +149,8 @@ Partial Public Class Form1
     Private SCROOL_VERICAL_AREA_RANGE As Rectangle
     Private SCROOL_VERTICAL_AREA_RANGE_IN As Boolean
     Private SCROOL_VERTICAL_AREA_RANGE_IN_STLACENY As Boolean
-    Private SCROOL_VERTICAL_AREA_RANGE_COLOR_OFF As Color
-    Private SCROOL_VERTICAL_AREA_RANGE_COLOR_ON As Color
+    Private SCROOL_VERTICAL_AREA_RANGE_COLOR_OFF As Color = Color.Gray
+    Private SCROOL_VERTICAL_AREA_RANGE_COLOR_ON As Color = Color.DimGray
     Private SCROOL_VERTICAL_PO_STLACENI_POS_Y As Integer
     Private SCROOL_VERTICAL_UP_BUTTON_AREA As Rectangle
     Private SCROOL_VERTICAL_DOWN_BUTTON_AREA As Rectangle
@@ -163,12 +164,12 @@ Partial Public Class Form1
     Private STRING_CODE As String
     Private CURSOR_POS_X As Double
     Private CURSOR_LINE As Integer
-    Private VELKOST_TEXTU As Single
-    Private FONT_TEXT As Font
+    Private VELKOST_TEXTU As Single = 16
+    Private FONT_TEXT As Font = New Font("Courier New", 10)
     Public RETAZEC As List(Of RIADKY)
     Private SELECTED_AREA As SE_AR
     Private SHIFT As Boolean
     Private COPIED_TEXT As List(Of RIADKY)
-    Private PovoleneZnaky As String
+    Private PovoleneZnaky As String = "ABCDEFGHIJKLMNOPQRSTUVWXYZabcdefghijklmnopqrstuvwxyz0123456789.,-+*/=()[]#%;:_<>!?&$@'"""
 
 End Class

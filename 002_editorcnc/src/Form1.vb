@@ -11,7 +11,7 @@ Partial Public Class Form1
 
     'SCROOL podla vertikoalnej polohy textu v editore
 
-    Private Sub Form1_Load(sender As System.Object, e As System.EventArgs)
+    Private Sub Form1_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
 
         'do lista3 vytvorit tlacitko REFRESH 3D
         ICO_3D_REFRESH.MakeTransparent(Color.White)
@@ -31,6 +31,46 @@ Partial Public Class Form1
 
         'zalozka - Othografic view port 
         AddHandler Panel_3DVIEW.MouseWheel, New MouseEventHandler(AddressOf Panel_3DVIEW_MOSEWHEEL)
+
+        NACITAJ_ZOZNAMY_KODOV()
+
+        NACITAJ_NASTAVENIE_HIGHLIGHTING()
+
+        VIEWPORT_POS.X = 60
+        VIEWPORT_POS.Y = 0
+
+        ' The scroll handle moves between the bottom of the up button and the top of the down
+        ' button. For example, a 400 px panel with VELKOST_TEXTU 16 gives a range of 16 to 384.
+        SCROOL_VERTICAL_POSITION_MIN_VALUE = VELKOST_TEXTU
+        SCROOL_VERTICAL_POSITION_MAX_VALUE = Panel_CODE.Height - VELKOST_TEXTU
+
+        ' The handle starts just below the up button. The Single value is rounded into the Integer
+        ' field.
+        SCROOL_VERICAL_AREA_RANGE.Y = VELKOST_TEXTU
+
+        MOUSE_POS.X = 0
+        ' A Y of -1 lies above the panel, so the stored position is off every area drawn in it
+        ' until the mouse moves.
+        MOUSE_POS.Y = -1
+
+        ' The code panel stretches up to the left edge of the 3D view, and the 3D view takes what
+        ' is left of the form, less 40 px.
+        Panel_CODE.Width = Panel_3DVIEW.Location.X - Panel_CODE.Location.X
+        Panel_3DVIEW.Width = Me.Width - Panel_CODE.Width - 40
+
+        SetupCameraToFitPoints_HardcodedAndWorking(WorldPoint, Panel_3DVIEW.Width, Panel_3DVIEW.Height)
+
+        'program zacina s prazdnym dokumentom
+        NOVY_SUBOR()
+
+        NASTAV_SCROOL(VIEWPORT_POS.Y)
+
+    End Sub
+
+    ''' <summary>
+    ''' Nacita zoznamy G a M kodov z okna Moznosti_stroja (pri starte a po zatvoreni okna).
+    ''' </summary>
+    Sub NACITAJ_ZOZNAMY_KODOV()
 
         ' Integer.Parse throws FormatException when a settings text box is empty or not a whole
         ' number, and the rest of the load does not run. Each array must already be allocated
@@ -72,34 +112,6 @@ Partial Public Class Form1
         ZOZNAM_OVLADANIA_CHLADENIA(0) = Integer.Parse(Moznosti_stroja.TextBox_emulsion_on.Text)
         ZOZNAM_OVLADANIA_CHLADENIA(1) = Integer.Parse(Moznosti_stroja.TextBox_vzduch_on.Text)
         ZOZNAM_OVLADANIA_CHLADENIA(2) = Integer.Parse(Moznosti_stroja.TextBox_chladenie_off.Text)
-
-        NACITAJ_NASTAVENIE_HIGHLIGHTING()
-
-        VIEWPORT_POS.X = 60
-        VIEWPORT_POS.Y = 0
-
-        ' The scroll handle moves between the bottom of the up button and the top of the down
-        ' button. For example, a 400 px panel with VELKOST_TEXTU 16 gives a range of 16 to 384.
-        SCROOL_VERTICAL_POSITION_MIN_VALUE = VELKOST_TEXTU
-        SCROOL_VERTICAL_POSITION_MAX_VALUE = Panel_CODE.Height - VELKOST_TEXTU
-
-        ' The handle starts just below the up button. The Single value is rounded into the Integer
-        ' field.
-        SCROOL_VERICAL_AREA_RANGE.Y = VELKOST_TEXTU
-
-        MOUSE_POS.X = 0
-        ' A Y of -1 lies above the panel, so the stored position is off every area drawn in it
-        ' until the mouse moves.
-        MOUSE_POS.Y = -1
-
-        ' The code panel stretches up to the left edge of the 3D view, and the 3D view takes what
-        ' is left of the form, less 40 px.
-        Panel_CODE.Width = Panel_3DVIEW.Location.X - Panel_CODE.Location.X
-        Panel_3DVIEW.Width = Me.Width - Panel_CODE.Width - 40
-
-        SetupCameraToFitPoints_HardcodedAndWorking(WorldPoint, Panel_3DVIEW.Width, Panel_3DVIEW.Height)
-
-        NASTAV_SCROOL(VIEWPORT_POS.Y)
 
     End Sub
 
@@ -519,11 +531,12 @@ END_FOR:
     End Sub
 
     Private Sub Panel1_Paint(sender As Object, e As PaintEventArgs) Handles Panel_CODE.Paint
-
+        KRESLIC_EDITORA()
     End Sub
 
     Private Sub Panel1_MouseDown(sender As Object, e As MouseEventArgs) Handles Panel_CODE.MouseDown
 
+        Panel_CODE.Focus()
         MOUSE_POS_STLACENE.X = e.X
         MOUSE_POS_STLACENE.Y = e.Y
 

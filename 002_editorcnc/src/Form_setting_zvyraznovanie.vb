@@ -94,8 +94,8 @@ Public Class Form_setting_zvyraznovanie
 
         TEXTIS = TEXTIS & TextBox_jeden_pred_zaciatkom_nesmie_bit.Text & Environment.NewLine
 
-        ' Only indexes 0 to 3 write a line. With no selection (index -1) no line is written for
-        ' this field, so every later line moves up by one.
+        ' Indexes 0 to 3 write their own number. With no selection (index -1) "3" (Nič) is
+        ' written, so the file always keeps its 22 lines.
         If ComboBox_za_vyskytom_pridruzit.SelectedIndex = 0 Then
             TEXTIS = TEXTIS & "0" & Environment.NewLine
 
@@ -113,14 +113,14 @@ Public Class Form_setting_zvyraznovanie
         End If
 
 
-        If ComboBox_za_vyskytom_pridruzit.SelectedIndex = 3 Then
+        If ComboBox_za_vyskytom_pridruzit.SelectedIndex = 3 Or ComboBox_za_vyskytom_pridruzit.SelectedIndex = -1 Then
             TEXTIS = TEXTIS & "3" & Environment.NewLine
 
         End If
 
         TEXTIS = TEXTIS & TextBox_jeden_za_koncom_nesmie_bit.Text & Environment.NewLine
 
-        ' Same rule as above: no line is written while nothing is selected.
+        ' Same rule as above: no selection is written as "3".
         If ComboBox_pred_vyskytom_pridruzit.SelectedIndex = 0 Then
             TEXTIS = TEXTIS & "0" & Environment.NewLine
 
@@ -138,7 +138,7 @@ Public Class Form_setting_zvyraznovanie
         End If
 
 
-        If ComboBox_pred_vyskytom_pridruzit.SelectedIndex = 3 Then
+        If ComboBox_pred_vyskytom_pridruzit.SelectedIndex = 3 Or ComboBox_pred_vyskytom_pridruzit.SelectedIndex = -1 Then
             TEXTIS = TEXTIS & "3" & Environment.NewLine
 
         End If
@@ -278,6 +278,17 @@ Public Class Form_setting_zvyraznovanie
 
     End Sub
 
+
+    ''' <summary>
+    ''' Ok: pravidla sa nacitaju znova, otvoreny program sa podla nich nanovo zvyrazni a okno sa
+    ''' zatvori.
+    ''' </summary>
+    Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button3.Click
+        Form1.NACITAJ_NASTAVENIE_HIGHLIGHTING()
+        Form1.OBNOV_GRAFIKU()
+        Form1.KRESLIC_EDITORA()
+        Me.Close()
+    End Sub
 
     Private Sub Form_setting_zvyraznovanie_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
     End Sub
