@@ -5,7 +5,8 @@ Module CursorHelpers
     ''' <summary>
     ''' The caller keeps ownership of src. The hotspot is in pixels from the top-left corner. Null
     ''' or zero-size input throws ArgumentException. The cursor is read from a .cur file written in
-    ''' memory, which Cursor reads itself on every platform, with no native call.
+    ''' memory (32 bpp colour and a 1 bpp mask), which Cursor(Stream) parses itself, with no native
+    ''' call, so it works under Mono as well.
     ''' </summary>
     Public Function CursorFromBitmapWithHotspot(src As Bitmap, hotspotX As Integer, hotspotY As Integer) As Cursor
         If src Is Nothing OrElse src.Width = 0 OrElse src.Height = 0 Then

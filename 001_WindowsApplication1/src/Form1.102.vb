@@ -146,11 +146,11 @@ Partial Public Class Form1
 
         ' poradie usekov: bez zon po riadkoch, so zonami po suvislych oblastiach (usek nadvazuje na
         ' usek predosleho riadku, s ktorym sa prekryva)
-        Dim ZONY As New List(Of List(Of USECKA))
+        Dim ZONY As New List(Of List(Of USECKA()))
         If ROZDELIT_NA_ZONY = False Then
-            ZONY.Add(New List(Of USECKA))
+            ZONY.Add(New List(Of USECKA()))
             For R = 0 To USEKY.Length - 1
-                ZONY(0).AddRange(USEKY(R).USECKY)
+                ZONY(0).Add(USEKY(R).USECKY)
             Next
         Else
             Dim POSLEDNY_RIADOK As New List(Of Integer)
@@ -160,42 +160,45 @@ Partial Public Class Form1
                     Dim ZONA As Integer = -1
                     For Z = 0 To ZONY.Count - 1
                         If POSLEDNY_RIADOK(Z) = R - 1 And OBSADENE.Contains(Z) = False Then
-                            If USEKY_SA_PREKRYVAJU(ZONY(Z)(ZONY(Z).Count - 1), U) = True Then ZONA = Z : Exit For
+                            If USEKY_SA_PREKRYVAJU(ZONY(Z)(ZONY(Z).Count - 1)(0), U) = True Then ZONA = Z : Exit For
                         End If
                     Next
                     If ZONA = -1 Then
-                        ZONY.Add(New List(Of USECKA))
+                        ZONY.Add(New List(Of USECKA()))
                         POSLEDNY_RIADOK.Add(R)
                         ZONA = ZONY.Count - 1
                     End If
-                    ZONY(ZONA).Add(U)
+                    ZONY(ZONA).Add(New USECKA() {U})
                     POSLEDNY_RIADOK(ZONA) = R
                     OBSADENE.Add(ZONA)
                 Next
             Next
         End If
 
-        For Each ZONA As List(Of USECKA) In ZONY
+        For Each ZONA As List(Of USECKA()) In ZONY
             Dim PREDOSLY As USECKA = Nothing
             Dim OBJEKTY(-1) As OBJEKTY_PROFILU
             Dim STRIDAT As Boolean = False
-            For Each U0 As USECKA In ZONA
-                Dim U As USECKA = U0
-                ' optimalne: kazdy druhy riadok opacnym smerom (cik-cak)
-                If OPTIMALNE = True And STRIDAT = True Then U = PREVRAT_PRIAMKU(U)
-                STRIDAT = PREVRAT_JUMPER(STRIDAT)
-                If OBJEKTY.Length > 0 Then
-                    Dim PREJAZD As Double = DLZKA_USECKY(PARAMETER_L_X2Y2(PREDOSLY), PARAMETER_L_X1Y1(U))
-                    If OPTIMALNE = True And PREJAZD <= KRATKY_PREJAZD Then
-                        OBJEKTY = NAPOJ_RIADOK(OBJEKTY, U, PLYNULE_NAPOJENIE_RIADKOV)
-                    Else
-                        ReDim Preserve VYSTUP(VYSTUP.Length - 1 + 1)
-                        VYSTUP(VYSTUP.Length - 1) = DRAHA_RIADKOV(OBJEKTY, VYSTUP.Length - 1)
-                        ReDim OBJEKTY(-1)
+            For Each RIADOK As USECKA() In ZONA
+                ' optimalne: kazdy druhy riadok opacnym smerom (cik-cak), aj jeho useky od konca
+                Dim USEKY_RIADKU() As USECKA = RIADOK
+                If OPTIMALNE = True And STRIDAT = True Then USEKY_RIADKU = RIADOK.Reverse().Select(Function(X) PREVRAT_PRIAMKU(X)).ToArray()
+                If RIADOK.Length > 0 Then STRIDAT = PREVRAT_JUMPER(STRIDAT)
+                For Each U As USECKA In USEKY_RIADKU
+                    U.Nazov = "RIADOK"
+                    If OBJEKTY.Length > 0 Then
+                        Dim PREJAZD As Double = DLZKA_USECKY(PARAMETER_L_X2Y2(PREDOSLY), PARAMETER_L_X1Y1(U))
+                        If OPTIMALNE = True And PREJAZD <= KRATKY_PREJAZD Then
+                            OBJEKTY = NAPOJ_RIADOK(OBJEKTY, U, PLYNULE_NAPOJENIE_RIADKOV)
+                        Else
+                            ReDim Preserve VYSTUP(VYSTUP.Length - 1 + 1)
+                            VYSTUP(VYSTUP.Length - 1) = DRAHA_RIADKOV(OBJEKTY, VYSTUP.Length - 1)
+                            ReDim OBJEKTY(-1)
+                        End If
                     End If
-                End If
-                If OBJEKTY.Length = 0 Then OBJEKTY = PRIPOJ_JEDEN_OBJEKT_PROFILU_NA_KONIEC_POLA_OBJEKTOV_PROFILU(OBJEKTY, OBJEKT_USECKA(U))
-                PREDOSLY = U
+                    If OBJEKTY.Length = 0 Then OBJEKTY = PRIPOJ_JEDEN_OBJEKT_PROFILU_NA_KONIEC_POLA_OBJEKTOV_PROFILU(OBJEKTY, OBJEKT_USECKA(U))
+                    PREDOSLY = U
+                Next
             Next
             If OBJEKTY.Length > 0 Then
                 ReDim Preserve VYSTUP(VYSTUP.Length - 1 + 1)

@@ -440,7 +440,7 @@ Partial Public Class Form1
         KRESLIC() 'kruznice
     End Sub
 
-    Private Sub Panel2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Panel_FARBA_POZADIA.Click
+    Private Sub Panel2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Panel_FARBA_POZADIA.Click, PozadieToolStripMenuItem.Click
         ' Cancel keeps the old background colour, but the canvas is still redrawn.
         If ColorDialog1.ShowDialog() = System.Windows.Forms.DialogResult.OK Then FARBA_POZADIA = ColorDialog1.Color
         KRESLIC()

@@ -2689,4 +2689,131 @@ Partial Public Class Form1
 
     End Function
 
+    ''' <summary>
+    ''' Computes a fillet of radius R between the arc K and the line L, the counterpart of
+    ''' KRUH_KRUH_ZAOBLENIE. The fillet centre lies where the offset line EKVIDISTANTA(L, R, IN_L)
+    ''' (IN_L True: right of L seen from X1 to X2, False: left) meets the offset circle
+    ''' EKVIDISTANTA_KRUH(K, R, IN_K) (IN_K True: inside K, False: outside). Of the two crossings
+    ''' MIRORED takes the one farther along the offset line. Each call fills one slot of
+    ''' ZAOBLENIE_KRUH_PRIAMKA_VYSLEDOK, numbered as in KRUH_KRUH_ZAOBLENIE: 0 outside K and left
+    ''' of L, 1 the same mirrored, 2 inside K, 3 inside K mirrored, 4 to 7 the same on the right of
+    ''' L. Form_zaobli_piamka_kruh lists one row per slot of the eight. As in the sibling, a second pass with R / 2 gives touch points lying between
+    ''' the fillet and the corner, which tell which piece of K and of L the fillet cuts off.
+    ''' </summary>
+    Function KRUH_PRIAMKA_ZAOBLENIE(K As KRUH, L As USECKA, R As Double, IN_K As Boolean, IN_L As Boolean, ByVal MIRORED As Boolean) As KRUH_PRIAMKA_ZAOBLENIE_VYSLEDOK
+        Dim VYSLEDOK As KRUH_PRIAMKA_ZAOBLENIE_VYSLEDOK
+        VYSLEDOK.VYSLEDNE_RIESENIE_INDEX = 0
+        If IN_K Then VYSLEDOK.VYSLEDNE_RIESENIE_INDEX = VYSLEDOK.VYSLEDNE_RIESENIE_INDEX + 2
+        If IN_L Then VYSLEDOK.VYSLEDNE_RIESENIE_INDEX = VYSLEDOK.VYSLEDNE_RIESENIE_INDEX + 4
+        If MIRORED Then VYSLEDOK.VYSLEDNE_RIESENIE_INDEX = VYSLEDOK.VYSLEDNE_RIESENIE_INDEX + 1
+
+        Dim STRED_K As B = PARAMETER_C_STRED_KRUZNICE(K)
+        Dim STRED_ZAOBLENIA(1) As B
+        Dim BOD_NA_K(1) As B
+        Dim BOD_NA_L(1) As B
+
+        ' Pass 0 uses R, pass 1 uses R / 2 for the cut-off points only.
+        For PRECHOD As Integer = 0 To 1
+            Dim POLOMER As Double = R / (PRECHOD + 1)
+            Dim EKV_L As USECKA = EKVIDISTANTA(L, POLOMER, IN_L)
+            Dim EKV_K As KRUH = EKVIDISTANTA_KRUH(K, POLOMER, IN_K)
+            Dim PK As PRIESECNIK_KRUZNICE_A_USECKY = PRIESECNIK_MYS_KRUH_PRIAMKA(EKV_K, EKV_L)
+
+            If MIRORED Then STRED_ZAOBLENIA(PRECHOD) = PK.priesecnik_p2 Else STRED_ZAOBLENIA(PRECHOD) = PK.priesecnik_p1
+            ' The fillet touches L at the foot of the perpendicular from its centre, and K on the
+            ' ray from K's centre through its centre.
+            If IN_L Then
+                BOD_NA_L(PRECHOD) = BOD_V_ROVINE(STRED_ZAOBLENIA(PRECHOD), POLOMER, uhol_vektora_v_rovine360(L) + 90)
+            Else
+                BOD_NA_L(PRECHOD) = BOD_V_ROVINE(STRED_ZAOBLENIA(PRECHOD), POLOMER, uhol_vektora_v_rovine360(L) + 270)
+            End If
+            BOD_NA_K(PRECHOD) = BOD_V_ROVINE(STRED_K, K.Polomer, uhol_vektora_v_rovine360(STRED_K, STRED_ZAOBLENIA(PRECHOD)))
+
+            If PRECHOD = 0 Then
+                VYSLEDOK.EKVIDISTANTA_L = EKV_L
+                VYSLEDOK.EKVIDISTANTA_K = EKV_K
+                Dim PATA As B
+                PATA.X = (PK.priesecnik_p1.X + PK.priesecnik_p2.X) / 2
+                PATA.Y = (PK.priesecnik_p1.Y + PK.priesecnik_p2.Y) / 2
+                VYSLEDOK.KOLMICA_STRED_K_NA_EKVIDISTANTU_L = PRIAMKA_Z_DVOCH_BODOV(STRED_K, PATA)
+                ' The triangle of K's centre, the foot on the offset line and the fillet centre
+                ' exists only when the offset line reaches the offset circle. A shrunk radius of 0
+                ' or less leaves no circle to fillet from inside.
+                VYSLEDOK.TROJUHOLNIK_UHLY_LEGITIMITA = Not PK.priesecniky_neexistuju_urcite
+                VYSLEDOK.KRUZNICA_LEGITIMITA = LEGITIMITA_BODU(STRED_ZAOBLENIA(0)) And EKV_K.Polomer > 0
+            End If
+        Next
+        VYSLEDOK.FUNKCIA_LEGITIMNA = VYSLEDOK.TROJUHOLNIK_UHLY_LEGITIMITA And VYSLEDOK.KRUZNICA_LEGITIMITA
+
+        BOD_NA_K(0).Popis = "dotykovy_bod_na_k"
+        BOD_NA_L(0).Popis = "dotykovy_bod_na_l"
+        VYSLEDOK.VYLSEDOK_BOD_ZAOBLENIA_NA_K = BOD_NA_K(0)
+        VYSLEDOK.VYLSEDOK_BOD_ZAOBLENIA_NA_L = BOD_NA_L(0)
+        'ak je hodnota True tak bod lezi na obluke a na usecke, nie na ich predlzeni
+        VYSLEDOK.BOD_NA_OBLUKU = BOD_NA_OBLUKU_ARC(BOD_NA_K(0), K)
+        VYSLEDOK.BOD_NA_PRIAMKE = BOD_NA_PRIAMKE(BOD_NA_L(0), L).VERIFIKATOR
+
+        ' The fillet is the shorter arc between the two touch points, counterclockwise from the one
+        ' it starts at. Example: touch points at 100 and 180 degrees seen from the fillet centre
+        ' give the start 100 (START_UHOL 260) and the span 80.
+        Dim UHOL_K As Double = uhol_vektora_v_rovine360(STRED_ZAOBLENIA(0), BOD_NA_K(0))
+        Dim UHOL_L As Double = uhol_vektora_v_rovine360(STRED_ZAOBLENIA(0), BOD_NA_L(0))
+        Dim ROZSTUP As Double = UHOL_L - UHOL_K
+        If ROZSTUP < 0 Then ROZSTUP = ROZSTUP + 360
+        If ROZSTUP > 180 Then UHOL_K = UHOL_L : ROZSTUP = 360 - ROZSTUP
+        VYSLEDOK.VYSLEDNA_KRUZNICA.nazov = "vysledna_kruznica_zaoblenia"
+        VYSLEDOK.VYSLEDNA_KRUZNICA.X = STRED_ZAOBLENIA(0).X
+        VYSLEDOK.VYSLEDNA_KRUZNICA.Y = STRED_ZAOBLENIA(0).Y
+        VYSLEDOK.VYSLEDNA_KRUZNICA.Polomer = R
+        VYSLEDOK.VYSLEDNA_KRUZNICA.START_UHOL = 360 - UHOL_K
+        If VYSLEDOK.VYSLEDNA_KRUZNICA.START_UHOL = 360 Then VYSLEDOK.VYSLEDNA_KRUZNICA.START_UHOL = 0
+        VYSLEDOK.VYSLEDNA_KRUZNICA.rozstupovy_uhol = ROZSTUP
+        VYSLEDOK.VYSLEDNA_KRUZNICA.farba_ciary = Color.Red
+        VYSLEDOK.VYSLEDNA_KRUZNICA.typ_ciary = Drawing.Drawing2D.DashStyle.Solid
+        VYSLEDOK.VYSLEDNA_KRUZNICA.hrubka_ciary = 2
+        VYSLEDOK.VYSLEDNA_UPRAVENA_KRUZNICA = VYSLEDOK.VYSLEDNA_KRUZNICA
+
+        VYSLEDOK.VYSLEDNA_KRUZNICA_KONTROLNA.nazov = "kontrolna_kruznica_zaoblenia"
+        VYSLEDOK.VYSLEDNA_KRUZNICA_KONTROLNA.X = STRED_ZAOBLENIA(1).X
+        VYSLEDOK.VYSLEDNA_KRUZNICA_KONTROLNA.Y = STRED_ZAOBLENIA(1).Y
+        VYSLEDOK.VYSLEDNA_KRUZNICA_KONTROLNA.Polomer = R / 2
+        VYSLEDOK.VYSLEDNA_KRUZNICA_KONTROLNA.START_UHOL = 0
+        VYSLEDOK.VYSLEDNA_KRUZNICA_KONTROLNA.rozstupovy_uhol = 360
+        VYSLEDOK.VYSLEDNY_STRIHACI_BOD_PRE_UPRAVU_KRUZNICE = BOD_NA_K(1)
+        VYSLEDOK.VYSLEDNY_STRIHACI_BOD_PRE_UPRAVU_PRIAMKY = BOD_NA_L(1)
+
+        ' K loses the piece between its touch point and the end that the half-radius touch point
+        ' lies toward. As for two arcs, the cut is valid only on an arc, not a full circle, and only
+        ' when one arc is left.
+        VYSLEDOK.VYSLEDNA_UPRAVENA_KRUZNICA_KP = K
+        VYSLEDOK.VYSLEDNA_KRUZNICA_KRUZNICA_KP_LEGITIMITA = False
+        If VYSLEDOK.FUNKCIA_LEGITIMNA And VYSLEDOK.BOD_NA_OBLUKU And BOD_NA_OBLUKU_ARC(BOD_NA_K(1), K) And K.rozstupovy_uhol <> 360 Then
+            Dim BODY_NA_OREZANIE_K(2) As B
+            BODY_NA_OREZANIE_K(0) = PARAMETER_C_START_P(K)
+            BODY_NA_OREZANIE_K(1) = PARAMETER_C_END_P(K)
+            BODY_NA_OREZANIE_K(2) = BOD_NA_K(0)
+            Dim OBLUKY_K() As KRUH = OREZ_KRUZNICU(K, BODY_NA_OREZANIE_K, BOD_NA_K(1))
+            If OBLUKY_K.Length = 1 Then
+                VYSLEDOK.VYSLEDNA_UPRAVENA_KRUZNICA_KP = OBLUKY_K(0)
+                VYSLEDOK.VYSLEDNA_KRUZNICA_KRUZNICA_KP_LEGITIMITA = True
+            End If
+        End If
+
+        ' L keeps the part from its touch point away from the half-radius touch point, its
+        ' direction unchanged.
+        VYSLEDOK.VYSLEDNA_UPRAVENA_PRIAMKA = L
+        If DLZKA_USECKY(PARAMETER_L_X1Y1(L), BOD_NA_L(1)) < DLZKA_USECKY(PARAMETER_L_X1Y1(L), BOD_NA_L(0)) Then
+            VYSLEDOK.VYSLEDNA_UPRAVENA_PRIAMKA.X1 = BOD_NA_L(0).X
+            VYSLEDOK.VYSLEDNA_UPRAVENA_PRIAMKA.Y1 = BOD_NA_L(0).Y
+        Else
+            VYSLEDOK.VYSLEDNA_UPRAVENA_PRIAMKA.X2 = BOD_NA_L(0).X
+            VYSLEDOK.VYSLEDNA_UPRAVENA_PRIAMKA.Y2 = BOD_NA_L(0).Y
+        End If
+        VYSLEDOK.VYSLEDNA_UPRAVENA_PRIAMKA_LEGITIMITA = VYSLEDOK.FUNKCIA_LEGITIMNA And VYSLEDOK.BOD_NA_PRIAMKE And BOD_NA_PRIAMKE(BOD_NA_L(1), L).VERIFIKATOR And DLZKA_USECKY(VYSLEDOK.VYSLEDNA_UPRAVENA_PRIAMKA) > 0.001
+
+        ZAOBLENIE_KRUH_PRIAMKA_VYSLEDOK(VYSLEDOK.VYSLEDNE_RIESENIE_INDEX) = VYSLEDOK
+        Return VYSLEDOK
+
+    End Function
+
 End Class

@@ -158,6 +158,10 @@ Partial Public Class Form1
 
         C.X = NUL_B.POCIATOK.X + COS_ALFA_ZMENENY(ALFA_km + BETA_o_toRad, DLZKA_b)
         C.Y = NUL_B.POCIATOK.Y + SIN_ALFA_ZMENENY(ALFA_km + BETA_o_toRad, DLZKA_b)
+        ' A point at the origin has no angle (NaN); like TRANSFORMUJ_BOD_PODLA_NUL_BODU, it maps
+        ' onto the origin.
+        If Double.IsNaN(C.X) = True Or Double.IsInfinity(C.X) = True Then C.X = NUL_B.POCIATOK.X
+        If Double.IsNaN(C.Y) = True Or Double.IsInfinity(C.Y) = True Then C.Y = NUL_B.POCIATOK.Y
 
         Return C
     End Function
@@ -188,6 +192,9 @@ Partial Public Class Form1
                 ReDim Preserve FORMULAR_DRAHA_Z_PROFILU_P.RIADKY_MEDZI_USECKAMI_POLOTOVARU(-1)
                 ReDim Preserve FORMULAR_DRAHA_Z_PROFILU_P.PRIESECNIKY_PROFILOV_A_RIADKOV(-1)
 
+                ' The profile array is emptied before the dialog is first touched: creating it and
+                ' selecting a zero point already recompute the rows from this array.
+                ReDim Preserve FORMULAR_DRAHA_Z_PROFILU_LISTBOX_ITEMS_ADDED(-1)
                 For I = 0 To NULOVY_BOD.Length - 1
                     Form_draha_RIADKY_Z_PROFILU.ComboBox1.Items.Add(NULOVY_BOD(I).NAZOV)
                 Next
@@ -195,8 +202,6 @@ Partial Public Class Form1
                 Form_draha_RIADKY_Z_PROFILU.ComboBox1.SelectedIndex = 0
 
                 Form_draha_RIADKY_Z_PROFILU.ListBox1.Items.Clear()
-                ' The list box and this array are cleared together.
-                ReDim Preserve FORMULAR_DRAHA_Z_PROFILU_LISTBOX_ITEMS_ADDED(-1)
 
                 Form_draha_RIADKY_Z_PROFILU.Show()
             End If

@@ -513,7 +513,7 @@ Partial Public Class Form1
         Z = CITATEL Mod MENOVATEL
         Return Z
     End Function
-    Private Sub Panel_GRID_SETTING_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Panel_GRID_SETTING.Click
+    Private Sub Panel_GRID_SETTING_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Panel_GRID_SETTING.Click, DefinovaťToolStripMenuItem.Click
         ' Both branches clear the active instructions. Only when the grid-setting form flag is
         ' off is the grid-setting instruction started, so clicking acts as a toggle.
         If FORMULAR_GRID_SETTING = True Then

@@ -18,7 +18,7 @@ Partial Public Class Form1
             ' PREVEDENIE values outside 0 to 4 add no entry, so the result can be shorter than P.
             If PREVEDENIE = 0 Or PREVEDENIE = 1 Or PREVEDENIE = 2 Or PREVEDENIE = 3 Or PREVEDENIE = 4 Then
 
-                ReDim Preserve DRAZKA(DRAZKA.Length - 1 + 1 + 1)
+                ReDim Preserve DRAZKA(DRAZKA.Length - 1 + 1)
                 DRAZKA(DRAZKA.Length - 1) = KOPIA_PROFILU(P(i))
 
                 If SMER = True Then
@@ -477,11 +477,11 @@ Partial Public Class Form1
             End If
 
             If NA_PRIPOJENIE(i).JE_L = True Then
-                ReDim Preserve SPOJENE(SPOJENE.Length - 1 + 1 + 1)
+                ReDim Preserve SPOJENE(SPOJENE.Length - 1 + 1)
                 SPOJENE(SPOJENE.Length - 1) = NA_PRIPOJENIE(i)
             End If
             If NA_PRIPOJENIE(i).JE_K = True Then
-                ReDim Preserve SPOJENE(SPOJENE.Length - 1 + 1 + 1)
+                ReDim Preserve SPOJENE(SPOJENE.Length - 1 + 1)
                 SPOJENE(SPOJENE.Length - 1) = NA_PRIPOJENIE(i)
             End If
         Next
@@ -508,11 +508,11 @@ Partial Public Class Form1
             End If
 
             If UNI_P.POLE_OBJEKTOV(i).JE_L = True Then
-                ReDim Preserve OBJEKTY_PROFILU(OBJEKTY_PROFILU.Length - 1 + 1 + 1)
+                ReDim Preserve OBJEKTY_PROFILU(OBJEKTY_PROFILU.Length - 1 + 1)
                 OBJEKTY_PROFILU(OBJEKTY_PROFILU.Length - 1) = UNI_P.POLE_OBJEKTOV(i)
             End If
             If UNI_P.POLE_OBJEKTOV(i).JE_K = True Then
-                ReDim Preserve OBJEKTY_PROFILU(OBJEKTY_PROFILU.Length - 1 + 1 + 1)
+                ReDim Preserve OBJEKTY_PROFILU(OBJEKTY_PROFILU.Length - 1 + 1)
                 OBJEKTY_PROFILU(OBJEKTY_PROFILU.Length - 1) = UNI_P.POLE_OBJEKTOV(i)
             End If
         Next

@@ -121,6 +121,10 @@ Partial Public Class Form1
         ' Index 0 is always the plane point, taken from the cursor or the grid. The other entries
         ' follow in a fixed order, and the list box index equals the index in
         ' DEFINICIA_BODU_KLIKOM_POLE_BODOV_V_LIST_BOXE.
+        ' Zoznam kandidatov zostavuje DETEKUJ_KLIKOM, ktory ma aj nulove body, stred obluka a body
+        ' rozpracovanej ciary a popisy zhodne s ikonami Form_detekovane_klikom. Povodne zostavenie
+        ' zoznamu ostava mimo zostavenia.
+#If ZDVOJENA_DEKLARACIA Then
         Dim POLE_VS_DETEKOVAT(-1) As B
         ReDim Preserve POLE_VS_DETEKOVAT(POLE_VS_DETEKOVAT.Length - 1 + 1)
         POLE_VS_DETEKOVAT(POLE_VS_DETEKOVAT.Length - 1).Popis = "PLANE_POINT"
@@ -188,6 +192,9 @@ Partial Public Class Form1
             POLE_VS_DETEKOVAT(POLE_VS_DETEKOVAT.Length - 1) = PRIESECNIKI_DETEKOVANE_KRUZNICE_A_USECKY(I)
             POLE_VS_DETEKOVAT(POLE_VS_DETEKOVAT.Length - 1).Popis = "INTERSECTION_LINE_ARC"
         Next
+#Else
+        Dim POLE_VS_DETEKOVAT() As B = DETEKUJ_KLIKOM()
+#End If
         DEFINICIA_BODU_KLIKOM_RETAZEC_VSTUPU = RETAZEC_VSTUPU
         'vypis prvky v listboxe
         Form_detekovane_klikom.ListBox1.Items.Clear()

@@ -469,7 +469,14 @@ Partial Public Class Form1
         g.Dispose()
         scaledImage.Dispose()
     End Sub
-    Private Sub Form1_Shown(sender As Object, e As EventArgs)
+    ''' <summary>
+    ''' The main form and Panel1 are disabled while the logo screen is up, and the logo screen
+    ''' enables them again. This runs once the form is shown: under Mono a main form disabled
+    ''' before it is first shown stays disabled for the mouse after it is enabled.
+    ''' </summary>
+    Private Sub Form1_Shown(sender As Object, e As EventArgs) Handles MyBase.Shown
+        Me.Enabled = False
+        Panel1.Enabled = False
     End Sub
 
     Private Sub Form1_MouseEnter(sender As Object, e As EventArgs)

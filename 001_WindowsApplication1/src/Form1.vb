@@ -325,10 +325,6 @@ Partial Public Class Form1
         Next
         ' Index 0 is "Solid", because GetNames returns names in order of value.
         Form_usecka_seting.ComboBox1_TYP_CIARY.SelectedIndex = 0
-        ' The main form and Panel1 are disabled while the logo screen is up. Nothing in this
-        ' method enables them again.
-        Me.Enabled = False
-        Panel1.Enabled = False
         Form_logo_screen.Show()
         ' The line icon is built from this reference line: width 2, black, solid. NAZOV holds the
         ' literal text shown.
@@ -1133,7 +1129,10 @@ Partial Public Class Form1
         ZACHYTAVANIE_BODU_PRE_POROVNANIE_B_BOD = Nothing
         ' The window is made borderless and sized to the screen's working area instead of being
         ' maximized. It covers the screen from the top-left corner, and the three panels placed
-        ' below take the place of the title-bar buttons.
+        ' below take the place of the title-bar buttons. The designed window is kept for the
+        ' windowed button.
+        DEFAULT_FORM_LOCATION = Me.Location
+        DEFAULT_FORM_SIZE = Me.Size
         ROZLISENIE_OBRAZOVKY_X = Screen.PrimaryScreen.WorkingArea.Width
         ROZLISENIE_OBRAZOVKY_Y = Screen.PrimaryScreen.WorkingArea.Height
         Me.FormBorderStyle = FormBorderStyle.None

@@ -365,7 +365,7 @@ Partial Public Class Form1
 
     End Function
 
-    Private Sub Form1_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub Form1_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         'bola stlaËen· Esc
         If e.KeyCode = Keys.Escape Then
             ' Each form is closed only if its feature is active and the form is currently shown,
@@ -530,7 +530,8 @@ Partial Public Class Form1
             End If
         End If
 
-        If e.KeyCode = Keys.W Then
+        ' Ked ma vykres fokus, W uz prepol pohlad Panel1_PreviewKeyDown.
+        If e.KeyCode = Keys.W And Not Panel1.Focused Then
             DALSI_POHLAD()
         End If
 

@@ -31,11 +31,13 @@ Public Class Form3_Vloz_bod
     End Sub
 
     ''' <summary>
-    ''' Recomputes the preview point from the last point of BOD and redraws (zmen_premenne calls
-    ''' KRESLIC).
+    ''' Recomputes the preview point from the last point of BOD, or from the origin in a drawing
+    ''' without points, and redraws (zmen_premenne calls KRESLIC).
     ''' </summary>
     Public Sub OBNOV_BOD_VLOZENIA()
-        Form1.zmen_premenne(Form1.BOD(Form1.BOD.Length - 1), NUD_Xnovy.Value, NUD_Ynovy.Value, NUD_Dlzka.Value, NUD_Uhol.Value, Form1.formular_aktivny_x_y_alfa_prepinac, Form1.formular_aktivny_akceptovat_rotaciu_skice)
+        Dim POSLEDNY_BOD As New Form1.B
+        If Form1.BOD.Length > 0 Then POSLEDNY_BOD = Form1.BOD(Form1.BOD.Length - 1)
+        Form1.zmen_premenne(POSLEDNY_BOD, NUD_Xnovy.Value, NUD_Ynovy.Value, NUD_Dlzka.Value, NUD_Uhol.Value, Form1.formular_aktivny_x_y_alfa_prepinac, Form1.formular_aktivny_akceptovat_rotaciu_skice)
     End Sub
 
     Private Sub Panel_XY_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Panel_XY.Click

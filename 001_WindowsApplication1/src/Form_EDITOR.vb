@@ -2,22 +2,23 @@ Imports System.Text.RegularExpressions
 
 Public Class Form_EDITOR
 
-    Public Declare Function SendMessage Lib "user32.dll" (ByVal hWnd As IntPtr, ByVal msg As Integer, ByVal wParam As Integer, ByVal lParam As Integer) As Integer
-
-    Private Const WM_SETREDRAW As Integer = 11
     Public ISHIGLIGHTNING As Boolean = False
     Public SYSTEM_CODE As Boolean = True
 
     Public ZAFARBIT As Boolean = False
 
+    ''' <summary>
+    ''' Bez user32 (WM_SETREDRAW), aby bezal aj pod Mono: farbenie bezi v jednej slucke bez
+    ''' spracovania sprav, takze sa RichTextBox medzitym neprekresli; zastavi sa len jeho layout.
+    ''' </summary>
     Public Sub SuspendDrawing(ByVal ctrl As Control)
-        SendMessage(ctrl.Handle, WM_SETREDRAW, 0, 0)
+        ctrl.SuspendLayout()
     End Sub
 
 
     Public Sub ResumeDrawing(ByVal ctrl As Control)
-        ' Turning redraw back on does not repaint by itself, hence Invalidate.
-        SendMessage(ctrl.Handle, WM_SETREDRAW, 1, 0)
+        ' Layout resumes first; the control is then repainted once, hence Invalidate.
+        ctrl.ResumeLayout()
         ctrl.Invalidate()
     End Sub
 

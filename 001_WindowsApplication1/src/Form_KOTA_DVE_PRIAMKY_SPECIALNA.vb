@@ -57,7 +57,26 @@ Public Class Form_KOTA_DVE_PRIAMKY_SPECIALNA
             Else
                 B_umiestnenie_indikacny = Form1.FORMULAR_KOTOVACI_PRVOK_DVE_PRIAMKY_SPEC_UHOL_UMIESTNENIE_KOTY_BOD
             End If
-            Form1.KOTA_DVE_PRIAMKY_UHLOVA_SPECIALNA(USECKA_primarny_L, USECKA_sekundarny_L, B_umiestnenie_indikacny)
+            Form1.FORMULAR_KOTOVACI_PRVOK_DVE_PRIAMKY_SPEC_UHOL_VYSLEDOK = Form1.KOTA_DVE_PRIAMKY_UHLOVA_SPECIALNA(USECKA_primarny_L, USECKA_sekundarny_L, B_umiestnenie_indikacny)
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' Ok ulozi kotu z nahladu ako uhlovu kotu dvoch priamok (ako Ok Form_KOTA_DVE_PRIAMKY_UHOL);
+    ''' s poziciou mysi sa nahlad prepocita v okamihu Ok.
+    ''' </summary>
+    Private Sub Button4_Click(sender As System.Object, e As System.EventArgs) Handles Button4.Click
+        If Form1.FORMULAR_KOTOVACI_PRVOK_DVE_PRIAMKY_SPEC_UHOL_PRIMARNA_L_DEFINOVANY And Form1.FORMULAR_KOTOVACI_PRVOK_DVE_PRIAMKY_SPEC_UHOL_SEKUNDARNA_L_DEFINOVANA And (Form1.FORMULAR_KOTOVACI_PRVOK_DVE_PRIAMKY_SPEC_UHOL_UMIESTNENIE_KOTY_DEFINOVANY Or CheckBox_pozicia_mysi.Checked) Then
+            AKTUALIZUJ_KOTU()
+            ReDim Preserve Form1.KOTA(Form1.KOTA.Length - 1 + 1)
+            Form1.KOTA(Form1.KOTA.Length - 1).UHLOVA_DVE_PRIAMKY_KOTA_JE = True
+            Form1.KOTA(Form1.KOTA.Length - 1).UHLOVA_DVE_PRIAMKY_KOTA.PRIMARNA_L = Form1.FORMULAR_KOTOVACI_PRVOK_DVE_PRIAMKY_SPEC_UHOL_PRIMARNA_L
+            Form1.KOTA(Form1.KOTA.Length - 1).UHLOVA_DVE_PRIAMKY_KOTA.SEKUNDARNA_L = Form1.FORMULAR_KOTOVACI_PRVOK_DVE_PRIAMKY_SPEC_UHOL_SEKUNDARNA_L
+            Form1.KOTA(Form1.KOTA.Length - 1).UHLOVA_DVE_PRIAMKY_KOTA.UMIESTNENIE_P = Form1.FORMULAR_KOTOVACI_PRVOK_DVE_PRIAMKY_SPEC_UHOL_VYSLEDOK.BOD_UMIESTNENIA_KOTY
+            Form1.KOTA(Form1.KOTA.Length - 1).UHLOVA_DVE_PRIAMKY_KOTA.GRAFIKA = Form1.FORMULAR_KOTOVACI_PRVOK_DVE_PRIAMKY_SPEC_UHOL_VYSLEDOK
+            Me.Close()
+        Else
+            MsgBox("Chýbajú vstupné parametre!")
         End If
     End Sub
 

@@ -146,16 +146,16 @@ Public Class Form_KOTA_PRIAMKA
         Me.Close()
     End Sub
 
-    Private Sub RadioButton3_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub RadioButton3_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RadioButton_typ5.CheckedChanged
         AKTUALIZUJ_KOTU()
     End Sub
 
 
-    Private Sub RadioButton2_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub RadioButton2_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RadioButton_typ4.CheckedChanged
         AKTUALIZUJ_KOTU()
     End Sub
 
-    Private Sub RadioButton1_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub RadioButton1_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RadioButton_typ3.CheckedChanged
         AKTUALIZUJ_KOTU()
     End Sub
 End Class

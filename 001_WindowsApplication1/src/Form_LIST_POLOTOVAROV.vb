@@ -47,29 +47,37 @@ Public Class Form_LIST_POLOTOVAROV
                 MsgBox("Nieje vybraný žiaden polotovar!")
                 Exit Sub
             End If
-            Dim PARAMETRE_POLOTOVARU As Form1.PARAMETRE_POLOTOVARU
-            PARAMETRE_POLOTOVARU = Form1.POLOTOVAR(ComboBox1.SelectedIndex).VSTUPNE_PARAMETRE_POLOTOVARU
-
-            Form1.DOPLN_DATA_DO_FORMULARU_POLOTOVAR(PARAMETRE_POLOTOVARU)
-            Form1.FORMULAR_OPERACIA_POLOTOVAR = True
-            Form1.FORMULAR_OPERACIA_POLOTOVAR_FORMULAR_ZOBRAZENY = True
-            Form1.FORMULAR_OPERACIA_POLOTOVAR_UPRAVA = True
-            Form1.FORMULAR_OPERACIA_POLOTOVAR_UPRAVA_INDEX = ComboBox1.SelectedIndex
-            Form1.FORMULAR_OPERACIA_POLOTOVAR_LEGITIMNY_VYSLEDOK = True
-            Form1.FORMULAR_OPERACIA_POLOTOVAR_RETAZEC_STAREHO = PARAMETRE_POLOTOVARU.NAZOV_POLOTOVARU
-
-            Dim p As New Point
-            ' The edit form opens offset 200 right and 150 down from this dialog.
-            p.X = Me.Location.X + 200
-            p.Y = Me.Location.Y + 150
-            Form_POLOTOVAR.Location = New Point(p)
-
-            Form_POLOTOVAR.CheckBox_nevytvarat_polotovar_iba_geometriu.Enabled = False
-
-            Form_POLOTOVAR.Show()
+            UPRAV_POLOTOVAR(ComboBox1.SelectedIndex, Me.Location)
             Me.Close()
 
         End If
+    End Sub
+
+    ''' <summary>
+    ''' Otvori Form_POLOTOVAR v uprave polotovaru INDEX; volaju ho Ok tohto zoznamu aj dvojklik na
+    ''' krok polotovaru vo Form_POSTUP (UMIESTNENIE je okno, od ktoreho sa dialog odsadi).
+    ''' </summary>
+    Public Sub UPRAV_POLOTOVAR(ByVal INDEX As Integer, ByVal UMIESTNENIE As Point)
+        Dim PARAMETRE_POLOTOVARU As Form1.PARAMETRE_POLOTOVARU
+        PARAMETRE_POLOTOVARU = Form1.POLOTOVAR(INDEX).VSTUPNE_PARAMETRE_POLOTOVARU
+
+        Form1.DOPLN_DATA_DO_FORMULARU_POLOTOVAR(PARAMETRE_POLOTOVARU)
+        Form1.FORMULAR_OPERACIA_POLOTOVAR = True
+        Form1.FORMULAR_OPERACIA_POLOTOVAR_FORMULAR_ZOBRAZENY = True
+        Form1.FORMULAR_OPERACIA_POLOTOVAR_UPRAVA = True
+        Form1.FORMULAR_OPERACIA_POLOTOVAR_UPRAVA_INDEX = INDEX
+        Form1.FORMULAR_OPERACIA_POLOTOVAR_LEGITIMNY_VYSLEDOK = True
+        Form1.FORMULAR_OPERACIA_POLOTOVAR_RETAZEC_STAREHO = PARAMETRE_POLOTOVARU.NAZOV_POLOTOVARU
+
+        Dim p As New Point
+        ' The edit form opens offset 200 right and 150 down from the calling window.
+        p.X = UMIESTNENIE.X + 200
+        p.Y = UMIESTNENIE.Y + 150
+        Form_POLOTOVAR.Location = New Point(p)
+
+        Form_POLOTOVAR.CheckBox_nevytvarat_polotovar_iba_geometriu.Enabled = False
+
+        Form_POLOTOVAR.Show()
     End Sub
 
     Private Sub Form_LIST_POLOTOVAROV_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load

@@ -186,17 +186,17 @@ Partial Public Class Form_OPERACIE_DRAZKA_WAVE
 
     End Sub
 
-    Private Sub NumericUpDown_nabeh_do_dalsieho_zaberu_KeyPress(sender As System.Object, e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub NumericUpDown_nabeh_do_dalsieho_zaberu_KeyPress(sender As System.Object, e As System.Windows.Forms.KeyPressEventArgs) Handles NumericUpDown_nabeh_do_zaberu.KeyPress
         e = Form1.OSETRENIE_KLAVESOVEHO_VSTUPU_KEYPRESS_NUMERIC_UPDOWN(e)
 
     End Sub
 
-    Private Sub NumericUpDown_posuv_prejazdu_ku_dalsiemu_zaberu_KeyPress(sender As System.Object, e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub NumericUpDown_posuv_prejazdu_ku_dalsiemu_zaberu_KeyPress(sender As System.Object, e As System.Windows.Forms.KeyPressEventArgs) Handles NumericUpDown_posuv_prejazdu_ku_dalsiemu_zaberu.KeyPress
         e = Form1.OSETRENIE_KLAVESOVEHO_VSTUPU_KEYPRESS_NUMERIC_UPDOWN(e)
 
     End Sub
 
-    Private Sub NumericUpDown1_KeyPress(sender As System.Object, e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub NumericUpDown1_KeyPress(sender As System.Object, e As System.Windows.Forms.KeyPressEventArgs) Handles NumericUpDown_vybeh_zo_zaberu.KeyPress
         e = Form1.OSETRENIE_KLAVESOVEHO_VSTUPU_KEYPRESS_NUMERIC_UPDOWN(e)
 
     End Sub

@@ -331,6 +331,9 @@ Partial Public Class Form_OPERACIE_PROFILOVAT
         ' The list can ask to draw with index -1, for example when it is empty, and there is no
         ' contour to read then.
         If e.Index = -1 Then Return
+        ' Mono kresli zoznam uz pri Items.Add, skor nez sa drahy prepocitaju; riadok bez drahy sa
+        ' nakresli pri Refresh po OBNOV_INSTRUKCIU_PROFILOVAT_POSTUP.
+        If Form1.FORMULAR_OPERACIA_PROFILOVAT_PROFILY_VYSTUP Is Nothing OrElse e.Index > Form1.FORMULAR_OPERACIA_PROFILOVAT_PROFILY_VYSTUP.Length - 1 Then Return
         e.DrawBackground()
         e.Graphics.SmoothingMode = Drawing2D.SmoothingMode.AntiAlias 'zapnut antialiasing ... nastavuje kvalitu grafiky
 

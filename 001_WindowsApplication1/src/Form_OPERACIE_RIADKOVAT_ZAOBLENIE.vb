@@ -82,6 +82,10 @@ Partial Public Class Form_OPERACIE_RIADKOVAT_ZAOBLENIE
         OBNOV_INSTRUKCIU_RIADKOVAT_ZAOBLENIE()
     End Sub
 
+    Private Sub CheckBox_POZITIVNY_NEGATIVNY_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckBox_POZITIVNY_NEGATIVNY.CheckedChanged
+        OBNOV_INSTRUKCIU_RIADKOVAT_ZAOBLENIE()
+    End Sub
+
     ''' <summary>
     ''' Recomputes the toolpath from the current control values, stores it in the shared output
     ''' array, and redraws the preview panel, the list and the main drawing. The control reads must
@@ -160,6 +164,11 @@ Partial Public Class Form_OPERACIE_RIADKOVAT_ZAOBLENIE
 
     Private Sub Button_ZRUSIT_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button_ZRUSIT.Click
         Me.Close()
+    End Sub
+
+    Private Sub Form_OPERACIE_RIADKOVAT_ZAOBLENIE_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
+        '' ak uzivatel stiskne ESC tak zavri formular
+        If e.KeyCode = Keys.Escape Then Me.Close()
     End Sub
 
     Private Sub ListBox_riadkovat_zaoblenie_profily_DrawItem(ByVal sender As Object, ByVal e As System.Windows.Forms.DrawItemEventArgs) Handles ListBox_riadkovat_zaoblenie_profily.DrawItem

@@ -8,6 +8,9 @@ Partial Public Class Form_OPERACIE_ZAPICH
         If e.Index = -1 Then
             Exit Sub
         End If
+        ' Mono kresli zoznam uz pri Items.Add, skor nez sa drahy prepocitaju; riadok bez drahy sa
+        ' nakresli pri Refresh po prepocte.
+        If Form1.FORMULAR_OPERACIA_ZAPICH_PROFILY_VYSTUP Is Nothing OrElse e.Index > Form1.FORMULAR_OPERACIA_ZAPICH_PROFILY_VYSTUP.Length - 1 Then Exit Sub
         e.DrawBackground()
         e.Graphics.SmoothingMode = Drawing2D.SmoothingMode.AntiAlias
         ' FORMULAR_OPERACIA_ZAPICH_LISTBOX_ITEMS_ADDED and FORMULAR_OPERACIA_ZAPICH_PROFILY_VYSTUP

@@ -162,6 +162,10 @@ Public Class Form_OPERACIE_ZAVITOVAT
 
     End Sub
 
+    Private Sub Button_zrusit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button_zrusit.Click
+        Me.Close()
+    End Sub
+
     Private Sub CheckBox_casova_vydrz_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckBox_casova_vydrz.CheckedChanged
 
         ' The dwell box accepts input only while the dwell option is ticked.

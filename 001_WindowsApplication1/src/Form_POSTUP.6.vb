@@ -116,6 +116,9 @@ Partial Public Class Form_POSTUP
             End If
 
             If LabeL_TYP_NASTROJ.Text = "FR_ZAV" Then
+                ' Emptied before the dialog is first touched: creating it already recomputes the
+                ' preview from this array.
+                ReDim Preserve Form1.FORMULAR_OPERACIA_FREZOVAT_ZAVIT_LISTBOX_ITEMS_ADDED(-1)
 
                 Dim fomular_pozicia As New Point
                 fomular_pozicia.X = Me.Location.X + 200
@@ -145,7 +148,6 @@ Partial Public Class Form_POSTUP
                 Form1.FORMULAR_OPERACIA_FREZOVAT_ZAVIT = True
                 Form1.FORMULAR_OPERACIA_FREZOVAT_ZAVIT_FORMULAR_ZOBRAZENY = True
                 Form1.FORMULAR_OPERACIA_FREZOVAT_ZAVIT_UPRAVA = False
-                ReDim Preserve Form1.FORMULAR_OPERACIA_FREZOVAT_ZAVIT_LISTBOX_ITEMS_ADDED(-1)
 
                 Form_OPERACIE_FR_ZAVIT.Show()
 

@@ -15,7 +15,13 @@ Public Class Form_draha_spirala
         Form1.FORMULAR_SPIRALA_VYSTUP = Nothing
     End Sub
 
+    ''' <summary>
+    ''' Stredovy bod sa urci nanovo: dalsi bod vybraty klikom (Form_detekovane_klikom, kontext
+    ''' STRED_DRAHA_SPIRALA) sa stane stredom spiraly.
+    ''' </summary>
     Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
+        Form1.FORMULAR_SPIRALA_START_BOD_DEFINOVANY = False
+        Form1.DEFINICIA_BODU_KLIKOM_RETAZEC_VSTUPU = "STRED_DRAHA_SPIRALA"
     End Sub
 
     Private Sub Form_draha_spirala_Load(sender As Object, e As EventArgs) Handles Me.Load

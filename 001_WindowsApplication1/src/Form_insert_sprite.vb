@@ -52,9 +52,11 @@ Public Class Form_insert_sprite
 
     ''' <summary>
     ''' A point of the sprite is scaled about its zero point and then taken to the drawing by the
-    ''' insertion point.
+    ''' insertion point. The zero point itself has no direction, which would give NaN, so it maps
+    ''' straight to the insertion point.
     ''' </summary>
     Private Function UMIESTNI_BOD(ByVal P As Form1.B) As Form1.B
+        If P.X = 0 And P.Y = 0 Then Return Form1.FORMULAR_PRIPOJIT_SPRITE_POCIATOK.POCIATOK
         P.X = P.X * Convert.ToDouble(NumericUpDown_mierka.Value)
         P.Y = P.Y * Convert.ToDouble(NumericUpDown_mierka.Value)
         Return Form1.TRANSFORMUJ_NASPAT(Form1.FORMULAR_PRIPOJIT_SPRITE_POCIATOK, P)

@@ -12,8 +12,30 @@ Public Class Form_interpolacia_priamka
     Dim NABEHOVE_PARAMETRE As Form1.NABEH
     Dim VYBEHOVE_PARAMETRE As Form1.VYBEH
 
+    ''' <summary>
+    ''' REF: bloky Fanuc pre rez po priamke "Z vonku" do RichTextBox1, s tymi istymi blokmi nabehu
+    ''' ako REF dialogu Form_vlastnosti_interpolacie_menej_ako_360 pri obluku: rychloposuv k nastroju,
+    ''' priblizenie s korekciou, nabehova priamka, nabehovy oblúk, rez po priamku k vybehovemu obluku,
+    ''' vybehovy oblúk, vybehova priamka a odchod so zrusenim korekcie (G40). Ina kombinacia alebo
+    ''' neurcena priamka vrati text "Select Line".
+    ''' </summary>
     Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
-
+        Dim oZ As String = "Select Line"
+        If RadioButton_Vonkajsi_obluk.Checked = True And RadioButton_fanuc.Checked = True And Form1.VLASTNOSTI_INTERPOLACIE_PRIAMKY_PRIAMKA_DEFINOVANA = True And Form1.VLASTNOSTI_INTERPOLACIE_PRIAMKY_STARTOVACI_BOD_DEFINOVANY = True Then
+            DOSAD_NABEHOVE_PARAMETRE()
+            Dim T As Form1.INTERPOLACIA_LINEARNA = Form1.TYP_INTERPOLACIE_LINEARNA(Form1.VLASTNOSTI_INTERPOLACIE_PRIAMKY_PRIAMKA, Form1.VLASTNOSTI_INTERPOLACIE_PRIAMKY_STARTOVACI_BOD, NABEHOVE_PARAMETRE, VYBEHOVE_PARAMETRE, NABEHOVE_POLOMER_NASTROJA)
+            Dim XY = Function(P As Form1.B) " X" & Math.Round(P.X, 3) & " Y" & Math.Round(P.Y, 3)
+            Dim NL As String = Environment.NewLine
+            oZ = "G00" & XY(Form1.PARAMETER_C_STRED_KRUZNICE(T.C_NASTROJ_NABEH_OUT)) & NL _
+               & "G01 " & T.KOREKCIA_NABEH_OUT & " D01 F200.0" & XY(Form1.PARAMETER_L_X2Y2(T.L_KOLME_PRIBLIZENIE_NABEH_OUT)) & NL _
+               & "G01" & XY(Form1.PARAMETER_L_X2Y2(T.L_NABEH_OUT)) & NL _
+               & T.C_NABEH_INTERPOLACIA_OUT & XY(T.P_END_OBLUK_NABEH_OUT) & " R" & Math.Round(T.C_NABEH_OUT.Polomer, 3) & NL _
+               & "G01" & XY(T.P_START_OBLUK_VYBEH_OUT) & NL _
+               & T.C_VYBEH_INTERPOLACIA_OUT & XY(T.P_END_OBLUK_VYBEH_OUT) & " R" & Math.Round(T.C_VYBEH_OUT.Polomer, 3) & NL _
+               & "G01" & XY(Form1.PARAMETER_L_X2Y2(T.L_VYBEH_OUT)) & NL _
+               & "G01 " & T.KOREKCIA_VYBEH_OUT & XY(Form1.PARAMETER_L_X2Y2(T.L_KOLME_PRIBLIZENIE_VYBEH_OUT)) & NL
+        End If
+        RichTextBox1.Text = oZ
     End Sub
 
     Private Sub Form_interpolacia_priamka_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
@@ -44,7 +66,7 @@ Public Class Form_interpolacia_priamka
     ''' values. Form1 therefore gets a complete, current snapshot whichever control changed, and the
     ''' whole path is recomputed for any single edit.
     ''' </summary>
-    Private Sub NumericUpDown_R_nastroj_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NumericUpDown_R_nastroj.ValueChanged
+    Public Sub NumericUpDown_R_nastroj_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NumericUpDown_R_nastroj.ValueChanged
         DOSAD_NABEHOVE_PARAMETRE()
         Form1.OBNOV_INTERPOLACIU_PRIAMKA(NABEHOVE_PARAMETRE, VYBEHOVE_PARAMETRE, NABEHOVE_POLOMER_NASTROJA)
     End Sub

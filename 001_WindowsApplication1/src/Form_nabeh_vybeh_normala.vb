@@ -33,7 +33,7 @@ Public Class Form_nabeh_vybeh_normala
         NABEH_VYBEH_PARAMETRE.KOLME_PRIB = Convert.ToDouble(NumericUpDown_kolme_priblizenie.Value)
     End Sub
 
-    Private Sub NumericUpDown_R_nastroj_ValueChanged(sender As Object, e As EventArgs) Handles NumericUpDown_R_nastroj.ValueChanged
+    Public Sub NumericUpDown_R_nastroj_ValueChanged(sender As Object, e As EventArgs) Handles NumericUpDown_R_nastroj.ValueChanged
         ' The fields must be refreshed before this call, because OBNOV_NABEH_VYBEH gets the form's
         ' fields and not the controls.
         DOSAD_NABEH_VYBEH_PARAMETRE()

@@ -139,8 +139,7 @@ Public Class Form_operacie_s_profilom
     End Sub
 
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
-
-
+        Me.Close()
     End Sub
 
     Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
@@ -151,8 +150,8 @@ Public Class Form_operacie_s_profilom
     End Sub
 
     ''' <summary>
-    ''' Runs on every close, including the title bar close; Ok does nothing, so this handler is the
-    ''' only cleanup for it.
+    ''' Runs on every close, including Ok and the title bar close; for them this handler is the only
+    ''' cleanup.
     ''' </summary>
     Private Sub Form_operacie_s_profilom_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         Form1.ZRUS_OPERACIE_S_PROFILOM()
@@ -168,6 +167,25 @@ Public Class Form_operacie_s_profilom
         STRUKTURA = Form1.PREVRAT_NORMALY_PROFILU(STRUKTURA)
         Form1.UNIVERZALNY_PROFIL(ListBox1.SelectedIndex) = STRUKTURA
         Form1.KRESLIC()
+    End Sub
+
+    ''' <summary>
+    ''' Novy nazov vybrateho profilu z InputBox; prazdny (Zrusit) nic nemeni, nazov ineho profilu sa
+    ''' odmietne ako v PRIDAJ_UNIVERZLNY_PROFIL.
+    ''' </summary>
+    Private Sub Button4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button4.Click
+        If ListBox1.SelectedIndex = -1 Then
+            MsgBox("Nieje vybraný profil!")
+            Exit Sub
+        End If
+        Dim NAZOV As String = InputBox(Button4.Text, Me.Text, Form1.UNIVERZALNY_PROFIL(ListBox1.SelectedIndex).NAZOV)
+        If NAZOV = "" Or NAZOV = Form1.UNIVERZALNY_PROFIL(ListBox1.SelectedIndex).NAZOV Then Exit Sub
+        If Form1.UNIVERZALNY_PROFIL.Any(Function(P) P.NAZOV = NAZOV) Then
+            MsgBox("Tento názov profilu už existuje!")
+            Exit Sub
+        End If
+        Form1.UNIVERZALNY_PROFIL(ListBox1.SelectedIndex).NAZOV = NAZOV
+        ListBox1.Items(ListBox1.SelectedIndex) = NAZOV
     End Sub
 
     Private Sub ListBox2_DrawItem(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DrawItemEventArgs) Handles ListBox2.DrawItem

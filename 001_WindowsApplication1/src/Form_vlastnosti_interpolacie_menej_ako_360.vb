@@ -96,7 +96,7 @@ Public Class Form_vlastnosti_interpolacie_menej_ako_360
         If RadioButton_vnutorny_obluk.Checked = False And RadioButton_Vonkajsi_obluk.Checked = True Then VNUTORNY_VONKAJSI = False
     End Function
 
-    Private Sub NumericUpDown_R_nastroj_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NumericUpDown_R_nastroj.ValueChanged
+    Public Sub NumericUpDown_R_nastroj_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NumericUpDown_R_nastroj.ValueChanged
         DOSAD_NABEHOVE_PARAMETRE()
         Form1.OBNOV_INTERPOLACIU(NABEHOVE_PARAMETRE, VYBEHOVE_PARAMETRE, NABEHOVE_POLOMER_NASTROJA)
     End Sub

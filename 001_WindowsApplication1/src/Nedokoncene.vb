@@ -1,8 +1,6 @@
 ' Placeholders, one line each, for the routines that have their own issue. Each is removed from
 ' this file when it is written for real.
 Partial Public Class Form1
-    Public Sub KRESLIC()
-    End Sub
     Public Function DETEKCIA_UZLOV(ByVal S As PROFIL_START, ByVal L() As USECKA, ByVal K() As KRUH) As UNIVERZALNY_PROFIL_STR()
         Throw New NotImplementedException("DETEKCIA_UZLOV")
     End Function
@@ -14,9 +12,6 @@ Partial Public Class Form1
     End Function
     Public Function PROCEDURA_PISMO(ByVal F As Font, ByVal TEXT As String, ByVal BOD As PointF, ByVal MIN_DLZKA As Double) As VYSTUP_PISMO()
         Throw New NotImplementedException("PROCEDURA_PISMO")
-    End Function
-    Public Function KRUH_PRIAMKA_ZAOBLENIE(ByVal K As KRUH, ByVal L As USECKA, ByVal R As Double, ByVal IN_K As Boolean, ByVal IN_L As Boolean, ByVal MIRORED As Boolean) As KRUH_PRIAMKA_ZAOBLENIE_VYSLEDOK
-        Throw New NotImplementedException("KRUH_PRIAMKA_ZAOBLENIE")
     End Function
 End Class
 

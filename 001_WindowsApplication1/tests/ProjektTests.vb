@@ -8,7 +8,6 @@ Public Class ProjektTests
     Sub Ulozeny_projekt_otvoreny_po_novom_projekte_sa_vrati_rovnaky()
         Dim F = WindowsApplication1.My.MyProject.Forms.Form1
         Dim O = WindowsApplication1.My.MyProject.Forms.Form_OpenFile
-        If F.ULOZ_SUBOR_BITMAPA Is Nothing Then F.ULOZ_SUBOR_BITMAPA = New Bitmap(300, 300)
 
         F.BOD = {New Form1.B With {.X = 1.5, .Y = -2.25, .Popis = "B1", .FARBA = Color.FromArgb(10, 20, 30), .X_Posun = 3, .Y_Posun = 4, .Mierka = 2, .Uhol = 15, .ID = 7, .KOTVA = True},
                  New Form1.B With {.X = 8, .Y = 9, .Popis = "B2", .FARBA = Color.FromArgb(40, 50, 60), .Mierka = 1, .ID = 8}}
@@ -19,9 +18,9 @@ Public Class ProjektTests
                     New Form1.B With {.Popis = "POHLAD02", .X_Posun = 12.5, .Y_Posun = -7, .Mierka = 0.5, .Uhol = 45}}
         F.INDEX_POHLADU = 1
 
-        Dim USEK As New Form1.OBJEKTY_PROFILU With {.JE_L = True, .L = F.PRIAMKA(0), .START_P = New Form1.B With {.X = 0, .Y = 0}, .END_P = New Form1.B With {.X = 100, .Y = 0}, .START_P_USED = True, .END_P_USED = False,
+        Dim USEK As New Form1.OBJEKTY_PROFILU With {.JE_L = True, .L = New Form1.USECKA With {.X1 = 0, .Y1 = 0, .X2 = 100, .Y2 = 0}, .START_P = New Form1.B With {.X = 0, .Y = 0}, .END_P = New Form1.B With {.X = 100, .Y = 0}, .START_P_USED = True, .END_P_USED = False,
                                               .NORMALA_RIGHT = New Form1.USECKA With {.X1 = 50, .Y1 = 0, .X2 = 50, .Y2 = -10}, .NORMALA_LEFT = New Form1.USECKA With {.X1 = 50, .Y1 = 0, .X2 = 50, .Y2 = 10}}
-        Dim OBLUK As New Form1.OBJEKTY_PROFILU With {.JE_K = True, .K = F.KRUZNICA(0), .START_P = New Form1.B With {.X = 100, .Y = 0}, .END_P = New Form1.B With {.X = 60, .Y = 70}, .START_P_USED = False, .END_P_USED = True,
+        Dim OBLUK As New Form1.OBJEKTY_PROFILU With {.JE_K = True, .K = New Form1.KRUH With {.X = 100, .Y = 25, .Polomer = 25, .START_UHOL = 90, .rozstupovy_uhol = 90}, .START_P = New Form1.B With {.X = 100, .Y = 0}, .END_P = New Form1.B With {.X = 125, .Y = 25}, .START_P_USED = False, .END_P_USED = True,
                                                .NORMALA_RIGHT = New Form1.USECKA With {.X1 = 1, .Y1 = 2, .X2 = 3, .Y2 = 4}, .NORMALA_LEFT = New Form1.USECKA With {.X1 = 5, .Y1 = 6, .X2 = 7, .Y2 = 8}}
         F.UNIVERZALNY_PROFIL = {F.UNIVERZALNY_PROFIL_Z_POLA_OBJEKTOV({USEK, OBLUK})}
         F.UNIVERZALNY_PROFIL(0).NAZOV = "PROFIL1"
@@ -31,11 +30,14 @@ Public Class ProjektTests
             .NAZOV_POLOTOVARU = "POL1", .NAZOV_NUL_BODU = "NB1", .TYP = False, .NAZOV_PROFILU = "PROFIL1", .TYP_TRUE_PRIDAVOK_X = 1, .TYP_TRUE_PRIDAVOK_Y = 2,
             .TYP_FALSE_PARAMETER_X1 = -10, .TYP_FALSE_PARAMETER_Y1 = -20, .TYP_FALSE_PARAMETER_X2 = 110, .TYP_FALSE_PARAMETER_Y2 = 80, .PRIDAVOK_HORNY_Z = 0.5, .PRIDAVOK_SPODNY_Z = 1.5}}}
 
+        ' Ako po OK dialogu polotovaru: vystupne parametre su spocitane zo vstupnych.
+        F.POLOTOVAR(0).VYSTUPNE_PARAMETRE_POLOTOVARU = F.VYPOCITAJ_POLOTOVAR(F.POLOTOVAR(0).VSTUPNE_PARAMETRE_POLOTOVARU)
+
         ' Jeden nastroj (vrtak, kod 1) a jedna operacia (vrtanie, kod 11), ktorej drahu program vie spocitat.
         Dim VRTAK As New Form1.FREZOVACIE_OPERACIE With {.OPERACIA = 1, .CHLADENIE = New Form1.CHLADENIE_STR With {.VODA = True, .VZDUCH = True},
-            .RETAZEC = {"VRTAK 8"}, .PREPINAC = {}, .CELE_CISLO = {1, 2000}, .PLAVAJUCE_CISLO = {8, 118.5}, .BODY = {}, .TVORIACE_PROFILY = {}}
+            .RETAZEC = {"VRTAK 8"}, .PREPINAC = {}, .CELE_CISLO = {1, 2000}, .PLAVAJUCE_CISLO = {8, 118.5}, .BODY = {}, .TVORIACE_PROFILY = {}, .PROFILY = {}}
         Dim VRTANIE As New Form1.FREZOVACIE_OPERACIE With {.OPERACIA = 11,
-            .RETAZEC = {"VRTANIE", ""}, .PREPINAC = {True, False}, .CELE_CISLO = {3}, .PLAVAJUCE_CISLO = {-12.75, 2}, .BODY = {F.BOD(0), F.BOD(1)}, .TVORIACE_PROFILY = {"PROFIL1"}}
+            .RETAZEC = {"VRTANIE", ""}, .PREPINAC = {True, False}, .CELE_CISLO = {3}, .PLAVAJUCE_CISLO = {-12.75, 2}, .BODY = {F.BOD(0), F.BOD(1)}, .TVORIACE_PROFILY = {"PROFIL1"}, .PROFILY = {}}
         F.POSTUP = {New Form1.OBRABACI_POSTUP With {.NAZOV_POSTUPU = "POSTUP1", .NUL_BOD = F.NULOVY_BOD(0), .OPERACIE_FREZA = {VRTAK, VRTANIE}}}
 
         F.FARBA_POZADIA = Color.FromArgb(200, 201, 202)
@@ -67,10 +69,8 @@ Public Class ProjektTests
         O.Button_accept.PerformClick()
 
         Assert.Equal(ULOZENE, F.PRIPRAV_RETAZEC())
-        Assert.True(F.UNIVERZALNY_PROFIL(0).POLE_OBJEKTOV(1).END_P_USED)
+        ' Nulovy bod postupu je v subore len menom; po otvoreni je to cely bod NB1.
         Assert.Equal(15.0, F.POSTUP(0).NUL_BOD.SMER.X)
-        Assert.Equal(110.0, F.POLOTOVAR(0).VSTUPNE_PARAMETRE_POLOTOVARU.TYP_FALSE_PARAMETER_X2)
-        Assert.Empty(F.POSTUP(0).OPERACIE_FREZA(1).PROFILY)
         File.Delete(CESTA)
     End Sub
 

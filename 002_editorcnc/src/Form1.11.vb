@@ -120,18 +120,22 @@ Partial Public Class Form1
         CHAR_IN_AREA = False
         If SE.VYBRANE = False Then Exit Function
 
-        'zaciatok je vzdy pred koncom
-        Dim Z_LINE As Integer = SE.START_LINE, Z_CHAR As Integer = SE.START_CHAR
-        Dim K_LINE As Integer = SE.END_LINE, K_CHAR As Integer = SE.END_CHAR
-        If Z_LINE > K_LINE Or (Z_LINE = K_LINE And Z_CHAR > K_CHAR) Then
-            Z_LINE = SE.END_LINE : Z_CHAR = SE.END_CHAR
-            K_LINE = SE.START_LINE : K_CHAR = SE.START_CHAR
-        End If
-
-        If RIADOK < Z_LINE Or RIADOK > K_LINE Then Exit Function
-        If RIADOK = Z_LINE And ZNAK <= Z_CHAR Then Exit Function
-        If RIADOK = K_LINE And ZNAK > K_CHAR Then Exit Function
+        Dim V As SE_AR = VYBER_OD_ZACIATKU(SE)
+        If RIADOK < V.START_LINE Or RIADOK > V.END_LINE Then Exit Function
+        If RIADOK = V.START_LINE And ZNAK <= V.START_CHAR Then Exit Function
+        If RIADOK = V.END_LINE And ZNAK > V.END_CHAR Then Exit Function
         CHAR_IN_AREA = True
+    End Function
+
+    ''' <summary>
+    ''' Vyber urobeny aj smerom dozadu vrati so zaciatkom pred koncom.
+    ''' </summary>
+    Function VYBER_OD_ZACIATKU(ByVal SE As SE_AR) As SE_AR
+        VYBER_OD_ZACIATKU = SE
+        If SE.START_LINE > SE.END_LINE Or (SE.START_LINE = SE.END_LINE And SE.START_CHAR > SE.END_CHAR) Then
+            VYBER_OD_ZACIATKU.START_LINE = SE.END_LINE : VYBER_OD_ZACIATKU.START_CHAR = SE.END_CHAR
+            VYBER_OD_ZACIATKU.END_LINE = SE.START_LINE : VYBER_OD_ZACIATKU.END_CHAR = SE.START_CHAR
+        End If
     End Function
 
     ''' <summary>
@@ -139,24 +143,18 @@ Partial Public Class Form1
     ''' vyberu sa zmazu a zvysok posledneho riadku sa pripoji k prvemu.
     ''' </summary>
     Sub VYMAZ_VYBER(ByVal SE As SE_AR)
-        Dim Z_LINE As Integer = SE.START_LINE, Z_CHAR As Integer = SE.START_CHAR
-        Dim K_LINE As Integer = SE.END_LINE, K_CHAR As Integer = SE.END_CHAR
-        If Z_LINE > K_LINE Or (Z_LINE = K_LINE And Z_CHAR > K_CHAR) Then
-            Z_LINE = SE.END_LINE : Z_CHAR = SE.END_CHAR
-            K_LINE = SE.START_LINE : K_CHAR = SE.START_CHAR
-        End If
-
-        If Z_LINE = K_LINE Then
-            RETAZEC(Z_LINE).RIADOK.RemoveRange(Z_CHAR + 1, K_CHAR - Z_CHAR)
+        Dim V As SE_AR = VYBER_OD_ZACIATKU(SE)
+        If V.START_LINE = V.END_LINE Then
+            RETAZEC(V.START_LINE).RIADOK.RemoveRange(V.START_CHAR + 1, V.END_CHAR - V.START_CHAR)
         Else
-            Dim ZVYSOK As List(Of CHARAKTERY) = RETAZEC(K_LINE).RIADOK.Skip(K_CHAR + 1).ToList
-            RETAZEC(Z_LINE).RIADOK.RemoveRange(Z_CHAR + 1, RETAZEC(Z_LINE).RIADOK.Count - Z_CHAR - 1)
-            RETAZEC(Z_LINE).RIADOK.AddRange(ZVYSOK)
-            RETAZEC.RemoveRange(Z_LINE + 1, K_LINE - Z_LINE)
+            Dim ZVYSOK As List(Of CHARAKTERY) = RETAZEC(V.END_LINE).RIADOK.Skip(V.END_CHAR + 1).ToList
+            RETAZEC(V.START_LINE).RIADOK.RemoveRange(V.START_CHAR + 1, RETAZEC(V.START_LINE).RIADOK.Count - V.START_CHAR - 1)
+            RETAZEC(V.START_LINE).RIADOK.AddRange(ZVYSOK)
+            RETAZEC.RemoveRange(V.START_LINE + 1, V.END_LINE - V.START_LINE)
         End If
 
-        CURSOR_LINE = Z_LINE
-        CURSOR_POS_X = Z_CHAR
+        CURSOR_LINE = V.START_LINE
+        CURSOR_POS_X = V.START_CHAR
         ZRUS_VYBER()
     End Sub
 

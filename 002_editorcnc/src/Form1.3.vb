@@ -78,6 +78,8 @@ Partial Public Class Form1
 
                 Loop
                 PROCEDURA_PISMO(zoznam.ToArray)
+                ' The cursor goes to the start before anything can repaint the new text.
+                CURSOR_LINE = 0 : CURSOR_POS_X = -1 : ZRUS_VYBER()
                 Form_DETECT_ADRESS.Show()
                 MsgBox("retazec count" & RETAZEC.Count)
                 Dim i As Integer
@@ -96,7 +98,6 @@ Partial Public Class Form1
 
                 'preusste editor na prvy riadok 0
                 VIEWPORT_POS.Y = 0
-                CURSOR_LINE = 0 : CURSOR_POS_X = -1 : ZRUS_VYBER()
                 NASTAV_SCROOL(VIEWPORT_POS.Y)
                 KRESLIC_EDITORA()
                 OBNOV_GRAFIKU()

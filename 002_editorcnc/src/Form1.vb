@@ -65,6 +65,9 @@ Partial Public Class Form1
 
         NASTAV_SCROOL(VIEWPORT_POS.Y)
 
+        'rozlozenie podla konecnej velkosti okna (po zmene mierky podla pisma)
+        Form1_SizeChanged(Me, EventArgs.Empty)
+
     End Sub
 
     ''' <summary>

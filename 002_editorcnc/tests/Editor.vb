@@ -6,14 +6,17 @@ Imports System.Threading
 ''' instancie formularov (My.Forms) patria vlaknu. Casovac na tom vlakne zatvara modalne okna
 ''' (MsgBox, dialogy suborov), ktore program pocas prace otvara, a zapisuje si ich text.
 ''' Pravidla zvyraznovania program cita z Application.StartupPath; pod xunit.console je to
-''' priecinok spustaca, preto sa tam pred testami skopiruje dodany priecinok SILEXDATA.
+''' priecinok spustaca, preto sa tam pred testami skopiruju dodane pravidla
+''' (SILEXDATA\FRMSETTING_HIGHLIGHTING) a na konci sa zmazu.
 ''' </summary>
 Public NotInheritable Class Editor
     Private Shared vlakno As Thread
     Private Shared ciel As Control
     Private Shared casovac As System.Windows.Forms.Timer
     Private Shared ReadOnly chyby As New List(Of Exception)
-    Private Shared skopirovanyPriecinok As String
+    Private Shared skopirovanePravidla As String
+    Private Shared vytvorenyPriecinok As String
+    Private Shared ReadOnly docasnyPriecinok As String = Path.Combine(Path.GetTempPath(), "editor_testy_" & Guid.NewGuid().ToString("N"))
 
     ''' <summary>Texty MsgBox okien, ktore casovac zatvoril.</summary>
     Public Shared ReadOnly Spravy As New List(Of String)
@@ -43,46 +46,57 @@ Public NotInheritable Class Editor
     End Sub
 
     Private Shared Sub Start()
-        Dim zdroj As String = Path.Combine(Path.GetDirectoryName(GetType(Editor).Assembly.Location), "SILEXDATA")
-        Dim cielovy As String = Path.Combine(Application.StartupPath, "SILEXDATA")
+        Dim zdroj As String = Path.Combine(Path.GetDirectoryName(GetType(Editor).Assembly.Location), "SILEXDATA", "FRMSETTING_HIGHLIGHTING")
+        Dim cielovy As String = Path.Combine(Application.StartupPath, "SILEXDATA", "FRMSETTING_HIGHLIGHTING")
         If Path.GetFullPath(zdroj) <> Path.GetFullPath(cielovy) Then
+            If Not Directory.Exists(Path.GetDirectoryName(cielovy)) Then vytvorenyPriecinok = Path.GetDirectoryName(cielovy)
             If Directory.Exists(cielovy) Then Directory.Delete(cielovy, True)
-            KopirujPriecinok(zdroj, cielovy)
-            skopirovanyPriecinok = cielovy
+            Directory.CreateDirectory(cielovy)
+            For Each s In Directory.GetFiles(zdroj)
+                File.Copy(s, Path.Combine(cielovy, Path.GetFileName(s)))
+            Next
+            skopirovanePravidla = cielovy
         End If
 
         Dim pripravene As New ManualResetEvent(False)
+        Dim chybaStartu As Exception = Nothing
         vlakno = New Thread(Sub()
-                                ciel = New Control()
-                                ciel.CreateControl()
-                                AddHandler Application.ThreadException, Sub(s, e) chyby.Add(e.Exception)
-                                casovac = New System.Windows.Forms.Timer With {.Interval = 100}
-                                AddHandler casovac.Tick, AddressOf ObsluzOkna
-                                casovac.Start()
+                                Try
+                                    ciel = New Control()
+                                    ciel.CreateControl()
+                                    AddHandler Application.ThreadException, Sub(s, e) chyby.Add(e.Exception)
+                                    casovac = New System.Windows.Forms.Timer With {.Interval = 100}
+                                    AddHandler casovac.Tick, AddressOf ObsluzOkna
+                                    casovac.Start()
+                                Catch ex As Exception
+                                    chybaStartu = ex
+                                End Try
                                 pripravene.Set()
-                                Application.Run()
+                                If chybaStartu Is Nothing Then Application.Run()
                             End Sub)
         vlakno.IsBackground = True
         vlakno.SetApartmentState(ApartmentState.STA)
         vlakno.Start()
         pripravene.WaitOne()
-    End Sub
-
-    Private Shared Sub KopirujPriecinok(zdroj As String, cielovy As String)
-        Directory.CreateDirectory(cielovy)
-        For Each s In Directory.GetFiles(zdroj)
-            File.Copy(s, Path.Combine(cielovy, Path.GetFileName(s)))
-        Next
-        For Each d In Directory.GetDirectories(zdroj)
-            KopirujPriecinok(d, Path.Combine(cielovy, Path.GetFileName(d)))
-        Next
+        If chybaStartu IsNot Nothing Then
+            vlakno = Nothing
+            Throw New InvalidOperationException("Okna sa nedaju otvorit (X server?)", chybaStartu)
+        End If
     End Sub
 
     Public Shared Sub Koniec()
         If vlakno Is Nothing Then Exit Sub
         ciel.Invoke(Sub() Application.ExitThread())
-        If skopirovanyPriecinok IsNot Nothing AndAlso Directory.Exists(skopirovanyPriecinok) Then Directory.Delete(skopirovanyPriecinok, True)
+        If skopirovanePravidla IsNot Nothing AndAlso Directory.Exists(skopirovanePravidla) Then Directory.Delete(skopirovanePravidla, True)
+        If vytvorenyPriecinok IsNot Nothing AndAlso Directory.Exists(vytvorenyPriecinok) AndAlso Not Directory.EnumerateFileSystemEntries(vytvorenyPriecinok).Any() Then Directory.Delete(vytvorenyPriecinok)
+        If Directory.Exists(docasnyPriecinok) Then Directory.Delete(docasnyPriecinok, True)
     End Sub
+
+    ''' <summary>Cesta k suboru v docasnom priecinku testov (na konci sa zmaze).</summary>
+    Public Shared Function Docasny(meno As String) As String
+        Directory.CreateDirectory(docasnyPriecinok)
+        Return Path.Combine(docasnyPriecinok, meno)
+    End Function
 
     Private Shared Sub ObsluzOkna(sender As Object, e As EventArgs)
         For Each okno As Form In Application.OpenForms.Cast(Of Form).ToList()
@@ -132,7 +146,7 @@ Public NotInheritable Class Editor
 
     ''' <summary>Zapise NC program do docasneho suboru a otvori ho tlacidlom Otvorit (Panel_open_file).</summary>
     Public Shared Function Otvor(f As editor_cnc.Form1, ParamArray riadky() As String) As String
-        Dim cesta As String = Path.Combine(Path.GetTempPath(), "editor_test_" & Guid.NewGuid().ToString("N") & ".nc")
+        Dim cesta As String = Docasny(Guid.NewGuid().ToString("N") & ".nc")
         File.WriteAllLines(cesta, riadky)
         SuborPreDialog = cesta
         Udalost(f.Panel_open_file, "OnClick", EventArgs.Empty)

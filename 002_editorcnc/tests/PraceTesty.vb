@@ -33,22 +33,27 @@ Public Class PraceTesty
                           Dim f = Editor.Okno()
                           Editor.VideneOkna.Clear()
                           Editor.Spravy.Clear()
-                          Editor.Otvor(f, "G0 X1 Y2 Z3")
-                          Assert.Equal("G0 X1 Y2 Z3", Editor.Text(f))
+                          Editor.Otvor(f, "G0 X1 Y2 Z3", "G1 X10 Y20", "G1 X0 Y0 Z50")
+                          Assert.Equal("G0 X1 Y2 Z3|G1 X10 Y20|G1 X0 Y0 Z50", Editor.Text(f))
                           Assert.Contains("Form_DETECT_ADRESS", Editor.VideneOkna)
                           Assert.Contains(Editor.Spravy, Function(s) s.StartsWith("Súbor načítaný"))
 
-                          Dim cesta = Path.Combine(Path.GetTempPath(), "editor_test_menu.nc")
-                          File.WriteAllLines(cesta, {"G1 X7", "M30"})
+                          ' kratsi subor, ked je kurzor na konci posledneho riadku
+                          Editor.Klaves(f, Keys.Down)
+                          Editor.Klaves(f, Keys.Down)
+                          Editor.Klaves(f, Keys.End)
+                          Dim cesta = Editor.Docasny("menu.nc")
+                          File.WriteAllLines(cesta, {"G1 X7"})
                           Editor.SuborPreDialog = cesta
                           f.OtvoritToolStripMenuItem.PerformClick()
-                          Assert.Equal("G1 X7|M30", Editor.Text(f))
+                          Assert.Equal("G1 X7", Editor.Text(f))
+                          Assert.DoesNotContain(Editor.Spravy, Function(s) s.StartsWith("Chyba"))
                       End Sub)
     End Sub
 
     <Fact>
     Sub Subor_z_prikazoveho_riadku_sa_otvori_pri_starte()
-        Dim cesta = Path.Combine(Path.GetTempPath(), "editor_test_argument.nc")
+        Dim cesta = Editor.Docasny("argument.nc")
         File.WriteAllLines(cesta, {"G0 X0 Y0 Z5", "G1 X10"})
         Editor.Spusti(Sub()
                           Editor.Okno().Close()
@@ -70,7 +75,7 @@ Public Class PraceTesty
                           Assert.True(d.Visible)
                           d.ComboBox_typ_kodovania.SelectedItem = "utf-8"
                           d.ComboBox_koncovka_suboru.SelectedItem = "TXT"
-                          Dim cesta = Path.Combine(Path.GetTempPath(), "editor_test_" & Guid.NewGuid().ToString("N") & ".txt")
+                          Dim cesta = Editor.Docasny("vystup.txt")
                           Editor.SuborPreDialog = cesta
                           d.Button1.PerformClick()
                           Assert.Equal({"G0 X0 Y0 Z5", "G1 X10"}, File.ReadAllLines(cesta))
@@ -132,10 +137,29 @@ Public Class PraceTesty
                           Editor.Klaves(f, Keys.Delete)
                           Assert.Equal("X10", Editor.Text(f))
 
+                          Editor.Klaves(f, Keys.End)
                           Editor.Klaves(f, Keys.ShiftKey Or Keys.Shift)
-                          Editor.Klaves(f, Keys.End Or Keys.Shift)
+                          Editor.Klaves(f, Keys.Left Or Keys.Shift)
                           Editor.Klaves(f, Keys.Back)
-                          Assert.Equal("", Editor.Text(f))
+                          Assert.Equal("X1", Editor.Text(f))
+
+                          ' Enter s vyberom: vyber zmizne, nad riadkom pribudne prazdny riadok
+                          Editor.Klaves(f, Keys.ShiftKey Or Keys.Shift)
+                          Editor.Klaves(f, Keys.Home Or Keys.Shift)
+                          Editor.Klaves(f, Keys.Enter)
+                          Editor.Klaves(f, Keys.Right)
+                          Assert.Equal("|", Editor.Text(f))
+
+                          ' vyber cez dva riadky
+                          f.NOVY_SUBOR()
+                          Editor.Pis(f, "G1 X10")
+                          Editor.Klaves(f, Keys.Enter)
+                          Editor.Pis(f, "G2 Y5")
+                          Editor.Klaves(f, Keys.Up)
+                          Editor.Klaves(f, Keys.ShiftKey Or Keys.Shift)
+                          Editor.Klaves(f, Keys.Down Or Keys.Shift)
+                          Editor.Klaves(f, Keys.Delete)
+                          Assert.Equal("G1 X1", Editor.Text(f))
                       End Sub)
     End Sub
 
@@ -152,6 +176,7 @@ Public Class PraceTesty
                           Editor.Udalost(p, "OnMouseMove", Mys(CInt(text_x + 2.5 * sirka), 5 * 16 + 8))
                           Editor.Udalost(p, "OnMouseDown", Mys(CInt(text_x + 2.5 * sirka), 5 * 16 + 8, MouseButtons.Left))
                           Editor.Udalost(p, "OnClick", EventArgs.Empty)
+                          Editor.Pockaj()
                           Assert.Equal(5, Editor.Pole(f, "CURSOR_LINE"))
                           Assert.Equal(1.0, Editor.Pole(f, "CURSOR_POS_X"))
                           Assert.True(p.Focused)
@@ -185,7 +210,8 @@ Public Class PraceTesty
                           Editor.Udalost(v, "OnMouseMove", Mys(2, 100))
                           Editor.Udalost(v, "OnClick", EventArgs.Empty)
                           Editor.Udalost(v, "OnMouseMove", Mys(-100, 100))
-                          Editor.Udalost(v, "OnClick", EventArgs.Empty)
+                          GetType(Form).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f, {EventArgs.Empty})
+                          Editor.Udalost(v, "OnMouseMove", Mys(-50, 100))
                           Assert.Equal({kod_sirka - 100, v_x - 100, v_pravy}, {p.Width, v.Left, v.Right})
 
                           ' zmena velkosti okna
