@@ -978,6 +978,19 @@ Partial Public Class Form1
                 End If
             Next
         End If
+        ' Rozlozenie kvadratury: tabule, umiestnene a neumiestnene diely (ich Y ide nadol).
+        If FORMULAR_KVADRATURA Then
+            For Each POLE In {FORMULAR_KVADRATURA_POLOTOVAR_POLYGONY, FORMULAR_KVADRATURA_VYSTUP_POLYGONY, FORMULAR_KVADRATURA_NEUMIESTNENE_POLYGON}
+                If POLE Is Nothing Then Continue For
+                For Each PG In POLE
+                    Dim P() As PointF = PG.POINT.Select(Function(Q) BOD_NA_PANELI(Q.X, -Q.Y)).ToArray
+                    Using BR As New SolidBrush(Color.FromArgb(90, PG.FARBA)), C As New Pen(PG.FARBA, 1)
+                        G.FillPolygon(BR, P)
+                        G.DrawPolygon(C, P)
+                    End Using
+                Next
+            Next
+        End If
         If ZNACKA_POPIS IsNot Nothing Then
             For i = 0 To ZNACKA_POPIS.Length - 1
                 KRESLI_TEXT(G, ZNACKA_POPIS(i).POPIS, ZNACKA_POPIS(i).POZICIA, Color.Blue)

@@ -303,6 +303,7 @@ Partial Public Class Form1
         HYSTORIA(HYSTORIA.Length - 1).PROFILY_HYSTORIA = UNIVERZALNY_PROFIL_N
         HYSTORIA(HYSTORIA.Length - 1).POHLAD_HYSTORIA = POHLAD_N
         HYSTORIA_AKTUALNA_POZICIA = HYSTORIA.Length - 1
+        AKTUALIZUJ_STAVOVY_RIADOK()
     End Sub
     ''' <summary>
     ''' Rebuilds the live arrays at the snapshot's lengths and copies the elements in. Editing them
@@ -338,6 +339,7 @@ Partial Public Class Form1
         For INDEX_1 = 0 To HYSTORIA(INDEX).POHLAD_HYSTORIA.Length - 1
             POHLAD(INDEX_1) = HYSTORIA(INDEX).POHLAD_HYSTORIA(INDEX_1)
         Next
+        AKTUALIZUJ_STAVOVY_RIADOK()
     End Sub
 
 

@@ -403,11 +403,12 @@ Partial Public Class Form1
         KRESLIC()
     End Sub
     ''' <summary>
-    ''' Unlike VLOZ_BOD_ABS_ALFA, this leaves ID and KOTVA at their defaults and stores X and Y
-    ''' exactly as given.
+    ''' Unlike VLOZ_BOD_ABS_ALFA, this leaves KOTVA at its default and stores X and Y exactly as
+    ''' given.
     ''' </summary>
     Public Sub VLOZBOD(ByVal X As Double, ByVal Y As Double, ByVal FARBA As Color, ByVal POPIS As String)
         ReDim Preserve BOD(BOD.Length)
+        BOD(BOD.Length - 1).ID = GENEROVANE_NAHODNE_OSEMIESTNE_CISLO()
         BOD(BOD.Length - 1).X = X
         BOD(BOD.Length - 1).Y = Y
         BOD(BOD.Length - 1).Popis = POPIS

@@ -165,8 +165,8 @@ Partial Public Class Form1
 
             KRESLIC()
         Else
-            ZRUS_INSTRUKCIU_DEFINICIA_NULOVEHO_BODU()
-            Form_NULOVY_BOD.Close()
+            ' Druhy klik na polozku menu zavrie dialog; jeho FormClosing zrusi operacie s profilom.
+            Form_operacie_s_profilom.Close()
 
             KRESLIC()
         End If

@@ -10,9 +10,11 @@ Partial Public Class Form1
     Private Sub Panel1_MouseMove(sender As Object, e As System.Windows.Forms.MouseEventArgs) Handles Panel1.MouseMove
 
         ' Kurzor nad jazdcom stromu (Panel1_MouseDown podla toho zacne tahat jazdec) a cas od
-        ' zastavenia mysi pre zachytavanie magnetom plynie od tohto pohybu.
+        ' zastavenia mysi pre zachytavanie magnetom plynie od tohto pohybu; casovac zastavi
+        ' ZRUS_VSETKY_INSTRUKCIE a bez magnetu sa zastavi sam.
         POSUVNIK_STROMU_MYS_NA_POSUVNIKU = POSUVNIK_STROMU.Contains(e.X, e.Y)
         CASOVAC_CAS_OD_ZASTAVENIA_MYSI = 0
+        Casovac_zastavenia_mysi.Start()
 
         '####################  P O S U V N I K ###############################################################################
 
@@ -647,8 +649,9 @@ Partial Public Class Form1
     Public Sub KLIK_NASTROJA()
         Dim I As Integer
 
-        ' kreslenie bodu: novy bod v style referencnej ciary
-        If KRESLENIE_BODU Then
+        ' kreslenie bodu: novy bod v style referencnej ciary (pri zadani bodu klavesnicou ide klik
+        ' na referencny bod dialogu)
+        If KRESLENIE_BODU And Not FORMULAR_DEFINICA_BODU_KLAVESNICOU Then
             Dim NOVY(0) As B
             NOVY(0) = IIf(GRID_LOCKING, SKUTOCNY_YX_Z_PANELU_GRID, SKUTOCNY_YX_Z_PANELU)
             NOVY(0).Popis = REFERENCNA_CIARA.NAZOV
@@ -1095,7 +1098,7 @@ Partial Public Class Form1
             Exit Sub
         End If
 
-        ' ekvidistanty dvojic prvkov: prvky a startovaci bod
+        ' ekvidistanty dvojic prvkov: prvky a startovaci bod (profil prida az tlacidlo Aktualizuj)
         If EKVIDISTANTA_PRIAMKA_PRIAMKA Then
             If EKVIDISTANTA_PRIAMKA_PRIAMKA__PRIAMKA1_DEFINUJ And KLIKNUTA_USECKA() <> -1 Then
                 EKVIDISTANTA_PRIAMKA_PRIAMKA__PRIAMKA1 = PRIAMKA(KLIKNUTA_USECKA()) : EKVIDISTANTA_PRIAMKA_PRIAMKA__PRIAMKA1_DEFINOVANA = True : EKVIDISTANTA_PRIAMKA_PRIAMKA__PRIAMKA1_DEFINUJ = False
@@ -1104,7 +1107,6 @@ Partial Public Class Form1
             ElseIf EKVIDISTANTA_PRIAMKA_PRIAMKA__START_BOD_DEFINUJ Then
                 EKVIDISTANTA_PRIAMKA_PRIAMKA__START_BOD = BOD_KLIKU() : EKVIDISTANTA_PRIAMKA_PRIAMKA__START_BOD_DEFINOVANY = True : EKVIDISTANTA_PRIAMKA_PRIAMKA__START_BOD_DEFINUJ = False
             End If
-            Form_EKVIDISTANTA__PRIAMKA_PRIAMKA.AKTUALIZUJ_EKVIDISTANTU_PRIAMKA_PRIAMKA()
             Exit Sub
         End If
         If EKVIDISTANTA_PRIAMKA_KRUH Then
@@ -1115,7 +1117,6 @@ Partial Public Class Form1
             ElseIf EKVIDISTANTA_PRIAMKA_KRUH__START_BOD_DEFINUJ Then
                 EKVIDISTANTA_PRIAMKA_KRUH__START_BOD = BOD_KLIKU() : EKVIDISTANTA_PRIAMKA_KRUH__START_BOD_DEFINOVANY = True : EKVIDISTANTA_PRIAMKA_KRUH__START_BOD_DEFINUJ = False
             End If
-            Form_EKVIDISTANTA__PRIAMKA_KRUH.AKTUALIZUJ_EKVIDISTANTU_PRIAMKA_KRUH()
             Exit Sub
         End If
         If EKVIDISTANTA_KRUH_PRIAMKA Then
@@ -1126,7 +1127,6 @@ Partial Public Class Form1
             ElseIf EKVIDISTANTA_KRUH_PRIAMKA__START_BOD_DEFINUJ Then
                 EKVIDISTANTA_KRUH_PRIAMKA__START_BOD = BOD_KLIKU() : EKVIDISTANTA_KRUH_PRIAMKA__START_BOD_DEFINOVANY = True : EKVIDISTANTA_KRUH_PRIAMKA__START_BOD_DEFINUJ = False
             End If
-            Form_EKVIDISTANTA__KRUH_PRIAMKA.AKTUALIZUJ_EKVIDISTANTU_KRUH_PRIAMKA()
             Exit Sub
         End If
         If EKVIDISTANTA_KRUH_KRUH Then
@@ -1137,7 +1137,6 @@ Partial Public Class Form1
             ElseIf EKVIDISTANTA_KRUH_KRUH__START_BOD_DEFINUJ Then
                 EKVIDISTANTA_KRUH_KRUH__START_BOD = BOD_KLIKU() : EKVIDISTANTA_KRUH_KRUH__START_BOD_DEFINOVANY = True : EKVIDISTANTA_KRUH_KRUH__START_BOD_DEFINUJ = False
             End If
-            Form_EKVIDISTANTA__KRUH_KRUH.AKTUALIZUJ_EKVIDISTANTU_KRUH_KRUH()
             Exit Sub
         End If
 
@@ -1219,6 +1218,8 @@ Partial Public Class Form1
             If I = -1 Then Exit Sub
             NABEHOVE_PARAMETRE_Z_NORMALY_NORMALA = PRIAMKA(I)
             NABEHOVE_PARAMETRE_Z_NORMALY_NORMALA_DEFINOVANA = True
+            ' faza 1: normala je zvolena, OBNOV_NABEH_VYBEH pocita nahlad
+            NABEHOVE_PARAMETRE_Z_NORMALY_FAZA = 1
             Form_nabeh_vybeh_normala.NumericUpDown_R_nastroj_ValueChanged(Form_nabeh_vybeh_normala, EventArgs.Empty)
             Exit Sub
         End If

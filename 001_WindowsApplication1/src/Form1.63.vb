@@ -55,6 +55,10 @@ Partial Public Class Form1
                 VYPLNENY_POCET_PRVKOV = VYPLNENY_POCET_PRVKOV + 1
                 Form_PARAMETRE_KOT.ListBox_KOTY.Items.Add("[" & C & "]" & " DVE KRUZNICE")
             End If
+            If KOTA(C).UHLOVA_DVE_PRIAMKY_KOTA_JE = True Then
+                VYPLNENY_POCET_PRVKOV = VYPLNENY_POCET_PRVKOV + 1
+                Form_PARAMETRE_KOT.ListBox_KOTY.Items.Add("[" & C & "]" & " DVE PRIAMKY UHOL")
+            End If
         Next
         ' Passes only when the listed entries equal the number of slots. For example, 3 slots with
         ' one entry each give a counter of 2 = 3 - 1. An empty slot and a doubled slot in the same

@@ -167,7 +167,8 @@ Partial Public Class Form1
         EKVIDISTANTA_KRUH_PRIAMKA__KRUH1_DEFINUJ = False
         EKVIDISTANTA_KRUH_PRIAMKA__START_BOD = Nothing
         EKVIDISTANTA_KRUH_PRIAMKA__START_BOD_DEFINOVANY = False
-        EKVIDISTANTA_KRUH_PRIAMKA__START_BOD_DEFINUJ = False
+        ' Startovaci bod je prvy vstup, ktory prikaz caka (ako pri priamke s priamkou).
+        EKVIDISTANTA_KRUH_PRIAMKA__START_BOD_DEFINUJ = True
         ' ReDim to -1 leaves empty arrays rather than Nothing, so UBound returns -1 and the arrays
         ' can be grown without a null check.
         ReDim Preserve EKVIDISTANTA_KRUH_PRIAMKA__VYSTUP_RIGHT(-1)

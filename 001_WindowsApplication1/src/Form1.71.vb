@@ -42,7 +42,8 @@ Partial Public Class Form1
 
         EKVIDISTANTA_KRUH_KRUH__START_BOD = Nothing
         EKVIDISTANTA_KRUH_KRUH__START_BOD_DEFINOVANY = False
-        EKVIDISTANTA_KRUH_KRUH__START_BOD_DEFINUJ = False
+        ' Startovaci bod je prvy vstup, ktory prikaz caka (ako pri priamke s priamkou).
+        EKVIDISTANTA_KRUH_KRUH__START_BOD_DEFINUJ = True
 
         ' ReDim to -1 leaves both arrays with zero length.
         ReDim Preserve EKVIDISTANTA_KRUH_KRUH__VYSTUP_RIGHT(-1)

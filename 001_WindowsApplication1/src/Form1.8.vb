@@ -5,8 +5,11 @@ Partial Public Class Form1
     Public ULOZ_SUBOR_PROCEDURA As Boolean
 
 
-    Public Function PRIPRAV_RETAZEC() As String
-        'funkcia ktora vracia struktury v podobe textu
+    ''' <summary>
+    ''' The records of the given points, segments and arcs, as the project file holds them. A
+    ''' sprite file is these records alone.
+    ''' </summary>
+    Public Function PRIPRAV_RETAZEC_PRVKOV(ByVal BOD() As B, ByVal PRIAMKA() As USECKA, ByVal KRUZNICA() As KRUH) As String
 
         Dim RETAZEC As String = ""
 
@@ -81,6 +84,14 @@ Partial Public Class Form1
 
             RETAZEC = RETAZEC & "[@KRUZNICA]" & PRVKY_TEXT & ";" & Environment.NewLine
         Next
+
+        Return RETAZEC
+    End Function
+
+    Public Function PRIPRAV_RETAZEC() As String
+        'funkcia ktora vracia struktury v podobe textu
+
+        Dim RETAZEC As String = PRIPRAV_RETAZEC_PRVKOV(BOD, PRIAMKA, KRUZNICA)
 
         For i = 0 To POHLAD.Length - 1
             Dim NAZOV As String = "N=:[" & POHLAD(i).Popis & "]"

@@ -244,13 +244,13 @@ Partial Public Class Form1
         ' POHLAD must hold at least one view, or this index throws. The new name is derived from
         ' the last view's Popis.
         Dim NAZOV As String = NOVY_NAZOV_POHLADU(POHLAD(POHLAD.Length - 1).Popis)
+        My.Forms.Form_NOVY_POHLAD.PREKLAD_NOVY_POHLAD()
         My.Forms.Form_NOVY_POHLAD.TextBox_nazov.Text = NAZOV
         Dim POZICIA As New Point
         ' The dialog opens 200 px right and 250 px below the main form's location.
         POZICIA.X = Location.X + 200
         POZICIA.Y = Location.Y + 250
         My.Forms.Form_NOVY_POHLAD.Location = New Point(CType(POZICIA, Size))
-        My.Forms.Form_NOVY_POHLAD.PREKLAD_NOVY_POHLAD()
         My.Forms.Form_NOVY_POHLAD.Show()
     End Sub
 

@@ -218,6 +218,7 @@ Partial Public Class Form1
 
 
         ' Type 1 is preselected every time the dialog opens.
+        FORMULAR_N_UHOLNIK_TYP = 1
         Form_n_hran.Panel_N_HRAN_TYP1.BackgroundImage = DRAW_N_TYPE1_ON
         Form_n_hran.Panel_N_HRAN_TYP2.BackgroundImage = Me.DRAW_N_TYPE2_OFF
 

@@ -18,6 +18,8 @@ Partial Public Class Form1
         ReDim VKLADANIE_TEXTU_VYSTUP(-1)
         VKLADANIE_TEXTU_FORM_ZOBRAZENY = True
         VKLADANIE_TEXTU_BOD_DEFINOVANY = False
+        ' Kym pouzivatel pismo nezvoli, plati predvolene pismo dialogu pisma (Load formulara cita jeho nazov).
+        If VKLADANIE_TEXTU_FONT Is Nothing Then VKLADANIE_TEXTU_FONT = Form_geometria_z_textu.FontDialog1.Font
         Form_geometria_z_textu.TextBox_vkladany_text.Text = VKLADANIE_TEXTU_TEXT
 
         Panel_DRAW_TEXT.BackgroundImage = IKONA_DRAW_TEXT_ON

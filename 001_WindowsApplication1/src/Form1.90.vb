@@ -28,7 +28,7 @@ Partial Public Class Form1
         K2 = UP.Length
         K3 = K1 + K2
         ' An empty UP leaves the array size unchanged and adds nothing.
-        ReDim Preserve UNIVERZALNY_PROFIL(K3 - 1 + 1)
+        ReDim Preserve UNIVERZALNY_PROFIL(K3 - 1)
         Y = 0
         For I = K1 To K3 - 1 Step +1
             UNIVERZALNY_PROFIL(I) = KOPIA_PROFILU(UP(Y))

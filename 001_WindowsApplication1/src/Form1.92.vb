@@ -496,6 +496,22 @@ Partial Public Class Form1
 
 
     End Function
+    ''' <summary>
+    ''' Profily z useciek a oblukov, ktorych nazov obsahuje RETAZEC (Form_PROFIL, "profily z prvkov s
+    ''' rovnakym retazcom v nazve"): prvky sa spoja koncovymi bodmi do profilov cez
+    ''' ROZBIT_GRUPU_PROFILOV_AK_MA_UZLY, kazdy profil dostane NAZOV.
+    ''' </summary>
+    Public Function PROFILY_PODLA_RETAZCOV(ByVal RETAZEC As String, ByVal NAZOV As String) As UNIVERZALNY_PROFIL_STR()
+        Dim PRVKY As VYSTUP_TP
+        PRVKY.USECKY = INDEXI_USECIEK_PODLA_NAZVU(RETAZEC, PRIAMKA).Select(Function(I) PRIAMKA(I)).ToArray()
+        PRVKY.OBLUKY = INDEXI_OBLUKOV_PODLA_NAZVU(RETAZEC, KRUZNICA).Select(Function(I) KRUZNICA(I)).ToArray()
+        PRVKY.START_BODY = New BOD_I_J_JUMPER() {}
+        Dim PROFILY() As UNIVERZALNY_PROFIL_STR = ROZBIT_GRUPU_PROFILOV_AK_MA_UZLY(PRVKY)
+        For I = 0 To PROFILY.Length - 1
+            PROFILY(I).NAZOV = NAZOV
+        Next
+        Return PROFILY
+    End Function
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
         FORMULAR_PARAMETRE_CYKLU_WAVE = True
         Form_parametre_cyklu_wave.Show()

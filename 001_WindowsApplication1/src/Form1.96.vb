@@ -312,7 +312,7 @@ Partial Public Class Form1
         Return neumiestnene
     End Function
 
-    Private Sub Panel_KVADRATURA_Click(sender As Object, e As EventArgs) Handles Panel_KVADRATURA.Click
+    Private Sub Panel_KVADRATURA_Click(sender As Object, e As EventArgs) Handles Panel_KVADRATURA.Click, KvadratúraObdlžnikovToolStripMenuItem.Click
         ' Both branches clear all instructions first. Only the False branch then starts the
         ' squaring instruction.
         If FORMULAR_KVADRATURA = True Then

@@ -21,25 +21,19 @@ Public Class Form_EKVIDISTANTA__KRUH_KRUH
         ' defined.
         If Form1.EKVIDISTANTA_KRUH_KRUH__KRUH1_DEFINOVANY And Form1.EKVIDISTANTA_KRUH_KRUH__KRUH2_DEFINOVANY And Form1.EKVIDISTANTA_KRUH_KRUH__START_BOD_DEFINOVANY = True Then
 
+            ' Each checked side appends its own profile; an update never replaces earlier ones.
             If CheckBox_LEFT.Checked = True Then
                 Form1.EKVIDISTANTA_KRUH_KRUH__VYSTUP_LEFT = Form1.EKVIDISTANTA_KRUH_KRUH_LEFT(Form1.EKVIDISTANTA_KRUH_KRUH__KRUH1, Form1.EKVIDISTANTA_KRUH_KRUH__KRUH2, Form1.EKVIDISTANTA_KRUH_KRUH__START_BOD, NumericUpDown_odsadenie.Value, NumericUpDown_minimálny_radius_v_rohu.Value)
+                ReDim Preserve Form1.UNIVERZALNY_PROFIL(Form1.UNIVERZALNY_PROFIL.Length - 1 + 1)
+                Form1.UNIVERZALNY_PROFIL(Form1.UNIVERZALNY_PROFIL.Length - 1).POLE_OBJEKTOV = Form1.EKVIDISTANTA_KRUH_KRUH__VYSTUP_LEFT
+                Form1.UNIVERZALNY_PROFIL(Form1.UNIVERZALNY_PROFIL.Length - 1).NAZOV = "EKV_KK_LEFT"
             End If
             If CheckBox_RIGHT.Checked = True Then
                 Form1.EKVIDISTANTA_KRUH_KRUH__VYSTUP_RIGHT = Form1.EKVIDISTANTA_KRUH_KRUH_RIGHT(Form1.EKVIDISTANTA_KRUH_KRUH__KRUH1, Form1.EKVIDISTANTA_KRUH_KRUH__KRUH2, Form1.EKVIDISTANTA_KRUH_KRUH__START_BOD, NumericUpDown_odsadenie.Value, NumericUpDown_minimálny_radius_v_rohu.Value)
+                ReDim Preserve Form1.UNIVERZALNY_PROFIL(Form1.UNIVERZALNY_PROFIL.Length - 1 + 1)
+                Form1.UNIVERZALNY_PROFIL(Form1.UNIVERZALNY_PROFIL.Length - 1).POLE_OBJEKTOV = Form1.EKVIDISTANTA_KRUH_KRUH__VYSTUP_RIGHT
+                Form1.UNIVERZALNY_PROFIL(Form1.UNIVERZALNY_PROFIL.Length - 1).NAZOV = "EKV_KK_RIGHT"
             End If
-
-
-            '**************************************PRIDE AJ VYSTUP ULOŽIŤ DO PROFILOVÉHO STRINGU
-            ReDim Preserve Form1.UNIVERZALNY_PROFIL(Form1.UNIVERZALNY_PROFIL.Length - 1 + 1)
-            ' Each update appends new entries and never replaces earlier ones, so repeated clicks
-            ' keep growing the shared profile list.
-            Form1.UNIVERZALNY_PROFIL(Form1.UNIVERZALNY_PROFIL.Length - 1).POLE_OBJEKTOV = Form1.EKVIDISTANTA_KRUH_KRUH__VYSTUP_LEFT
-            Form1.UNIVERZALNY_PROFIL(Form1.UNIVERZALNY_PROFIL.Length - 1).NAZOV = "EKV_KK_LEFT"
-
-
-            ReDim Preserve Form1.UNIVERZALNY_PROFIL(Form1.UNIVERZALNY_PROFIL.Length - 1 + 1)
-            Form1.UNIVERZALNY_PROFIL(Form1.UNIVERZALNY_PROFIL.Length - 1).POLE_OBJEKTOV = Form1.EKVIDISTANTA_KRUH_KRUH__VYSTUP_RIGHT
-            Form1.UNIVERZALNY_PROFIL(Form1.UNIVERZALNY_PROFIL.Length - 1).NAZOV = "EKV_KK_RIGHT"
 
         End If
     End Sub

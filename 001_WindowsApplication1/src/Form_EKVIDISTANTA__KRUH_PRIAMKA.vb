@@ -31,23 +31,19 @@ Public Class Form_EKVIDISTANTA__KRUH_PRIAMKA
         If Form1.EKVIDISTANTA_KRUH_PRIAMKA__KRUH1_DEFINOVANA And Form1.EKVIDISTANTA_KRUH_PRIAMKA__PRIAMKA2_DEFINOVANA And (Form1.EKVIDISTANTA_KRUH_PRIAMKA__START_BOD_DEFINOVANY = True) Then
 
 
-            ' An unchecked side keeps whatever output it held before.
-            If CheckBox_LEFT.Checked Then Form1.EKVIDISTANTA_KRUH_PRIAMKA__VYSTUP_LEFT = Form1.EKVIDISTANTA_KRUH_PRIAMKA_LEFT(Form1.EKVIDISTANTA_KRUH_PRIAMKA__PRIAMKA2, Form1.EKVIDISTANTA_KRUH_PRIAMKA__KRUH1, Form1.EKVIDISTANTA_KRUH_PRIAMKA__START_BOD, NumericUpDown_odsadenie.Value, NumericUpDown_minimálny_radius_v_rohu.Value)
-            If CheckBox_RIGHT.Checked Then Form1.EKVIDISTANTA_KRUH_PRIAMKA__VYSTUP_RIGHT = Form1.EKVIDISTANTA_KRUH_PRIAMKA_RIGHT(Form1.EKVIDISTANTA_KRUH_PRIAMKA__PRIAMKA2, Form1.EKVIDISTANTA_KRUH_PRIAMKA__KRUH1, Form1.EKVIDISTANTA_KRUH_PRIAMKA__START_BOD, NumericUpDown_odsadenie.Value, NumericUpDown_minimálny_radius_v_rohu.Value)
-
-
-            ' UBound needs UNIVERZALNY_PROFIL already allocated; each ReDim Preserve adds one
-            ' slot, and the new last index receives the profile.
-            ReDim Preserve Form1.UNIVERZALNY_PROFIL(0 To UBound(Form1.UNIVERZALNY_PROFIL) + 1)
-
-            Form1.UNIVERZALNY_PROFIL(UBound(Form1.UNIVERZALNY_PROFIL)).POLE_OBJEKTOV = Form1.EKVIDISTANTA_KRUH_PRIAMKA__VYSTUP_LEFT
-            Form1.UNIVERZALNY_PROFIL(UBound(Form1.UNIVERZALNY_PROFIL)).NAZOV = "EKV_KL_LEFT"
-
-
-            ReDim Preserve Form1.UNIVERZALNY_PROFIL(0 To UBound(Form1.UNIVERZALNY_PROFIL) + 1)
-
-            Form1.UNIVERZALNY_PROFIL(UBound(Form1.UNIVERZALNY_PROFIL)).POLE_OBJEKTOV = Form1.EKVIDISTANTA_KRUH_PRIAMKA__VYSTUP_RIGHT
-            Form1.UNIVERZALNY_PROFIL(UBound(Form1.UNIVERZALNY_PROFIL)).NAZOV = "EKV_KL_RIGHT"
+            ' Each checked side appends its own profile at the new last index.
+            If CheckBox_LEFT.Checked Then
+                Form1.EKVIDISTANTA_KRUH_PRIAMKA__VYSTUP_LEFT = Form1.EKVIDISTANTA_KRUH_PRIAMKA_LEFT(Form1.EKVIDISTANTA_KRUH_PRIAMKA__PRIAMKA2, Form1.EKVIDISTANTA_KRUH_PRIAMKA__KRUH1, Form1.EKVIDISTANTA_KRUH_PRIAMKA__START_BOD, NumericUpDown_odsadenie.Value, NumericUpDown_minimálny_radius_v_rohu.Value)
+                ReDim Preserve Form1.UNIVERZALNY_PROFIL(0 To UBound(Form1.UNIVERZALNY_PROFIL) + 1)
+                Form1.UNIVERZALNY_PROFIL(UBound(Form1.UNIVERZALNY_PROFIL)).POLE_OBJEKTOV = Form1.EKVIDISTANTA_KRUH_PRIAMKA__VYSTUP_LEFT
+                Form1.UNIVERZALNY_PROFIL(UBound(Form1.UNIVERZALNY_PROFIL)).NAZOV = "EKV_KL_LEFT"
+            End If
+            If CheckBox_RIGHT.Checked Then
+                Form1.EKVIDISTANTA_KRUH_PRIAMKA__VYSTUP_RIGHT = Form1.EKVIDISTANTA_KRUH_PRIAMKA_RIGHT(Form1.EKVIDISTANTA_KRUH_PRIAMKA__PRIAMKA2, Form1.EKVIDISTANTA_KRUH_PRIAMKA__KRUH1, Form1.EKVIDISTANTA_KRUH_PRIAMKA__START_BOD, NumericUpDown_odsadenie.Value, NumericUpDown_minimálny_radius_v_rohu.Value)
+                ReDim Preserve Form1.UNIVERZALNY_PROFIL(0 To UBound(Form1.UNIVERZALNY_PROFIL) + 1)
+                Form1.UNIVERZALNY_PROFIL(UBound(Form1.UNIVERZALNY_PROFIL)).POLE_OBJEKTOV = Form1.EKVIDISTANTA_KRUH_PRIAMKA__VYSTUP_RIGHT
+                Form1.UNIVERZALNY_PROFIL(UBound(Form1.UNIVERZALNY_PROFIL)).NAZOV = "EKV_KL_RIGHT"
+            End If
 
         End If
     End Sub

@@ -26,24 +26,19 @@ Public Class Form_EKVIDISTANTA__PRIAMKA_KRUH
         If Form1.EKVIDISTANTA_PRIAMKA_KRUH__PRIAMKA1_DEFINOVANA And Form1.EKVIDISTANTA_PRIAMKA_KRUH__KRUH2_DEFINOVANA And Form1.EKVIDISTANTA_PRIAMKA_KRUH__START_BOD_DEFINOVANY = True Then
 
 
+            ' Each checked side appends its own profile, as for two lines.
             If CheckBox_LEFT.Checked = True Then
                 Form1.EKVIDISTANTA_PRIAMKA_KRUH__VYSTUP_LEFT = Form1.EKVIDISTANTA_PRIAMKA_KRUH_LEFT(Form1.EKVIDISTANTA_PRIAMKA_KRUH__PRIAMKA1, Form1.EKVIDISTANTA_PRIAMKA_KRUH__KRUH2, Form1.EKVIDISTANTA_PRIAMKA_KRUH__START_BOD, NumericUpDown_odsadenie.Value, NumericUpDown_minimálny_radius_v_rohu.Value)
+                ReDim Preserve Form1.UNIVERZALNY_PROFIL(0 To Form1.UNIVERZALNY_PROFIL.Length - 1 + 1)
+                Form1.UNIVERZALNY_PROFIL(Form1.UNIVERZALNY_PROFIL.Length - 1).POLE_OBJEKTOV = Form1.EKVIDISTANTA_PRIAMKA_KRUH__VYSTUP_LEFT
+                Form1.UNIVERZALNY_PROFIL(Form1.UNIVERZALNY_PROFIL.Length - 1).NAZOV = "EKV_LK_LEFT"
             End If
             If CheckBox_RIGHT.Checked = True Then
                 Form1.EKVIDISTANTA_PRIAMKA_KRUH__VYSTUP_RIGHT = Form1.EKVIDISTANTA_PRIAMKA_KRUH_RIGHT(Form1.EKVIDISTANTA_PRIAMKA_KRUH__PRIAMKA1, Form1.EKVIDISTANTA_PRIAMKA_KRUH__KRUH2, Form1.EKVIDISTANTA_PRIAMKA_KRUH__START_BOD, NumericUpDown_odsadenie.Value, NumericUpDown_minimálny_radius_v_rohu.Value)
-
+                ReDim Preserve Form1.UNIVERZALNY_PROFIL(0 To Form1.UNIVERZALNY_PROFIL.Length - 1 + 1)
+                Form1.UNIVERZALNY_PROFIL(Form1.UNIVERZALNY_PROFIL.Length - 1).POLE_OBJEKTOV = Form1.EKVIDISTANTA_PRIAMKA_KRUH__VYSTUP_RIGHT
+                Form1.UNIVERZALNY_PROFIL(Form1.UNIVERZALNY_PROFIL.Length - 1).NAZOV = "EKV_LK_RIGHT"
             End If
-
-            ' Both profiles are appended on every run, even for an unchecked side, which then gets
-            ' its previous output or the empty array left by closing. Each run adds two more
-            ' entries; with 3 entries the bound becomes 0 To 3.
-            ReDim Preserve Form1.UNIVERZALNY_PROFIL(0 To Form1.UNIVERZALNY_PROFIL.Length - 1 + 1)
-            Form1.UNIVERZALNY_PROFIL(Form1.UNIVERZALNY_PROFIL.Length - 1).POLE_OBJEKTOV = Form1.EKVIDISTANTA_PRIAMKA_KRUH__VYSTUP_LEFT
-            Form1.UNIVERZALNY_PROFIL(Form1.UNIVERZALNY_PROFIL.Length - 1).NAZOV = "EKV_LK_LEFT"
-
-            ReDim Preserve Form1.UNIVERZALNY_PROFIL(0 To Form1.UNIVERZALNY_PROFIL.Length - 1 + 1)
-            Form1.UNIVERZALNY_PROFIL(Form1.UNIVERZALNY_PROFIL.Length - 1).POLE_OBJEKTOV = Form1.EKVIDISTANTA_PRIAMKA_KRUH__VYSTUP_RIGHT
-            Form1.UNIVERZALNY_PROFIL(Form1.UNIVERZALNY_PROFIL.Length - 1).NAZOV = "EKV_LK_RIGHT"
 
         End If
     End Sub

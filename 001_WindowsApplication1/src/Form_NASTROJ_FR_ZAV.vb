@@ -263,7 +263,7 @@ Public Class Form_NASTROJ_FR_ZAV
         e = Form1.OSETRENIE_KLAVESOVEHO_VSTUPU_KEYPRESS_NUMERIC_UPDOWN(e)
     End Sub
 
-    Private Sub NumericUpDown_STUPANIE_ZAV_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles NumericUpDown_priemer_stopky.KeyPress
+    Private Sub NumericUpDown_STUPANIE_ZAV_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
         e = Form1.OSETRENIE_KLAVESOVEHO_VSTUPU_KEYPRESS_NUMERIC_UPDOWN(e)
     End Sub
 

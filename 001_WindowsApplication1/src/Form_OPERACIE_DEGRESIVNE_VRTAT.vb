@@ -28,6 +28,7 @@ Public Class Form_OPERACIE_DEGRESIVNE_VRTAT
             ' Length on BODY and TVORIACE_PROFILY.
             ReDim Preserve Form1.POSTUP(index).OPERACIE_FREZA(Form1.POSTUP(index).OPERACIE_FREZA.Length - 1).BODY(-1)
             ReDim Preserve Form1.POSTUP(index).OPERACIE_FREZA(Form1.POSTUP(index).OPERACIE_FREZA.Length - 1).TVORIACE_PROFILY(-1)
+            ReDim Preserve Form1.POSTUP(index).OPERACIE_FREZA(Form1.POSTUP(index).OPERACIE_FREZA.Length - 1).PROFILY(-1)
             ReDim Preserve Form1.POSTUP(index).OPERACIE_FREZA(Form1.POSTUP(index).OPERACIE_FREZA.Length - 1).PREPINAC(0)
             ' PREPINAC(0) is True for a return to prejazd and False for a return to nabeh. Its
             ' Boolean default is False, so it reads False if neither radio button is checked.

@@ -44,6 +44,7 @@ Public Class Form_OPERACIE_NAVRTAT
             ' later Length checks work.
             ReDim Preserve Form1.POSTUP(I).OPERACIE_FREZA(Form1.POSTUP(I).OPERACIE_FREZA.Length - 1).BODY(-1)
             ReDim Preserve Form1.POSTUP(I).OPERACIE_FREZA(Form1.POSTUP(I).OPERACIE_FREZA.Length - 1).TVORIACE_PROFILY(-1)
+            ReDim Preserve Form1.POSTUP(I).OPERACIE_FREZA(Form1.POSTUP(I).OPERACIE_FREZA.Length - 1).PROFILY(-1)
             ReDim Preserve Form1.POSTUP(I).OPERACIE_FREZA(Form1.POSTUP(I).OPERACIE_FREZA.Length - 1).PREPINAC(0)
             ' PREPINAC(0) is True for a return to the prejazd plane and False for the nabeh plane.
             ' PREPINAC(1) records whether a dwell is used.

@@ -41,6 +41,7 @@ Public Class Form_OPERACIE_ZAVITOVAT
                 ReDim Preserve Form1.POSTUP(INDEX).OPERACIE_FREZA(Form1.POSTUP(INDEX).OPERACIE_FREZA.Length - 1).BODY(-1)
 
                 ReDim Preserve Form1.POSTUP(INDEX).OPERACIE_FREZA(Form1.POSTUP(INDEX).OPERACIE_FREZA.Length - 1).TVORIACE_PROFILY(-1)
+                ReDim Preserve Form1.POSTUP(INDEX).OPERACIE_FREZA(Form1.POSTUP(INDEX).OPERACIE_FREZA.Length - 1).PROFILY(-1)
 
                 ' PREPINAC layout: 0 is True to return to the clearance plane and False to return
                 ' to the approach. 1 is True when dwell is on. 2 is True for feed mode and False

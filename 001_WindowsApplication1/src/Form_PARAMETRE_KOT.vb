@@ -49,6 +49,15 @@ Public Class Form_PARAMETRE_KOT
 
 
         End If
+        If Form1.KOTA(j).UHLOVA_DVE_PRIAMKY_KOTA_JE Then
+            ListBox_BODY.Items.Clear()
+            ListBox_PRIAMKY.Items.Clear()
+            ListBox_KRUZNICE.Items.Clear()
+            ListBox_BODY.Items.Add("UMIESTNENIE: " & Form1.RETAZEC_BODU(Form1.KOTA(j).UHLOVA_DVE_PRIAMKY_KOTA.UMIESTNENIE_P))
+            ListBox_PRIAMKY.Items.Add(Form1.RETAZEC_PRIAMKY(Form1.KOTA(j).UHLOVA_DVE_PRIAMKY_KOTA.PRIMARNA_L) & " Index=: [" & Form1.INDEX_PRIAMKY_PODLA_ID(Form1.KOTA(j).UHLOVA_DVE_PRIAMKY_KOTA.PRIMARNA_L.ID) & "]")
+            ListBox_PRIAMKY.Items.Add(Form1.RETAZEC_PRIAMKY(Form1.KOTA(j).UHLOVA_DVE_PRIAMKY_KOTA.SEKUNDARNA_L) & " Index=: [" & Form1.INDEX_PRIAMKY_PODLA_ID(Form1.KOTA(j).UHLOVA_DVE_PRIAMKY_KOTA.SEKUNDARNA_L.ID) & "]")
+
+        End If
         If Form1.KOTA(j).DVE_SUSTREDNE_K_KOTA_JE Then
             ListBox_BODY.Items.Clear()
             ListBox_PRIAMKY.Items.Clear()

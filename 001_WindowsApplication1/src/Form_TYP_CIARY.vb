@@ -111,6 +111,7 @@ Public Class Form_TYP_CIARY
 
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button_ok.Click
         ' Only Ok writes back. Zrušiť and the title-bar close leave REFERENCNA_CIARA unchanged.
+        tc_form_typ_ciary.NAZOV = TextBox1.Text
         Form1.REFERENCNA_CIARA = tc_form_typ_ciary
         Form1.PROCEDURA_VYTVOR_IKONU_CIARY(tc_form_typ_ciary)
 

@@ -16,12 +16,11 @@ Public Class Form_draha_spirala
     End Sub
 
     ''' <summary>
-    ''' Stredovy bod sa urci nanovo: dalsi bod vybraty klikom (Form_detekovane_klikom, kontext
-    ''' STRED_DRAHA_SPIRALA) sa stane stredom spiraly.
+    ''' Stredovy bod sa urci nanovo: kym nie je definovany, klik do vykresu ponuka body v kontexte
+    ''' STRED_DRAHA_SPIRALA (Form1.KONTEXT_BODU_KLIKOM) a vybraty sa stane stredom spiraly.
     ''' </summary>
     Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
         Form1.FORMULAR_SPIRALA_START_BOD_DEFINOVANY = False
-        Form1.DEFINICIA_BODU_KLIKOM_RETAZEC_VSTUPU = "STRED_DRAHA_SPIRALA"
     End Sub
 
     Private Sub Form_draha_spirala_Load(sender As Object, e As EventArgs) Handles Me.Load

@@ -15,8 +15,8 @@ Public Class Form_dva_riadky_napojenie
         '##############################################################################################################################################################################################
         '################################# TOTO ZABEZPECI VYNULOVANIE SUSEDNYCH FORMULAROV PRE ODPOREDNOST, AK POUZIVATEL VYPNE FORMULAR PRE 2-Y RIADKOVE NAPOJENIE ##################################
         '##################### INAK OSTANE ZABUGOVANY AKTIVNY, LEN ZNEAKTIVENY ##########################################################################
-        Form1.FORMULAR_DVA_RIADKY_NAPOJENIE = True
-        Form1.FORMULAR_DVA_RIADKY_NAPOJENIE_ZOBRAZENY = True
+        Form1.FORMULAR_DVA_RIADKY_NAPOJENIE = False
+        Form1.FORMULAR_DVA_RIADKY_NAPOJENIE_ZOBRAZENY = False
         Form1.FORMULAR_DVA_RIADKY_NAPOJENIE_PRIAMKA1_DEFINOVANA = False
         Form1.FORMULAR_DVA_RIADKY_NAPOJENIE_PRIAMKA1 = Nothing
         Form1.FORMULAR_DVA_RIADKY_NAPOJENIE_PRIAMKA2_DEFINOVANA = False
@@ -150,9 +150,15 @@ Public Class Form_dva_riadky_napojenie
                         Exit Sub
                     End If
                     ' Both segments are trimmed in place at their stored indexes before the
-                    ' connecting element is added.
-                    Form1.UPRAV_PRIAMKU(vysledok.UPRAVENA_L1, Form1.FORMULAR_DVA_RIADKY_NAPOJENIE_PRIAMKA1_INDEX)
-                    Form1.UPRAV_PRIAMKU(vysledok.UPRAVENA_L2, Form1.FORMULAR_DVA_RIADKY_NAPOJENIE_PRIAMKA2_INDEX)
+                    ' connecting element is added. The result holds only coordinates, so each
+                    ' trimmed row keeps the ID, name and style of the picked row, and the joint
+                    ' takes the style of row 1.
+                    Dim U1 As Form1.USECKA = Form1.PRIAMKA(Form1.FORMULAR_DVA_RIADKY_NAPOJENIE_PRIAMKA1_INDEX)
+                    Dim U2 As Form1.USECKA = Form1.PRIAMKA(Form1.FORMULAR_DVA_RIADKY_NAPOJENIE_PRIAMKA2_INDEX)
+                    U1.X1 = vysledok.UPRAVENA_L1.X1 : U1.Y1 = vysledok.UPRAVENA_L1.Y1 : U1.X2 = vysledok.UPRAVENA_L1.X2 : U1.Y2 = vysledok.UPRAVENA_L1.Y2
+                    U2.X1 = vysledok.UPRAVENA_L2.X1 : U2.Y1 = vysledok.UPRAVENA_L2.Y1 : U2.X2 = vysledok.UPRAVENA_L2.X2 : U2.Y2 = vysledok.UPRAVENA_L2.Y2
+                    Form1.UPRAV_PRIAMKU(U1, Form1.FORMULAR_DVA_RIADKY_NAPOJENIE_PRIAMKA1_INDEX)
+                    Form1.UPRAV_PRIAMKU(U2, Form1.FORMULAR_DVA_RIADKY_NAPOJENIE_PRIAMKA2_INDEX)
 
                     ' The flags choose what is added: a straight one adds a segment and a smooth
                     ' one adds a circle. Any other combination only trims.
@@ -160,12 +166,14 @@ Public Class Form_dva_riadky_napojenie
                         Dim AAA(0) As Form1.USECKA
                         AAA(0) = vysledok.NAPOJENIE_USECKA
                         AAA(0).Nazov = "Napojenie dva riadky napojenie"
+                        AAA(0).FARBA = U1.FARBA : AAA(0).Hrubka_Ciary = U1.Hrubka_Ciary : AAA(0).Typ_Ciary = U1.Typ_Ciary
                         Form1.PRIPOJ_PRIAMKY_S_AUTENTICKYMI_ID_DO_PRIAMOK(AAA)
                     End If
 
                     If vysledok.NAPOJENIE_JE_NA_PRIAMO = False And vysledok.NAPOJENIE_JE_PLYNULE = True Then
                         Dim AAA(0) As Form1.KRUH
                         AAA(0) = vysledok.NAPOJENIE_KRUZNICA
+                        AAA(0).farba_ciary = U1.FARBA : AAA(0).hrubka_ciary = U1.Hrubka_Ciary : AAA(0).typ_ciary = U1.Typ_Ciary
                         Form1.PRIPOJ_KRUZNICE_S_AUTENTICKYMI_ID_DO_KRUZNIC(AAA)
                     End If
 

@@ -29,6 +29,56 @@ Partial Public Class Form_geometria_z_textu
 
     End Sub
 
+    ''' <summary>
+    ''' Ok vlozi nahlad (VKLADANIE_TEXTU_VYSTUP) do vykresu podla volieb: "na vystupe geometriu" ako
+    ''' usecky a obluky s nazvom geometrie a stylom referencnej ciary, "na vystupe profil" ako
+    ''' profily (kazdy obrys cez ROZBIT_GRUPU_PROFILOV_AK_MA_UZLY) s nazvom profilu. Zatvorenie
+    ''' formulara potom zrusi instrukciu a prekresli.
+    ''' </summary>
+    Private Sub Button_ok_Click(ByVal sender As Object, ByVal e As EventArgs)
+        Dim USECKY As New List(Of Form1.USECKA)
+        Dim OBLUKY As New List(Of Form1.KRUH)
+        Dim PROFILY As New List(Of Form1.UNIVERZALNY_PROFIL_STR)
+
+        For I = 0 To Form1.VKLADANIE_TEXTU_VYSTUP.Length - 1
+            Dim OBRYS As Form1.VYSTUP_TP = Nothing
+            OBRYS.USECKY = Form1.EXTRAHUJ_USECKY_Z_PROFULU(Form1.VKLADANIE_TEXTU_VYSTUP(I).O_P)
+            OBRYS.OBLUKY = Form1.EXTRAHUJ_KRUZNICE_Z_PROFULU(Form1.VKLADANIE_TEXTU_VYSTUP(I).O_P)
+            USECKY.AddRange(OBRYS.USECKY)
+            OBLUKY.AddRange(OBRYS.OBLUKY)
+            If CheckBox_na_vystupe_iba_profil.Checked = True Then
+                PROFILY.AddRange(Form1.ROZBIT_GRUPU_PROFILOV_AK_MA_UZLY(OBRYS))
+            End If
+        Next
+
+        If CheckBox_na_vystupe_iba_geometriu.Checked = True Then
+            Dim NOVE_USECKY() As Form1.USECKA = USECKY.ToArray
+            Dim NOVE_OBLUKY() As Form1.KRUH = OBLUKY.ToArray
+            For I = 0 To NOVE_USECKY.Length - 1
+                NOVE_USECKY(I).Nazov = TextBox_nazov_geometrie.Text
+                NOVE_USECKY(I).FARBA = Form1.REFERENCNA_CIARA.FARBA
+                NOVE_USECKY(I).Hrubka_Ciary = Form1.REFERENCNA_CIARA.HRUBKA
+                NOVE_USECKY(I).Typ_Ciary = Form1.REFERENCNA_CIARA.STYL
+            Next
+            For I = 0 To NOVE_OBLUKY.Length - 1
+                NOVE_OBLUKY(I).nazov = TextBox_nazov_geometrie.Text
+                NOVE_OBLUKY(I).farba_ciary = Form1.REFERENCNA_CIARA.FARBA
+                NOVE_OBLUKY(I).hrubka_ciary = Form1.REFERENCNA_CIARA.HRUBKA
+                NOVE_OBLUKY(I).typ_ciary = Form1.REFERENCNA_CIARA.STYL
+            Next
+            Form1.PRIPOJ_PRIAMKY_S_AUTENTICKYMI_ID_DO_PRIAMOK(NOVE_USECKY)
+            Form1.PRIPOJ_KRUZNICE_S_AUTENTICKYMI_ID_DO_KRUZNIC(NOVE_OBLUKY)
+        End If
+
+        If CheckBox_na_vystupe_iba_profil.Checked = True Then
+            Form1.PRIPOJ_UNIVERZALNE_PROFILY(PROFILY.ToArray, TextBox_nazov_profilu.Text)
+        End If
+
+        ' Historia pred zatvorenim, ktore zrusi instrukcie (ako v Form_ekvidistanta).
+        Form1.PROCEDURA_VYTVOR_HYSTORIU(Form1.PREKLAD_GEOMETRIA_Z_TEXTU)
+        Me.Close()
+    End Sub
+
     Private Sub FontDialog1_Apply(ByVal sender As Object, ByVal e As System.EventArgs)
 
 
@@ -50,7 +100,8 @@ Partial Public Class Form_geometria_z_textu
     End Sub
 
     Private Sub TextBox1_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TextBox_vkladany_text.TextChanged
-
+        ' Posledny napisany text sa vrati pri dalsom spusteni (ZAVED_INSTRUKCIU_VKLADANIE_TEXTU).
+        Form1.VKLADANIE_TEXTU_TEXT = TextBox_vkladany_text.Text
     End Sub
 
     Private Sub Form_geometria_z_textu_FormClosed(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed

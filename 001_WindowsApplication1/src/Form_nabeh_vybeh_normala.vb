@@ -14,6 +14,18 @@ Public Class Form_nabeh_vybeh_normala
     End Sub
 
     ''' <summary>
+    ''' Every way of closing ends the command, so the normal and its preview are not kept after the
+    ''' dialog is gone.
+    ''' </summary>
+    Private Sub Form_nabeh_vybeh_normala_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
+        Form1.NABEHOVE_PARAMETRE_Z_NORMALY = False
+        Form1.NABEHOVE_PARAMETRE_Z_NORMALY_FORMULAR_ZOBRAZENY = False
+        Form1.NABEHOVE_PARAMETRE_Z_NORMALY_FAZA = -1
+        Form1.NABEHOVE_PARAMETRE_Z_NORMALY_NORMALA_DEFINOVANA = False
+        Form1.KRESLIC()
+    End Sub
+
+    ''' <summary>
     ''' Reads every control, not only the one that changed, so each recalculation gets a full,
     ''' current set of parameters. If neither button of a pair is checked, JE_NABEH or STRANA keeps
     ''' its previous value.

@@ -73,7 +73,7 @@ Partial Class Form_ulozit_sprite
         Me.TextBox_nazov.Name = "TextBox_nazov"
         Me.TextBox_nazov.Size = New System.Drawing.Size(260, 20)
         Me.TextBox_nazov.TabIndex = 4
-        Me.TextBox_nazov.Text = ""
+        Me.TextBox_nazov.Text = "SKRIATOK"
         '
         'Button_zrusit
         '

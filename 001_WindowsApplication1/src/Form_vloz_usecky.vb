@@ -83,8 +83,9 @@ Public Class Form_vloz_usecky
         ' Segments and their indices go to the radius form only when it is open. Otherwise the
         ' selection lives only in Form1.
         If Form1.formular_vlozenie_radiusu_medzi_usecky = True Then
-            Form8_r_medzi_priamkami.PREBER_USECKY_Z_FORM_VLOZ_USECKY(USECKY_VYSELEKTOVANE)
+            ' Indexy idu prve: pridanie riadkov do zoznamu ho hned prekresli a DrawItem cita aj indexy.
             Form8_r_medzi_priamkami.PREBER_UNDEXI_Z_FORM_VLOZ_USECKY(INDEX_VYSELEKTOVANE)
+            Form8_r_medzi_priamkami.PREBER_USECKY_Z_FORM_VLOZ_USECKY(USECKY_VYSELEKTOVANE)
         End If
         PROCEDURA_VYNULUJ()
 

@@ -4,7 +4,7 @@
 ''' </summary>
 Public Class GeometriaTests
 
-    Private ReadOnly F As Form1 = WindowsApplication1.My.MyProject.Forms.Form1
+    Private ReadOnly F As Form1 = SPUSTENY_FORM1()
 
     Private Shared Function BOD(ByVal X As Double, ByVal Y As Double) As Form1.B
         Return New Form1.B With {.X = X, .Y = Y}

@@ -9,7 +9,7 @@ Public Class KreslicTests
     ''' nech je pociatok S (stred panela od Form1_Load) kdekolvek.
     ''' </summary>
     Private Function PRIPRAV_FORM1() As Form1
-        Dim F = WindowsApplication1.My.MyProject.Forms.Form1
+        Dim F = SPUSTENY_FORM1()
         F.NOVY_PROJEKT()
         Dim S As Form1.B = GetType(Form1).GetField("S", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(F)
         F.INDEX_POHLADU = 0

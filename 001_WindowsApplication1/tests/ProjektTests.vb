@@ -6,7 +6,7 @@ Public Class ProjektTests
 
     <Fact>
     Sub Ulozeny_projekt_otvoreny_po_novom_projekte_sa_vrati_rovnaky()
-        Dim F = WindowsApplication1.My.MyProject.Forms.Form1
+        Dim F = SPUSTENY_FORM1()
         Dim O = WindowsApplication1.My.MyProject.Forms.Form_OpenFile
 
         F.BOD = {New Form1.B With {.X = 1.5, .Y = -2.25, .Popis = "B1", .FARBA = Color.FromArgb(10, 20, 30), .X_Posun = 3, .Y_Posun = 4, .Mierka = 2, .Uhol = 15, .ID = 7, .KOTVA = True},
@@ -76,7 +76,7 @@ Public Class ProjektTests
 
     <Fact>
     Sub Chybajuci_predvoleny_subor_da_prazdny_projekt()
-        Dim F = WindowsApplication1.My.MyProject.Forms.Form1
+        Dim F = SPUSTENY_FORM1()
         F.BOD = {New Form1.B With {.X = 1, .Popis = "B1"}}
         F.PRIAMKA = {New Form1.USECKA With {.X2 = 1}}
         F.POHLAD = {New Form1.B With {.Popis = "A", .Mierka = 3}, New Form1.B With {.Popis = "B", .Mierka = 4}}
