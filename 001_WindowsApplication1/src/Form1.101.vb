@@ -225,11 +225,41 @@ Partial Public Class Form1
         End Using
     End Sub
 
+    ''' <summary>
+    ''' Nahlad drah nastroja z dialogu operacie: drahy s nabehom, vybehom a spiralou.
+    ''' </summary>
     Sub KRESLI_NAHLAD(ByVal G As Graphics, ByVal P() As UNIVERZALNY_PROFIL_STR)
         If P Is Nothing Then Exit Sub
-        For i = 0 To P.Length - 1
-            KRESLI_NAHLAD(G, P(i).POLE_OBJEKTOV)
-        Next
+        Using C As New Pen(Color.DarkOrange, 1)
+            For i = 0 To P.Length - 1
+                KRESLI_DRAHU(G, P(i), C)
+            Next
+        End Using
+    End Sub
+
+    ''' <summary>
+    ''' Draha nastroja perom C: najprv zarezanie po spirale (POLE_OBJEKTOV_OSTAVAJUCICH1 s klesajucim
+    ''' Z, ktore vystup NC berie namiesto drahy) sirokou fialovou ciarou pod drahou, potom nabeh,
+    ''' prvky drahy a vybeh.
+    ''' </summary>
+    Sub KRESLI_DRAHU(ByVal G As Graphics, ByVal P As UNIVERZALNY_PROFIL_STR, ByVal C As Pen)
+        If P.POLE_OBJEKTOV_OSTAVAJUCICH1 IsNot Nothing AndAlso P.POLE_OBJEKTOV_OSTAVAJUCICH1.Any(Function(O) O.START_P_Z_VALUE <> 0 Or O.END_P_Z_VALUE <> 0) Then
+            Using S As New Pen(Color.Magenta, 3)
+                KRESLI_OBJEKTY_PROFILU(G, P.POLE_OBJEKTOV_OSTAVAJUCICH1, S)
+            End Using
+        End If
+        KRESLI_NABEH_VYBEH(G, P.NABEH, C)
+        KRESLI_OBJEKTY_PROFILU(G, P.POLE_OBJEKTOV, C)
+        KRESLI_NABEH_VYBEH(G, P.VYBEH, C)
+    End Sub
+
+    ''' <summary>
+    ''' Nabeh (L_KOLME_PRIBLIZENIE, L_NABEH, obluk C) alebo vybeh (opacne); typ 2 ma iba L_NABEH.
+    ''' </summary>
+    Sub KRESLI_NABEH_VYBEH(ByVal G As Graphics, ByVal N As NABEH_VYBEH_STR, ByVal C As Pen)
+        If DLZKA_USECKY(N.L_KOLME_PRIBLIZENIE) > 0 Then KRESLI_USECKU(G, N.L_KOLME_PRIBLIZENIE, C)
+        If DLZKA_USECKY(N.L_NABEH) > 0 Then KRESLI_USECKU(G, N.L_NABEH, C)
+        KRESLI_KRUH(G, N.C.C, C)
     End Sub
 
     ''' <summary>
@@ -417,7 +447,7 @@ Partial Public Class Form1
                             With POSTUP(I_P).OPERACIE_FREZA(j)
                                 If .PROFILY IsNot Nothing Then
                                     For k = 0 To .PROFILY.Length - 1
-                                        KRESLI_OBJEKTY_PROFILU(G, .PROFILY(k).POLE_OBJEKTOV, C)
+                                        KRESLI_DRAHU(G, .PROFILY(k), C)
                                     Next
                                 End If
                                 If .BODY IsNot Nothing Then

@@ -16,6 +16,17 @@ Partial Public Class Form_NASTAVENIA
 
 #End Region
 
+    ''' <summary>
+    ''' Zatvorenie okna ho len skryje: emitory NC kodu a kreslenie citaju nastavenia priamo z jeho
+    ''' poli (predvolena instancia), zatvorenim by sa vratili na predvolene hodnoty.
+    ''' </summary>
+    Private Sub Form_NASTAVENIA_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+        If e.CloseReason = CloseReason.UserClosing Then
+            e.Cancel = True
+            Hide()
+        End If
+    End Sub
+
 #Region "GRAFICKE NASTAVENIA"
 
 #End Region

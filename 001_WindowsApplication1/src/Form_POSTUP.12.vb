@@ -84,6 +84,10 @@ Partial Public Class Form_POSTUP
             Form_OPERACIE_RIADKOVAT_HRANU.BringToFront()
             BUDE_OTVOREN = True
         End If
+        If Form1.FORMULAR_OPERACIA_RIADKOVAT_ZAOBLENIE = True And Form1.FORMULAR_OPERACIA_RIADKOVAT_ZAOBLENIE_FORMULAR_ZOBRAZENY = True Then
+            Form_OPERACIE_RIADKOVAT_ZAOBLENIE.BringToFront()
+            BUDE_OTVOREN = True
+        End If
         If Form1.FORMULAR_OPERACIA_ZAPICH = True And Form1.FORMULAR_OPERACIA_ZAPICH_FORMULAR_ZOBRAZENY = True Then
             Form_OPERACIE_ZAPICH.BringToFront()
             BUDE_OTVOREN = True

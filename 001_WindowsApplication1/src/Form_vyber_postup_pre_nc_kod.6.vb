@@ -36,8 +36,9 @@ Partial Public Class Form_vyber_postup_pre_nc_kod
         Form_POCITADLO_RIADKOV.Close()
         Me.Cursor = Cursors.Arrow
 
-        ' simulator je editor NC kodu (editor_cnc.exe) vedla programu, otvori subor z prikazoveho riadku
-        If CheckBox_otvorit_simulator.Checked = True And FANUC = True Then
+        ' simulator (len FANUC, dialog ho pri HEIDENHAIN odskrtne) je editor NC kodu editor_cnc.exe
+        ' vedla programu, otvori subor z prikazoveho riadku
+        If CheckBox_otvorit_simulator.Checked = True Then
             OTVOR_SIMULATOR(PROGRAM, Form1.POSTUP(INDEX_POSTUPU).NAZOV_POSTUPU)
         End If
 
@@ -203,14 +204,16 @@ Partial Public Class Form_vyber_postup_pre_nc_kod
         Dim NUL_BOD As Form1.POCIATOK_FREZOVANIA = Form1.POSTUP(P).NUL_BOD
         Dim PREJAZD As Double = O.PLAVAJUCE_CISLO(0)
         Dim POVRCH, NABEH, HLBKA, POSUV, ZABER, VYDRZ As Double
-        Dim S_VYDRZOU As Boolean = O.PREPINAC(1)
+        ' casova vydrz (PREPINAC(1)) maju navrtavanie a zavitovanie, degresivne vrtanie nie
+        Dim S_VYDRZOU As Boolean = False
+        If O.OPERACIA <> 11 Then S_VYDRZOU = O.PREPINAC(1)
         If O.OPERACIA = 10 Then
             NABEH = O.PLAVAJUCE_CISLO(1) : POVRCH = O.PLAVAJUCE_CISLO(2) : HLBKA = O.PLAVAJUCE_CISLO(3) : POSUV = O.PLAVAJUCE_CISLO(4) : VYDRZ = O.PLAVAJUCE_CISLO(5)
             ZABER = Math.Abs(HLBKA - POVRCH)
         Else
             POVRCH = O.PLAVAJUCE_CISLO(1) : HLBKA = O.PLAVAJUCE_CISLO(2) : NABEH = O.PLAVAJUCE_CISLO(3)
         End If
-        If O.OPERACIA = 11 Then ZABER = O.PLAVAJUCE_CISLO(4) : POSUV = O.PLAVAJUCE_CISLO(5) : S_VYDRZOU = False
+        If O.OPERACIA = 11 Then ZABER = O.PLAVAJUCE_CISLO(4) : POSUV = O.PLAVAJUCE_CISLO(5)
         ' zavitovanie: PREPINAC(2) posuvom, inak stupanim na otacku
         Dim STUPANIE As Double
         If O.OPERACIA = 12 Then
@@ -309,6 +312,9 @@ Partial Public Class Form_vyber_postup_pre_nc_kod
         Dim NC As String = NC_RIADOK(RIADOK, FANUC, KOMENTAR(O.RETAZEC(0), FANUC))
         If O.PROFILY Is Nothing Then Return NC
         For Each DRAHA As Form1.UNIVERZALNY_PROFIL_STR In O.PROFILY
+            ' drazka wave: pohyb nastroja (vlny a prejazdy) je v POLE_OBJEKTOV_OSTAVAJUCICH1,
+            ' POLE_OBJEKTOV je os drazky
+            If O.OPERACIA = 23 AndAlso DRAHA.POLE_OBJEKTOV_OSTAVAJUCICH1 IsNot Nothing AndAlso DRAHA.POLE_OBJEKTOV_OSTAVAJUCICH1.Length > 0 Then DRAHA.POLE_OBJEKTOV = DRAHA.POLE_OBJEKTOV_OSTAVAJUCICH1
             Dim ZABERY_DRAHY() As Form1.CIELOVE_PARAMETRE_Z_STR = ZABERY
             If DRAHA.VYSKY_Z IsNot Nothing AndAlso DRAHA.VYSKY_Z.Length > 0 Then ZABERY_DRAHY = DRAHA.VYSKY_Z
             NC += NC_DRAHA(P, RIADOK, FANUC, DRAHA, ZABERY_DRAHY, VH.PREJAZD, POSUV, PRISUV, S_KOREKCIOU, REGISTER_D)

@@ -206,6 +206,24 @@ Public Class NcKodTests
     End Sub
 
     <Fact>
+    Sub Kody_z_okna_Nastavenie_idu_do_programu_aj_po_jeho_zatvoreni()
+        POSTUP_S_KONTUROU()
+        Dim N = WindowsApplication1.My.MyProject.Forms.Form_NASTAVENIA
+        N.Show()
+        N.TextBox_fanuc_krekcia_polomeru_zlava.Text = "G41.1"
+        N.TextBox_fanuc_vymena_nastroja.Text = "M6"
+        N.Close()
+        Try
+            Dim PROGRAM As String = V.NC_KOD_POSTUPU(0, True)
+            Assert.Contains("N0003 T3 M6" & Environment.NewLine, PROGRAM)
+            Assert.Contains(" G01 G41.1 D3 ", PROGRAM)
+        Finally
+            N.TextBox_fanuc_krekcia_polomeru_zlava.Text = "G41"
+            N.TextBox_fanuc_vymena_nastroja.Text = "M06"
+        End Try
+    End Sub
+
+    <Fact>
     Sub HEIDENHAIN_kontura_ma_bloky_L_a_C_cislovane_od_nuly()
         Dim KROK = POSTUP_S_KONTUROU()
         Dim PROGRAM As String = V.NC_KOD_POSTUPU(0, False)
@@ -229,7 +247,7 @@ Public Class NcKodTests
     End Sub
 
     <Fact>
-    Sub Navrtavanie_je_vrtaci_cyklus_na_dierach_oboch_syntaxi()
+    Sub Navrtavanie_a_degresivne_vrtanie_su_vrtacie_cykly_na_dierach_oboch_syntaxi()
         POSTUP_S_NASTROJOM(1, P.Panel_nastroj_vrtak)
         UDALOST(P.Panel_OPERACIE1, "OnDoubleClick")
         Dim D = WindowsApplication1.My.MyProject.Forms.Form_OPERACIE_NAVRTAT
@@ -239,6 +257,10 @@ Public Class NcKodTests
         D.NumericUpDown_startovacia_rovina.Value = 0
         D.NumericUpDown_cielova_hlbka.Value = -5
         D.Button_ok.PerformClick()
+        ' degresivne vrtanie tych istych dier: hlbka zaberu, bez casovej vydrze
+        UDALOST(P.Panel_OPERACIE2, "OnDoubleClick")
+        F.FORMULAR_OPERACIA_VRTANIE_DEGRESIVNE_VRTANIE_DIER_B = {BOD(15, 25), BOD(45, 55)}
+        WindowsApplication1.My.MyProject.Forms.Form_OPERACIE_DEGRESIVNE_VRTAT.Button_ok.PerformClick()
 
         Dim R = RIADKY(V.NC_KOD_POSTUPU(0, True))
         Dim CYKLUS = Array.FindIndex(R, Function(X) X.Contains(" G81 "))
@@ -246,6 +268,7 @@ Public Class NcKodTests
         Assert.EndsWith(" G98 G81 X5.000 Y5.000 Z-5.000 R2.000 F200.000", R(CYKLUS))
         Assert.EndsWith(" X35.000 Y35.000", R(CYKLUS + 1))
         Assert.EndsWith(" G80", R(CYKLUS + 2))
+        Assert.Contains(R, Function(X) X.EndsWith(" G98 G83 X5.000 Y5.000 Z-10.000 R2.000 Q2.000 F350.000"))
 
         Dim H = RIADKY(V.NC_KOD_POSTUPU(0, False))
         Dim DEF = Array.FindIndex(H, Function(X) X.EndsWith(" CYCL DEF 200"))
@@ -254,6 +277,9 @@ Public Class NcKodTests
         Assert.Contains(" Q204=50.000", H(DEF + 7))
         Assert.EndsWith(" L X5.000 Y5.000 R0 F MAX M99", H(DEF + 9))
         Assert.EndsWith(" L X35.000 Y35.000 R0 F MAX M99", H(DEF + 10))
+        Dim DEF2 = Array.FindLastIndex(H, Function(X) X.EndsWith(" CYCL DEF 200"))
+        Assert.EndsWith(" Q201=-10.000", H(DEF2 + 2))
+        Assert.EndsWith(" Q202=2.000", H(DEF2 + 4))
     End Sub
 
     <Fact>

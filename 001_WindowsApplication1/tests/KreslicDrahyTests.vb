@@ -1,0 +1,132 @@
+''' <summary>
+''' KRESLIC kresli drahy aktualneho postupu a nahlad dialogu operacie aj s nabehom, vybehom a
+''' zarezanim po spirale; stavovy riadok ukazuje pocty prvkov po kazdej uprave modelu.
+''' </summary>
+Public Class KreslicDrahyTests
+    Implements IDisposable
+
+    Private ReadOnly F As Form1 = SPUSTENY_FORM1()
+
+    ''' <summary>
+    ''' Pohlad s mierkou 4 tak, ze bod vykresu (x, y) je na paneli (300 + 4x, 400 - 4y).
+    ''' </summary>
+    Sub New()
+        F.NOVY_PROJEKT()
+        F.ZRUS_VSETKY_INSTRUKCIE()
+        Dim S As Form1.B = GetType(Form1).GetField("S", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(F)
+        F.POHLAD(0).X_Posun = 300 - S.X
+        F.POHLAD(0).Y_Posun = S.Y - 400
+        F.POHLAD(0).Mierka = 4
+        F.GRID_LOCKING = False
+        F.SMOT = Drawing2D.SmoothingMode.None
+        F.FARBA_POZADIA = Color.White
+    End Sub
+
+    Sub Dispose() Implements IDisposable.Dispose
+        F.ZRUS_VSETKY_INSTRUKCIE()
+        F.NOVY_PROJEKT()
+    End Sub
+
+    Private Function PIXEL(ByVal X As Double, ByVal Y As Double) As Color
+        Return F.BITMAPA_PANELU.GetPixel(CInt(Math.Round(300 + 4 * X)), CInt(Math.Round(400 - 4 * Y)))
+    End Function
+
+    Private Function JE(ByVal FARBA As Color, ByVal X As Double, ByVal Y As Double) As Boolean
+        Dim C = PIXEL(X, Y)
+        Return C.R = FARBA.R And C.G = FARBA.G And C.B = FARBA.B
+    End Function
+
+    ''' <summary>
+    ''' Farba FARBA do 2 px zvislo od bodu (x, y) vykresu (siroka ciara spiraly pod drahou).
+    ''' </summary>
+    Private Function JE_PRI(ByVal FARBA As Color, ByVal X As Double, ByVal Y As Double) As Boolean
+        For D = -2 To 2
+            If JE(FARBA, X, Y + D / 4) Then Return True
+        Next
+        Return False
+    End Function
+
+    ''' <summary>
+    ''' Po KRESLIC su stred obluka nabehu, stred L_NABEH a L_KOLME_PRIBLIZENIE (body mimo samotnej
+    ''' drahy) vo farbe drahy a pri spodnej strane drahy (y = -5) je draha aj siroka spirala pod nou.
+    ''' </summary>
+    Private Sub KRESLENA(ByVal D As Form1.UNIVERZALNY_PROFIL_STR, ByVal FARBA As Color)
+        F.KRESLIC()
+        Dim L = D.NABEH.L_NABEH
+        Dim KP = D.NABEH.L_KOLME_PRIBLIZENIE
+        For Each B In {F.PARAMETER_C_CENTER_P(D.NABEH.C.C), New Form1.B With {.X = (L.X1 + L.X2) / 2, .Y = (L.Y1 + L.Y2) / 2}, New Form1.B With {.X = (KP.X1 + KP.X2) / 2, .Y = (KP.Y1 + KP.Y2) / 2}}
+            Assert.True(JE(FARBA, B.X, B.Y), "nabeh v " & B.X & ", " & B.Y)
+        Next
+        Assert.True(JE_PRI(Color.Magenta, 30, -5))
+        Assert.True(JE_PRI(FARBA, 30, -5))
+    End Sub
+
+    <Fact>
+    Sub Draha_kontury_kresli_nabeh_oblukom_a_spiralu_v_nahlade_aj_v_postupe()
+        ' stvorec 0..40 x 0..40; profilovanie zvonka frezou 10 ide po y = -5 pod spodnou stranou
+        Dim O As New List(Of Form1.OBJEKTY_PROFILU)
+        Dim V = {New Form1.B With {.X = 0, .Y = 0}, New Form1.B With {.X = 40, .Y = 0}, New Form1.B With {.X = 40, .Y = 40}, New Form1.B With {.X = 0, .Y = 40}}
+        For I = 0 To 3
+            O.Add(New Form1.OBJEKTY_PROFILU With {.JE_L = True, .L = F.PRIAMKA_Z_DVOCH_BODOV(V(I), V((I + 1) Mod 4)), .START_P = V(I), .END_P = V((I + 1) Mod 4), .START_P_USED = True, .END_P_USED = True})
+        Next
+        Dim PR = F.LEGITIMIZUJ_PROFIL(F.UNIVERZALNY_PROFIL_Z_POLA_OBJEKTOV(O.ToArray()))
+        PR.NAZOV = "STVOREC"
+        F.UNIVERZALNY_PROFIL = {PR}
+        F.NULOVY_BOD = {New Form1.POCIATOK_FREZOVANIA With {.NAZOV = "NB1", .POCIATOK = V(0), .SMER = V(1)}}
+        F.POSTUP = {New Form1.OBRABACI_POSTUP With {.NAZOV_POSTUPU = "POSTUP1", .NUL_BOD = F.NULOVY_BOD(0), .OPERACIE_FREZA = {}}}
+
+        ' postup, freza priemeru 10 z jej dialogu a operacia profilovania tak, ako ich otvara pouzivatel
+        F.ZAVED_INSTRUKCIU_POSTUP()
+        Dim P = WindowsApplication1.My.MyProject.Forms.Form_POSTUP
+        UDALOST(P.Panel_nastroj_freza, "OnDoubleClick")
+        WindowsApplication1.My.MyProject.Forms.Form_NASTROJ_FR_VAL.NumericUpDown_PRIEMER.Value = 10
+        WindowsApplication1.My.MyProject.Forms.Form_NASTROJ_FR_VAL.Button_ok.PerformClick()
+        UDALOST(P.Panel_nastroj_freza, "OnClick")
+        UDALOST(P.Panel_OPERACIE2, "OnDoubleClick")
+        Dim D = WindowsApplication1.My.MyProject.Forms.Form_OPERACIE_PROFILOVAT
+        D.Button_pridaj_profil.PerformClick()
+        Dim L = WindowsApplication1.My.MyProject.Forms.Form_LIST_PROFILOV
+        L.ComboBox1.SelectedIndex = 0
+        L.Button_OK.PerformClick()
+        L.Close()
+        D.RadioButton_strana_B.Checked = True
+        D.CheckBox_s_korekciou.Checked = False
+        D.NumericUpDown_pridavok_XY.Value = 0
+        D.ComboBox_typ_nabehu.SelectedIndex = 1
+        D.NumericUpDown_uhol_nabehu.Value = 90
+        D.NumericUpDown_nabeh_R.Value = 10
+        D.NumericUpDown_dlzka_nabehu.Value = 5
+        D.NumericUpDown_kolme_priblizenie_nabeh.Value = 3
+        D.NumericUpDown_start_hlbka.Value = 0
+        D.NumericUpDown_cielova_hlbka.Value = -6
+        D.NumericUpDown_ubytok_na_zaber.Value = 3
+        D.CheckBox_po_spirale.Checked = True
+
+        ' nahlad dialogu: oranzova draha s nabehom, spirala siroko fialovo pod nou
+        Dim NAHLAD = Assert.Single(F.FORMULAR_OPERACIA_PROFILOVAT_PROFILY_VYSTUP)
+        Assert.Equal(10.0, NAHLAD.NABEH.C.C.Polomer, 6)
+        Assert.NotEmpty(NAHLAD.POLE_OBJEKTOV_OSTAVAJUCICH1)
+        KRESLENA(NAHLAD, Color.DarkOrange)
+
+        ' po OK je draha v kroku postupu a kresli sa modro
+        D.Button_OK.PerformClick()
+        Dim DRAHA = Assert.Single(F.POSTUP(0).OPERACIE_FREZA.Last().PROFILY)
+        KRESLENA(DRAHA, Color.Blue)
+        ' mimo drahy a nabehu ostava pozadie
+        Assert.True(JE(Color.White, 20, 20))
+    End Sub
+
+    <Fact>
+    Sub Stavovy_riadok_ukazuje_pocty_po_uprave_a_po_novom_projekte()
+        Assert.Contains(F.PREKLAD_STAVOVY_RIADOK_BODY & "[0]", F.Stavovy_riadok.Text)
+        F.ZAVED_INSTRUKCIU_KRESLENIE_BODU()
+        ' panel (340, 360) je v pohlade bod (10, 10)
+        UDALOST(F.Panel1, "OnClick", New MouseEventArgs(MouseButtons.Left, 1, 340, 360, 0))
+        Assert.Single(F.BOD)
+        Assert.Contains(F.PREKLAD_STAVOVY_RIADOK_BODY & "[1]", F.Stavovy_riadok.Text)
+        F.ZRUS_VSETKY_INSTRUKCIE()
+        F.NOVY_PROJEKT()
+        Assert.Contains(F.PREKLAD_STAVOVY_RIADOK_BODY & "[0]", F.Stavovy_riadok.Text)
+    End Sub
+
+End Class
