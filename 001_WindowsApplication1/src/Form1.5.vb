@@ -1186,6 +1186,8 @@ Partial Public Class Form1
                 VLASTNOSTI_INTERPOLACIE_PRIAMKY_PRIAMKA = PRIAMKA(I)
                 VLASTNOSTI_INTERPOLACIE_PRIAMKY_PRIAMKA_DEFINOVANA = True
             ElseIf Not VLASTNOSTI_INTERPOLACIE_PRIAMKY_STARTOVACI_BOD_DEFINOVANY Then
+                ' startovaci bod je detegovany bod prvku, nie volny bod roviny
+                If DETEKUJ_KLIKOM().Length < 2 Then Exit Sub
                 VLASTNOSTI_INTERPOLACIE_PRIAMKY_STARTOVACI_BOD = BOD_KLIKU()
                 VLASTNOSTI_INTERPOLACIE_PRIAMKY_STARTOVACI_BOD_DEFINOVANY = True
             End If
@@ -1199,6 +1201,8 @@ Partial Public Class Form1
                 VLASTNOSTI_INTERPOLACIE_OBLUKU__OBLUK = KRUZNICA(I)
                 VLASTNOSTI_INTERPOLACIE_OBLUKU__OBLUK_DEFINOVANY = True
             ElseIf Not VLASTNOSTI_INTERPOLACIE_OBLUKU_STARTOVACI_BOD_DEFINOVANY Then
+                ' startovaci bod je detegovany bod prvku, nie volny bod roviny
+                If DETEKUJ_KLIKOM().Length < 2 Then Exit Sub
                 VLASTNOSTI_INTERPOLACIE_OBLUKU_STARTOVACI_BOD = BOD_KLIKU()
                 VLASTNOSTI_INTERPOLACIE_OBLUKU_STARTOVACI_BOD_DEFINOVANY = True
             End If
@@ -1228,6 +1232,8 @@ Partial Public Class Form1
         If VKLADANIE_TEXTU And Not VKLADANIE_TEXTU_BOD_DEFINOVANY Then
             VKLADANIE_TEXTU_BOD = BOD_KLIKU()
             VKLADANIE_TEXTU_BOD_DEFINOVANY = True
+            Form_geometria_z_textu.Label_bod_x.Text = VKLADANIE_TEXTU_BOD.X.ToString
+            Form_geometria_z_textu.Label_bod_y.Text = VKLADANIE_TEXTU_BOD.Y.ToString
             Form_geometria_z_textu.AKTUALIZUJ_NAHLAD()
             Exit Sub
         End If

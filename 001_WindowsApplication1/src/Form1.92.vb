@@ -16,7 +16,7 @@ Partial Public Class Form1
     Public FORMULAR_ZMENA_MIERKY_VYSTUP_USECKA() As USECKA
 
     Public FORMULAR_PARAMETRE_CYKLU_WAVE As Boolean
-    Public FORMULAR_PARAMETRE_CYKLU_WAVE_PROFILY() As String
+    Public FORMULAR_PARAMETRE_CYKLU_WAVE_PROFILY() As String = {}
 
     ''' <summary>
     ''' Builds an arc from its centre, start, end and turning direction. Two three-point arcs

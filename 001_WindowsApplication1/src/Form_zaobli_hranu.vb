@@ -77,6 +77,7 @@ Public Class Form_zaobli_hranu
                 d(0).nazov = Form1.PREKLAD_ZAOBLIT_HRANU_VYSLEDNY_OBLUK_NAZOV
 
                 Form1.PRIPOJ_KRUZNICE_S_AUTENTICKYMI_ID_DO_KRUZNIC(d)
+                Form1.PROCEDURA_VYTVOR_HYSTORIU(Form1.PREKLAD_ZAOBLIT_HRANU)
             End If
             ' Resizing to -1 leaves the point-marker array empty, even when nothing was applied.
             ReDim Preserve Form1.ZNACKA_BODU(-1)

@@ -1,93 +1,34 @@
-Imports System.Reflection
-
 ''' <summary>
-''' Issue 9: operacie postupu pocitaju drahy nastroja. Kazda operacia ide cestou programu: nastroj v
-''' postupe, dvojklik na panel operacie vo Form_POSTUP, profil z Form_LIST_PROFILOV (alebo stred
-''' zavitu z Form_detekovane_klikom), OK dialogu; ulozeny krok nesie drahu z ULOZ_INSTRUKCIU_*_POSTUP.
+''' Issue 9: operacie postupu pocitaju drahy nastroja. Kazda operacia ide cestou programu: nulovy bod
+''' a postup z ich panelov, nastroj z jeho dialogu, dvojklik na panel operacie vo Form_POSTUP, profil
+''' z Form_LIST_PROFILOV (alebo stred zavitu klikom do vykresu), OK dialogu; ulozeny krok nesie drahu
+''' z ULOZ_INSTRUKCIU_*_POSTUP.
 ''' </summary>
 Public Class OperacieTests
-    Implements IDisposable
 
-    Private ReadOnly F As Form1 = WindowsApplication1.My.MyProject.Forms.Form1
-    Private ReadOnly P As Form_POSTUP = WindowsApplication1.My.MyProject.Forms.Form_POSTUP
+    Private ReadOnly F As Form1 = SPUSTENY_FORM1()
+    Private ReadOnly FORMY As WindowsApplication1.My.MyProject.MyForms = WindowsApplication1.My.MyProject.Forms
+    Private P As Form_POSTUP
 
     ''' <summary>
-    ''' Texty dialogov (naplnaju aj zoznamy typov nabehu) a ikony (zoznamy profilov ich kreslia),
-    ''' ktore inak da start programu; po teste sa vratia na Nothing.
+    ''' Profily P0 (stvorec 0..40 x 0..40) a P1 (uhol (0,0)-(40,0)-(40,40)) pridane, ako ich pridava
+    ''' program.
     ''' </summary>
-    Private ReadOnly DOPLNENE As New List(Of FieldInfo)
-
     Sub New()
-        For Each POLE In GetType(Form1).GetFields(BindingFlags.Public Or BindingFlags.Instance)
-            If POLE.GetValue(F) IsNot Nothing Then Continue For
-            If POLE.FieldType Is GetType(String) AndAlso POLE.Name.StartsWith("PREKLAD_") Then POLE.SetValue(F, POLE.Name) : DOPLNENE.Add(POLE)
-            If POLE.FieldType Is GetType(Bitmap) Then POLE.SetValue(F, New Bitmap(16, 16)) : DOPLNENE.Add(POLE)
-        Next
-        F.UNIVERZALNY_PROFIL = {PROFIL_Z_BODOV("STVOREC", True, 0, 0, 40, 0, 40, 40, 0, 40), PROFIL_Z_BODOV("UHOL", False, 0, 0, 40, 0, 40, 40)}
+        F.PRIPOJ_UNIVERZALNE_PROFILY({PROFIL_Z_BODOV("STVOREC", True, 0, 0, 40, 0, 40, 40, 0, 40), PROFIL_Z_BODOV("UHOL", False, 0, 0, 40, 0, 40, 40)}, "P")
     End Sub
 
     ''' <summary>
-    ''' Dialog, ktory test nechal otvoreny (neuspesny test), by blokoval dalsie operacie postupu.
-    ''' Texty a ikony doplnene testom sa vratia na Nothing.
+    ''' Postup na nulovom bode (0, 0) s frezou (alebo T-frezou) priemeru PRIEMER a polomeru rohu
+    ''' RADIUS zvolenou pre dalsiu operaciu.
     ''' </summary>
-    Sub Dispose() Implements IDisposable.Dispose
-        For Each OKNO In Application.OpenForms.Cast(Of Form)().ToList()
-            If OKNO IsNot F And OKNO IsNot P Then OKNO.Close()
-        Next
-        For Each POLE In DOPLNENE
-            POLE.SetValue(F, Nothing)
-        Next
-    End Sub
-
-    Friend Shared Sub UDALOST(ByVal C As Control, ByVal NAZOV As String)
-        GetType(Control).GetMethod(NAZOV, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(C, New Object() {EventArgs.Empty})
-    End Sub
-
-    Private Shared Function BOD(ByVal X As Double, ByVal Y As Double) As Form1.B
-        Return New Form1.B With {.X = X, .Y = Y}
-    End Function
-
-    ''' <summary>
-    ''' Retazec useciek cez body; uzatvoreny prejde LEGITIMIZUJ_PROFIL ako profil programu.
-    ''' </summary>
-    Friend Function PROFIL_Z_BODOV(ByVal NAZOV As String, ByVal UZATVORENY As Boolean, ByVal ParamArray XY() As Double) As Form1.UNIVERZALNY_PROFIL_STR
-        Dim O As New List(Of Form1.OBJEKTY_PROFILU)
-        Dim N As Integer = XY.Length \ 2
-        Dim POCET As Integer = If(UZATVORENY, N, N - 1)
-        For I = 0 To POCET - 1
-            Dim A = BOD(XY(2 * I), XY(2 * I + 1))
-            Dim B = BOD(XY(2 * ((I + 1) Mod N)), XY(2 * ((I + 1) Mod N) + 1))
-            O.Add(New Form1.OBJEKTY_PROFILU With {.JE_L = True, .L = F.PRIAMKA_Z_DVOCH_BODOV(A, B), .START_P = A, .END_P = B,
-                  .START_P_USED = UZATVORENY Or I > 0, .END_P_USED = UZATVORENY Or I < POCET - 1})
-        Next
-        Dim PR = F.UNIVERZALNY_PROFIL_Z_POLA_OBJEKTOV(O.ToArray())
-        If UZATVORENY Then PR = F.LEGITIMIZUJ_PROFIL(PR)
-        PR.NAZOV = NAZOV
-        Return PR
-    End Function
-
-    ''' <summary>
-    ''' Postup s nulovym bodom a nastrojom (kod 2 freza, 3 T-freza, 4 zavitova freza) vybraty vo
-    ''' Form_POSTUP, nastroj zvoleny klikom na jeho panel.
-    ''' </summary>
-    Friend Sub POSTUP_S_NASTROJOM(ByVal KOD As Integer, ByVal PRIEMER As Double, ByVal RADIUS As Double, ByVal PANEL_NASTROJA As Control)
-        F.NULOVY_BOD = {New Form1.POCIATOK_FREZOVANIA With {.NAZOV = "NB1", .POCIATOK = BOD(0, 0), .SMER = BOD(10, 0)}}
-        Dim NASTROJ As New Form1.FREZOVACIE_OPERACIE With {.OPERACIA = KOD, .RETAZEC = {"NASTROJ"}, .PREPINAC = {},
-            .CELE_CISLO = {3000, 1}, .PLAVAJUCE_CISLO = {PRIEMER, RADIUS, 2}, .BODY = {}, .TVORIACE_PROFILY = {}}
-        F.POSTUP = {New Form1.OBRABACI_POSTUP With {.NAZOV_POSTUPU = "POSTUP1", .NUL_BOD = F.NULOVY_BOD(0), .OPERACIE_FREZA = {NASTROJ}}}
-        P.ComboBox_POSTUP.Items.Clear()
-        P.ComboBox_POSTUP.Items.Add("POSTUP1")
-        P.ComboBox_POSTUP.SelectedIndex = 0
-        F.OBNOV_LISTBOX_POSTUP()
-        UDALOST(PANEL_NASTROJA, "OnClick")
-    End Sub
-
-    Friend Sub VYBER_PROFIL(ByVal TLACIDLO_PRIDAJ As Button, ByVal INDEX As Integer)
-        TLACIDLO_PRIDAJ.PerformClick()
-        Dim L = WindowsApplication1.My.MyProject.Forms.Form_LIST_PROFILOV
-        L.ComboBox1.SelectedIndex = INDEX
-        L.Button_OK.PerformClick()
-        L.Close()
+    Private Sub POSTUP_S_FREZOU(ByVal PRIEMER As Decimal, Optional ByVal RADIUS As Decimal = 0, Optional ByVal T_FREZA As Boolean = False)
+        P = NOVY_POSTUP(0, 0)
+        If T_FREZA Then
+            NASTROJ(P.Panel_nastroj_T_fr, FORMY.Form_NASTROJ_FR_T, PRIEMER)
+        Else
+            NASTROJ(P.Panel_nastroj_freza, FORMY.Form_NASTROJ_FR_VAL, PRIEMER, RADIUS)
+        End If
     End Sub
 
     Private Function ULOZENY_KROK() As Form1.FREZOVACIE_OPERACIE
@@ -129,9 +70,9 @@ Public Class OperacieTests
 
     <Fact>
     Sub Profilovanie_stvorca_frezou_10_je_kontura_5_mm_von_v_kazdom_zabere()
-        POSTUP_S_NASTROJOM(2, 10, 0, P.Panel_nastroj_freza)
+        POSTUP_S_FREZOU(10)
         UDALOST(P.Panel_OPERACIE2, "OnDoubleClick")
-        Dim D = WindowsApplication1.My.MyProject.Forms.Form_OPERACIE_PROFILOVAT
+        Dim D = FORMY.Form_OPERACIE_PROFILOVAT
         VYBER_PROFIL(D.Button_pridaj_profil, 0)
         D.NumericUpDown_pridavok_XY.Value = 0
         D.CheckBox_s_korekciou.Checked = False
@@ -158,9 +99,9 @@ Public Class OperacieTests
 
     <Fact>
     Sub Zapich_T_frezou_na_otvorenom_profile_je_odsadeny_a_predlzeny()
-        POSTUP_S_NASTROJOM(3, 10, 0, P.Panel_nastroj_T_fr)
+        POSTUP_S_FREZOU(10, T_FREZA:=True)
         UDALOST(P.Panel_OPERACIE1, "OnDoubleClick")
-        Dim D = WindowsApplication1.My.MyProject.Forms.Form_OPERACIE_ZAPICH
+        Dim D = FORMY.Form_OPERACIE_ZAPICH
         VYBER_PROFIL(D.Button_pridaj_profil, 1)
         D.NumericUpDown_pridavok_XY.Value = 0
         D.CheckBox_s_korekciou.Checked = False
@@ -186,9 +127,9 @@ Public Class OperacieTests
 
     <Fact>
     Sub Frezovanie_roviny_kryje_stvorec_riadkami_s_roztecou_z_priemeru()
-        POSTUP_S_NASTROJOM(2, 10, 0, P.Panel_nastroj_freza)
+        POSTUP_S_FREZOU(10)
         UDALOST(P.Panel_OPERACIE1, "OnDoubleClick")
-        Dim D = WindowsApplication1.My.MyProject.Forms.Form_OPERACIE_FREZOVAT_ROVINU
+        Dim D = FORMY.Form_OPERACIE_FREZOVAT_ROVINU
         VYBER_PROFIL(D.Button_pridaj_profil, 0)
         D.NumericUpDown_uhol_riadkov.Value = 0
         D.NumericUpDown_roztec_riadkov_percenta.Value = 50
@@ -213,9 +154,10 @@ Public Class OperacieTests
 
     <Fact>
     Sub Frezovanie_zavitu_je_skrutkovica_so_stupanim()
-        POSTUP_S_NASTROJOM(4, 12, 0, P.Panel_nastroj_FR_ZAV)
+        P = NOVY_POSTUP(0, 0)
+        NASTROJ(P.Panel_nastroj_FR_ZAV, FORMY.Form_NASTROJ_FR_ZAV, 12)
         UDALOST(P.Panel_OPERACIE1, "OnDoubleClick")
-        Dim D = WindowsApplication1.My.MyProject.Forms.Form_OPERACIE_FR_ZAVIT
+        Dim D = FORMY.Form_OPERACIE_FR_ZAVIT
         D.RadioButton_vnutorny.Checked = True
         D.RadioButton_pravy.Checked = True
         D.CheckBox_zacat_zo_spodu.Checked = False
@@ -226,15 +168,8 @@ Public Class OperacieTests
         D.NumericUpDown_start_hlbka.Value = 0
         D.NumericUpDown_cielova_hlbka.Value = -10
         D.NumericUpDown_pocet_stupani_nastroja.Value = 1
-        ' stred zavitu z dialogu vyberu bodu klikom
-        Dim K = WindowsApplication1.My.MyProject.Forms.Form_detekovane_klikom
-        F.DEFINICIA_BODU_KLIKOM_RETAZEC_VSTUPU = "STRED_ZAVITU_OPERACIA_FREZOVAT_ZAVIT"
-        F.DEFINICIA_BODU_KLIKOM_POLE_BODOV_V_LIST_BOXE = {BOD(50, 50)}
-        K.ListBox1.Items.Clear()
-        K.ListBox1.Items.Add("POINT")
-        K.Show()
-        K.ListBox1.SelectedIndex = 0
-        K.Button_ok.PerformClick()
+        ' stred zavitu klikom do vykresu a vyberom bodu
+        KLIK_BOD(50, 50)
         Assert.Single(F.FORMULAR_OPERACIA_FREZOVAT_ZAVIT_LISTBOX_ITEMS_ADDED)
         D.Button_OK.PerformClick()
 
@@ -259,9 +194,9 @@ Public Class OperacieTests
 
     <Fact>
     Sub Riadkovanie_hrany_odsadzuje_po_skoseni_v_kazdej_vrstve()
-        POSTUP_S_NASTROJOM(2, 10, 2, P.Panel_nastroj_freza)
+        POSTUP_S_FREZOU(10, 2)
         UDALOST(P.Panel_OPERACIE5, "OnDoubleClick")
-        Dim D = WindowsApplication1.My.MyProject.Forms.Form_OPERACIE_RIADKOVAT_HRANU
+        Dim D = FORMY.Form_OPERACIE_RIADKOVAT_HRANU
         VYBER_PROFIL(D.Button_pridaj_profil, 0)
         D.RadioButton_strana_B.Checked = True
         D.NumericUpDown_pridavok_XY.Value = 0
@@ -287,9 +222,9 @@ Public Class OperacieTests
 
     <Fact>
     Sub Riadkovanie_zaoblenia_odsadzuje_po_kruznici_v_kazdej_vrstve()
-        POSTUP_S_NASTROJOM(2, 10, 2, P.Panel_nastroj_freza)
+        POSTUP_S_FREZOU(10, 2)
         UDALOST(P.Panel_OPERACIE6, "OnDoubleClick")
-        Dim D = WindowsApplication1.My.MyProject.Forms.Form_OPERACIE_RIADKOVAT_ZAOBLENIE
+        Dim D = FORMY.Form_OPERACIE_RIADKOVAT_ZAOBLENIE
         VYBER_PROFIL(D.Button_pridaj_profil, 0)
         D.RadioButton_strana_B.Checked = True
         D.CheckBox_POZITIVNY_NEGATIVNY.Checked = True
@@ -314,9 +249,9 @@ Public Class OperacieTests
 
     <Fact>
     Sub Drazka_ma_jednu_drahu_na_profil()
-        POSTUP_S_NASTROJOM(2, 10, 0, P.Panel_nastroj_freza)
+        POSTUP_S_FREZOU(10)
         UDALOST(P.Panel_OPERACIE3, "OnDoubleClick")
-        Dim D = WindowsApplication1.My.MyProject.Forms.Form_OPERACIE_DRAZKA
+        Dim D = FORMY.Form_OPERACIE_DRAZKA
         VYBER_PROFIL(D.Button_pridaj_profil, 1)
         D.Button_OK.PerformClick()
 
@@ -328,9 +263,9 @@ Public Class OperacieTests
 
     <Fact>
     Sub Drazka_wave_zarezava_po_spirale_v_kazdom_zabere()
-        POSTUP_S_NASTROJOM(2, 10, 0, P.Panel_nastroj_freza)
+        POSTUP_S_FREZOU(10)
         UDALOST(P.Panel_OPERACIE4, "OnDoubleClick")
-        Dim D = WindowsApplication1.My.MyProject.Forms.Form_OPERACIE_DRAZKA_WAVE
+        Dim D = FORMY.Form_OPERACIE_DRAZKA_WAVE
         VYBER_PROFIL(D.Button_pridaj_profil, 1)
         D.NumericUpDown_sirka_drazky.Value = 16
         D.NumericUpDown_zaber_ap.Value = 2
@@ -355,9 +290,9 @@ Public Class OperacieTests
 
     <Fact>
     Sub Draha_riadky_z_profilu_prida_riadky_ako_profily()
-        F.NULOVY_BOD = {New Form1.POCIATOK_FREZOVANIA With {.NAZOV = "NB1", .POCIATOK = BOD(0, 0), .SMER = BOD(10, 0)}}
+        Assert.Empty(NULOVY_BOD("NB1", 0, 0, 10, 0))
         F.VKruzniciToolStripMenuItem.PerformClick()
-        Dim D = WindowsApplication1.My.MyProject.Forms.Form_draha_RIADKY_Z_PROFILU
+        Dim D = FORMY.Form_draha_RIADKY_Z_PROFILU
         D.NumericUpDown_uhol_riadkov.Value = 90
         D.NumericUpDown_priemer_nastroja.Value = 10
         D.NumericUpDown_roztec_riadkov_percenta.Value = 100
@@ -373,14 +308,9 @@ Public Class OperacieTests
 
     <Fact>
     Sub Parametre_cyklu_wave_pridaju_body_mriezky_v_profile_a_mimo_neho()
-        F.BOD = {}
-        F.PRIAMKA = {}
-        F.KRUZNICA = {}
-        Dim W = WindowsApplication1.My.MyProject.Forms.Form_parametre_cyklu_wave
-        W.Show()
-        W.ComboBox1.Items.Clear()
-        W.ComboBox1.Items.AddRange({"STVOREC", "UHOL"})
-        F.FORMULAR_PARAMETRE_CYKLU_WAVE_PROFILY = {}
+        UDALOST(F.Button1, "OnClick")
+        Dim W = FORMY.Form_parametre_cyklu_wave
+        Assert.Equal({"P0", "P1"}, W.ComboBox1.Items.Cast(Of String)().ToArray())
         W.ComboBox1.SelectedIndex = 0
         W.Button1.PerformClick()
         W.Close()

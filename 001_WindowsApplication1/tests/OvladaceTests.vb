@@ -1,26 +1,32 @@
-Imports System.Reflection
-
 ''' <summary>
 ''' Issue 12 a issue 10 (bod 2): ovladace dialogov, ktore nic nespajalo, menia model alebo vysledok
 ''' dialogu cez vlastne udalosti (Checked, PerformClick, KeyDown) predvolenych instancii programu.
+''' Dialogy sa otvaraju z menu alebo panelov a prvky sa vyberaju klikmi do vykresu.
 ''' </summary>
 Public Class OvladaceTests
 
-    Private ReadOnly F As Form1 = WindowsApplication1.My.MyProject.Forms.Form1
+    Private ReadOnly F As Form1 = SPUSTENY_FORM1()
+    Private ReadOnly FORMY As WindowsApplication1.My.MyProject.MyForms = WindowsApplication1.My.MyProject.Forms
 
-    Private Shared Function USECKA(ByVal X1 As Double, ByVal Y1 As Double, ByVal X2 As Double, ByVal Y2 As Double) As Form1.USECKA
-        Return New Form1.USECKA With {.X1 = X1, .Y1 = Y1, .X2 = X2, .Y2 = Y2}
-    End Function
+    ''' <summary>
+    ''' Pohlad s mierkou 2: bod vykresu (x, y) je na paneli (400 + 2x, 500 - 2y), mimo stromu.
+    ''' </summary>
+    Sub New()
+        POHLAD(400, 500, 2)
+    End Sub
 
     <Fact>
     Sub Kota_priamky_typy_3_az_5_obnovia_nahlad_z_otocenej_priamky()
-        Dim D = WindowsApplication1.My.MyProject.Forms.Form_KOTA_PRIAMKA
-        Dim L = USECKA(0, 0, 30, 10)
-        Dim P As New Form1.B With {.X = 10, .Y = 20}
-        F.FORMULAR_KOTOVACI_PRVOK_PRIAMKA_PRIMARNA_L = L
-        F.FORMULAR_KOTOVACI_PRVOK_PRIAMKA_PRIMARNA_L_DEFINOVANY = True
-        F.FORMULAR_KOTOVACI_PRVOK_PRIAMKA_UMIESTNENIE_KOTY_BOD = P
-        F.FORMULAR_KOTOVACI_PRVOK_PRIAMKA_UMIESTNENIE_KOTY_DEFINOVANY = True
+        F.PRIPOJ_PRIAMKY_S_AUTENTICKYMI_ID_DO_PRIAMOK({USECKA(0, 0, 30, 10)})
+        F.PriamkaToolStripMenuItem.PerformClick()
+        Dim D = FORMY.Form_KOTA_PRIAMKA
+        D.Button2.PerformClick()
+        KLIK(15, 5)
+        D.Button3.PerformClick()
+        KLIK_BOD(10, 20)
+        Dim L = F.PRIAMKA(0)
+        Dim P = F.FORMULAR_KOTOVACI_PRVOK_PRIAMKA_UMIESTNENIE_KOTY_BOD
+        ROVNAKY_BOD(10, 20, P)
 
         Dim TYPY() As RadioButton = {D.RadioButton_typ3, D.RadioButton_typ4, D.RadioButton_typ5}
         For TYP = 3 To 5
@@ -33,16 +39,11 @@ Public Class OvladaceTests
 
     <Fact>
     Sub Rozdelit_priamku_Ok_nahradi_priamku_segmentmi()
-        Dim D = WindowsApplication1.My.MyProject.Forms.Form_rozdelit_priamku
-        F.BOD = {}
-        F.KRUZNICA = {}
-        F.PRIAMKA = {USECKA(-5, -5, -5, 5), USECKA(0, 0, 10, 0)}
-        F.PRIAMKA(0).ID = 11111111
-        F.PRIAMKA(1).ID = 22222222
-        F.ROZDELENIE_PRIAMOK = True
-        F.ROZDELENIE_PRIAMOK_FAZA = 1
-        F.ROZDELENIE_PRIAMOK_PRIAMKA_INDEX = 1
-        D.Show()
+        F.PRIPOJ_PRIAMKY_S_AUTENTICKYMI_ID_DO_PRIAMOK({USECKA(-5, -5, -5, 5), USECKA(0, 0, 10, 0)})
+        F.RozdeliťToolStripMenuItem.PerformClick()
+        Dim D = FORMY.Form_rozdelit_priamku
+        KLIK(5, 0)
+        Assert.Equal(1, F.ROZDELENIE_PRIAMOK_FAZA)
         D.NumericUpDown_POCET_SEGMENTOV.Value = 4
         D.CheckBox_ponechat_tvoriaci_prvok.Checked = False
         D.Button2.PerformClick()
@@ -59,20 +60,20 @@ Public Class OvladaceTests
 
     <Fact>
     Sub Specialna_kota_dvoch_priamok_Ok_ulozi_kotu_z_nahladu()
-        Dim D = WindowsApplication1.My.MyProject.Forms.Form_KOTA_DVE_PRIAMKY_SPECIALNA
         ' Priamky sa krizuju v 0,0 pod 60 stupnami; blizsie konce lezia na 180 a 240 stupnoch, bod
         ' umiestnenia v ostrom uhle medzi nimi.
-        Dim LA = USECKA(-5, 0, 20, 0)
-        Dim LB = USECKA(-2.5, -2.5 * Math.Sqrt(3), 10, 10 * Math.Sqrt(3))
-        Dim P As New Form1.B With {.X = -8, .Y = -3}
-        F.KOTA = {}
-        F.FORMULAR_KOTOVACI_PRVOK_DVE_PRIAMKY_SPEC_UHOL_PRIMARNA_L = LA
-        F.FORMULAR_KOTOVACI_PRVOK_DVE_PRIAMKY_SPEC_UHOL_PRIMARNA_L_DEFINOVANY = True
-        F.FORMULAR_KOTOVACI_PRVOK_DVE_PRIAMKY_SPEC_UHOL_SEKUNDARNA_L = LB
-        F.FORMULAR_KOTOVACI_PRVOK_DVE_PRIAMKY_SPEC_UHOL_SEKUNDARNA_L_DEFINOVANA = True
-        F.FORMULAR_KOTOVACI_PRVOK_DVE_PRIAMKY_SPEC_UHOL_UMIESTNENIE_KOTY_BOD = P
-        F.FORMULAR_KOTOVACI_PRVOK_DVE_PRIAMKY_SPEC_UHOL_UMIESTNENIE_KOTY_DEFINOVANY = True
-        D.Show()
+        F.PRIPOJ_PRIAMKY_S_AUTENTICKYMI_ID_DO_PRIAMOK({USECKA(-5, 0, 20, 0), USECKA(-2.5, -2.5 * Math.Sqrt(3), 10, 10 * Math.Sqrt(3))})
+        F.PriamkovaKota2ToolStripMenuItem.PerformClick()
+        Dim D = FORMY.Form_KOTA_DVE_PRIAMKY_SPECIALNA
+        D.Button1.PerformClick()
+        KLIK(10, 0)
+        D.Button2.PerformClick()
+        KLIK(5, 5 * Math.Sqrt(3))
+        D.Button3.PerformClick()
+        KLIK_BOD(-8, -3)
+        Dim LA = F.PRIAMKA(0), LB = F.PRIAMKA(1)
+        Dim P = F.FORMULAR_KOTOVACI_PRVOK_DVE_PRIAMKY_SPEC_UHOL_UMIESTNENIE_KOTY_BOD
+        ROVNAKY_BOD(-8, -3, P)
         D.Button4.PerformClick()
 
         Assert.Single(F.KOTA)
@@ -85,28 +86,20 @@ Public Class OvladaceTests
 
     <Fact>
     Sub Premenovat_profil_zmeni_nazov_vybrateho_profilu()
-        Dim D = WindowsApplication1.My.MyProject.Forms.Form_operacie_s_profilom
-        Dim O As New Form1.OBJEKTY_PROFILU With {.JE_L = True, .L = USECKA(0, 0, 10, 0), .START_P = New Form1.B, .END_P = New Form1.B With {.X = 10}}
-        F.UNIVERZALNY_PROFIL = {F.UNIVERZALNY_PROFIL_Z_POLA_OBJEKTOV({O}), F.UNIVERZALNY_PROFIL_Z_POLA_OBJEKTOV({O})}
-        F.UNIVERZALNY_PROFIL(0).NAZOV = "P1"
-        F.UNIVERZALNY_PROFIL(1).NAZOV = "P2"
-        D.ListBox1.Items.Clear()
-        D.ListBox1.Items.AddRange({"P1", "P2"})
-        D.Show()
+        F.PRIPOJ_UNIVERZALNE_PROFILY({PROFIL_Z_BODOV("A", False, 0, 0, 10, 0), PROFIL_Z_BODOV("B", False, 0, 0, 10, 0)}, "P")
+        F.OperacieSProfilomToolStripMenuItem.PerformClick()
+        Dim D = FORMY.Form_operacie_s_profilom
+        Assert.Equal({"P0", "P1"}, D.ListBox1.Items.Cast(Of String)().ToArray())
         D.ListBox1.SelectedIndex = 1
 
         ' InputBox: novy nazov sa zada do jeho pola a potvrdi tlacidlom OK.
-        Dim CASOVAC As New System.Windows.Forms.Timer With {.Interval = 50}
-        AddHandler CASOVAC.Tick, Sub()
-                                     CASOVAC.Stop()
-                                     Dim VSTUP As Form = Application.OpenForms.Cast(Of Form)().Last()
-                                     VSTUP.Controls.OfType(Of TextBox)().First().Text = "OBRYS"
-                                     CType(VSTUP.AcceptButton, Button).PerformClick()
-                                 End Sub
-        CASOVAC.Start()
-        D.Button4.PerformClick()
+        V_MODALNOM(Sub() D.Button4.PerformClick(),
+                   Sub(VSTUP)
+                       VSTUP.Controls.OfType(Of TextBox)().First().Text = "OBRYS"
+                       CType(VSTUP.AcceptButton, Button).PerformClick()
+                   End Sub)
 
-        Assert.Equal({"P1", "OBRYS"}, F.UNIVERZALNY_PROFIL.Select(Function(X) X.NAZOV))
+        Assert.Equal({"P0", "OBRYS"}, F.UNIVERZALNY_PROFIL.Select(Function(X) X.NAZOV))
         Assert.Equal("OBRYS", D.ListBox1.Items(1))
         D.Button1.PerformClick()
         Assert.True(D.IsDisposed)
@@ -114,12 +107,12 @@ Public Class OvladaceTests
 
     <Fact>
     Sub REF_interpolacie_priamky_zapise_bloky_nabehu_rezu_a_vybehu()
-        Dim D = WindowsApplication1.My.MyProject.Forms.Form_interpolacia_priamka
-        F.VLASTNOSTI_INTERPOLACIE_PRIAMKY_PRIAMKA = USECKA(0, 0, 100, 0)
-        F.VLASTNOSTI_INTERPOLACIE_PRIAMKY_PRIAMKA_DEFINOVANA = True
-        F.VLASTNOSTI_INTERPOLACIE_PRIAMKY_STARTOVACI_BOD = New Form1.B
-        F.VLASTNOSTI_INTERPOLACIE_PRIAMKY_STARTOVACI_BOD_DEFINOVANY = True
-        D.Show()
+        F.PRIPOJ_PRIAMKY_S_AUTENTICKYMI_ID_DO_PRIAMOK({USECKA(0, 0, 100, 0)})
+        F.InterpoláciaUseckaToolStripMenuItem.PerformClick()
+        Dim D = FORMY.Form_interpolacia_priamka
+        KLIK(50, 0)
+        KLIK(0, 0)
+        Assert.True(F.VLASTNOSTI_INTERPOLACIE_PRIAMKY_STARTOVACI_BOD_DEFINOVANY)
         D.Button2.PerformClick()
 
         ' Predvolene hodnoty dialogu: nastroj R10, nabeh aj vybeh R50 pod 45 stupnami, strana "Z vonku".
@@ -139,21 +132,22 @@ Public Class OvladaceTests
 
     <Fact>
     Sub Riadkovat_zaoblenie_pozitivny_negativny_obnovi_drahu_a_Esc_zavrie_dialog()
-        Dim D = WindowsApplication1.My.MyProject.Forms.Form_OPERACIE_RIADKOVAT_ZAOBLENIE
-        F.FORMULAR_OPERACIA_RIADKOVAT_ZAOBLENIE = True
-        F.FORMULAR_OPERACIA_RIADKOVAT_ZAOBLENIE_FORMULAR_ZOBRAZENY = True
-        F.FORMULAR_OPERACIA_RIADKOVAT_ZAOBLENIE_LISTBOX_ITEMS_ADDED = {}
-        D.Show()
-        F.FORMULAR_OPERACIA_RIADKOVAT_ZAOBLENIE_PREMENNE_DOSADENE_DO_FORMULARU = True
+        F.PRIPOJ_UNIVERZALNE_PROFILY({PROFIL_Z_BODOV("STVOREC", True, 0, 0, 40, 0, 40, 40, 0, 40)}, "P")
+        Dim P = NOVY_POSTUP(0, 0)
+        NASTROJ(P.Panel_nastroj_freza, FORMY.Form_NASTROJ_FR_VAL, 10, 2)
+        UDALOST(P.Panel_OPERACIE6, "OnDoubleClick")
+        Dim D = FORMY.Form_OPERACIE_RIADKOVAT_ZAOBLENIE
+        VYBER_PROFIL(D.Button_pridaj_profil, 0)
+        Assert.True(F.FORMULAR_OPERACIA_RIADKOVAT_ZAOBLENIE)
 
         F.FORMULAR_OPERACIA_RIADKOVAT_ZAOBLENIE_PRE_SIMULATOR = Nothing
-        D.CheckBox_POZITIVNY_NEGATIVNY.Checked = False
-        Dim NEGATIVNY = F.FORMULAR_OPERACIA_RIADKOVAT_ZAOBLENIE_PRE_SIMULATOR
-        Assert.NotEmpty(NEGATIVNY)
-        D.CheckBox_POZITIVNY_NEGATIVNY.Checked = True
-        Assert.NotEqual(NEGATIVNY(0).X_COOR, F.FORMULAR_OPERACIA_RIADKOVAT_ZAOBLENIE_PRE_SIMULATOR(0).X_COOR)
+        D.CheckBox_POZITIVNY_NEGATIVNY.Checked = Not D.CheckBox_POZITIVNY_NEGATIVNY.Checked
+        Dim PRVA = F.FORMULAR_OPERACIA_RIADKOVAT_ZAOBLENIE_PRE_SIMULATOR
+        Assert.NotEmpty(PRVA)
+        D.CheckBox_POZITIVNY_NEGATIVNY.Checked = Not D.CheckBox_POZITIVNY_NEGATIVNY.Checked
+        Assert.NotEqual(PRVA(0).X_COOR, F.FORMULAR_OPERACIA_RIADKOVAT_ZAOBLENIE_PRE_SIMULATOR(0).X_COOR)
 
-        GetType(Control).GetMethod("OnKeyDown", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(D, New Object() {New KeyEventArgs(Keys.Escape)})
+        UDALOST(D, "OnKeyDown", New KeyEventArgs(Keys.Escape))
         Assert.True(D.IsDisposed)
         Assert.False(F.FORMULAR_OPERACIA_RIADKOVAT_ZAOBLENIE)
     End Sub
