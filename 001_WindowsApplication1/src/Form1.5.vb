@@ -1254,6 +1254,8 @@ Partial Public Class Form1
             Else
                 Exit Sub
             End If
+            ' prvok kliknuty znova uz v skriatkovi je
+            If FORMULAR_ULOZIT_SPRITE_OBJEKTY.Contains(O) Then Exit Sub
             ReDim Preserve FORMULAR_ULOZIT_SPRITE_OBJEKTY(FORMULAR_ULOZIT_SPRITE_OBJEKTY.Length)
             FORMULAR_ULOZIT_SPRITE_OBJEKTY(FORMULAR_ULOZIT_SPRITE_OBJEKTY.Length - 1) = O
             Exit Sub

@@ -53,6 +53,7 @@ Public Class Form_LANG
         ' The main window is translated only after the setting file is written, so a failed write
         ' leaves the language unchanged.
         Form1.PREKLAD(RETAZEC)
+        Form1.AKTUALIZUJ_STAVOVY_RIADOK()
 
         '--ULOŽENIE ULOŽENIE NASTAVENIA- INDEX JAZYKA
         Form1.NASTAVENIA_LANG(0).INDEX = ListBox1.SelectedIndex

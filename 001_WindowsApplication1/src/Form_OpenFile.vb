@@ -174,7 +174,9 @@ Partial Public Class Form_OpenFile
         ' This starts at 1 to skip the drive segment, which the combo box already covers.
         ' Expanding each matched node fires BeforeExpand, which fills its children before the next
         ' level is searched. If a segment is not found, the remaining segments are searched at the
-        ' same level.
+        ' same level. The tree is collapsed first, so that on every opening the expansion lists
+        ' the files saved since the last one.
+        TreeView1.CollapseAll()
         For i As Integer = 1 To folderArg.Length - 1
             For j As Integer = 0 To nodesCol.Count - 1
                 If folderArg(i) = nodesCol(j).Text Then

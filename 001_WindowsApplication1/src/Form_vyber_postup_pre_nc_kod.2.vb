@@ -33,7 +33,8 @@ Partial Public Class Form_vyber_postup_pre_nc_kod
         ' This loop starts at INDEX + 1 and tests J itself. The other look-ahead helpers start at
         ' INDEX and test J + 1, so all of them skip the entry at INDEX.
         For J = INDEX + 1 To Form1.POSTUP(POSTUP_INDEX).OPERACIE_FREZA.Length - 1
-            If Form1.POSTUP(POSTUP_INDEX).OPERACIE_FREZA(J).OPERACIA = 10 Then NAJBLIZSIA_SURADNICA = Form1.POSTUP(POSTUP_INDEX).OPERACIE_FREZA(J).BODY(0) : Exit For
+            ' vrtacie cykly 10, 11 a 12 zacinaju na prvej diere
+            If Form1.POSTUP(POSTUP_INDEX).OPERACIE_FREZA(J).OPERACIA = 10 Or Form1.POSTUP(POSTUP_INDEX).OPERACIE_FREZA(J).OPERACIA = 11 Or Form1.POSTUP(POSTUP_INDEX).OPERACIE_FREZA(J).OPERACIA = 12 Then NAJBLIZSIA_SURADNICA = Form1.POSTUP(POSTUP_INDEX).OPERACIE_FREZA(J).BODY(0) : Exit For
             If Form1.POSTUP(POSTUP_INDEX).OPERACIE_FREZA(J).OPERACIA = 20 Then
                 ' The first object of the first profile must have exactly one of JE_L or JE_K set.
                 ' If both or neither are set, no point is taken, yet the scan still stops at this

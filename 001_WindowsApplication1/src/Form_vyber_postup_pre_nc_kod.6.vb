@@ -186,8 +186,9 @@ Partial Public Class Form_vyber_postup_pre_nc_kod
         For Each POL As Form1.OBRABACI_POLOTOVAR In Form1.POLOTOVAR
             If POL.VSTUPNE_PARAMETRE_POLOTOVARU.NAZOV_POLOTOVARU = NAZOV Then
                 With POL.VYSTUPNE_PARAMETRE_POLOTOVARU
-                    Return NC_RIADOK(RIADOK, False, Form_NASTAVENIA.TextBox_H_bod_polotovaru1.Text & " Z X" & Form1.CISLO(.VYSTUP_ROH1_HEIDENHAIN_X) & " Y" & Form1.CISLO(.VYSTUP_ROH1_HEIDENHAIN_Y) & " Z" & Form1.CISLO(.VYSTUP_ROH1_HEIDENHAIN_Z)) &
-                           NC_RIADOK(RIADOK, False, Form_NASTAVENIA.TextBox_H_bod_polotovaru2.Text & " X" & Form1.CISLO(.VYSTUP_ROH2_HEIDENHAIN_X) & " Y" & Form1.CISLO(.VYSTUP_ROH2_HEIDENHAIN_Y) & " Z" & Form1.CISLO(.VYSTUP_ROH2_HEIDENHAIN_Z))
+                    ' BLK FORM 0.1 je najmensi bod (ROH2, spodny pridavok pod nulou), 0.2 najvacsi (ROH1)
+                    Return NC_RIADOK(RIADOK, False, Form_NASTAVENIA.TextBox_H_bod_polotovaru1.Text & " Z X" & Form1.CISLO(.VYSTUP_ROH2_HEIDENHAIN_X) & " Y" & Form1.CISLO(.VYSTUP_ROH2_HEIDENHAIN_Y) & " Z" & Form1.CISLO(-.VYSTUP_ROH2_HEIDENHAIN_Z)) &
+                           NC_RIADOK(RIADOK, False, Form_NASTAVENIA.TextBox_H_bod_polotovaru2.Text & " X" & Form1.CISLO(.VYSTUP_ROH1_HEIDENHAIN_X) & " Y" & Form1.CISLO(.VYSTUP_ROH1_HEIDENHAIN_Y) & " Z" & Form1.CISLO(.VYSTUP_ROH1_HEIDENHAIN_Z))
                 End With
             End If
         Next
@@ -317,6 +318,24 @@ Partial Public Class Form_vyber_postup_pre_nc_kod
             If O.OPERACIA = 23 AndAlso DRAHA.POLE_OBJEKTOV_OSTAVAJUCICH1 IsNot Nothing AndAlso DRAHA.POLE_OBJEKTOV_OSTAVAJUCICH1.Length > 0 Then DRAHA.POLE_OBJEKTOV = DRAHA.POLE_OBJEKTOV_OSTAVAJUCICH1
             Dim ZABERY_DRAHY() As Form1.CIELOVE_PARAMETRE_Z_STR = ZABERY
             If DRAHA.VYSKY_Z IsNot Nothing AndAlso DRAHA.VYSKY_Z.Length > 0 Then ZABERY_DRAHY = DRAHA.VYSKY_Z
+            ' drazka wave so zarezanim: v kazdom zabere najprv zarezanie po spirale (ZAREZANIA_WAVE
+            ' prveho prvku, jedno na zaber, nesie Z), potom vlny v cielovej hlbke zaberu
+            Dim ZAREZANIA() As Form1.ZAREZANIE_SPIRALA_A_ROZIDENIE_STR = Nothing
+            If O.OPERACIA = 23 AndAlso O.PREPINAC(1) = True AndAlso DRAHA.POLE_OBJEKTOV.Length > 0 Then ZAREZANIA = DRAHA.POLE_OBJEKTOV(0).ZAREZANIA_WAVE
+            If ZAREZANIA IsNot Nothing AndAlso ZAREZANIA.Length = ZABERY_DRAHY.Length AndAlso ZAREZANIA.All(Function(X) X.LEGITIMITA) Then
+                For Z As Integer = 0 To ZABERY_DRAHY.Length - 1
+                    Dim VLNY() As Form1.OBJEKTY_PROFILU = Form1.KOPIA_POLA_OBJEKTOV_PROFILU(DRAHA.POLE_OBJEKTOV)
+                    For K As Integer = 0 To VLNY.Length - 1
+                        VLNY(K).START_P_Z_VALUE = ZABERY_DRAHY(Z).CIEL_Z
+                        VLNY(K).END_P_Z_VALUE = ZABERY_DRAHY(Z).CIEL_Z
+                    Next
+                    Dim ZABER_WAVE As Form1.UNIVERZALNY_PROFIL_STR = DRAHA
+                    ZABER_WAVE.POLE_OBJEKTOV = Form1.SPOJ_OBJEKTY_PROFILOV(ZAREZANIA(Z).POLE_OBJEKTOV_PROFILU, VLNY)
+                    ZABER_WAVE.POLE_OBJEKTOV_OSTAVAJUCICH1 = ZABER_WAVE.POLE_OBJEKTOV
+                    NC += NC_DRAHA(P, RIADOK, FANUC, ZABER_WAVE, {ZABERY_DRAHY(Z)}, VH.PREJAZD, POSUV, PRISUV, S_KOREKCIOU, REGISTER_D)
+                Next
+                Continue For
+            End If
             NC += NC_DRAHA(P, RIADOK, FANUC, DRAHA, ZABERY_DRAHY, VH.PREJAZD, POSUV, PRISUV, S_KOREKCIOU, REGISTER_D)
         Next
         Return NC

@@ -59,14 +59,13 @@ Public Class ProjektTests
         F.GRID_FARBA_POZADIE_RAMCEKU = Color.White
         Assert.Empty(F.BOD)
 
-        ' Otvorenie ako dialog Otvorit: vybraty subor sa nacita a Ok ho prevezme.
-        ' Ako pri starte programu (NACITAJ_DEAULT_FILE) je subor raz nacitany skor, nez sa dialog ukaze.
-        O.NACITAJ_SUBOR(CESTA)
-        O.Show()
-        Application.DoEvents()
-        O.NACITAJ_SUBOR(CESTA)
-        Assert.Equal("1", O.Label_circles.Text.Split(":"c).Last().Trim())
-        O.Button_accept.PerformClick()
+        ' Otvorenie dialogom Otvorit z panela: vybraty subor sa nacita a Ok ho prevezme.
+        V_MODALNOM(Sub() UDALOST(F.Panel_OPEN_FILE, "OnClick"),
+                   Sub(D)
+                       O.NACITAJ_SUBOR(CESTA)
+                       Assert.Equal("1", O.Label_circles.Text.Split(":"c).Last().Trim())
+                       O.Button_accept.PerformClick()
+                   End Sub)
 
         Assert.Equal(ULOZENE, F.PRIPRAV_RETAZEC())
         ' Nulovy bod postupu je v subore len menom; po otvoreni je to cely bod NB1.
@@ -83,8 +82,16 @@ Public Class ProjektTests
         F.INDEX_POHLADU = 1
         F.FARBA_POZADIA = Color.FromArgb(9, 9, 9)
 
-        WindowsApplication1.My.MyProject.Forms.Form_NASTAVENIA.TextBox_default_file.Text = "ProjektTests_chyba.silex"
-        F.NACITAJ_DEAULT_FILE()
+        ' Start programu s chybajucim predvolenym suborom; nastavenie a dialog Otvorit potom ako pred nim.
+        Dim NASTAVENIE = WindowsApplication1.My.MyProject.Forms.Form_NASTAVENIA.TextBox_default_file
+        Dim SUBOR = NASTAVENIE.Text, DIALOG_OTVORENY = F.formular_uz_otvoreny_otvor_subor
+        NASTAVENIE.Text = "ProjektTests_chyba.silex"
+        Try
+            F.NACITAJ_DEAULT_FILE()
+        Finally
+            NASTAVENIE.Text = SUBOR
+            F.PREVEZMI_FORMULARU_OTVOR_SUBOR(DIALOG_OTVORENY)
+        End Try
 
         Assert.Empty(F.BOD)
         Assert.Empty(F.PRIAMKA)

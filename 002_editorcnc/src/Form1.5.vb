@@ -265,6 +265,8 @@ Partial Public Class Form1
     End Sub
 
     Private Sub Panel1_MouseWheel(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Panel_CODE.MouseWheel
+        'koliesko pride panelu s fokusom (Panel_CODE, aj ked je mys nad 3D pohladom): nad 3D pohladom priblizuje
+        If Panel_3DVIEW.ClientRectangle.Contains(Panel_3DVIEW.PointToClient(MousePosition)) Then Panel_3DVIEW_MOSEWHEEL(sender, e) : Exit Sub
         '#===POSUN SCROOLU VERTICAL=====
         '#===TATKOVKSY====
         If e.Delta < 1 Then
@@ -308,6 +310,8 @@ Partial Public Class Form1
         Panel_3DVIEW.Width = Me.Width - Panel_CODE.Width - 40
         ' Placed after the new height is set so the group box sits directly below the code panel.
         GroupBox1.Location = New Point(Panel_CODE.Location.X, Panel_CODE.Location.Y + Panel_CODE.Height)
+        'posuvnik podla novej vysky panelu (uz nacitaneho dokumentu: SizeChanged pride aj z InitializeComponent)
+        If RETAZEC IsNot Nothing Then NASTAV_SCROOL(VIEWPORT_POS.Y)
         KRESLIC_EDITORA()
         KRESLIC_3D()
 

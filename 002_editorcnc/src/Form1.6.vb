@@ -108,10 +108,10 @@ Partial Public Class Form1
         End If
         ' chybove hlasenia
         For i As Integer = 0 To TOOLPATH_ERRORS.Length - 1
-            ' Each message goes on its own line from the top, stepping i * 8 px.
+            ' Each message goes on its own line from the top, one 16 px line per message.
             Gr.DrawString(TOOLPATH_ERRORS(i),
                           New Font("Courier New", 10), Brushes.Black,
-                          20, i * 8)
+                          20, i * 16)
         Next
 
         ' left viewpor casť

@@ -504,6 +504,9 @@ END_FOR:
         Dim POMOCNY_RIADOK As RIADKY
         Dim LIST_BOD As List(Of CHARAKTERY)
 
+        'prazdny subor je dokument s jednym prazdnym riadkom, ako po NOVY_SUBOR
+        If RIADKY_TEXTU.Length = 0 Then RIADKY_TEXTU = {""}
+
         For i = 0 To RIADKY_TEXTU.Length - 1
 
             ' A new list for every line keeps lines from sharing characters.

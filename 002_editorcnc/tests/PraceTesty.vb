@@ -181,7 +181,8 @@ Public Class PraceTesty
                           Assert.Equal(1.0, Editor.Pole(f, "CURSOR_POS_X"))
                           Assert.True(p.Focused)
 
-                          ' koliesko a tlacidlo dole posunu text o riadok
+                          ' koliesko (mys nad panelom kodu) a tlacidlo dole posunu text o riadok
+                          Cursor.Position = p.PointToScreen(New Point(10, 10))
                           Editor.Udalost(p, "OnMouseWheel", Mys(10, 10, koliesko:=-120))
                           Assert.Equal(-16, CType(Editor.Pole(f, "VIEWPORT_POS"), Point).Y)
                           Editor.Udalost(p, "OnMouseMove", Mys(p.Width - 8, p.Height - 8))
