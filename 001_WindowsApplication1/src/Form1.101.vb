@@ -597,6 +597,12 @@ Partial Public Class Form1
             End If
         End If
 
+        ' priesecniky posledneho strihania, kym je strihanie zapnute
+        If STRIHANIE_PRVKOV Then
+            KRESLI_NAHLAD(G, STRIHANIE_PRVKOV_GRAFIKA_VSETKY_B_STRIHANIE_PRIAMKA)
+            KRESLI_NAHLAD(G, STRIHANIE_PRVKOV_GRAFIKA_VSETKY_B_STRIHANIE_KRUZNICA)
+        End If
+
         ' rozpracovany retazec useciek v style referencnej ciary
         If KRESLENIE_USECKY_NX And KRESLENIE_USECKY_NX_POLE IsNot Nothing Then
             Using C As Pen = CERUZA_CIARY(REFERENCNA_CIARA.FARBA, REFERENCNA_CIARA.HRUBKA, REFERENCNA_CIARA.STYL)

@@ -104,7 +104,7 @@ Partial Public Class Form1
         P = Cursor.Position
         Cursor.Position = P
     End Sub
-    Public KRESLENIE_USECKY_NX_POLE() As USECKA
+    Public KRESLENIE_USECKY_NX_POLE() As USECKA = {}
     Public KRESLENIE_USECKY_NX_POTVRDZUJEM As Boolean
     '
     '            PROCEDURY KRESLENIA KRUZNICE

@@ -1,5 +1,3 @@
-Imports System.Reflection
-
 ''' <summary>
 ''' Issue 10: kroky postupu sa upravuju dvojklikom a postup sa preklada do NC kodu FANUC alebo
 ''' HEIDENHAIN. Postup ide cestou programu: nastroj v postupe, operacia z dialogu (profil stvorca 40x40
@@ -7,48 +5,30 @@ Imports System.Reflection
 ''' </summary>
 Public Class NcKodTests
 
-    Private ReadOnly F As Form1 = WindowsApplication1.My.MyProject.Forms.Form1
+    Private ReadOnly F As Form1 = SPUSTENY_FORM1()
     Private ReadOnly P As Form_POSTUP = WindowsApplication1.My.MyProject.Forms.Form_POSTUP
     Private ReadOnly V As Form_vyber_postup_pre_nc_kod = WindowsApplication1.My.MyProject.Forms.Form_vyber_postup_pre_nc_kod
 
     Sub New()
-        For Each POLE In GetType(Form1).GetFields(BindingFlags.Public Or BindingFlags.Instance)
-            ' texty dialogov a ikony, ktore inak da start programu (jazykovy subor, obrazky)
-            If POLE.FieldType Is GetType(String) AndAlso POLE.Name.StartsWith("PREKLAD_") AndAlso POLE.GetValue(F) Is Nothing Then POLE.SetValue(F, POLE.Name)
-            If POLE.FieldType Is GetType(Bitmap) AndAlso POLE.GetValue(F) Is Nothing Then POLE.SetValue(F, New Bitmap(16, 16))
-        Next
-        Dim STVOREC As New List(Of Form1.OBJEKTY_PROFILU)
-        Dim ROHY = {BOD(0, 0), BOD(40, 0), BOD(40, 40), BOD(0, 40)}
-        For I = 0 To 3
-            STVOREC.Add(New Form1.OBJEKTY_PROFILU With {.JE_L = True, .L = F.PRIAMKA_Z_DVOCH_BODOV(ROHY(I), ROHY((I + 1) Mod 4)), .START_P = ROHY(I), .END_P = ROHY((I + 1) Mod 4), .START_P_USED = True, .END_P_USED = True})
-        Next
-        Dim PROFIL = F.LEGITIMIZUJ_PROFIL(F.UNIVERZALNY_PROFIL_Z_POLA_OBJEKTOV(STVOREC.ToArray()))
-        PROFIL.NAZOV = "STVOREC"
-        F.UNIVERZALNY_PROFIL = {PROFIL}
+        F.UNIVERZALNY_PROFIL = {PROFIL_Z_BODOV("STVOREC", True, 0, 0, 40, 0, 40, 40, 0, 40)}
     End Sub
-
-    Private Shared Sub UDALOST(ByVal C As Control, ByVal NAZOV As String)
-        GetType(Control).GetMethod(NAZOV, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(C, New Object() {EventArgs.Empty})
-    End Sub
-
-    Private Shared Function BOD(ByVal X As Double, ByVal Y As Double) As Form1.B
-        Return New Form1.B With {.X = X, .Y = Y}
-    End Function
 
     ''' <summary>
-    ''' Postup s nulovym bodom (10, 20) a nastrojom KOD (T3, priemer 10, vreteno vpravo, voda)
-    ''' zvolenym klikom na jeho panel.
+    ''' Postup s nulovym bodom (10, 20) a nastrojom z dialogu D (T3, priemer 10, vreteno vpravo,
+    ''' voda), zvolenym klikom na jeho panel.
     ''' </summary>
-    Private Sub POSTUP_S_NASTROJOM(ByVal KOD As Integer, ByVal PANEL_NASTROJA As Control)
-        F.NULOVY_BOD = {New Form1.POCIATOK_FREZOVANIA With {.NAZOV = "NB1", .POCIATOK = BOD(10, 20), .SMER = BOD(20, 20)}}
-        Dim NASTROJ As New Form1.FREZOVACIE_OPERACIE With {.OPERACIA = KOD, .RETAZEC = {"NASTROJ"}, .PREPINAC = {True},
-            .CELE_CISLO = {3}, .PLAVAJUCE_CISLO = {10, 0}, .BODY = {}, .TVORIACE_PROFILY = {}, .PROFILY = {},
-            .CHLADENIE = New Form1.CHLADENIE_STR With {.VODA = True}}
-        F.POSTUP = {New Form1.OBRABACI_POSTUP With {.NAZOV_POSTUPU = "POSTUP1", .NUL_BOD = F.NULOVY_BOD(0), .OPERACIE_FREZA = {NASTROJ}}}
-        P.ComboBox_POSTUP.Items.Clear()
-        P.ComboBox_POSTUP.Items.Add("POSTUP1")
-        P.ComboBox_POSTUP.SelectedIndex = 0
-        F.OBNOV_LISTBOX_POSTUP()
+    Private Sub POSTUP_S_NASTROJOM(ByVal PANEL_NASTROJA As Control, ByVal D As Form)
+        NOVY_POSTUP(10, 20)
+        UDALOST(PANEL_NASTROJA, "OnDoubleClick")
+        Dim PRVOK = Function(MENO As String) As Object
+                        Return D.Controls.Find(MENO, True)(0)
+                    End Function
+        PRVOK("TextBox_popis").Text = "NASTROJ"
+        PRVOK("NumericUpDown_POZICIA").Value = 3
+        PRVOK("NumericUpDown_PRIEMER").Value = 10
+        PRVOK("ComboBox_OTACANIE_VRETENA").SelectedIndex = 0
+        PRVOK("ComboBox_CHLADENIE").SelectedIndex = 1
+        Assert.Empty(SPRAVY(Sub() PRVOK("Button_ok").PerformClick()))
         UDALOST(PANEL_NASTROJA, "OnClick")
     End Sub
 
@@ -57,7 +37,7 @@ Public Class NcKodTests
     ''' po 3 mm do -6.
     ''' </summary>
     Private Function POSTUP_S_KONTUROU() As Form1.FREZOVACIE_OPERACIE
-        POSTUP_S_NASTROJOM(2, P.Panel_nastroj_freza)
+        POSTUP_S_NASTROJOM(P.Panel_nastroj_freza, WindowsApplication1.My.MyProject.Forms.Form_NASTROJ_FR_VAL)
         UDALOST(P.Panel_OPERACIE2, "OnDoubleClick")
         Dim D = WindowsApplication1.My.MyProject.Forms.Form_OPERACIE_PROFILOVAT
         D.Button_pridaj_profil.PerformClick()
@@ -157,21 +137,13 @@ Public Class NcKodTests
 
     <Fact>
     Sub Postup_bez_krokov_nevytvori_program()
-        POSTUP_S_NASTROJOM(2, P.Panel_nastroj_freza)
-        F.POSTUP(0).OPERACIE_FREZA = {}
+        POSTUP_S_NASTROJOM(P.Panel_nastroj_freza, WindowsApplication1.My.MyProject.Forms.Form_NASTROJ_FR_VAL)
+        ' jediny krok postupu (nastroj) zmazany v okne postupu
+        P.ListBox_POSTUP.SelectedIndex = 0
+        P.Button_delete_item.PerformClick()
+        Assert.Empty(F.POSTUP(0).OPERACIE_FREZA)
         F.ZAVED_INSTRUKCIU_CNC_KOD()
-        Dim SPRAVY As Integer = 0
-        Dim CASOVAC As New Timer With {.Interval = 100}
-        AddHandler CASOVAC.Tick, Sub()
-                                     For Each O In Application.OpenForms.Cast(Of Form)().Where(Function(X) X.GetType().Name = "MessageBoxForm").ToList()
-                                         SPRAVY += 1
-                                         O.Close()
-                                     Next
-                                 End Sub
-        CASOVAC.Start()
-        V.Button_OK.PerformClick()
-        CASOVAC.Stop()
-        Assert.Equal(1, SPRAVY)
+        Assert.Single(SPRAVY(Sub() V.Button_OK.PerformClick()))
         Assert.False(WindowsApplication1.My.MyProject.Forms.Form_EDITOR.Visible)
         Assert.True(V.Visible)
         V.Close()
@@ -248,7 +220,7 @@ Public Class NcKodTests
 
     <Fact>
     Sub Navrtavanie_a_degresivne_vrtanie_su_vrtacie_cykly_na_dierach_oboch_syntaxi()
-        POSTUP_S_NASTROJOM(1, P.Panel_nastroj_vrtak)
+        POSTUP_S_NASTROJOM(P.Panel_nastroj_vrtak, WindowsApplication1.My.MyProject.Forms.Form_NASTROJ_VRTAK)
         UDALOST(P.Panel_OPERACIE1, "OnDoubleClick")
         Dim D = WindowsApplication1.My.MyProject.Forms.Form_OPERACIE_NAVRTAT
         F.FORMULAR_OPERACIA_VRTANIE_NAVRTAVANIE_B = {BOD(15, 25), BOD(45, 55)}

@@ -177,6 +177,8 @@ Partial Public Class Form1
         Dim VSETKY As New List(Of Point3D)
         If PTS Is Nothing = False Then VSETKY.AddRange(PTS)
         VSETKY.AddRange(BODYDRAHY)
+        ' body drahy su konce usekov; zaciatok drahy (startovacia poloha) k nim
+        If TOOLPATH IsNot Nothing AndAlso TOOLPATH.Length > 0 Then VSETKY.Add(New Point3D(TOOLPATH(0).X1, TOOLPATH(0).Y1, TOOLPATH(0).Z1))
 
         Dim MIN As New Point3D(0, 0, 0)
         Dim MAX As New Point3D(0, 0, 0)
