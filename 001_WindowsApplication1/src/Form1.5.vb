@@ -809,6 +809,11 @@ Partial Public Class Form1
             If I <> -1 Then
                 ' bod kliku je pata kolmice z mysi na usecku (ako pri obluku bod na kruznici)
                 STRIHANIE_PRVKOV_GRAFIKA_POCIATOK_STRIHANIA_KLIK = PARAMETER_L_X2Y2(KOLMICA_DO_BODU(PRIAMKA(I), SKUTOCNY_YX_Z_PANELU))
+                ' OREZ_PRVKY potrebuje klik medzi koncami usecky: klik na jej koniec alebo za nim nestriha
+                With PRIAMKA(I)
+                    Dim T As Double = ((SKUTOCNY_YX_Z_PANELU.X - .X1) * (.X2 - .X1) + (SKUTOCNY_YX_Z_PANELU.Y - .Y1) * (.Y2 - .Y1)) / ((.X2 - .X1) ^ 2 + (.Y2 - .Y1) ^ 2)
+                    If Not (T > 0.000001 And T < 0.999999) Then Exit Sub
+                End With
                 X.VYBRANA_STRIHANA_PRIAMKA_BOLEAN = True
                 X.VYBRANA_STRIHANA_PRIAMKA_INDEX = I
             Else

@@ -99,6 +99,10 @@ Public Class KreslicTests
                      New Form1.USECKA With {.X1 = 50, .Y1 = -50, .X2 = 50, .Y2 = 50, .FARBA = Color.Black, .Hrubka_Ciary = 1, .ID = 2}}
         KLIKNI(F.Panel_CUTTING, 1, 1)
         Assert.True(F.STRIHANIE_PRVKOV)
+        ' klik na koniec usecky (100, 0): panel (300, 170); nic sa nestrihá
+        KLIKNI(F.Panel1, 300, 170)
+        Assert.Equal(2, F.PRIAMKA.Length)
+        Assert.Equal(100.0, F.PRIAMKA(0).X2)
         ' klik na vodorovnu usecku v (75, 0): panel (250, 170); odstrihne sa cast od priesecnika po koniec
         KLIKNI(F.Panel1, 250, 170)
         Dim VODOROVNE = F.PRIAMKA.Where(Function(L) L.Y1 = 0 And L.Y2 = 0).ToArray()

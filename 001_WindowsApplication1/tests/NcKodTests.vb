@@ -271,7 +271,10 @@ Public Class NcKodTests
             Threading.Thread.Sleep(3000)
             Assert.False(EDITOR.HasExited)
         Finally
+            ' editor zavrety a jeho okno prec, kym sa tento proces znova pyta na polohu mysi
             If Not EDITOR.HasExited Then EDITOR.Kill()
+            EDITOR.WaitForExit()
+            Threading.Thread.Sleep(1000)
         End Try
     End Sub
 
