@@ -14,12 +14,7 @@ Public Class CadUlohyBTests
     Private Sub PRIPRAV()
         F.ZRUS_VSETKY_INSTRUKCIE()
         F.NOVY_PROJEKT()
-        Dim S As Form1.B = GetType(Form1).GetField("S", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(F)
-        F.POHLAD(0).X_Posun = 400 - S.X
-        F.POHLAD(0).Y_Posun = S.Y - 500
-        F.POHLAD(0).Mierka = 2
-        F.GRID_LOCKING = False
-        F.MAGNET = False
+        POHLAD(400, 500, 2)
         F.STROM_ROZBALENE.Clear()
     End Sub
 

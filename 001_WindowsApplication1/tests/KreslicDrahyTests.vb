@@ -13,11 +13,7 @@ Public Class KreslicDrahyTests
     Sub New()
         F.NOVY_PROJEKT()
         F.ZRUS_VSETKY_INSTRUKCIE()
-        Dim S As Form1.B = GetType(Form1).GetField("S", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(F)
-        F.POHLAD(0).X_Posun = 300 - S.X
-        F.POHLAD(0).Y_Posun = S.Y - 400
-        F.POHLAD(0).Mierka = 4
-        F.GRID_LOCKING = False
+        POHLAD(300, 400, 4)
         F.SMOT = Drawing2D.SmoothingMode.None
         F.FARBA_POZADIA = Color.White
     End Sub

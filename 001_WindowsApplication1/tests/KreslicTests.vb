@@ -11,13 +11,7 @@ Public Class KreslicTests
     Private Function PRIPRAV_FORM1() As Form1
         Dim F = SPUSTENY_FORM1()
         F.NOVY_PROJEKT()
-        Dim S As Form1.B = GetType(Form1).GetField("S", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(F)
-        F.INDEX_POHLADU = 0
-        F.POHLAD(0).X_Posun = 100 - S.X
-        F.POHLAD(0).Y_Posun = S.Y - 170
-        F.POHLAD(0).Mierka = 2
-        F.POHLAD(0).Uhol = 0
-        F.GRID_LOCKING = False
+        POHLAD(100, 170, 2)
         F.STROM_ROZBALENE.Clear()
         F.SMOT = Drawing2D.SmoothingMode.None
         F.FARBA_POZADIA = Color.White
