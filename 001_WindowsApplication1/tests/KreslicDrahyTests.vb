@@ -60,31 +60,14 @@ Public Class KreslicDrahyTests
     <Fact>
     Sub Draha_kontury_kresli_nabeh_oblukom_a_spiralu_v_nahlade_aj_v_postupe()
         ' stvorec 0..40 x 0..40; profilovanie zvonka frezou 10 ide po y = -5 pod spodnou stranou
-        Dim O As New List(Of Form1.OBJEKTY_PROFILU)
-        Dim V = {New Form1.B With {.X = 0, .Y = 0}, New Form1.B With {.X = 40, .Y = 0}, New Form1.B With {.X = 40, .Y = 40}, New Form1.B With {.X = 0, .Y = 40}}
-        For I = 0 To 3
-            O.Add(New Form1.OBJEKTY_PROFILU With {.JE_L = True, .L = F.PRIAMKA_Z_DVOCH_BODOV(V(I), V((I + 1) Mod 4)), .START_P = V(I), .END_P = V((I + 1) Mod 4), .START_P_USED = True, .END_P_USED = True})
-        Next
-        Dim PR = F.LEGITIMIZUJ_PROFIL(F.UNIVERZALNY_PROFIL_Z_POLA_OBJEKTOV(O.ToArray()))
-        PR.NAZOV = "STVOREC"
-        F.UNIVERZALNY_PROFIL = {PR}
-        F.NULOVY_BOD = {New Form1.POCIATOK_FREZOVANIA With {.NAZOV = "NB1", .POCIATOK = V(0), .SMER = V(1)}}
-        F.POSTUP = {New Form1.OBRABACI_POSTUP With {.NAZOV_POSTUPU = "POSTUP1", .NUL_BOD = F.NULOVY_BOD(0), .OPERACIE_FREZA = {}}}
+        F.UNIVERZALNY_PROFIL = {PROFIL_Z_BODOV("STVOREC", True, 0, 0, 40, 0, 40, 40, 0, 40)}
 
         ' postup, freza priemeru 10 z jej dialogu a operacia profilovania tak, ako ich otvara pouzivatel
-        F.ZAVED_INSTRUKCIU_POSTUP()
-        Dim P = WindowsApplication1.My.MyProject.Forms.Form_POSTUP
-        UDALOST(P.Panel_nastroj_freza, "OnDoubleClick")
-        WindowsApplication1.My.MyProject.Forms.Form_NASTROJ_FR_VAL.NumericUpDown_PRIEMER.Value = 10
-        WindowsApplication1.My.MyProject.Forms.Form_NASTROJ_FR_VAL.Button_ok.PerformClick()
-        UDALOST(P.Panel_nastroj_freza, "OnClick")
+        Dim P = NOVY_POSTUP(0, 0)
+        NASTROJ(P.Panel_nastroj_freza, WindowsApplication1.My.MyProject.Forms.Form_NASTROJ_FR_VAL, 10)
         UDALOST(P.Panel_OPERACIE2, "OnDoubleClick")
         Dim D = WindowsApplication1.My.MyProject.Forms.Form_OPERACIE_PROFILOVAT
-        D.Button_pridaj_profil.PerformClick()
-        Dim L = WindowsApplication1.My.MyProject.Forms.Form_LIST_PROFILOV
-        L.ComboBox1.SelectedIndex = 0
-        L.Button_OK.PerformClick()
-        L.Close()
+        VYBER_PROFIL(D.Button_pridaj_profil, 0)
         D.RadioButton_strana_B.Checked = True
         D.CheckBox_s_korekciou.Checked = False
         D.NumericUpDown_pridavok_XY.Value = 0

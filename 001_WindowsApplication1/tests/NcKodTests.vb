@@ -40,11 +40,7 @@ Public Class NcKodTests
         POSTUP_S_NASTROJOM(P.Panel_nastroj_freza, WindowsApplication1.My.MyProject.Forms.Form_NASTROJ_FR_VAL)
         UDALOST(P.Panel_OPERACIE2, "OnDoubleClick")
         Dim D = WindowsApplication1.My.MyProject.Forms.Form_OPERACIE_PROFILOVAT
-        D.Button_pridaj_profil.PerformClick()
-        Dim L = WindowsApplication1.My.MyProject.Forms.Form_LIST_PROFILOV
-        L.ComboBox1.SelectedIndex = 0
-        L.Button_OK.PerformClick()
-        L.Close()
+        VYBER_PROFIL(D.Button_pridaj_profil, 0)
         D.CheckBox_s_korekciou.Checked = True
         D.RadioButton_strana_B.Checked = True
         D.NumericUpDown_register_korekcie.Value = 3

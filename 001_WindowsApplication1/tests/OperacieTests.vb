@@ -285,6 +285,14 @@ Public Class OperacieTests
         Assert.Equal(2, ZAREZANIA.Length)
         Assert.All(ZAREZANIA, Sub(Z) Assert.True(Z.LEGITIMITA))
         Assert.Equal(-6.0, ZAREZANIA(1).POLE_OBJEKTOV_PROFILU.Min(Function(O) O.END_P_Z_VALUE), 3)
+        ' NC kod kazdeho zaberu v oboch syntaxiach zarezava po tejto spirale, nie priamo
+        For Each PROGRAM In {FORMY.Form_vyber_postup_pre_nc_kod.NC_KOD_POSTUPU(0, True), FORMY.Form_vyber_postup_pre_nc_kod.NC_KOD_POSTUPU(0, False)}
+            For Each ZAREZANIE In ZAREZANIA
+                For Each O In ZAREZANIE.POLE_OBJEKTOV_PROFILU
+                    Assert.Contains(" X" & F.CISLO(O.END_P.X) & " Y" & F.CISLO(O.END_P.Y) & " Z" & F.CISLO(O.END_P_Z_VALUE), PROGRAM)
+                Next
+            Next
+        Next
         ZAVEDENA_JE_ROVNAKA(F.ZAVED_INSTRUKCIU_DRAZKA_WAVE(0, 1))
     End Sub
 

@@ -42,37 +42,6 @@ Public Class QaCamTests
     End Sub
 
     ''' <summary>
-    ''' Drazka wave so zarezanim: NC kod kazdeho zaberu zacina zarezanim po spirale z drahy
-    ''' (ZAREZANIA_WAVE) v jeho Z, nie priamym zapichnutim na zaciatku vln.
-    ''' </summary>
-    <Fact>
-    Sub Drazka_wave_so_zarezanim_zarezava_v_NC_kode_po_spirale()
-        Dim P = NOVY_POSTUP(0, 0)
-        NASTROJ(P.Panel_nastroj_freza, FORMY.Form_NASTROJ_FR_VAL, 10)
-        UDALOST(P.Panel_OPERACIE4, "OnDoubleClick")
-        Dim D = FORMY.Form_OPERACIE_DRAZKA_WAVE
-        VYBER_PROFIL(D.Button_pridaj_profil, 1)
-        D.NumericUpDown_sirka_drazky.Value = 16
-        D.NumericUpDown_zaber_ap.Value = 2
-        D.NumericUpDown_start_hlbka.Value = 0
-        D.NumericUpDown_cielova_hlbka.Value = -6
-        D.NumericUpDown_ubytok_na_zaber.Value = 3
-        D.CheckBox_zarezanie.Checked = True
-        D.Button_OK.PerformClick()
-
-        Dim DRAHA = Assert.Single(F.POSTUP(0).OPERACIE_FREZA(1).PROFILY)
-        Dim ZAREZANIA = DRAHA.POLE_OBJEKTOV_OSTAVAJUCICH1(0).ZAREZANIA_WAVE
-        Assert.Equal(2, ZAREZANIA.Length)
-        For Each PROGRAM In {FORMY.Form_vyber_postup_pre_nc_kod.NC_KOD_POSTUPU(0, True), FORMY.Form_vyber_postup_pre_nc_kod.NC_KOD_POSTUPU(0, False)}
-            For Each ZAREZANIE In ZAREZANIA
-                For Each O In ZAREZANIE.POLE_OBJEKTOV_PROFILU
-                    Assert.Contains(" X" & F.CISLO(O.END_P.X) & " Y" & F.CISLO(O.END_P.Y) & " Z" & F.CISLO(O.END_P_Z_VALUE), PROGRAM)
-                Next
-            Next
-        Next
-    End Sub
-
-    ''' <summary>
     ''' Polotovar v postupe (panel polotovaru, Form_POLOTOVAR, zoznam polotovarov v postupe) dava v
     ''' HEIDENHAIN BLK FORM 0.1 najmensi bod (spodny pridavok pod nulou) a 0.2 najvacsi.
     ''' </summary>
