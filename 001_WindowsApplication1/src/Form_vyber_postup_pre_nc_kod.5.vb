@@ -280,8 +280,7 @@ Partial Public Class Form_vyber_postup_pre_nc_kod
         End If
 
 
-        ' Block order here is number, instruction, then coordinates. The Heidenhain version writes
-        ' the coordinates before the instruction.
+        ' Block order here is number, instruction, then coordinates.
         TEMP_TEXT = CISLO_RIADKU(RIADOK) & " " & PRIDAVANIE_INSTRUKCIE & " " & BOD_POHYBU_TEXT & Environment.NewLine
         Return TEMP_TEXT
     End Function
@@ -296,19 +295,19 @@ Partial Public Class Form_vyber_postup_pre_nc_kod
                 Dim KOREKCIA As String = ""
                 If G41_G42 = True Then KOREKCIA = Form_NASTAVENIA.TextBox_H_korekcia_z_lava.Text
                 If G41_G42 = False Then KOREKCIA = Form_NASTAVENIA.TextBox_H_korekcia_z_prava.Text
-                PRIDAVANIE_INSTRUKCIE = Form_NASTAVENIA.TextBox_H_linearna_interpolacia.Text & " " & KOREKCIA & " " & Form_NASTAVENIA.TextBox_H_posuv.Text & Form1.CISLO(POSUV) & " "
+                PRIDAVANIE_INSTRUKCIE = Form_NASTAVENIA.TextBox_H_linearna_interpolacia.Text & " " & KOREKCIA
             End If
-            If S_KOREKCIOU = False Then PRIDAVANIE_INSTRUKCIE = Form_NASTAVENIA.TextBox_H_linearna_interpolacia.Text & " " & Form_NASTAVENIA.TextBox_H_posuv.Text & Form1.CISLO(POSUV)
+            If S_KOREKCIOU = False Then PRIDAVANIE_INSTRUKCIE = Form_NASTAVENIA.TextBox_H_linearna_interpolacia.Text
         End If
         If NABEH_VYBEH = False Then
             If S_KOREKCIOU = True Then
-                PRIDAVANIE_INSTRUKCIE = Form_NASTAVENIA.TextBox_H_linearna_interpolacia.Text & " " & Form_NASTAVENIA.TextBox_H_zrusenie_korekcie_polomeru.Text & " " & Form_NASTAVENIA.TextBox_H_posuv.Text & Form1.CISLO(POSUV)
+                PRIDAVANIE_INSTRUKCIE = Form_NASTAVENIA.TextBox_H_linearna_interpolacia.Text & " " & Form_NASTAVENIA.TextBox_H_zrusenie_korekcie_polomeru.Text
             End If
-            If S_KOREKCIOU = False Then PRIDAVANIE_INSTRUKCIE = Form_NASTAVENIA.TextBox_H_linearna_interpolacia.Text & " " & Form_NASTAVENIA.TextBox_H_posuv.Text & Form1.CISLO(POSUV)
+            If S_KOREKCIOU = False Then PRIDAVANIE_INSTRUKCIE = Form_NASTAVENIA.TextBox_H_linearna_interpolacia.Text
         End If
         ' The block number is written as the raw integer, not through CISLO_RIADKU as in the FANUC
         ' version.
-        TEMP_TEXT = RIADOK & " " & BOD_POHYBU_TEXT & " " & PRIDAVANIE_INSTRUKCIE & Environment.NewLine
+        TEMP_TEXT = RIADOK & " " & PRIDAVANIE_INSTRUKCIE & " " & BOD_POHYBU_TEXT & " " & Form_NASTAVENIA.TextBox_H_posuv.Text & Form1.CISLO(POSUV) & Environment.NewLine
         Return TEMP_TEXT
     End Function
 

@@ -212,6 +212,17 @@ Public Class NcKodTests
         For Each O In DRAHA.POLE_OBJEKTOV
             Assert.Contains(" L " & XY(O.END_P) & " Z-6.000 F", PROGRAM)
         Next
+
+        ' nabeh a vybeh na priamo: funkcia L a jej korekcia pred suradnicami, posuv na konci
+        Dim D = WindowsApplication1.My.MyProject.Forms.Form_OPERACIE_PROFILOVAT
+        P.ListBox_POSTUP.SelectedIndex = 1
+        UDALOST(P.ListBox_POSTUP, "OnDoubleClick")
+        D.ComboBox_typ_nabehu.SelectedIndex = 2
+        D.ComboBox_typ_vybehu.SelectedIndex = 2
+        D.Button_OK.PerformClick()
+        R = RIADKY(V.NC_KOD_POSTUPU(0, False))
+        Assert.Equal(2, R.Count(Function(X) Text.RegularExpressions.Regex.IsMatch(X, "^\d+ L R[LR] X-?\d+\.\d{3} Y-?\d+\.\d{3} Z-[36]\.000 F\d+\.\d{3}$")))
+        Assert.Equal(2, R.Count(Function(X) Text.RegularExpressions.Regex.IsMatch(X, "^\d+ L R0 X-?\d+\.\d{3} Y-?\d+\.\d{3} Z-[36]\.000 F\d+\.\d{3}$")))
     End Sub
 
     <Fact>

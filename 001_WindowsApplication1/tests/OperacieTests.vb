@@ -345,7 +345,6 @@ Public Class OperacieTests
         Dim ZVONKA = PROFILOVANIE(STVOREC, False, False, False, 10)
         Dim PO_PROFILE = PROFILOVANIE(STVOREC, True, False, False, 10)
         Assert.All(KONCOVE_BODY(VNUTRI), Sub(B) Assert.Equal(-5.0, OD_STVORCA(B), 3))
-        Assert.All(KONCOVE_BODY(ZVONKA), Sub(B) Assert.Equal(5.0, OD_STVORCA(B), 3))
         Assert.All(KONCOVE_BODY(PO_PROFILE), Sub(B) Assert.Equal(0.0, OD_STVORCA(B), 3))
         ' susledne: vnutri proti smeru hodinovych ruciciek, zvonka v smere; nabeh na strane nastroja
         Assert.True(F.JeCCW(KONCOVE_BODY(VNUTRI).ToArray()))

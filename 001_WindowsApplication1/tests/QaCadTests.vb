@@ -8,33 +8,11 @@ Public Class QaCadTests
     Private ReadOnly F As Form1 = SPUSTENY_FORM1()
 
     Sub New()
-        F.ZRUS_VSETKY_INSTRUKCIE()
-        F.NOVY_PROJEKT()
-        F.POHLAD(0).Mierka = 2
-        F.GRID_LOCKING = False
-        F.MAGNET = False
+        POHLAD(400, 500, 2)
     End Sub
 
     Sub Dispose() Implements IDisposable.Dispose
         F.ZRUS_VSETKY_INSTRUKCIE()
-    End Sub
-
-    Private Sub MYS(ByVal NAZOV As String, ByVal TLACIDLO As MouseButtons, ByVal X As Double, ByVal Y As Double)
-        Dim P As Point = Point.Round(F.BOD_NA_PANELI(X, Y))
-        UDALOST(F.Panel1, NAZOV, New MouseEventArgs(TLACIDLO, 1, P.X, P.Y, 0))
-    End Sub
-
-    ''' <summary>
-    ''' Klik na bod vykresu (X, Y); ak ho otvori vyberovy formular, potvrdi v nom bod roviny.
-    ''' </summary>
-    Private Sub KLIKNI(ByVal X As Double, ByVal Y As Double)
-        MYS("OnMouseMove", MouseButtons.None, X, Y)
-        MYS("OnClick", MouseButtons.Left, X, Y)
-        Dim D = WindowsApplication1.My.MyProject.Forms.Form_detekovane_klikom
-        If D.Visible Then
-            D.ListBox1.SelectedIndex = Array.FindIndex(F.DEFINICIA_BODU_KLIKOM_POLE_BODOV_V_LIST_BOXE, Function(B) B.Popis = "PLANE_POINT")
-            UDALOST(D.Button_ok, "OnClick")
-        End If
     End Sub
 
     ''' <summary>
@@ -45,16 +23,17 @@ Public Class QaCadTests
     Sub Krok_spat_po_zaobleni_vrati_roh_pred_zaoblenim()
         Assert.Empty(SPRAVY(Sub()
                                 UDALOST(F.Panel_kreslenie_useka, "OnClick")
-                                KLIKNI(0, 0)
-                                KLIKNI(50, 0)
-                                KLIKNI(50, 50)
-                                MYS("OnMouseDown", MouseButtons.Right, 0, 0)
-                                MYS("OnMouseUp", MouseButtons.Right, 0, 0)
+                                KLIK_BOD(0, 0)
+                                KLIK_BOD(50, 0)
+                                KLIK_BOD(50, 50)
+                                Dim PRAVE As New MouseEventArgs(MouseButtons.Right, 1, NA_PANELI(0, 0).X, NA_PANELI(0, 0).Y, 0)
+                                UDALOST(F.Panel1, "OnMouseDown", PRAVE)
+                                UDALOST(F.Panel1, "OnMouseUp", PRAVE)
                                 F.ContextMenuStrip1.Close()
                                 F.ZRUS_VSETKY_INSTRUKCIE()
                                 UDALOST(F.Panel_RADIUS_TWO_LINES, "OnClick")
-                                KLIKNI(25, 0)
-                                KLIKNI(50, 25)
+                                KLIK(25, 0)
+                                KLIK(50, 25)
                                 Dim D = WindowsApplication1.My.MyProject.Forms.Form_zaobli_hranu
                                 D.NumericUpDown1.Value = 10
                                 D.Button_ok.PerformClick()
