@@ -106,6 +106,7 @@ Partial Public Class Form1
         POSTUP = POS
         ReDim Preserve POLOTOVAR(PL.Length - 1)
         POLOTOVAR = PL
+        ReDim Preserve KOTA(-1)
         ' The output parameters of each stock are recomputed from its input parameters before
         ' ZAVED_POSTUP runs.
         For T_POLOTOVAR = 0 To POLOTOVAR.Length - 1

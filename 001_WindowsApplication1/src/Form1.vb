@@ -1156,11 +1156,15 @@ Partial Public Class Form1
         Stavovy_riadok.Text = "halo !!!"
 
         ULOZ_SUBOR_PROCEDURA = False 'zisti ne je aktivny zapis files proceduara...
+        ' Seeds Rnd once, so the IDs of GENEROVANE_NAHODNE_OSEMIESTNE_CISLO differ from one start
+        ' to the next.
+        Randomize()
         PRES = 12
         FARBA_POZADIA = Color.White
         ' This must stay in step with the image put on Panel_ANTIALIAS earlier. Changing one
         ' default without the other makes the panel show the wrong state at startup.
         SMOT = SmoothingMode.AntiAlias
+        ANTIALIAS = True
 
         formular_aktivny = False
         formular_aktivny_x_y_alfa_prepinac = True

@@ -233,14 +233,13 @@ Public Class CadUlohyATests
                                      Next
                                      Return FARBY.Count
                                  End Function
-            Dim ZAPNUTY = F.ANTIALIAS
-            UDALOST(F.Panel_ANTIALIAS, "OnClick")
-            If ZAPNUTY Then UDALOST(F.Panel_ANTIALIAS, "OnClick")
-            Assert.Equal(Drawing2D.SmoothingMode.AntiAlias, F.SMOT)
-            Assert.True(POCET_ODTIENOV() > 2)
+            ' Program sa spusta s antialiasom, preto ho prvy klik na panel vypne a druhy zapne.
             UDALOST(F.Panel_ANTIALIAS, "OnClick")
             Assert.Equal(Drawing2D.SmoothingMode.None, F.SMOT)
             Assert.Equal(2, POCET_ODTIENOV())
+            UDALOST(F.Panel_ANTIALIAS, "OnClick")
+            Assert.Equal(Drawing2D.SmoothingMode.AntiAlias, F.SMOT)
+            Assert.True(POCET_ODTIENOV() > 2)
         End Sub)
     End Sub
 

@@ -81,6 +81,8 @@ Public Class ProjektTests
         F.POHLAD = {New Form1.B With {.Popis = "A", .Mierka = 3}, New Form1.B With {.Popis = "B", .Mierka = 4}}
         F.INDEX_POHLADU = 1
         F.FARBA_POZADIA = Color.FromArgb(9, 9, 9)
+        ' Kota este nie je pole, ako pri starte programu pred nacitanim predvoleneho suboru.
+        F.KOTA = Nothing
 
         ' Start programu s chybajucim predvolenym suborom; nastavenie a dialog Otvorit potom ako pred nim.
         Dim NASTAVENIE = WindowsApplication1.My.MyProject.Forms.Form_NASTAVENIA.TextBox_default_file
@@ -104,6 +106,19 @@ Public Class ProjektTests
         Assert.Equal(1.0, F.POHLAD(0).Mierka)
         Assert.Equal(0, F.INDEX_POHLADU)
         Assert.Equal(Color.FromArgb(9, 9, 9), F.FARBA_POZADIA)
+
+        ' Kota z dialogu sa prida ako po NOVY_PROJEKT.
+        POHLAD(400, 500, 2)
+        F.PriamkováToolStripMenuItem.PerformClick()
+        Dim D = WindowsApplication1.My.MyProject.Forms.Form_KOTA_DVA_BODY
+        D.Button1.PerformClick()
+        KLIK_BOD(0, 0)
+        D.Button2.PerformClick()
+        KLIK_BOD(30, 40)
+        D.Button3.PerformClick()
+        KLIK_BOD(10, 50)
+        Assert.Empty(SPRAVY(AddressOf D.Button4.PerformClick))
+        Assert.Single(F.KOTA)
     End Sub
 
 End Class

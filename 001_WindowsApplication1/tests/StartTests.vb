@@ -71,4 +71,31 @@ Public Class StartTests
         Assert.False(File.Exists(Path.Combine(REG, "email_code")))
     End Sub
 
+    <Fact>
+    Sub Kazdy_start_da_novym_prvkom_ine_ID()
+        ' Mono drzi generator Rnd kazdeho vlakna zvlast, preto je start na novom vlakne (jeho vlastny
+        ' Form1 a Form1_Load) ako nove spustenie programu.
+        Dim ID_PO_STARTE = Function() As Integer
+                               Dim ID As Integer, CHYBA As Exception = Nothing
+                               Dim V As New Threading.Thread(Sub()
+                                                                 Dim F = WindowsApplication1.My.MyProject.Forms.Form1
+                                                                 Try
+                                                                     F.Show()
+                                                                     F.PRIPOJ_PRIAMKY_S_AUTENTICKYMI_ID_DO_PRIAMOK({New Form1.USECKA With {.X2 = 10}})
+                                                                     ID = F.PRIAMKA.Last().ID
+                                                                 Catch ex As Exception
+                                                                     CHYBA = ex
+                                                                 End Try
+                                                                 WindowsApplication1.My.MyProject.Forms.Form_logo_screen.Dispose()
+                                                                 F.Dispose()
+                                                             End Sub)
+                               V.SetApartmentState(Threading.ApartmentState.STA)
+                               V.Start()
+                               V.Join()
+                               If CHYBA IsNot Nothing Then Throw New Exception("chyba pri starte", CHYBA)
+                               Return ID
+                           End Function
+        Assert.NotEqual(ID_PO_STARTE(), ID_PO_STARTE())
+    End Sub
+
 End Class
