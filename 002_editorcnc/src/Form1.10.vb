@@ -998,7 +998,11 @@ Partial Public Class Form1
         Panel_CODE.Focus()
         Panel_CODE.TabStop = True
 
-        OBNOV_GRAFIKU()
+        Try
+            OBNOV_GRAFIKU()
+        Catch ex As Exception
+            MessageBox.Show("Chyba pri čítaní súboru: " & ex.Message)
+        End Try
         SetupCameraToFitPoints_HardcodedAndWorking(WorldPoint, Panel_3DVIEW.Width, Panel_3DVIEW.Height)
         KRESLIC_3D()
         KRESLIC_EDITORA()

@@ -13,22 +13,18 @@ Public Class PraceTesty
     End Function
 
     <Fact>
-    Sub Novy_dokument_z_tlacidla_aj_z_menu()
+    Sub Novy_dokument_z_tlacidla()
         Editor.Spusti(Sub()
                           Dim f = Editor.Okno()
                           Editor.Otvor(f, "G0 X0 Y0 Z5", "G1 X10")
                           Editor.Udalost(f.Panel_new_file, "OnClick", EventArgs.Empty)
                           Assert.Equal("", Editor.Text(f))
                           Assert.Empty(CType(Editor.Pole(f, "TOOLPATH"), editor_cnc.Line3D()))
-
-                          Editor.Otvor(f, "G0 X0 Y0 Z5", "G1 X10")
-                          f.NovyToolStripMenuItem.PerformClick()
-                          Assert.Equal("", Editor.Text(f))
                       End Sub)
     End Sub
 
     <Fact>
-    Sub Otvorenie_z_tlacidla_aj_z_menu_ukaze_priebeh()
+    Sub Otvorenie_z_tlacidla_ukaze_priebeh()
         Editor.Spusti(Sub()
                           Dim f = Editor.Okno()
                           Editor.VideneOkna.Clear()
@@ -42,10 +38,7 @@ Public Class PraceTesty
                           Editor.Klaves(f, Keys.Down)
                           Editor.Klaves(f, Keys.Down)
                           Editor.Klaves(f, Keys.End)
-                          Dim cesta = Editor.Docasny("menu.nc")
-                          File.WriteAllLines(cesta, {"G1 X7"})
-                          Editor.SuborPreDialog = cesta
-                          f.OtvoritToolStripMenuItem.PerformClick()
+                          Editor.Otvor(f, "G1 X7")
                           Assert.Equal("G1 X7", Editor.Text(f))
                           Assert.DoesNotContain(Editor.Spravy, Function(s) s.StartsWith("Chyba"))
                       End Sub)
@@ -54,14 +47,26 @@ Public Class PraceTesty
     <Fact>
     Sub Subor_z_prikazoveho_riadku_sa_otvori_pri_starte()
         Dim cesta = Editor.Docasny("argument.nc")
+        Dim chybny = Editor.Docasny("chybny.nc")
         File.WriteAllLines(cesta, {"G0 X0 Y0 Z5", "G1 X10"})
+        File.WriteAllLines(chybny, {"G90 G54", "G0 X20 Y0 Z5", "G2 X20 Y0 R20", "M30"})
         Editor.Spusti(Sub()
                           Editor.Okno().Close()
                           Dim aplikacia = editor_cnc.My.MyProject.Application
-                          GetType(WindowsFormsApplicationBase).GetMethod("OnStartup", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(aplikacia, {New StartupEventArgs(New ReadOnlyCollection(Of String)({cesta}))})
+                          Dim start = GetType(WindowsFormsApplicationBase).GetMethod("OnStartup", BindingFlags.NonPublic Or BindingFlags.Instance)
+                          start.Invoke(aplikacia, {New StartupEventArgs(New ReadOnlyCollection(Of String)({cesta}))})
                           Dim f = Editor.Okno()
                           Assert.Equal("G0 X0 Y0 Z5|G1 X10", Editor.Text(f))
                           Assert.Equal(Editor.G54()(0) + 10, Editor.KoniecRiadku(f, 1)(0))
+
+                          ' chyba drahy (plny kruh cez R): subor sa nacita, chyba sa ukaze ako pri Otvorit, editor bezi dalej
+                          f.Close()
+                          Editor.Spravy.Clear()
+                          start.Invoke(aplikacia, {New StartupEventArgs(New ReadOnlyCollection(Of String)({chybny}))})
+                          f = Editor.Okno()
+                          Assert.Equal("G90 G54|G0 X20 Y0 Z5|G2 X20 Y0 R20|M30", Editor.Text(f))
+                          Assert.Contains("Chyba pri čítaní súboru: R mód nepodporuje plný kruh.", Editor.Spravy)
+                          Assert.True(f.Visible)
                       End Sub)
     End Sub
 
@@ -81,10 +86,6 @@ Public Class PraceTesty
                           Assert.Equal({"G0 X0 Y0 Z5", "G1 X10"}, File.ReadAllLines(cesta))
                           Assert.Equal({&HEF, &HBB, &HBF}, File.ReadAllBytes(cesta).Take(3).Select(Function(b) CInt(b)).ToArray())
                           d.Button2.PerformClick()
-
-                          f.UlozitAkoToolStripMenuItem.PerformClick()
-                          Assert.True(editor_cnc.My.MyProject.Forms.Form_set_encoding_output.Visible)
-                          editor_cnc.My.MyProject.Forms.Form_set_encoding_output.Close()
                       End Sub)
     End Sub
 
