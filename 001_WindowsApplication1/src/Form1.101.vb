@@ -239,14 +239,22 @@ Partial Public Class Form1
 
     ''' <summary>
     ''' Draha nastroja perom C: najprv zarezanie po spirale (POLE_OBJEKTOV_OSTAVAJUCICH1 s klesajucim
-    ''' Z, ktore vystup NC berie namiesto drahy) sirokou fialovou ciarou pod drahou, potom nabeh,
-    ''' prvky drahy a vybeh.
+    ''' Z, ktore vystup NC berie namiesto drahy, alebo ZAREZANIA_WAVE drazky wave) sirokou fialovou
+    ''' ciarou pod drahou, potom nabeh, prvky drahy (pri drazke wave vlny a prejazdy z
+    ''' POLE_OBJEKTOV_OSTAVAJUCICH1 namiesto osi drazky, ako ich pise vystup NC) a vybeh.
     ''' </summary>
     Sub KRESLI_DRAHU(ByVal G As Graphics, ByVal P As UNIVERZALNY_PROFIL_STR, ByVal C As Pen)
         If P.POLE_OBJEKTOV_OSTAVAJUCICH1 IsNot Nothing AndAlso P.POLE_OBJEKTOV_OSTAVAJUCICH1.Any(Function(O) O.START_P_Z_VALUE <> 0 Or O.END_P_Z_VALUE <> 0) Then
             Using S As New Pen(Color.Magenta, 3)
                 KRESLI_OBJEKTY_PROFILU(G, P.POLE_OBJEKTOV_OSTAVAJUCICH1, S)
             End Using
+        End If
+        ' drazka wave: DRAZKA_WAVE dava prvemu prvku vln ZAREZANIA_WAVE (bez zarezania prazdne)
+        If P.POLE_OBJEKTOV_OSTAVAJUCICH1 IsNot Nothing AndAlso P.POLE_OBJEKTOV_OSTAVAJUCICH1.Length > 0 AndAlso P.POLE_OBJEKTOV_OSTAVAJUCICH1(0).ZAREZANIA_WAVE IsNot Nothing Then
+            Using S As New Pen(Color.Magenta, 3)
+                For Each Z In P.POLE_OBJEKTOV_OSTAVAJUCICH1(0).ZAREZANIA_WAVE : KRESLI_OBJEKTY_PROFILU(G, Z.POLE_OBJEKTOV_PROFILU, S) : Next
+            End Using
+            P.POLE_OBJEKTOV = P.POLE_OBJEKTOV_OSTAVAJUCICH1
         End If
         KRESLI_NABEH_VYBEH(G, P.NABEH, C)
         KRESLI_OBJEKTY_PROFILU(G, P.POLE_OBJEKTOV, C)
@@ -703,7 +711,7 @@ Partial Public Class Form1
                 If .FAZA >= 1 Then ZVYRAZNI(G, .C1_VSTUP.KRUZNICA)
                 If .FAZA >= 2 Then
                     ZVYRAZNI(G, .P1_VSTUP.PRIAMKA)
-                    KRESLI_NAHLAD(G, .P1_VYSTUP) : KRESLI_NAHLAD(G, .C1_VYSTUP) : KRESLI_NAHLAD(G, .C_VYSTUP)
+                    If ZAOBLENIE_PRIAMKA_K_VYBRANE_ZAOBLENIE_V_LIST_BOXE.VERIFIKATOR Then KRESLI_NAHLAD(G, ZAOBLENIE_PRIAMKA_K_VYBRANE_ZAOBLENIE_V_LIST_BOXE.K)
                 End If
             End With
         End If
@@ -712,7 +720,7 @@ Partial Public Class Form1
                 If .FAZA >= 1 Then ZVYRAZNI(G, .C1_VSTUP.KRUZNICA)
                 If .FAZA >= 2 Then
                     ZVYRAZNI(G, .C2_VSTUP.KRUZNICA)
-                    KRESLI_NAHLAD(G, .C1_VYSTUP) : KRESLI_NAHLAD(G, .C2_VYSTUP) : KRESLI_NAHLAD(G, .C_VYSTUP)
+                    If ZAOBLENIE_KRUH_K_VYBRANE_ZAOBLENIE_V_LIST_BOXE.VERIFIKATOR Then KRESLI_NAHLAD(G, ZAOBLENIE_KRUH_K_VYBRANE_ZAOBLENIE_V_LIST_BOXE.K)
                 End If
             End With
         End If

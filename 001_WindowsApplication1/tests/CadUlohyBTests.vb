@@ -142,6 +142,9 @@ Public Class CadUlohyBTests
         KLIK(0, -15)
         Dim D = WindowsApplication1.My.MyProject.Forms.Form_zaobli_piamka_kruh
         D.NumericUpDown1.Value = 2
+        ' zvolene riesenie sa kresli (cervene), kym je dialog otvoreny
+        Dim M = F.PARAMETER_C_CENTER_P(F.ZAOBLENIE_PRIAMKA_K_VYBRANE_ZAOBLENIE_V_LIST_BOXE.K)
+        Assert.Equal(Color.Red.ToArgb(), F.BITMAPA_PANELU.GetPixel(CInt(400 + 2 * M.X), CInt(500 - 2 * M.Y)).ToArgb())
         D.RadioButton_upravit_zaobleny_prvok.Checked = True
         D.Button_ok.PerformClick()
 
@@ -163,6 +166,9 @@ Public Class CadUlohyBTests
         D.RadioButton_iba_dotycnicu.Checked = True
         Dim I = Enumerable.Range(0, F.ZAOBLENIE_KRUH_KRUH_VYSLEDOK.Length).First(Function(J) F.ZAOBLENIE_KRUH_KRUH_VYSLEDOK(J).FUNKCIA_LEGITIMNA And F.ZAOBLENIE_KRUH_KRUH_VYSLEDOK(J).UHLY_V_TROJUHOLNIKU_LEGITIMNITA)
         D.ListBox1.SelectedIndex = I
+        ' zvolene riesenie sa kresli (cervene), kym je dialog otvoreny
+        Dim M = F.PARAMETER_C_CENTER_P(F.ZAOBLENIE_KRUH_K_VYBRANE_ZAOBLENIE_V_LIST_BOXE.K)
+        Assert.Equal(Color.Red.ToArgb(), F.BITMAPA_PANELU.GetPixel(CInt(400 + 2 * M.X), CInt(500 - 2 * M.Y)).ToArgb())
         D.Button_ok.PerformClick()
 
         ' zaoblenie sa dotyka oboch kruznic zvonka: stred 20 od kazdeho stredu

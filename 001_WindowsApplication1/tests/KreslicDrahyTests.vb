@@ -96,6 +96,33 @@ Public Class KreslicDrahyTests
     End Sub
 
     <Fact>
+    Sub Drazka_wave_kresli_vlny_a_zarezania_po_spirale_v_nahlade_aj_v_postupe()
+        F.UNIVERZALNY_PROFIL = {PROFIL_Z_BODOV("UHOL", False, 0, 0, 40, 0, 40, 40)}
+        Dim P = NOVY_POSTUP(0, 0)
+        NASTROJ(P.Panel_nastroj_freza, WindowsApplication1.My.MyProject.Forms.Form_NASTROJ_FR_VAL, 10)
+        UDALOST(P.Panel_OPERACIE4, "OnDoubleClick")
+        Dim D = WindowsApplication1.My.MyProject.Forms.Form_OPERACIE_DRAZKA_WAVE
+        VYBER_PROFIL(D.Button_pridaj_profil, 0)
+        D.NumericUpDown_sirka_drazky.Value = 16
+        D.NumericUpDown_zaber_ap.Value = 2
+        D.CheckBox_zarezanie.Checked = True
+        D.NumericUpDown_percento_polomeru_nastroja_pre_zarezanie.Value = 40
+
+        ' stred obluka vlny (nie os drazky) vo farbe drahy a koniec zarezania po spirale siroko
+        ' fialovo: v nahlade dialogu oranzovo, po OK v postupe modro
+        Dim KRESLENA = Sub(DRAHA As Form1.UNIVERZALNY_PROFIL_STR, FARBA As Color)
+                           F.KRESLIC()
+                           Dim VLNA = F.PARAMETER_C_CENTER_P(DRAHA.POLE_OBJEKTOV_OSTAVAJUCICH1.Last(Function(O) O.JE_K).K)
+                           Assert.True(JE_PRI(FARBA, VLNA.X, VLNA.Y), "vlna v " & VLNA.X & ", " & VLNA.Y)
+                           Dim SPIRALA = DRAHA.POLE_OBJEKTOV_OSTAVAJUCICH1(0).ZAREZANIA_WAVE(0).POLE_OBJEKTOV_PROFILU.Last().END_P
+                           Assert.True(JE_PRI(Color.Magenta, SPIRALA.X, SPIRALA.Y), "zarezanie v " & SPIRALA.X & ", " & SPIRALA.Y)
+                       End Sub
+        KRESLENA(Assert.Single(F.FORMULAR_OPERACIA_DRAZKA_WAVE_PROFILY_VYSTUP), Color.DarkOrange)
+        D.Button_OK.PerformClick()
+        KRESLENA(Assert.Single(F.POSTUP(0).OPERACIE_FREZA.Last().PROFILY), Color.Blue)
+    End Sub
+
+    <Fact>
     Sub Stavovy_riadok_ukazuje_pocty_po_uprave_a_po_novom_projekte()
         Assert.Contains(F.PREKLAD_STAVOVY_RIADOK_BODY & "[0]", F.Stavovy_riadok.Text)
         F.ZAVED_INSTRUKCIU_KRESLENIE_BODU()
