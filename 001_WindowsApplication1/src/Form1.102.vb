@@ -732,6 +732,11 @@ Partial Public Class Form1
     End Function
 
     Private Function DRAHA_RIADKOV(ByVal OBJEKTY() As OBJEKTY_PROFILU, ByVal PORADIE As Integer) As UNIVERZALNY_PROFIL_STR
+        ' riadky su cervene, hrubky 2, plnou ciarou, ako riadky medzi useckami
+        For J = 0 To OBJEKTY.Length - 1
+            If OBJEKTY(J).JE_L Then OBJEKTY(J).L.FARBA = Color.Red : OBJEKTY(J).L.Hrubka_Ciary = 2 : OBJEKTY(J).L.Typ_Ciary = Drawing2D.DashStyle.Solid
+            If OBJEKTY(J).JE_K Then OBJEKTY(J).K.farba_ciary = Color.Red : OBJEKTY(J).K.hrubka_ciary = 2 : OBJEKTY(J).K.typ_ciary = Drawing2D.DashStyle.Solid
+        Next
         Dim DRAHA As UNIVERZALNY_PROFIL_STR = UNIVERZALNY_PROFIL_Z_POLA_OBJEKTOV(OZNAC_NAVAZNOST(OBJEKTY, False))
         DRAHA.NAZOV = "RIADOK_" & PORADIE
         DRAHA.STARTOVACI_BOD = OBJEKTY(0).START_P

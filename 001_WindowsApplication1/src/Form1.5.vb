@@ -1277,11 +1277,12 @@ Partial Public Class Form1
 
     ''' <summary>
     ''' Prida prvok pod kurzorom (bod, usecku alebo obluk) do vstupov linearneho alebo kruhoveho
-    ''' pola; False, ak pod kurzorom nie je ziaden prvok.
+    ''' pola, ak v nich este nie je; False, ak pod kurzorom nie je ziaden prvok.
     ''' </summary>
     Function PRIDAJ_VSTUP_POLA(ByRef B_I() As BOD_A_INDEX, ByRef L_I() As PRIAMKA_A_INDEX, ByRef K_I() As KRUH_A_INDEX) As Boolean
         Dim I As Integer = KLIKNUTY_BOD()
         If I <> -1 Then
+            If B_I.Any(Function(X) X.INDEX_V_POLY_BODOV = I) Then Return True
             ReDim Preserve B_I(B_I.Length)
             B_I(B_I.Length - 1).POINT = BOD(I)
             B_I(B_I.Length - 1).INDEX_V_POLY_BODOV = I
@@ -1289,12 +1290,14 @@ Partial Public Class Form1
         End If
         I = KLIKNUTA_USECKA()
         If I <> -1 Then
+            If L_I.Any(Function(X) X.INDEX_V_POLY_USECIEK = I) Then Return True
             ReDim Preserve L_I(L_I.Length)
             L_I(L_I.Length - 1) = PRIAMKA_A_INDEX_Z(I)
             Return True
         End If
         I = KLIKNUTA_KRUZNICA()
         If I <> -1 Then
+            If K_I.Any(Function(X) X.INDEX_V_POLY_KRUZNIC = I) Then Return True
             ReDim Preserve K_I(K_I.Length)
             K_I(K_I.Length - 1) = KRUH_A_INDEX_Z(I)
             Return True

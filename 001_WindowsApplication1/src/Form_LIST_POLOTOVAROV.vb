@@ -75,6 +75,7 @@ Public Class Form_LIST_POLOTOVAROV
         p.Y = UMIESTNENIE.Y + 150
         Form_POLOTOVAR.Location = New Point(p)
 
+        Form_POLOTOVAR.CheckBox_nevytvarat_polotovar_iba_geometriu.Checked = False
         Form_POLOTOVAR.CheckBox_nevytvarat_polotovar_iba_geometriu.Enabled = False
 
         Form_POLOTOVAR.Show()

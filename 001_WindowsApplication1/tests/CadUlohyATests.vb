@@ -651,6 +651,7 @@ Public Class CadUlohyATests
             UDALOST(F.Panel_KRUHOVE_POLE, "OnClick")
             KLIKNI(0, 10)
             KLIKNI(20, 0)
+            KLIKNI(20, 0) ' druhy klik na ten isty bod ho neprida znova
             Dim D = WindowsApplication1.My.MyProject.Forms.Form2_kruhove_pole
             D.NumericUpDown_ROZSTUP.Value = 90
             D.NumericUpDown_MNOZSTVO.Value = 3

@@ -312,6 +312,8 @@ Public Class OperacieTests
         Assert.Equal(6, F.UNIVERZALNY_PROFIL.Length)
         Assert.Equal("Riadok :3", F.UNIVERZALNY_PROFIL(5).NAZOV)
         Assert.Equal({5.0, 15.0, 25.0, 35.0}, F.UNIVERZALNY_PROFIL.Skip(2).Select(Function(X) Math.Round(X.POLE_OBJEKTOV(0).START_P.X, 3)).OrderBy(Function(X) X).ToArray())
+        ' riadky su vidiet: cervene, hrubky 2, ako riadky medzi useckami
+        Assert.All(F.UNIVERZALNY_PROFIL.Skip(2), Sub(X) Assert.Equal({Color.Red.ToArgb(), 2}, {X.POLE_OBJEKTOV(0).L.FARBA.ToArgb(), X.POLE_OBJEKTOV(0).L.Hrubka_Ciary}))
     End Sub
 
     <Fact>

@@ -39,7 +39,9 @@ Public Class OvladaceTests
 
     <Fact>
     Sub Rozdelit_priamku_Ok_nahradi_priamku_segmentmi()
-        F.PRIPOJ_PRIAMKY_S_AUTENTICKYMI_ID_DO_PRIAMOK({USECKA(-5, -5, -5, 5), USECKA(0, 0, 10, 0)})
+        Dim L = USECKA(0, 0, 10, 0)
+        L.Hrubka_Ciary = 2 : L.Typ_Ciary = Drawing2D.DashStyle.Dash
+        F.PRIPOJ_PRIAMKY_S_AUTENTICKYMI_ID_DO_PRIAMOK({USECKA(-5, -5, -5, 5), L})
         F.RozdeliťToolStripMenuItem.PerformClick()
         Dim D = FORMY.Form_rozdelit_priamku
         KLIK(5, 0)
@@ -54,6 +56,10 @@ Public Class OvladaceTests
             Assert.Equal(2.5 * (I - 1), F.PRIAMKA(I).X1, 9)
             Assert.Equal(2.5 * I, F.PRIAMKA(I).X2, 9)
             Assert.Equal(0.0, F.PRIAMKA(I).Y2, 9)
+            ' segment ma farbu, hrubku a typ ciary rozdelenej priamky
+            Assert.Equal(Color.Black, F.PRIAMKA(I).FARBA)
+            Assert.Equal(2, F.PRIAMKA(I).Hrubka_Ciary)
+            Assert.Equal(Drawing2D.DashStyle.Dash, F.PRIAMKA(I).Typ_Ciary)
         Next
         Assert.False(F.ROZDELENIE_PRIAMOK)
     End Sub

@@ -43,7 +43,8 @@ Public Class QaCamTests
 
     ''' <summary>
     ''' Polotovar v postupe (panel polotovaru, Form_POLOTOVAR, zoznam polotovarov v postupe) dava v
-    ''' HEIDENHAIN BLK FORM 0.1 najmensi bod (spodny pridavok pod nulou) a 0.2 najvacsi.
+    ''' HEIDENHAIN BLK FORM 0.1 najmensi bod (spodny pridavok pod nulou) a 0.2 najvacsi; dvojklik na
+    ''' jeho krok ho upravi (nevlozi jeho geometriu).
     ''' </summary>
     <Fact>
     Sub Polotovar_v_HEIDENHAIN_je_BLK_FORM_od_najmensieho_po_najvacsi_bod()
@@ -66,9 +67,15 @@ Public Class QaCamTests
         VYBER_PROFIL(FORMY.Form_OPERACIE_DRAZKA.Button_pridaj_profil, 1)
         FORMY.Form_OPERACIE_DRAZKA.Button_OK.PerformClick()
         Assert.Equal(100, F.POSTUP(0).OPERACIE_FREZA(0).OPERACIA)
+        P.ListBox_POSTUP.SelectedIndex = 0
+        UDALOST(P.ListBox_POSTUP, "OnDoubleClick")
+        D = FORMY.Form_POLOTOVAR
+        D.NumericUpDown_dolny_z.Value = 9
+        Assert.Empty(SPRAVY(Sub() D.Button_polotovar_ok.PerformClick()))
+        Assert.Empty(F.PRIAMKA)
 
         Dim H = RIADKY(FORMY.Form_vyber_postup_pre_nc_kod.NC_KOD_POSTUPU(0, False))
-        Assert.Equal("1 BLK FORM 0.1 Z X-15.000 Y-25.000 Z-8.000", H(1))
+        Assert.Equal("1 BLK FORM 0.1 Z X-15.000 Y-25.000 Z-9.000", H(1))
         Assert.Equal("2 BLK FORM 0.2 X35.000 Y25.000 Z2.000", H(2))
     End Sub
 
