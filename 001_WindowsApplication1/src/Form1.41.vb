@@ -171,11 +171,13 @@ Partial Public Class Form1
                 End If
 
                 ' Arcs keep K unchanged and only START_P/END_P record the walking direction; lines
-                ' are rebuilt so X1Y1 is the start.
+                ' are rebuilt so X1Y1 is the start, keeping their colour, width and style.
                 UP.POLE_OBJEKTOV(i).START_P = START_MAIN
                 UP.POLE_OBJEKTOV(i).END_P = END_MAIN
                 If UP.POLE_OBJEKTOV(i).JE_L = True Then
+                    Dim STYL As USECKA = UP.POLE_OBJEKTOV(i).L
                     UP.POLE_OBJEKTOV(i).L = PRIAMKA_Z_DVOCH_BODOV(START_MAIN, END_MAIN)
+                    UP.POLE_OBJEKTOV(i).L.FARBA = STYL.FARBA : UP.POLE_OBJEKTOV(i).L.Hrubka_Ciary = STYL.Hrubka_Ciary : UP.POLE_OBJEKTOV(i).L.Typ_Ciary = STYL.Typ_Ciary
                 End If
                 START_MAIN = END_MAIN 'posun naspat na zachodzom princípe!!!na princíp progresívny!!
                 ' The loop stops at Length-2, so the last object is oriented here from END_MAIN of
@@ -207,7 +209,9 @@ Partial Public Class Form1
                     UP.POLE_OBJEKTOV(i + 1).START_P = END_MAIN
                     UP.POLE_OBJEKTOV(i + 1).END_P = NEXT_END
                     If UP.POLE_OBJEKTOV(i + 1).JE_L = True Then
+                        Dim STYL As USECKA = UP.POLE_OBJEKTOV(i + 1).L
                         UP.POLE_OBJEKTOV(i + 1).L = PRIAMKA_Z_DVOCH_BODOV(END_MAIN, NEXT_END)
+                        UP.POLE_OBJEKTOV(i + 1).L.FARBA = STYL.FARBA : UP.POLE_OBJEKTOV(i + 1).L.Hrubka_Ciary = STYL.Hrubka_Ciary : UP.POLE_OBJEKTOV(i + 1).L.Typ_Ciary = STYL.Typ_Ciary
                     End If
                 End If
 

@@ -44,6 +44,17 @@ Partial Public Class Form_geometria_z_textu
             Dim OBRYS As Form1.VYSTUP_TP = Nothing
             OBRYS.USECKY = Form1.EXTRAHUJ_USECKY_Z_PROFULU(Form1.VKLADANIE_TEXTU_VYSTUP(I).O_P)
             OBRYS.OBLUKY = Form1.EXTRAHUJ_KRUZNICE_Z_PROFULU(Form1.VKLADANIE_TEXTU_VYSTUP(I).O_P)
+            ' geometria aj profil maju styl referencnej ciary
+            For J = 0 To OBRYS.USECKY.Length - 1
+                OBRYS.USECKY(J).FARBA = Form1.REFERENCNA_CIARA.FARBA
+                OBRYS.USECKY(J).Hrubka_Ciary = Form1.REFERENCNA_CIARA.HRUBKA
+                OBRYS.USECKY(J).Typ_Ciary = Form1.REFERENCNA_CIARA.STYL
+            Next
+            For J = 0 To OBRYS.OBLUKY.Length - 1
+                OBRYS.OBLUKY(J).farba_ciary = Form1.REFERENCNA_CIARA.FARBA
+                OBRYS.OBLUKY(J).hrubka_ciary = Form1.REFERENCNA_CIARA.HRUBKA
+                OBRYS.OBLUKY(J).typ_ciary = Form1.REFERENCNA_CIARA.STYL
+            Next
             USECKY.AddRange(OBRYS.USECKY)
             OBLUKY.AddRange(OBRYS.OBLUKY)
             If CheckBox_na_vystupe_iba_profil.Checked = True Then
@@ -56,15 +67,9 @@ Partial Public Class Form_geometria_z_textu
             Dim NOVE_OBLUKY() As Form1.KRUH = OBLUKY.ToArray
             For I = 0 To NOVE_USECKY.Length - 1
                 NOVE_USECKY(I).Nazov = TextBox_nazov_geometrie.Text
-                NOVE_USECKY(I).FARBA = Form1.REFERENCNA_CIARA.FARBA
-                NOVE_USECKY(I).Hrubka_Ciary = Form1.REFERENCNA_CIARA.HRUBKA
-                NOVE_USECKY(I).Typ_Ciary = Form1.REFERENCNA_CIARA.STYL
             Next
             For I = 0 To NOVE_OBLUKY.Length - 1
                 NOVE_OBLUKY(I).nazov = TextBox_nazov_geometrie.Text
-                NOVE_OBLUKY(I).farba_ciary = Form1.REFERENCNA_CIARA.FARBA
-                NOVE_OBLUKY(I).hrubka_ciary = Form1.REFERENCNA_CIARA.HRUBKA
-                NOVE_OBLUKY(I).typ_ciary = Form1.REFERENCNA_CIARA.STYL
             Next
             Form1.PRIPOJ_PRIAMKY_S_AUTENTICKYMI_ID_DO_PRIAMOK(NOVE_USECKY)
             Form1.PRIPOJ_KRUZNICE_S_AUTENTICKYMI_ID_DO_KRUZNIC(NOVE_OBLUKY)

@@ -370,6 +370,8 @@ Public Class CadUlohyBTests
         Assert.Single(F.UNIVERZALNY_PROFIL)
         Assert.Equal("PROFIL001", F.UNIVERZALNY_PROFIL(0).NAZOV)
         Assert.Equal(4, F.UNIVERZALNY_PROFIL(0).POLE_OBJEKTOV.Length)
+        ' uzatvoreny profil ma farbu a hrubku svojich useciek, nie je neviditelny
+        Assert.All(F.UNIVERZALNY_PROFIL(0).POLE_OBJEKTOV, Sub(O) Assert.Equal({Color.Black.ToArgb(), 1}, {O.L.FARBA.ToArgb(), O.L.Hrubka_Ciary}))
         Assert.Equal(80.0, F.DLZKA_PROFILU(F.UNIVERZALNY_PROFIL(0)), 6)
         Assert.False(F.TVORBA_UNIVERZALNEHO_PROFILU)
     End Sub

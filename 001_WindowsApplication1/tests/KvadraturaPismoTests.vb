@@ -123,6 +123,9 @@ Public Class KvadraturaPismoTests
         Dim P = Assert.Single(F.UNIVERZALNY_PROFIL)
         Assert.Equal("ProfileGeometry0", P.NAZOV)
         Assert.Equal(O.Length, P.POLE_OBJEKTOV.Length)
+        ' profil ma styl referencnej ciary ako geometria, nie je neviditelny
+        Assert.NotEqual(0, F.REFERENCNA_CIARA.FARBA.A)
+        Assert.All(P.POLE_OBJEKTOV, Sub(Q) Assert.Equal(F.REFERENCNA_CIARA.FARBA.ToArgb(), Q.L.FARBA.ToArgb()))
         Assert.True(F.BODY_POROVNAJ_CI_SU_V_TOLERNACII(P.POLE_OBJEKTOV(0).START_P, P.POLE_OBJEKTOV(O.Length - 1).END_P, 0.001))
         Assert.False(F.VKLADANIE_TEXTU)
     End Sub

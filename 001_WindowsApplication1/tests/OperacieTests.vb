@@ -306,6 +306,13 @@ Public Class OperacieTests
         D.NumericUpDown_roztec_riadkov_percenta.Value = 100
         D.CheckBox_optimalne.Checked = False
         VYBER_PROFIL(D.Button3, 0)
+        ' nahlad riadkov je vidiet pred OK: riadok x = 5 oranzovo
+        Dim SMOT = F.SMOT
+        POHLAD(300, 400, 4)
+        F.SMOT = Drawing2D.SmoothingMode.None
+        F.KRESLIC()
+        F.SMOT = SMOT
+        Assert.Equal(Color.DarkOrange.ToArgb(), F.BITMAPA_PANELU.GetPixel(NA_PANELI(5, 20).X, NA_PANELI(5, 20).Y).ToArgb())
         D.Button1.PerformClick()
 
         ' riadky kolmo (90°): 4 stlpce po 10 mm, pridane ako profily za stvorec a uhol
