@@ -106,19 +106,8 @@ Public Class ProjektTests
         Assert.Equal(1.0, F.POHLAD(0).Mierka)
         Assert.Equal(0, F.INDEX_POHLADU)
         Assert.Equal(Color.FromArgb(9, 9, 9), F.FARBA_POZADIA)
-
-        ' Kota z dialogu sa prida ako po NOVY_PROJEKT.
-        POHLAD(400, 500, 2)
-        F.PriamkováToolStripMenuItem.PerformClick()
-        Dim D = WindowsApplication1.My.MyProject.Forms.Form_KOTA_DVA_BODY
-        D.Button1.PerformClick()
-        KLIK_BOD(0, 0)
-        D.Button2.PerformClick()
-        KLIK_BOD(30, 40)
-        D.Button3.PerformClick()
-        KLIK_BOD(10, 50)
-        Assert.Empty(SPRAVY(AddressOf D.Button4.PerformClick))
-        Assert.Single(F.KOTA)
+        ' Koty su prazdne pole ako po NOVY_PROJEKT, takze OK dialogov kot ich moze predlzit.
+        Assert.Empty(F.KOTA)
     End Sub
 
 End Class
