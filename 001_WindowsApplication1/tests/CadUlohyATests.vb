@@ -12,8 +12,8 @@ Public Class CadUlohyATests
     Private ZALOHA_SMOT As Drawing2D.SmoothingMode
 
     ''' <summary>
-    ''' Prazdny projekt, mierka 2 bez otocenia a bez mriezky. Kliky idu na body panelu, kam
-    ''' BOD_NA_PANELI kresli body vykresu.
+    ''' Prazdny projekt a pohlad s mierkou 2 bez otocenia a bez mriezky, v ktorom je bod vykresu
+    ''' (x, y) na paneli (400 + 2x, 500 - 2y).
     ''' </summary>
     Sub New()
         F = SPUSTENY_FORM1()
@@ -21,11 +21,7 @@ Public Class CadUlohyATests
         ZALOHA_POZADIA = F.FARBA_POZADIA
         ZALOHA_ANTIALIAS = F.ANTIALIAS
         ZALOHA_SMOT = F.SMOT
-        F.ZRUS_VSETKY_INSTRUKCIE()
-        F.NOVY_PROJEKT()
-        F.POHLAD(0).Mierka = 2
-        F.GRID_LOCKING = False
-        F.MAGNET = False
+        POHLAD(400, 500, 2)
         F.SMOT = Drawing2D.SmoothingMode.None
         F.FARBA_POZADIA = Color.White
     End Sub
@@ -43,20 +39,8 @@ Public Class CadUlohyATests
         F.MAGNET = False
     End Sub
 
-    Private Function NA_PANELI(ByVal X As Double, ByVal Y As Double) As Point
-        Return Point.Round(F.BOD_NA_PANELI(X, Y))
-    End Function
-
     Private Sub MYS(ByVal NAZOV As String, ByVal TLACIDLO As MouseButtons, ByVal P As Point, Optional ByVal DELTA As Integer = 0)
         UDALOST(F.Panel1, NAZOV, New MouseEventArgs(TLACIDLO, 1, P.X, P.Y, DELTA))
-    End Sub
-
-    ''' <summary>
-    ''' Lavy klik na bod vykresu (X, Y): pohyb mysi nad neho a klik, ako pri kliknuti pouzivatela.
-    ''' </summary>
-    Private Sub KLIKNI(ByVal X As Double, ByVal Y As Double)
-        MYS("OnMouseMove", MouseButtons.None, NA_PANELI(X, Y))
-        MYS("OnClick", MouseButtons.Left, NA_PANELI(X, Y))
     End Sub
 
     ''' <summary>
@@ -66,44 +50,6 @@ Public Class CadUlohyATests
         MYS("OnMouseDown", MouseButtons.Right, NA_PANELI(0, 0))
         MYS("OnMouseUp", MouseButtons.Right, NA_PANELI(0, 0))
         F.ContextMenuStrip1.Close()
-    End Sub
-
-    ''' <summary>
-    ''' Vo vyberovom formulari, ktory klik otvoril, vyberie prvy riadok s popisom POPIS a potvrdi OK.
-    ''' </summary>
-    Private Sub POTVRD_VYBER(Optional ByVal POPIS As String = "PLANE_POINT")
-        Dim D = WindowsApplication1.My.MyProject.Forms.Form_detekovane_klikom
-        Assert.True(D.Visible, "vyberovy formular je otvoreny")
-        D.ListBox1.SelectedIndex = Array.FindIndex(F.DEFINICIA_BODU_KLIKOM_POLE_BODOV_V_LIST_BOXE, Function(X) X.Popis = POPIS)
-        UDALOST(D.Button_ok, "OnClick")
-    End Sub
-
-    Private Sub KLIKNI_A_POTVRD(ByVal X As Double, ByVal Y As Double, Optional ByVal POPIS As String = "PLANE_POINT")
-        KLIKNI(X, Y)
-        POTVRD_VYBER(POPIS)
-    End Sub
-
-    ''' <summary>
-    ''' Modalny dialog: OTVOR ho otvori, V_DIALOGU bezi v jeho slucke sprav a zavrie ho.
-    ''' </summary>
-    Private Sub V_MODALNOM(ByVal OTVOR As Action, ByVal V_DIALOGU As Action)
-        Dim CHYBA As Exception = Nothing
-        Dim T As New Timer With {.Interval = 50}
-        AddHandler T.Tick, Sub()
-                               T.Stop()
-                               Try
-                                   V_DIALOGU()
-                               Catch ex As Exception
-                                   CHYBA = ex
-                                   For Each O In Application.OpenForms.Cast(Of Form)().Where(Function(X) X.Modal).ToList()
-                                       O.Close()
-                                   Next
-                               End Try
-                           End Sub
-        T.Start()
-        OTVOR()
-        T.Dispose()
-        If CHYBA IsNot Nothing Then Throw New Exception("chyba v dialogu", CHYBA)
     End Sub
 
     ''' <summary>
@@ -117,10 +63,6 @@ Public Class CadUlohyATests
         Assert.True(Math.Abs(OCAKAVANE - SKUTOCNE) <= TOLERANCIA, "ocakavane " & OCAKAVANE & ", je " & SKUTOCNE)
     End Sub
 
-    Private Function USECKA(ByVal X1 As Double, ByVal Y1 As Double, ByVal X2 As Double, ByVal Y2 As Double, Optional ByVal NAZOV As String = "L") As Form1.USECKA
-        Return New Form1.USECKA With {.X1 = X1, .Y1 = Y1, .X2 = X2, .Y2 = Y2, .Nazov = NAZOV, .FARBA = Color.Black, .Hrubka_Ciary = 1}
-    End Function
-
     Private Sub PRIDAJ(ParamArray L() As Form1.USECKA)
         F.PRIPOJ_PRIAMKY_S_AUTENTICKYMI_ID_DO_PRIAMOK(L)
     End Sub
@@ -130,7 +72,7 @@ Public Class CadUlohyATests
     End Sub
 
     Private Sub PRIDAJ_OBLUK(ByVal X As Double, ByVal Y As Double, ByVal R As Double, ByVal START As Double, ByVal ROZSTUP As Double)
-        F.PRIPOJ_KRUZNICE_S_AUTENTICKYMI_ID_DO_KRUZNIC({New Form1.KRUH With {.X = X, .Y = Y, .Polomer = R, .START_UHOL = START, .rozstupovy_uhol = ROZSTUP, .nazov = "K", .farba_ciary = Color.Black, .hrubka_ciary = 1}})
+        F.PRIPOJ_KRUZNICE_S_AUTENTICKYMI_ID_DO_KRUZNIC({OBLUK(X, Y, R, START, ROZSTUP)})
     End Sub
 
     ' ======================================== POHLAD ========================================
@@ -182,7 +124,7 @@ Public Class CadUlohyATests
             UDALOST(F.Panel_ROTATE_LEFT, "OnClick")
             Assert.Equal(10.0, F.POHLAD(0).Uhol)
             UDALOST(F.Panel_insert_point, "OnClick")
-            KLIKNI(40, 20)
+            KLIK(40, 20)
             Assert.Single(F.BOD)
             BLIZKO(40, F.BOD(0).X)
             BLIZKO(20, F.BOD(0).Y)
@@ -247,9 +189,9 @@ Public Class CadUlohyATests
     Sub Farba_pozadia_z_dialogu_farieb()
         BEZ_SPRAV(Sub()
             V_MODALNOM(Sub() UDALOST(F.Panel_FARBA_POZADIA, "OnClick"),
-                       Sub()
+                       Sub(D)
                            F.ColorDialog1.Color = Color.Navy
-                           Application.OpenForms.Cast(Of Form)().Last(Function(X) X.Modal).DialogResult = DialogResult.OK
+                           D.DialogResult = DialogResult.OK
                        End Sub)
             Assert.Equal(Color.Navy.ToArgb(), F.FARBA_POZADIA.ToArgb())
             Assert.Equal(Color.Navy.ToArgb(), F.BITMAPA_PANELU.GetPixel(F.BITMAPA_PANELU.Width - 2, F.BITMAPA_PANELU.Height - 2).ToArgb())
@@ -263,7 +205,7 @@ Public Class CadUlohyATests
             Assert.True(F.GRID_LOCKING)
             UDALOST(F.Panel_insert_point, "OnClick")
             ' pri mierke 2 je krok mriezky 10
-            KLIKNI(33, 18)
+            KLIK(33, 18)
             Assert.Equal(30.0, F.BOD(0).X)
             Assert.Equal(20.0, F.BOD(0).Y)
             UDALOST(F.Panel_GRID_LOOKING, "OnClick")
@@ -286,7 +228,7 @@ Public Class CadUlohyATests
             G.NumericUpDown_x_gridu_minus.Value = 0
             G.NumericUpDown_y_gridu_minus.Value = 0
             UDALOST(G.Button_zvolit_pociatok, "OnClick")
-            KLIKNI_A_POTVRD(20, 10, "POINT")
+            KLIK_BOD(20, 10, "POINT")
             Assert.True(F.FORMULAR_GRID_SETTING_BOD_DEFINOVANY)
             Assert.Equal(20.0, F.FORMULAR_GRID_SETTING_BOD.X)
             UDALOST(G.Button_pripojit_grid, "OnClick")
@@ -327,8 +269,8 @@ Public Class CadUlohyATests
     Sub Krok_spat_vrati_model_pred_poslednou_operaciou()
         BEZ_SPRAV(Sub()
             UDALOST(F.Panel_insert_point, "OnClick")
-            KLIKNI(10, 10)
-            KLIKNI(20, 10)
+            KLIK(10, 10)
+            KLIK(20, 10)
             Assert.Equal(2, F.BOD.Length)
             Assert.Contains("[2]", F.Stavovy_riadok.Text)
             UDALOST(F.Panel_BACKWARD, "OnClick")
@@ -352,7 +294,7 @@ Public Class CadUlohyATests
             Assert.True(D.Visible)
             D.ComboBox1.SelectedIndex = 4
             UDALOST(D.Button_definuj_bod, "OnClick")
-            KLIKNI_A_POTVRD(10, 5, "POINT")
+            KLIK_BOD(10, 5, "POINT")
             Assert.Single(F.BOD)
             D.NumericUpDown_x_value.Value = 3
             D.NumericUpDown_y_value.Value = 4
@@ -386,9 +328,9 @@ Public Class CadUlohyATests
             PRIDAJ_BOD(40, 0)
             F.REFERENCNA_CIARA.HRUBKA = 3
             UDALOST(F.Panel_kreslenie_useka, "OnClick")
-            KLIKNI_A_POTVRD(0, 0)
-            KLIKNI_A_POTVRD(40, 0, "POINT")
-            KLIKNI_A_POTVRD(40, 30)
+            KLIK_BOD(0, 0)
+            KLIK_BOD(40, 0, "POINT")
+            KLIK_BOD(40, 30)
             MYS("OnMouseMove", MouseButtons.None, NA_PANELI(70, 70))
             PRAVY_KLIK()
             Assert.Equal(2, F.PRIAMKA.Length)
@@ -442,13 +384,13 @@ Public Class CadUlohyATests
     Sub Obluk_klikmi_stred_polomer_a_koniec()
         BEZ_SPRAV(Sub()
             UDALOST(F.Panel_kreslenie_kruznice, "OnClick")
-            KLIKNI_A_POTVRD(0, 0)
+            KLIK_BOD(0, 0)
             MYS("OnMouseMove", MouseButtons.None, NA_PANELI(30, 0))
-            KLIKNI_A_POTVRD(30, 0)
+            KLIK_BOD(30, 0)
             For Each U In {10, 30, 50, 70, 90}
                 MYS("OnMouseMove", MouseButtons.None, NA_PANELI(30 * Math.Cos(U * Math.PI / 180), 30 * Math.Sin(U * Math.PI / 180)))
             Next
-            KLIKNI(0, 30)
+            KLIK(0, 30)
             Assert.Single(F.KRUZNICA)
             BLIZKO(0, F.KRUZNICA(0).X) : BLIZKO(0, F.KRUZNICA(0).Y)
             BLIZKO(30, F.KRUZNICA(0).Polomer)
@@ -485,7 +427,7 @@ Public Class CadUlohyATests
         BEZ_SPRAV(Sub()
             PRIDAJ(USECKA(0, 0, 50, 0))
             F.OblúkÚsečkouToolStripMenuItem.PerformClick()
-            KLIKNI(25, 0)
+            KLIK(25, 0)
             Dim D = WindowsApplication1.My.MyProject.Forms.Form_obluk_useckou
             D.NumericUpDown_polomer.Value = 20
             D.NumericUpDown_rozstup_uhol.Value = 90
@@ -511,8 +453,8 @@ Public Class CadUlohyATests
             D.RadioButton_uhlom.Checked = True
             D.RadioButton_protismere_hod_ruc.Checked = True
             D.NumericUpDown1.Value = 90
-            KLIKNI_A_POTVRD(30, 0, "POINT")
-            KLIKNI_A_POTVRD(0, 0, "POINT")
+            KLIK_BOD(30, 0, "POINT")
+            KLIK_BOD(0, 0, "POINT")
             UDALOST(D.Button_ok, "OnClick")
             Assert.Single(F.KRUZNICA)
             Assert.Equal(30.0, F.KRUZNICA(0).Polomer, 6)
@@ -532,7 +474,7 @@ Public Class CadUlohyATests
             D.RadioButton_rozdelit_na_obluky.Checked = True
             D.NumericUpDown_POCET_SEGMENTOV.Value = 3
             D.CheckBox_ponechat_tvoriaci_prvok.Checked = False
-            KLIKNI(0, 20)
+            KLIK(0, 20)
             Assert.Equal(1, F.ROZDELENIE_KRUZNICE_FAZA)
             UDALOST(D.Button2, "OnClick")
             Assert.Equal(3, F.KRUZNICA.Length)
@@ -546,8 +488,8 @@ Public Class CadUlohyATests
             UDALOST(F.Panel_n_uholnik, "OnClick")
             Dim D = WindowsApplication1.My.MyProject.Forms.Form_n_hran
             D.NumericUpDown1.Value = 6
-            KLIKNI_A_POTVRD(0, 0)
-            KLIKNI_A_POTVRD(20, 0)
+            KLIK_BOD(0, 0)
+            KLIK_BOD(20, 0)
             Assert.Equal(6, F.PRIAMKA.Length)
             Dim R = F.PRIAMKA.Select(Function(L) Math.Sqrt(L.X1 ^ 2 + L.Y1 ^ 2)).ToArray()
             Assert.All(R, Sub(X) BLIZKO(R(0), X, 0.001))
@@ -563,8 +505,8 @@ Public Class CadUlohyATests
             PRIDAJ(USECKA(0, 0, 50, 0), USECKA(0, 30, 50, 30))
             PRIDAJ_BOD(80, 80)
             UDALOST(F.Panel_cursor_select, "OnClick")
-            KLIKNI(25, 30)
-            KLIKNI(80, 80)
+            KLIK(25, 30)
+            KLIK(80, 80)
             Assert.Equal({1}, F.SELEKTOVANE_PRVKY_SELEKTOVANIE_MYSOU.PRIAMKA)
             Assert.Equal({0}, F.SELEKTOVANE_PRVKY_SELEKTOVANIE_MYSOU.BOD)
             UDALOST(F, "OnKeyDown", New KeyEventArgs(Keys.Delete))
@@ -581,7 +523,7 @@ Public Class CadUlohyATests
             PRIDAJ_OBLUK(0, 0, 20, 0, 180)
             PRIDAJ(USECKA(0, -10, 0, 40))
             UDALOST(F.Panel_CUTTING, "OnClick")
-            KLIKNI(20 * Math.Cos(Math.PI / 4), 20 * Math.Sin(Math.PI / 4))
+            KLIK(20 * Math.Cos(Math.PI / 4), 20 * Math.Sin(Math.PI / 4))
             Assert.Single(F.KRUZNICA)
             BLIZKO(90, F.KRUZNICA(0).rozstupovy_uhol, 0.01)
             Dim A = F.PARAMETER_C_START_P(F.KRUZNICA(0))
@@ -615,8 +557,8 @@ Public Class CadUlohyATests
         BEZ_SPRAV(Sub()
             PRIDAJ(USECKA(0, -50, 0, 50, "OS"), USECKA(10, 10, 30, 20, "X"))
             UDALOST(F.Panel_MIRROR, "OnClick")
-            KLIKNI(0, -25)
-            KLIKNI(20, 15)
+            KLIK(0, -25)
+            KLIK(20, 15)
             PRAVY_KLIK()
             Assert.Equal(3, F.PRIAMKA.Length)
             Assert.Equal({-10.0, 10.0, -30.0, 20.0}, {F.PRIAMKA(2).X1, F.PRIAMKA(2).Y1, F.PRIAMKA(2).X2, F.PRIAMKA(2).Y2})
@@ -630,8 +572,8 @@ Public Class CadUlohyATests
             PRIDAJ(USECKA(0, 0, 10, 0, "SMER"))
             PRIDAJ_BOD(0, 30)
             UDALOST(F.Panel_LINEAR_ARRAY, "OnClick")
-            KLIKNI(5, 0)
-            KLIKNI(0, 30)
+            KLIK(5, 0)
+            KLIK(0, 30)
             Dim D = WindowsApplication1.My.MyProject.Forms.Form2_linearne_pole
             D.NumericUpDown_ROZSTUP.Value = 15
             D.NumericUpDown_MNOZSTVO.Value = 3
@@ -648,9 +590,9 @@ Public Class CadUlohyATests
             PRIDAJ_OBLUK(0, 0, 10, 0, 360)
             PRIDAJ_BOD(20, 0)
             UDALOST(F.Panel_KRUHOVE_POLE, "OnClick")
-            KLIKNI(0, 10)
-            KLIKNI(20, 0)
-            KLIKNI(20, 0) ' druhy klik na ten isty bod ho neprida znova
+            KLIK(0, 10)
+            KLIK(20, 0)
+            KLIK(20, 0) ' druhy klik na ten isty bod ho neprida znova
             Dim D = WindowsApplication1.My.MyProject.Forms.Form2_kruhove_pole
             D.NumericUpDown_ROZSTUP.Value = 90
             D.NumericUpDown_MNOZSTVO.Value = 3
@@ -670,9 +612,9 @@ Public Class CadUlohyATests
             UDALOST(F.Panel_move, "OnClick")
             Dim D = WindowsApplication1.My.MyProject.Forms.Form_POSUN
             UDALOST(D.Panel_pociatok, "OnClick")
-            KLIKNI_A_POTVRD(0, 0, "POINT")
+            KLIK_BOD(0, 0, "POINT")
             UDALOST(D.Panel_ciel, "OnClick")
-            KLIKNI_A_POTVRD(100, 50, "POINT")
+            KLIK_BOD(100, 50, "POINT")
             D.NumericUpDown_rotacia.Value = 90
             D.TextBox_insert_geometry_names.Text = "DIEL"
             UDALOST(D.Button_pridat, "OnClick")
@@ -694,7 +636,7 @@ Public Class CadUlohyATests
             UDALOST(F.Panel_SCALE, "OnClick")
             Dim D = WindowsApplication1.My.MyProject.Forms.Form_SCALE
             UDALOST(D.Button_definuj_bod, "OnClick")
-            KLIKNI_A_POTVRD(10, 10, "POINT")
+            KLIK_BOD(10, 10, "POINT")
             Assert.Equal(10.0, F.FORMULAR_ZMENA_MIERKY_POCIATOK.X)
             D.NumericUpDown1.Value = 3
             D.TextBox_insert_geometry_names.Text = "DIEL"
@@ -711,7 +653,7 @@ Public Class CadUlohyATests
             PRIDAJ(USECKA(0, 0, 40, 0))
             UDALOST(F.Panel_KOLMICA_PRIAMKA, "OnClick")
             Dim D = WindowsApplication1.My.MyProject.Forms.Form_kolmica_na_priamku
-            KLIKNI(10, 0)
+            KLIK(10, 0)
             D.RadioButton_v_strede_priamky.Checked = True
             D.NumericUpDown_dlzka1.Value = 15
             UDALOST(D.Button_ok, "OnClick")

@@ -19,38 +19,6 @@ Public Class CadUlohyBTests
     End Sub
 
     ''' <summary>
-    ''' Lavy klik do vykresu na bod (x, y).
-    ''' </summary>
-    Private Sub KLIK(ByVal X As Double, ByVal Y As Double)
-        UDALOST(F.Panel1, "OnClick", New MouseEventArgs(MouseButtons.Left, 1, CInt(400 + 2 * X), CInt(500 - 2 * Y), 0))
-    End Sub
-
-    ''' <summary>
-    ''' Klik na bod (x, y) a potvrdenie riadku POPIS (predvolene bod roviny) vo vyberovom formulari.
-    ''' </summary>
-    Private Sub KLIK_BOD(ByVal X As Double, ByVal Y As Double, Optional ByVal POPIS As String = "PLANE_POINT")
-        KLIK(X, Y)
-        Dim D = WindowsApplication1.My.MyProject.Forms.Form_detekovane_klikom
-        Assert.True(D.Visible)
-        D.ListBox1.SelectedIndex = D.ListBox1.Items.IndexOf(POPIS)
-        Assert.Empty(SPRAVY(AddressOf D.Button_ok.PerformClick))
-        Assert.False(D.Visible)
-    End Sub
-
-    Private Shared Sub ROVNAKY_BOD(ByVal X As Double, ByVal Y As Double, ByVal P As Form1.B)
-        Assert.Equal(X, P.X, 3)
-        Assert.Equal(Y, P.Y, 3)
-    End Sub
-
-    Private Shared Function USECKA(ByVal X1 As Double, ByVal Y1 As Double, ByVal X2 As Double, ByVal Y2 As Double, Optional ByVal NAZOV As String = "L") As Form1.USECKA
-        Return New Form1.USECKA With {.X1 = X1, .Y1 = Y1, .X2 = X2, .Y2 = Y2, .Nazov = NAZOV, .FARBA = Color.Black, .Hrubka_Ciary = 1}
-    End Function
-
-    Private Shared Function OBLUK(ByVal X As Double, ByVal Y As Double, ByVal R As Double, ByVal START As Double, ByVal ROZSTUP As Double, Optional ByVal NAZOV As String = "K") As Form1.KRUH
-        Return New Form1.KRUH With {.X = X, .Y = Y, .Polomer = R, .START_UHOL = START, .rozstupovy_uhol = ROZSTUP, .nazov = NAZOV, .farba_ciary = Color.Black, .hrubka_ciary = 1}
-    End Function
-
-    ''' <summary>
     ''' Roh v (50, 0): usecka z (0, 0) a usecka hore do (50, 50).
     ''' </summary>
     Private Sub ROH()
@@ -109,17 +77,12 @@ Public Class CadUlohyBTests
         D.CheckBox_uzatvorit1.Checked = False
         ' "+ Pridaj priamky" otvori modalny zoznam useciek: vyberu sa obe a potvrdia
         Dim V = WindowsApplication1.My.MyProject.Forms.Form_vloz_usecky
-        Dim CASOVAC As New Timer With {.Interval = 100}
-        AddHandler CASOVAC.Tick, Sub()
-                                     If Not V.Visible Then Exit Sub
-                                     CASOVAC.Stop()
-                                     V.ListBox1.SetSelected(0, True)
-                                     V.ListBox1.SetSelected(1, True)
-                                     V.Button1.PerformClick()
-                                 End Sub
-        CASOVAC.Start()
-        D.Button5.PerformClick()
-        CASOVAC.Stop()
+        V_MODALNOM(AddressOf D.Button5.PerformClick,
+                   Sub()
+                       V.ListBox1.SetSelected(0, True)
+                       V.ListBox1.SetSelected(1, True)
+                       V.Button1.PerformClick()
+                   End Sub)
         Assert.Equal(2, D.ListBox1.Items.Count)
         D.Button1.PerformClick()
 
@@ -144,7 +107,8 @@ Public Class CadUlohyBTests
         D.NumericUpDown1.Value = 2
         ' zvolene riesenie sa kresli (cervene), kym je dialog otvoreny
         Dim M = F.PARAMETER_C_CENTER_P(F.ZAOBLENIE_PRIAMKA_K_VYBRANE_ZAOBLENIE_V_LIST_BOXE.K)
-        Assert.Equal(Color.Red.ToArgb(), F.BITMAPA_PANELU.GetPixel(CInt(400 + 2 * M.X), CInt(500 - 2 * M.Y)).ToArgb())
+        Dim Q = NA_PANELI(M.X, M.Y)
+        Assert.Equal(Color.Red.ToArgb(), F.BITMAPA_PANELU.GetPixel(Q.X, Q.Y).ToArgb())
         D.RadioButton_upravit_zaobleny_prvok.Checked = True
         D.Button_ok.PerformClick()
 
@@ -168,7 +132,8 @@ Public Class CadUlohyBTests
         D.ListBox1.SelectedIndex = I
         ' zvolene riesenie sa kresli (cervene), kym je dialog otvoreny
         Dim M = F.PARAMETER_C_CENTER_P(F.ZAOBLENIE_KRUH_K_VYBRANE_ZAOBLENIE_V_LIST_BOXE.K)
-        Assert.Equal(Color.Red.ToArgb(), F.BITMAPA_PANELU.GetPixel(CInt(400 + 2 * M.X), CInt(500 - 2 * M.Y)).ToArgb())
+        Dim Q = NA_PANELI(M.X, M.Y)
+        Assert.Equal(Color.Red.ToArgb(), F.BITMAPA_PANELU.GetPixel(Q.X, Q.Y).ToArgb())
         D.Button_ok.PerformClick()
 
         ' zaoblenie sa dotyka oboch kruznic zvonka: stred 20 od kazdeho stredu
@@ -297,7 +262,7 @@ Public Class CadUlohyBTests
     Sub Parametre_kot_vypisu_vsetky_koty_a_vstupy_zvolenej()
         PRIPRAV()
         F.PRIPOJ_PRIAMKY_S_AUTENTICKYMI_ID_DO_PRIAMOK({USECKA(0, 0, 50, 0), USECKA(0, 0, 0, 50)})
-        F.KOTA = {New Form1.KOTOVACI_PRVOK With {.DVA_BODY_KOTA_JE = True, .DVA_BODY_KOTA = New Form1.DVA_BODY_KOTA_STR With {.SEKUNDARNY_P = New Form1.B With {.X = 50}}},
+        F.KOTA = {New Form1.KOTOVACI_PRVOK With {.DVA_BODY_KOTA_JE = True, .DVA_BODY_KOTA = New Form1.DVA_BODY_KOTA_STR With {.SEKUNDARNY_P = BOD(50, 0)}},
                   New Form1.KOTOVACI_PRVOK With {.UHLOVA_DVE_PRIAMKY_KOTA_JE = True, .UHLOVA_DVE_PRIAMKY_KOTA = New Form1.DVE_PRIAMKY_UHOL_KOTA_STR With {.PRIMARNA_L = F.PRIAMKA(0), .SEKUNDARNA_L = F.PRIAMKA(1)}}}
         F.ParametreKótToolStripMenuItem.PerformClick()
         Dim D = WindowsApplication1.My.MyProject.Forms.Form_PARAMETRE_KOT
@@ -310,14 +275,6 @@ Public Class CadUlohyBTests
         Assert.Equal(0, D.ListBox_PRIAMKY.Items.Count)
         D.Button1.PerformClick()
         Assert.False(F.FORMULAR_PARAMETRE_KOT)
-    End Sub
-
-    ''' <summary>
-    ''' Lavy klik na uzol stromu: na znak +/- alebo na jeho text.
-    ''' </summary>
-    Private Sub KLIK_STROM(ByVal U As Form1.UZOL_STROMU, ByVal NA_ZNAK As Boolean)
-        Dim P As Point = If(NA_ZNAK, New Point(U.ZNAK.X + 4, U.ZNAK.Y + 4), New Point(U.OBDLZNIK.Right - 4, U.OBDLZNIK.Y + 4))
-        UDALOST(F.Panel1, "OnClick", New MouseEventArgs(MouseButtons.Left, 1, P.X, P.Y, 0))
     End Sub
 
     <Fact>
@@ -441,11 +398,7 @@ Public Class CadUlohyBTests
         F.PRIPOJ_UNIVERZALNE_PROFILY(F.PROFILY_PODLA_RETAZCOV("L", "P"), "P")
         F.BodNaProfileToolStripMenuItem.PerformClick()
         Dim D = WindowsApplication1.My.MyProject.Forms.Form_bod_na_profile
-        D.Button1.PerformClick()
-        Dim Z = WindowsApplication1.My.MyProject.Forms.Form_LIST_PROFILOV
-        Z.ComboBox1.SelectedIndex = 0
-        Z.Button_OK.PerformClick()
-        If Z.Visible Then Z.Close()
+        VYBER_PROFIL(D.Button1, 0)
         Assert.Equal(40D, D.NumericUpDown1.Value)
         D.NumericUpDown1.Value = 30
         Assert.Equal(30.0, F.FORMULAR_BOD_NA_PROFILE_VYSLEDOK.DLZKA_PROFILU_OD_ZACIATKU_PO_BOD, 6)
@@ -510,10 +463,6 @@ Public Class CadUlohyBTests
         Assert.Single(F.UNIVERZALNY_PROFIL)
         Assert.True(F.UNIVERZALNY_PROFIL(0).POLE_OBJEKTOV.Length > 0, MENU.Name)
         Return F.UNIVERZALNY_PROFIL(0)
-    End Function
-
-    Private Shared Function BOD(ByVal X As Double, ByVal Y As Double) As Form1.B
-        Return New Form1.B With {.X = X, .Y = Y}
     End Function
 
     <Fact>
@@ -739,28 +688,6 @@ Public Class CadUlohyBTests
         Assert.False(F.ZACHYTAVANIE_BODU_PRE_POROVNANIE_A Or F.ZACHYTAVANIE_BODU_PRE_POROVNANIE_B)
     End Sub
 
-    ''' <summary>
-    ''' Odpovie otvaraciemu dialogu suborov, ktory akcia otvori: zada cestu do pola nazvu suboru a
-    ''' stlaci jeho tlacidlo Open.
-    ''' </summary>
-    Private Sub OTVOR_SUBOR(ByVal AKCIA As Action, ByVal CESTA As String)
-        Dim CASOVAC As New Timer With {.Interval = 100}
-        AddHandler CASOVAC.Tick, Sub()
-                                     Dim D = Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(X) X.GetType().Name = "DialogForm")
-                                     If D Is Nothing Then Exit Sub
-                                     CASOVAC.Stop()
-                                     Dim OVLADACE = VSETKY_OVLADACE(D)
-                                     OVLADACE.OfType(Of ComboBox)().First(Function(C) C.GetType() Is GetType(ComboBox) And C.DropDownStyle = ComboBoxStyle.DropDown).Text = CESTA
-                                     OVLADACE.OfType(Of Button)().First(Function(B) B.Text.Replace("&", "") = "Open").PerformClick()
-                                 End Sub
-        CASOVAC.Start()
-        Try
-            AKCIA()
-        Finally
-            CASOVAC.Stop()
-        End Try
-    End Sub
-
     Private Shared Function VSETKY_OVLADACE(ByVal C As Control) As List(Of Control)
         Dim V As New List(Of Control)
         For Each D As Control In C.Controls
@@ -781,7 +708,13 @@ Public Class CadUlohyBTests
         Try
             UDALOST(F.Panel_DXF_import, "OnClick")
             Dim D = WindowsApplication1.My.MyProject.Forms.Form_dxf_import
-            OTVOR_SUBOR(AddressOf D.Button_open_dxf.PerformClick, CESTA)
+            ' v dialogu suborov sa cesta zada do pola nazvu suboru a stlaci sa Open
+            V_MODALNOM(AddressOf D.Button_open_dxf.PerformClick,
+                       Sub(O)
+                           Dim OVLADACE = VSETKY_OVLADACE(O)
+                           OVLADACE.OfType(Of ComboBox)().First(Function(C) C.GetType() Is GetType(ComboBox) And C.DropDownStyle = ComboBoxStyle.DropDown).Text = CESTA
+                           OVLADACE.OfType(Of Button)().First(Function(B) B.Text.Replace("&", "") = "Open").PerformClick()
+                       End Sub)
             Assert.Equal(1, D.ListBox1.Items.Count)
             D.TextBox_nazov_geomerie.Text = "DXF"
             Assert.Empty(SPRAVY(AddressOf D.Button_ok.PerformClick))

@@ -1,5 +1,5 @@
 ''' <summary>
-''' Issue 7: the 13 dialogs that no file held, started as the user starts them (panel or menu),
+''' Issue 7: the 12 dialogs that no file held, started as the user starts them (panel or menu),
 ''' with their picks made by clicks on the drawing and the pick dialog's OK, and their own OK.
 ''' </summary>
 Public Class DialogyTests
@@ -17,51 +17,9 @@ Public Class DialogyTests
         POHLAD(400, 500, 2)
     End Sub
 
-    Private Sub KLIKNI(ByVal X As Double, ByVal Y As Double)
-        Dim E As New MouseEventArgs(MouseButtons.Left, 1, CInt(400 + 2 * X), CInt(500 - 2 * Y), 0)
-        UDALOST(F.Panel1, "OnMouseMove", E)
-        UDALOST(F.Panel1, "OnClick", E)
-    End Sub
-
-    ''' <summary>
-    ''' Click on (x, y) and OK for the row POPIS (by default the plane point) in the pick dialog.
-    ''' </summary>
-    Private Sub KLIKNI_A_POTVRD(ByVal X As Double, ByVal Y As Double, Optional ByVal POPIS As String = "PLANE_POINT")
-        KLIKNI(X, Y)
-        Dim D = FORMY.Form_detekovane_klikom
-        Assert.True(D.Visible, "pick dialog is open")
-        D.ListBox1.SelectedIndex = Array.FindIndex(F.DEFINICIA_BODU_KLIKOM_POLE_BODOV_V_LIST_BOXE, Function(B) B.Popis = POPIS)
-        UDALOST(D.Button_ok, "OnClick")
-    End Sub
-
-    Private Shared Sub ROVNAKY_BOD(ByVal X As Double, ByVal Y As Double, ByVal P As Form1.B)
-        Assert.Equal(X, P.X, 3)
-        Assert.Equal(Y, P.Y, 3)
-    End Sub
-
     Private Shared Sub ROVNAKA_USECKA(ByVal X1 As Double, ByVal Y1 As Double, ByVal X2 As Double, ByVal Y2 As Double, ByVal L As Form1.USECKA)
         Assert.Equal({X1, Y1, X2, Y2}, {Math.Round(L.X1, 3), Math.Round(L.Y1, 3), Math.Round(L.X2, 3), Math.Round(L.Y2, 3)})
     End Sub
-
-    Private Shared Function USECKA(ByVal X1 As Double, ByVal Y1 As Double, ByVal X2 As Double, ByVal Y2 As Double) As Form1.USECKA
-        Return New Form1.USECKA With {.X1 = X1, .Y1 = Y1, .X2 = X2, .Y2 = Y2, .Nazov = "L", .FARBA = Color.Black, .Hrubka_Ciary = 1}
-    End Function
-
-    Private Shared Function OBLUK(ByVal X As Double, ByVal Y As Double, ByVal R As Double, ByVal START As Double, ByVal ROZSTUP As Double) As Form1.KRUH
-        Return New Form1.KRUH With {.X = X, .Y = Y, .Polomer = R, .START_UHOL = START, .rozstupovy_uhol = ROZSTUP, .nazov = "K", .farba_ciary = Color.Black, .hrubka_ciary = 1}
-    End Function
-
-    ''' <summary>
-    ''' A zero point through its panel: origin and direction picked in the drawing, the name, and
-    ''' the dialog's OK. Returns the texts of the messages OK shows.
-    ''' </summary>
-    Private Function NULOVY_BOD(ByVal NAZOV As String, ByVal X As Double, ByVal Y As Double, ByVal SX As Double, ByVal SY As Double) As String()
-        UDALOST(F.Panel_NUL_BOD, "OnClick")
-        KLIKNI_A_POTVRD(X, Y)
-        KLIKNI_A_POTVRD(SX, SY)
-        FORMY.Form_NULOVY_BOD.TextBox1.Text = NAZOV
-        Return SPRAVY(Sub() UDALOST(FORMY.Form_NULOVY_BOD.Button_ok, "OnClick"))
-    End Function
 
     Private Shared Function CESTA_SPRITE(ByVal NAZOV As String) As String
         Dim CESTA As String = Form_insert_sprite.PRIECINOK_SPRITE() & NAZOV
@@ -89,24 +47,11 @@ Public Class DialogyTests
     End Sub
 
     <Fact>
-    Sub Vlozenie_bodu_posunom_od_posledneho_bodu()
-        F.PRIPOJ_BODY_S_AUTENTICKYMI_ID_DO_BODOV({New Form1.B With {.X = 10, .Y = 10, .Popis = "P", .Mierka = 1}})
-        F.VložiťToolStripMenuItem.PerformClick()
-        Dim D = FORMY.Form3_Vloz_bod
-        UDALOST(D.Panel_XY, "OnClick")
-        D.NUD_Xnovy.Value = 5
-        D.NUD_Ynovy.Value = -3
-        UDALOST(D.Button_ok, "OnClick")
-        Assert.Equal(2, F.BOD.Length)
-        ROVNAKY_BOD(15, 7, F.BOD(1))
-    End Sub
-
-    <Fact>
     Sub Hystoria_vrati_vykres_k_vybranemu_snimku()
-        F.PRIPOJ_BODY_S_AUTENTICKYMI_ID_DO_BODOV({New Form1.B With {.X = 1, .Y = 1}})
+        F.PRIPOJ_BODY_S_AUTENTICKYMI_ID_DO_BODOV({BOD(1, 1)})
         F.PROCEDURA_VYTVOR_HYSTORIU("A")
         Dim I As Integer = F.HYSTORIA.Length - 1
-        F.PRIPOJ_BODY_S_AUTENTICKYMI_ID_DO_BODOV({New Form1.B With {.X = 2, .Y = 2}})
+        F.PRIPOJ_BODY_S_AUTENTICKYMI_ID_DO_BODOV({BOD(2, 2)})
         F.PROCEDURA_VYTVOR_HYSTORIU("B")
         UDALOST(F.Panel_hystoria_list, "OnClick")
         Dim D = FORMY.Form_HYSTORIA
@@ -122,11 +67,11 @@ Public Class DialogyTests
         UDALOST(F.Panel_C_troma_bodmi, "OnClick")
         Dim D = FORMY.Form_kruznica_troma_bodmi_na_obluku
         UDALOST(D.Button_B_A, "OnClick")
-        KLIKNI_A_POTVRD(20, 0)
+        KLIK_BOD(20, 0)
         UDALOST(D.Button_B_B, "OnClick")
-        KLIKNI_A_POTVRD(0, 20)
+        KLIK_BOD(0, 20)
         UDALOST(D.Button_B_C, "OnClick")
-        KLIKNI_A_POTVRD(-20, 0)
+        KLIK_BOD(-20, 0)
         UDALOST(D.Button_ok, "OnClick")
         Dim K = Assert.Single(F.KRUZNICA)
         ROVNAKY_BOD(0, 0, F.PARAMETER_C_STRED_KRUZNICE(K))
@@ -140,11 +85,11 @@ Public Class DialogyTests
         F.OblukDoBoduToolStripMenuItem.PerformClick()
         Dim D = FORMY.Form_OBLUK_DO_BODU
         UDALOST(D.Button_obluk, "OnClick")
-        KLIKNI(20 * Math.Cos(Math.PI / 4), 20 * Math.Sin(Math.PI / 4))
+        KLIK(20 * Math.Cos(Math.PI / 4), 20 * Math.Sin(Math.PI / 4))
         UDALOST(D.Button_start_bod, "OnClick")
-        KLIKNI(20, 0)
+        KLIK(20, 0)
         UDALOST(D.Button_cielovy_bod, "OnClick")
-        KLIKNI(-40, 0)
+        KLIK(-40, 0)
         UDALOST(D.Button_ok, "OnClick")
         Assert.Equal(2, F.KRUZNICA.Length)
         Dim K = F.KRUZNICA(1)
@@ -157,8 +102,8 @@ Public Class DialogyTests
     Sub Predlzenie_usecky_od_bodu_posunie_druhy_koniec()
         F.PRIPOJ_PRIAMKY_S_AUTENTICKYMI_ID_DO_PRIAMOK({USECKA(0, 0, 20, 0)})
         F.PredlzPriamkuOdBoduToolStripMenuItem.PerformClick()
-        KLIKNI(10, 0)
-        KLIKNI(0, 0)
+        KLIK(10, 0)
+        KLIK(0, 0)
         Dim D = FORMY.Form_predlz_priamku_od_bodu
         D.NumericUpDown_predlzenie.Value = 5
         UDALOST(D.Button_ok, "OnClick")
@@ -169,8 +114,8 @@ Public Class DialogyTests
     Sub Predlzenie_obluka_od_bodu_predlzi_druhy_koniec()
         F.PRIPOJ_KRUZNICE_S_AUTENTICKYMI_ID_DO_KRUZNIC({OBLUK(0, 0, 20, 0, 90)})
         F.PredlžiťKružnicuOdBoduToolStripMenuItem.PerformClick()
-        KLIKNI(20 * Math.Cos(Math.PI / 4), 20 * Math.Sin(Math.PI / 4))
-        KLIKNI(20, 0)
+        KLIK(20 * Math.Cos(Math.PI / 4), 20 * Math.Sin(Math.PI / 4))
+        KLIK(20, 0)
         Dim D = FORMY.Form_predlzit_obluk_od_bodu
         D.NumericUpDown_predlzenie.Value = 10
         UDALOST(D.Button_ok, "OnClick")
@@ -191,8 +136,8 @@ Public Class DialogyTests
         F.PRIPOJ_KRUZNICE_S_AUTENTICKYMI_ID_DO_KRUZNIC({OBLUK(20, 10, 10, 0, 180)})
         NULOVY_BOD("SKRIATOK_NB", 10, 10, 30, 10)
         UDALOST(F.Panel_save_sprite, "OnClick")
-        KLIKNI(15, 10)
-        KLIKNI(20, 20)
+        KLIK(15, 10)
+        KLIK(20, 20)
         FORMY.Form_ulozit_sprite.TextBox_nazov.Text = "TEST_DIALOGY"
         UDALOST(FORMY.Form_ulozit_sprite.Button_ok, "OnClick")
         Assert.True(IO.File.Exists(CESTA))
@@ -201,7 +146,7 @@ Public Class DialogyTests
         Dim D = FORMY.Form_insert_sprite
         D.ListBox1.SelectedItem = "TEST_DIALOGY"
         D.NumericUpDown_uhol.Value = 90
-        KLIKNI(100, 50)
+        KLIK(100, 50)
         UDALOST(D.Button_ok, "OnClick")
 
         Assert.Equal(2, F.PRIAMKA.Length)
@@ -231,7 +176,7 @@ Public Class DialogyTests
     <Fact>
     Sub Skriatok_na_profil_rozlozi_kopie_po_profile()
         IO.File.WriteAllText(CESTA_SPRITE("TEST_DIALOGY_CIARKA"), F.PRIPRAV_RETAZEC_PRVKOV({}, {USECKA(0, 0, 0, 4)}, {}))
-        Dim O As New Form1.OBJEKTY_PROFILU With {.JE_L = True, .L = USECKA(0, 0, 100, 0), .START_P = New Form1.B With {.X = 0}, .END_P = New Form1.B With {.X = 100}}
+        Dim O As New Form1.OBJEKTY_PROFILU With {.JE_L = True, .L = USECKA(0, 0, 100, 0), .START_P = BOD(0, 0), .END_P = BOD(100, 0)}
         F.UNIVERZALNY_PROFIL = {F.UNIVERZALNY_PROFIL_Z_POLA_OBJEKTOV({O})}
         UDALOST(F.Panel_sprite_to_profile, "OnClick")
         Dim D = FORMY.Form_sprite_on_profile
@@ -272,7 +217,7 @@ Public Class DialogyTests
         Dim D = FORMY.Form_vlastnosti_interpolacie_rovnych_360
         Assert.Empty(SPRAVY(Sub()
                                 F.InterpolaciaOblukuPre0360CNCToolStripMenuItem.PerformClick()
-                                KLIKNI(0, 20)
+                                KLIK(0, 20)
                                 D.NumericUpDown_nabeh_R.Value = 5
                             End Sub))
         Assert.True(F.VLASTNOSTI_INTERPOLACIE_OBLUKU_ROVNY_360_KRUZNICA_DEFINOVANA)
