@@ -44,15 +44,6 @@ Public Class CadUlohyATests
     End Sub
 
     ''' <summary>
-    ''' Prave tlacidlo pustene nad vykresom: potvrdenie rozpracovaneho nastroja.
-    ''' </summary>
-    Private Sub PRAVY_KLIK()
-        MYS("OnMouseDown", MouseButtons.Right, NA_PANELI(0, 0))
-        MYS("OnMouseUp", MouseButtons.Right, NA_PANELI(0, 0))
-        F.ContextMenuStrip1.Close()
-    End Sub
-
-    ''' <summary>
     ''' Uloha prebehne bez jedinej spravy programu (chyba by inak cakala na zatvorenie).
     ''' </summary>
     Private Sub BEZ_SPRAV(ByVal ULOHA As Action)

@@ -130,6 +130,18 @@ Friend Module Spolocne
     End Sub
 
     ''' <summary>
+    ''' Right button pressed and released over the drawing point (0, 0): it ends the tool in
+    ''' progress; the context menu it opens is closed.
+    ''' </summary>
+    Sub PRAVY_KLIK()
+        Dim F = WindowsApplication1.My.MyProject.Forms.Form1
+        Dim E As New MouseEventArgs(MouseButtons.Right, 1, NA_PANELI(0, 0).X, NA_PANELI(0, 0).Y, 0)
+        UDALOST(F.Panel1, "OnMouseDown", E)
+        UDALOST(F.Panel1, "OnMouseUp", E)
+        F.ContextMenuStrip1.Close()
+    End Sub
+
+    ''' <summary>
     ''' Left click on a tree node drawn by the last KRESLIC: on its +/- sign or on its text.
     ''' </summary>
     Sub KLIK_STROM(ByVal U As Form1.UZOL_STROMU, ByVal NA_ZNAK As Boolean)
