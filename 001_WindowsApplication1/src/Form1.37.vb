@@ -240,6 +240,7 @@ Partial Public Class Form1
 
         For I As Integer = 1 To N
             ReDim Preserve TL(TL.Length - 1 + 1)
+            TL(TL.Length - 1).FARBA = L.FARBA : TL(TL.Length - 1).Hrubka_Ciary = L.Hrubka_Ciary : TL(TL.Length - 1).Typ_Ciary = L.Typ_Ciary
 
             If I = 1 Then
                 TL(TL.Length - 1).Nazov = "SEGMENT_" & I

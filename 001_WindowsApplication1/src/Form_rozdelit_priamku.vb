@@ -14,13 +14,7 @@ Public Class Form_rozdelit_priamku
     Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
         If Form1.ROZDELENIE_PRIAMOK And Form1.ROZDELENIE_PRIAMOK_FAZA = 1 Then
             Dim L As Form1.USECKA = Form1.PRIAMKA(Form1.ROZDELENIE_PRIAMOK_PRIAMKA_INDEX)
-            If RadioButton_segmentovat_na_priamky.Checked = True Then
-                Dim SEGMENTY() As Form1.USECKA = Form1.ROZDELIT_PRIAMKU_NA_PRIAMKY(L, NumericUpDown_POCET_SEGMENTOV.Value)
-                For i = 0 To SEGMENTY.Length - 1
-                    SEGMENTY(i).FARBA = L.FARBA : SEGMENTY(i).Hrubka_Ciary = L.Hrubka_Ciary : SEGMENTY(i).Typ_Ciary = L.Typ_Ciary
-                Next
-                Form1.PRIPOJ_PRIAMKY_S_AUTENTICKYMI_ID_DO_PRIAMOK(SEGMENTY)
-            End If
+            If RadioButton_segmentovat_na_priamky.Checked = True Then Form1.PRIPOJ_PRIAMKY_S_AUTENTICKYMI_ID_DO_PRIAMOK(Form1.ROZDELIT_PRIAMKU_NA_PRIAMKY(L, NumericUpDown_POCET_SEGMENTOV.Value))
             If RadioButton_vlozit_body.Checked = True Then Form1.PRIPOJ_BODY_S_AUTENTICKYMI_ID_DO_BODOV(Form1.ROZDELIT_PRIAMKU_NA_BODY(L, NumericUpDown_POCET_SEGMENTOV.Value + 1))
             If CheckBox_ponechat_tvoriaci_prvok.Checked = False Then Form1.PRIAMKA = Form1.VYMAZ_USEKCKI(Form1.PRIAMKA, {Form1.ROZDELENIE_PRIAMOK_PRIAMKA_INDEX})
             Me.Close()
