@@ -881,7 +881,11 @@ Partial Public Class Form1
     End Sub
 
     Private Sub Panel1_Click_1(sender As Object, e As EventArgs) Handles Panel_3D_REFRESH.Click
-        OBNOV_GRAFIKU()
+        Try
+            OBNOV_GRAFIKU()
+        Catch ex As Exception
+            MessageBox.Show("Chyba pri čítaní súboru: " & ex.Message)
+        End Try
     End Sub
 #End Region
 

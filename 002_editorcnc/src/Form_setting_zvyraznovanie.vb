@@ -285,7 +285,11 @@ Public Class Form_setting_zvyraznovanie
     ''' </summary>
     Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button3.Click
         Form1.NACITAJ_NASTAVENIE_HIGHLIGHTING()
-        Form1.OBNOV_GRAFIKU()
+        Try
+            Form1.OBNOV_GRAFIKU()
+        Catch ex As Exception
+            MessageBox.Show("Chyba pri čítaní súboru: " & ex.Message)
+        End Try
         Form1.KRESLIC_EDITORA()
         Me.Close()
     End Sub

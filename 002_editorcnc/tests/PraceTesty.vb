@@ -67,6 +67,14 @@ Public Class PraceTesty
                           Assert.Equal("G90 G54|G0 X20 Y0 Z5|G2 X20 Y0 R20|M30", Editor.Text(f))
                           Assert.Contains("Chyba pri čítaní súboru: R mód nepodporuje plný kruh.", Editor.Spravy)
                           Assert.True(f.Visible)
+
+                          ' obnova 3D pohladu a Ok pravidiel zvyraznovania na tom istom programe: ta ista sprava, editor bezi dalej
+                          Editor.Spravy.Clear()
+                          Editor.Udalost(f.Panel_3D_REFRESH, "OnClick", EventArgs.Empty)
+                          f.NastavenieZvýraznovaniaToolStripMenuItem.PerformClick()
+                          editor_cnc.My.MyProject.Forms.Form_setting_zvyraznovanie.Button3.PerformClick()
+                          Assert.Equal({"Chyba pri čítaní súboru: R mód nepodporuje plný kruh.", "Chyba pri čítaní súboru: R mód nepodporuje plný kruh."}, Editor.Spravy)
+                          Assert.Equal("G90 G54|G0 X20 Y0 Z5|G2 X20 Y0 R20|M30", Editor.Text(f))
                       End Sub)
     End Sub
 
