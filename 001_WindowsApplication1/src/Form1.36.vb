@@ -195,6 +195,7 @@ Partial Public Class Form1
                 ' The profile array is emptied before the dialog is first touched: creating it and
                 ' selecting a zero point already recompute the rows from this array.
                 ReDim Preserve FORMULAR_DRAHA_Z_PROFILU_LISTBOX_ITEMS_ADDED(-1)
+                ReDim Preserve FORMULAR_DRAHA_Z_PROFILU_VYSTUP(-1)
                 For I = 0 To NULOVY_BOD.Length - 1
                     Form_draha_RIADKY_Z_PROFILU.ComboBox1.Items.Add(NULOVY_BOD(I).NAZOV)
                 Next

@@ -839,6 +839,7 @@ Partial Public Class Form1
                 ElseIf .FAZA = 1 Then
                     If KLIKNUTY_BOD() <> -1 Then
                         I = KLIKNUTY_BOD()
+                        If .VSTUPNE_BODY_ZRKADLENIA.Any(Function(X) X.INDEX_V_POLY_BODOV = I) Then Exit Sub
                         ReDim Preserve .VSTUPNE_BODY_ZRKADLENIA(.VSTUPNE_BODY_ZRKADLENIA.Length)
                         .VSTUPNE_BODY_ZRKADLENIA(.VSTUPNE_BODY_ZRKADLENIA.Length - 1).POINT = BOD(I)
                         .VSTUPNE_BODY_ZRKADLENIA(.VSTUPNE_BODY_ZRKADLENIA.Length - 1).INDEX_V_POLY_BODOV = I
@@ -846,12 +847,14 @@ Partial Public Class Form1
                         .VYSLEDOK_ZRKADLENIA_BOD(.VYSLEDOK_ZRKADLENIA_BOD.Length - 1) = ZRKADLOVY_BOD(BOD(I), .OSA_ZRKADLENIA)
                     ElseIf KLIKNUTA_USECKA() <> -1 Then
                         I = KLIKNUTA_USECKA()
+                        If .VSTUPNE_PRIAMKY_ZRKADLENIA.Any(Function(X) X.INDEX_V_POLY_USECIEK = I) Then Exit Sub
                         ReDim Preserve .VSTUPNE_PRIAMKY_ZRKADLENIA(.VSTUPNE_PRIAMKY_ZRKADLENIA.Length)
                         .VSTUPNE_PRIAMKY_ZRKADLENIA(.VSTUPNE_PRIAMKY_ZRKADLENIA.Length - 1) = PRIAMKA_A_INDEX_Z(I)
                         ReDim Preserve .VYSLEDOK_ZRKADLENIA_PRIAMKA(.VYSLEDOK_ZRKADLENIA_PRIAMKA.Length)
                         .VYSLEDOK_ZRKADLENIA_PRIAMKA(.VYSLEDOK_ZRKADLENIA_PRIAMKA.Length - 1) = ZRKADLOVA_PRIAMKA(PRIAMKA(I), .OSA_ZRKADLENIA)
                     ElseIf KLIKNUTA_KRUZNICA() <> -1 Then
                         I = KLIKNUTA_KRUZNICA()
+                        If .VSTUPNE_KRUZNICE_ZRKADLENIA.Any(Function(X) X.INDEX_V_POLY_KRUZNIC = I) Then Exit Sub
                         ReDim Preserve .VSTUPNE_KRUZNICE_ZRKADLENIA(.VSTUPNE_KRUZNICE_ZRKADLENIA.Length)
                         .VSTUPNE_KRUZNICE_ZRKADLENIA(.VSTUPNE_KRUZNICE_ZRKADLENIA.Length - 1) = KRUH_A_INDEX_Z(I)
                         ReDim Preserve .VYSLEDOK_ZRKADLENIA_KRUZNICA(.VYSLEDOK_ZRKADLENIA_KRUZNICA.Length)

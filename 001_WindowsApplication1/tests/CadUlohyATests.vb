@@ -550,6 +550,7 @@ Public Class CadUlohyATests
             UDALOST(F.Panel_MIRROR, "OnClick")
             KLIK(0, -25)
             KLIK(20, 15)
+            KLIK(20, 15)
             PRAVY_KLIK()
             Assert.Equal(3, F.PRIAMKA.Length)
             Assert.Equal({-10.0, 10.0, -30.0, 20.0}, {F.PRIAMKA(2).X1, F.PRIAMKA(2).Y1, F.PRIAMKA(2).X2, F.PRIAMKA(2).Y2})

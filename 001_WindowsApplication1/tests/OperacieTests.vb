@@ -321,6 +321,13 @@ Public Class OperacieTests
         Assert.Equal({5.0, 15.0, 25.0, 35.0}, F.UNIVERZALNY_PROFIL.Skip(2).Select(Function(X) Math.Round(X.POLE_OBJEKTOV(0).START_P.X, 3)).OrderBy(Function(X) X).ToArray())
         ' riadky su vidiet: cervene, hrubky 2, ako riadky medzi useckami
         Assert.All(F.UNIVERZALNY_PROFIL.Skip(2), Sub(X) Assert.Equal({Color.Red.ToArgb(), 2}, {X.POLE_OBJEKTOV(0).L.FARBA.ToArgb(), X.POLE_OBJEKTOV(0).L.Hrubka_Ciary}))
+
+        ' nove otvorenie a OK bez vypocitanych riadkov: nic sa neprida, dialog sa zavrie
+        F.VKruzniciToolStripMenuItem.PerformClick()
+        D = FORMY.Form_draha_RIADKY_Z_PROFILU
+        D.Button1.PerformClick()
+        Assert.Equal(6, F.UNIVERZALNY_PROFIL.Length)
+        Assert.False(D.Visible)
     End Sub
 
     <Fact>
