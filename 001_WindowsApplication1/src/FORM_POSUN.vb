@@ -37,8 +37,7 @@ Public Class Form_POSUN
 
     End Sub
     Public Sub AKTUALIZUJ_POSUN()
-        ' With an empty selection nothing is touched: the list is not cleared and the previous
-        ' preview stays as it was.
+        ' With an empty selection the list and the preview output arrays are emptied.
         If ((Form1.FORMULAR_POSUNUTIE_OBJEKTY_ID.Length - 1) <> -1) Then
             ListBox_objekty.Items.Clear()
             '''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''
@@ -115,11 +114,17 @@ Public Class Form_POSUN
                 Next
 
 
-                ' Redraw happens only when both points are defined and the outputs have been
-                ' rebuilt.
+                ' With a non-empty selection, redraw happens only when both points are defined
+                ' and the outputs have been rebuilt.
                 Form1.KRESLIC()
             End If
 
+        Else
+            ListBox_objekty.Items.Clear()
+            ReDim Preserve Form1.FORMULAR_POSUNUTIE_VYSTUP_BOD(-1)
+            ReDim Preserve Form1.FORMULAR_POSUNUTIE_VYSTUP_USECKA(-1)
+            ReDim Preserve Form1.FORMULAR_POSUNUTIE_VYSTUP_KRUZNICA(-1)
+            Form1.KRESLIC()
         End If
     End Sub
 
@@ -135,19 +140,21 @@ Public Class Form_POSUN
         Dim id_objektu As Integer = Form1.FORMULAR_POSUNUTIE_OBJEKTY_ID(e.Index)
         Dim typ_objektu As Integer = Form1.TYP_OBJEKTU_PODLA_ID(id_objektu)
 
+        Using pismo As New Font("Courier New", 8)
         If typ_objektu = 0 Then
             e.Graphics.DrawImage(Form1.IKONA_SELECTED_POINT, e.Bounds.X + 1, e.Bounds.Y + 1)
             ' The label starts 16 px right of the icon.
-            e.Graphics.DrawString(Form1.PREKLAD_SKICA_BOD, New Font("Courier New", 8), Brushes.Black, e.Bounds.X + 16, e.Bounds.Y + 1)
+            e.Graphics.DrawString(Form1.PREKLAD_SKICA_BOD, pismo, Brushes.Black, e.Bounds.X + 16, e.Bounds.Y + 1)
         End If
         If typ_objektu = 1 Then
             e.Graphics.DrawImage(Form1.IKONA_SELECTED_LINE, e.Bounds.X + 1, e.Bounds.Y + 1)
-            e.Graphics.DrawString(Form1.PREKLAD_SKICA_USECKA, New Font("Courier New", 8), Brushes.Black, e.Bounds.X + 16, e.Bounds.Y + 1)
+            e.Graphics.DrawString(Form1.PREKLAD_SKICA_USECKA, pismo, Brushes.Black, e.Bounds.X + 16, e.Bounds.Y + 1)
         End If
         If typ_objektu = 2 Then
             e.Graphics.DrawImage(Form1.IKONA_SELECTED_C, e.Bounds.X + 1, e.Bounds.Y + 1)
-            e.Graphics.DrawString(Form1.PREKLAD_SKICA_OBLUK, New Font("Courier New", 8), Brushes.Black, e.Bounds.X + 16, e.Bounds.Y + 1)
+            e.Graphics.DrawString(Form1.PREKLAD_SKICA_OBLUK, pismo, Brushes.Black, e.Bounds.X + 16, e.Bounds.Y + 1)
         End If
+        End Using
 
 
     End Sub
