@@ -590,8 +590,8 @@ KONIEC:
         ' ak sa myš v tomto prípade nenachádza na priamke úsečky ZISKAJ USECKU z bodu B ktorý sa nachádza na priamke ktorá je teraz U1 ak sa nachádza na tejto priamke:
         If DLZKA_USECKY(S.USECKA2_X.X1, S.USECKA2_X.Y1, S.USECKA2_X.X2, S.USECKA2_X.Y2) < DLZKA_USECKY(S.USECKA2_Y.X1, S.USECKA2_Y.Y1, S.USECKA2_Y.X2, S.USECKA2_Y.Y2) Then
             BOD_NA_PRIAMKE_ZACHYTENY.Popis = "ZACH_BOD"
-            BOD_NA_PRIAMKE_ZACHYTENY.X = priesecnik(L, S.USECKA2_X).X
-            BOD_NA_PRIAMKE_ZACHYTENY.Y = priesecnik(L, S.USECKA2_X).Y
+            BOD_NA_PRIAMKE_ZACHYTENY.X = S.PRIESECNIK_X.X
+            BOD_NA_PRIAMKE_ZACHYTENY.Y = S.PRIESECNIK_X.Y
             BOD_NA_PRIAMKE_ZACHYTENY.X_Posun = 0.0
             BOD_NA_PRIAMKE_ZACHYTENY.Y_Posun = 0.0
             BOD_NA_PRIAMKE_ZACHYTENY.Mierka = 1.0
@@ -600,8 +600,8 @@ KONIEC:
             S.BOD_NA_PRIAMKE_ZACHYTENY = BOD_NA_PRIAMKE_ZACHYTENY
         Else
             BOD_NA_PRIAMKE_ZACHYTENY.Popis = "ZACH_BOD"
-            BOD_NA_PRIAMKE_ZACHYTENY.X = priesecnik(L, S.USECKA2_Y).X
-            BOD_NA_PRIAMKE_ZACHYTENY.Y = priesecnik(L, S.USECKA2_Y).Y
+            BOD_NA_PRIAMKE_ZACHYTENY.X = S.PRIESECNIK_Y.X
+            BOD_NA_PRIAMKE_ZACHYTENY.Y = S.PRIESECNIK_Y.Y
             BOD_NA_PRIAMKE_ZACHYTENY.X_Posun = 0.0
             BOD_NA_PRIAMKE_ZACHYTENY.Y_Posun = 0.0
             BOD_NA_PRIAMKE_ZACHYTENY.Mierka = 1.0
