@@ -189,7 +189,7 @@ Partial Public Class Form1
                 B2.Mierka = 1
                 B2.Uhol = 0
                 B2.FARBA = Color.Black
-            ElseIf DLZKA < K1.Polomer + K2.Polomer Then
+            ElseIf DLZKA < K1.Polomer + K2.Polomer And DLZKA > MEN - PLNY Then
                 PRIESECNIK_KRUZNICE.EXISTUJE_PRIESECNIK = True
                 PRIESECNIK_KRUZNICE.EXISTUJE_IBA_JEDEN_PRIESECNIK = False
                 PRIESECNIK_KRUZNICE.EXISTUJU_DVA_PRIESECNIKY = True
@@ -241,9 +241,9 @@ Partial Public Class Form1
                 '-------------------------------------------------------------------------------
             End If
         End If
-        ' This runs after the branches: a centre distance beyond the radius sum clears all
-        ' three flags.
-        If DLZKA > K1.Polomer + K2.Polomer Then
+        ' This runs after the branches: a centre distance beyond the radius sum, outside the
+        ' tangency tolerance, clears all three flags.
+        If DLZKA > K1.Polomer + K2.Polomer And DVE_HODNOTY_ROVNOST(DLZKA, K1.Polomer + K2.Polomer, 0.001) = False Then
             PRIESECNIK_KRUZNICE.EXISTUJE_PRIESECNIK = False
             PRIESECNIK_KRUZNICE.EXISTUJE_IBA_JEDEN_PRIESECNIK = False
             PRIESECNIK_KRUZNICE.EXISTUJU_DVA_PRIESECNIKY = False
@@ -257,7 +257,8 @@ Partial Public Class Form1
     ''' <summary>
     ''' The crossings of the full circles from PRIESECNIK_KRUZNICE, each flagged True only when it
     ''' also lies on both drawn arcs. A touching pair gives one point: KK2 then repeats KK1 with
-    ''' its flag False. Concentric circles give NaN points and both flags False.
+    ''' its flag False. One circle inside the other gives (0,0) points and the same circle twice
+    ''' NaN points; both flags are then False.
     ''' </summary>
     Public Function PRIESECNIK_KRUH_KRUH(ByVal K1 As KRUH, ByVal K2 As KRUH) As PRIESECNIK_KRUH_KRUH_STRIHANIE
         Dim PK As PRIESECNIK_KRUZNICE_DVA_BODY = PRIESECNIK_KRUZNICE(K1, K2)
