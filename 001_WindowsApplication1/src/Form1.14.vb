@@ -177,16 +177,16 @@ Partial Public Class Form1
             Dim Pomocne_RB As Integer = -1
 
             For i = 0 To Z.Length - 1
-                ' Points are sorted into sides by their direction from the click, compared after
-                ' rounding to 2 decimals, so 44.996 and 45.004 both count as 45.00. A point whose
-                ' direction matches neither end, such as a crossing off the line, goes to neither
-                ' side.
-                If Math.Round(uhol_vektora_v_rovine360(STRIHANIE_PRVKOV_GRAFIKA_POCIATOK_STRIHANIA_KLIK.X, STRIHANIE_PRVKOV_GRAFIKA_POCIATOK_STRIHANIA_KLIK.Y, Z(i).X, Z(i).Y), 2, MidpointRounding.AwayFromZero) = Math.Round(UHOL_SHG_POL, 2, MidpointRounding.AwayFromZero) Then
+                ' Points are sorted into sides by their direction from the click, compared within
+                ' 0.01 degrees and across the 0/360 boundary, so 44.996 and 45.004 both match 45.00
+                ' and 359.999 matches 0. A point whose direction matches neither end, such as a
+                ' crossing off the line, goes to neither side.
+                If STRIHANIE_ROVNAKY_SMER(uhol_vektora_v_rovine360(STRIHANIE_PRVKOV_GRAFIKA_POCIATOK_STRIHANIA_KLIK.X, STRIHANIE_PRVKOV_GRAFIKA_POCIATOK_STRIHANIA_KLIK.Y, Z(i).X, Z(i).Y), UHOL_SHG_POL) Then
                     Pomocne_LB = Pomocne_LB + 1
                     ReDim Preserve Z1(Pomocne_LB)
                     Z1(Pomocne_LB) = Z(i)
                 Else
-                    If Math.Round(uhol_vektora_v_rovine360(STRIHANIE_PRVKOV_GRAFIKA_POCIATOK_STRIHANIA_KLIK.X, STRIHANIE_PRVKOV_GRAFIKA_POCIATOK_STRIHANIA_KLIK.Y, Z(i).X, Z(i).Y), 2, MidpointRounding.AwayFromZero) = Math.Round(UHOL_SHG_KOH, 2, MidpointRounding.AwayFromZero) Then
+                    If STRIHANIE_ROVNAKY_SMER(uhol_vektora_v_rovine360(STRIHANIE_PRVKOV_GRAFIKA_POCIATOK_STRIHANIA_KLIK.X, STRIHANIE_PRVKOV_GRAFIKA_POCIATOK_STRIHANIA_KLIK.Y, Z(i).X, Z(i).Y), UHOL_SHG_KOH) Then
                         Pomocne_RB = Pomocne_RB + 1
                         ReDim Preserve Z2(Pomocne_RB)
                         Z2(Pomocne_RB) = Z(i)
@@ -723,6 +723,12 @@ Partial Public Class Form1
 
 
     End Sub
+
+    ' True when two directions in degrees differ by at most 0.01, taking 0 and 360 as the same.
+    Private Function STRIHANIE_ROVNAKY_SMER(ByVal a As Double, ByVal b As Double) As Boolean
+        Dim d As Double = Math.Abs(a - b) Mod 360
+        Return Math.Min(d, 360 - d) <= 0.01
+    End Function
 
 
 End Class
