@@ -66,9 +66,9 @@ Partial Public Class Form1
 
                 ' Cases 1 and 2 both mean the click lies in the gap that wraps through 0 from the
                 ' larger angle to the smaller, and they write identical records. Only this test
-                ' rounds to two decimals. A click whose rounded angle is 0, or one exactly equal
-                ' to the smaller angle, matches none of the three cases, so nothing is trimmed.
-                If Math.Round(UHOL_VSTUPNEHO_BODU360, 2, MidpointRounding.AwayFromZero) < Math.Round(UHLY(0), 2, MidpointRounding.AwayFromZero) And Math.Round(UHOL_VSTUPNEHO_BODU360, 2, MidpointRounding.AwayFromZero) > 0 And Math.Round(UHOL_VSTUPNEHO_BODU360, 2, MidpointRounding.AwayFromZero) < Math.Round(UHLY(1), 2, MidpointRounding.AwayFromZero) And Math.Round(UHOL_VSTUPNEHO_BODU360, 2, MidpointRounding.AwayFromZero) < Convert.ToDouble(Math.Round(360, 2, MidpointRounding.AwayFromZero)) Then
+                ' rounds to two decimals. A click exactly equal to the smaller angle matches none
+                ' of the three cases, so nothing is trimmed.
+                If Math.Round(UHOL_VSTUPNEHO_BODU360, 2, MidpointRounding.AwayFromZero) < Math.Round(UHLY(0), 2, MidpointRounding.AwayFromZero) And Math.Round(UHOL_VSTUPNEHO_BODU360, 2, MidpointRounding.AwayFromZero) >= 0 And Math.Round(UHOL_VSTUPNEHO_BODU360, 2, MidpointRounding.AwayFromZero) < Math.Round(UHLY(1), 2, MidpointRounding.AwayFromZero) And Math.Round(UHOL_VSTUPNEHO_BODU360, 2, MidpointRounding.AwayFromZero) < Convert.ToDouble(Math.Round(360, 2, MidpointRounding.AwayFromZero)) Then
                     '' prvy scenar vstupny bod je ostrihany tymy bodmi 
                     RIESENIE_AKTUALNE_CISLO_RIESENIA = "1"
                     ' These are marker points on the circle at the two sorted angles: red marks
@@ -246,7 +246,7 @@ Partial Public Class Form1
                 ' angle through 0 to the smallest, and every inner intersection stays on the
                 ' remaining arc. Example: angles 30, 100, 200, 300 and a click at 10 give
                 ' START_UHOL 60 and sweep 90; the remaining arc starts at 330 with sweep 270.
-                If Math.Round(UHOL_VSTUPNEHO_BODU360, 2, MidpointRounding.AwayFromZero) < Math.Round(UHLY(0), 2, MidpointRounding.AwayFromZero) And Math.Round(UHOL_VSTUPNEHO_BODU360, 2, MidpointRounding.AwayFromZero) > 0 And Math.Round(UHOL_VSTUPNEHO_BODU360, 2, MidpointRounding.AwayFromZero) < Math.Round(UHLY(UHLY.Length - 1), 2, MidpointRounding.AwayFromZero) And Math.Round(UHOL_VSTUPNEHO_BODU360, 2, MidpointRounding.AwayFromZero) < Convert.ToDouble(Math.Round(360, 2, MidpointRounding.AwayFromZero)) Then
+                If Math.Round(UHOL_VSTUPNEHO_BODU360, 2, MidpointRounding.AwayFromZero) < Math.Round(UHLY(0), 2, MidpointRounding.AwayFromZero) And Math.Round(UHOL_VSTUPNEHO_BODU360, 2, MidpointRounding.AwayFromZero) >= 0 And Math.Round(UHOL_VSTUPNEHO_BODU360, 2, MidpointRounding.AwayFromZero) < Math.Round(UHLY(UHLY.Length - 1), 2, MidpointRounding.AwayFromZero) And Math.Round(UHOL_VSTUPNEHO_BODU360, 2, MidpointRounding.AwayFromZero) < Convert.ToDouble(Math.Round(360, 2, MidpointRounding.AwayFromZero)) Then
                     '' 1. Prvu moznost ze os x  k obsahuje vstupny bod
                     RIESENIE_AKTUALNE_CISLO_RIESENIA = "4"
                     ' In cases 4 to 6 the marker points always sit at the two smallest angles,
@@ -602,7 +602,7 @@ Partial Public Class Form1
                         STRIHANIE_VYSEC_VYSLEDOK_STRIHANIA_KRUZNICA(1).Polomer = C.Polomer
                         STRIHANIE_VYSEC_VYSLEDOK_STRIHANIA_KRUZNICA(1).START_UHOL = 360 - MENSIE(0)
                         STRIHANIE_VYSEC_VYSLEDOK_STRIHANIA_KRUZNICA(1).rozstupovy_uhol = MENSIE(MENSIE.Length - 1) - MENSIE(0)
-                        STRIHANIE_VYSEC_VYSLEDOK_STRIHANIA_KRUZNICA(1).nazov = "VYSLEDOK STRIHANIA RIES 3 VACSIA AKO 2  ST=: " & STRIHANIE_VYSEC_VYSLEDOK_STRIHANIA_KRUZNICA(0).START_UHOL & " RU=: " & STRIHANIE_VYSEC_VYSLEDOK_STRIHANIA_KRUZNICA(0).rozstupovy_uhol
+                        STRIHANIE_VYSEC_VYSLEDOK_STRIHANIA_KRUZNICA(1).nazov = "VYSLEDOK STRIHANIA RIES 3 VACSIA AKO 2  ST=: " & STRIHANIE_VYSEC_VYSLEDOK_STRIHANIA_KRUZNICA(1).START_UHOL & " RU=: " & STRIHANIE_VYSEC_VYSLEDOK_STRIHANIA_KRUZNICA(1).rozstupovy_uhol
 
 
                         STRIHANIE_VYSEC_VYSLEDOK_STRIHANIA_KRUZNICA(1).farba_ciary = C.farba_ciary
@@ -767,7 +767,7 @@ Partial Public Class Form1
                         STRIHANIE_VYSEC_VYSLEDOK_STRIHANIA_KRUZNICA(1).Polomer = C.Polomer
                         STRIHANIE_VYSEC_VYSLEDOK_STRIHANIA_KRUZNICA(1).START_UHOL = 360 - MENSIE(0)
                         STRIHANIE_VYSEC_VYSLEDOK_STRIHANIA_KRUZNICA(1).rozstupovy_uhol = MENSIE(MENSIE.Length - 1) - MENSIE(0)
-                        STRIHANIE_VYSEC_VYSLEDOK_STRIHANIA_KRUZNICA(1).nazov = "VYSLEDOK STRIHANIA RIES 3 VACSIA AKO 2  ST=: " & STRIHANIE_VYSEC_VYSLEDOK_STRIHANIA_KRUZNICA(0).START_UHOL & " RU=: " & STRIHANIE_VYSEC_VYSLEDOK_STRIHANIA_KRUZNICA(0).rozstupovy_uhol
+                        STRIHANIE_VYSEC_VYSLEDOK_STRIHANIA_KRUZNICA(1).nazov = "VYSLEDOK STRIHANIA RIES 3 VACSIA AKO 2  ST=: " & STRIHANIE_VYSEC_VYSLEDOK_STRIHANIA_KRUZNICA(1).START_UHOL & " RU=: " & STRIHANIE_VYSEC_VYSLEDOK_STRIHANIA_KRUZNICA(1).rozstupovy_uhol
 
 
                         STRIHANIE_VYSEC_VYSLEDOK_STRIHANIA_KRUZNICA(1).farba_ciary = C.farba_ciary
@@ -972,7 +972,7 @@ Partial Public Class Form1
                     ' maps them into range: 400 gives 320.
                     STRIHANIE_VYSEC_VYSLEDOK_STRIHANIA_KRUZNICA(1).START_UHOL = 360 - UHLY_VACSIE(0) + 360
                     STRIHANIE_VYSEC_VYSLEDOK_STRIHANIA_KRUZNICA(1).rozstupovy_uhol = UHLY_VACSIE(UHLY_VACSIE.Length - 1) - UHLY_VACSIE(0)
-                    STRIHANIE_VYSEC_VYSLEDOK_STRIHANIA_KRUZNICA(1).nazov = "VYSLEDOK STRIHANIA RIES 3 VACSIA AKO 2  ST=: " & STRIHANIE_VYSEC_VYSLEDOK_STRIHANIA_KRUZNICA(0).START_UHOL & " RU=: " & STRIHANIE_VYSEC_VYSLEDOK_STRIHANIA_KRUZNICA(0).rozstupovy_uhol
+                    STRIHANIE_VYSEC_VYSLEDOK_STRIHANIA_KRUZNICA(1).nazov = "VYSLEDOK STRIHANIA RIES 3 VACSIA AKO 2  ST=: " & STRIHANIE_VYSEC_VYSLEDOK_STRIHANIA_KRUZNICA(1).START_UHOL & " RU=: " & STRIHANIE_VYSEC_VYSLEDOK_STRIHANIA_KRUZNICA(1).rozstupovy_uhol
 
 
                     STRIHANIE_VYSEC_VYSLEDOK_STRIHANIA_KRUZNICA(1).farba_ciary = C.farba_ciary
@@ -1183,7 +1183,7 @@ Partial Public Class Form1
                     STRIHANIE_VYSEC_VYSLEDOK_STRIHANIA_KRUZNICA(1).Polomer = C.Polomer
                     STRIHANIE_VYSEC_VYSLEDOK_STRIHANIA_KRUZNICA(1).START_UHOL = 360 - UHLY_VACSIE(0) + 360
                     STRIHANIE_VYSEC_VYSLEDOK_STRIHANIA_KRUZNICA(1).rozstupovy_uhol = UHLY_VACSIE(UHLY_VACSIE.Length - 1) - UHLY_VACSIE(0)
-                    STRIHANIE_VYSEC_VYSLEDOK_STRIHANIA_KRUZNICA(1).nazov = "VYSLEDOK STRIHANIA RIES 3 VACSIA AKO 2  ST=: " & STRIHANIE_VYSEC_VYSLEDOK_STRIHANIA_KRUZNICA(0).START_UHOL & " RU=: " & STRIHANIE_VYSEC_VYSLEDOK_STRIHANIA_KRUZNICA(0).rozstupovy_uhol
+                    STRIHANIE_VYSEC_VYSLEDOK_STRIHANIA_KRUZNICA(1).nazov = "VYSLEDOK STRIHANIA RIES 3 VACSIA AKO 2  ST=: " & STRIHANIE_VYSEC_VYSLEDOK_STRIHANIA_KRUZNICA(1).START_UHOL & " RU=: " & STRIHANIE_VYSEC_VYSLEDOK_STRIHANIA_KRUZNICA(1).rozstupovy_uhol
 
 
                     STRIHANIE_VYSEC_VYSLEDOK_STRIHANIA_KRUZNICA(1).farba_ciary = C.farba_ciary
@@ -1352,7 +1352,7 @@ Partial Public Class Form1
                         STRIHANIE_VYSEC_VYSLEDOK_STRIHANIA_KRUZNICA(1).Polomer = C.Polomer
                         STRIHANIE_VYSEC_VYSLEDOK_STRIHANIA_KRUZNICA(1).START_UHOL = 360 - UHLY_MENSIE(0)
                         STRIHANIE_VYSEC_VYSLEDOK_STRIHANIA_KRUZNICA(1).rozstupovy_uhol = UHLY_MENSIE(UHLY_MENSIE.Length - 1) - UHLY_MENSIE(0)
-                        STRIHANIE_VYSEC_VYSLEDOK_STRIHANIA_KRUZNICA(1).nazov = "VYSLEDOK STRIHANIA RIES 3 VACSIA AKO 2  ST=: " & STRIHANIE_VYSEC_VYSLEDOK_STRIHANIA_KRUZNICA(0).START_UHOL & " RU=: " & STRIHANIE_VYSEC_VYSLEDOK_STRIHANIA_KRUZNICA(0).rozstupovy_uhol
+                        STRIHANIE_VYSEC_VYSLEDOK_STRIHANIA_KRUZNICA(1).nazov = "VYSLEDOK STRIHANIA RIES 3 VACSIA AKO 2  ST=: " & STRIHANIE_VYSEC_VYSLEDOK_STRIHANIA_KRUZNICA(1).START_UHOL & " RU=: " & STRIHANIE_VYSEC_VYSLEDOK_STRIHANIA_KRUZNICA(1).rozstupovy_uhol
 
 
                         STRIHANIE_VYSEC_VYSLEDOK_STRIHANIA_KRUZNICA(1).farba_ciary = C.farba_ciary
