@@ -330,10 +330,10 @@ Partial Public Class Form1
                 .Y1 = L2_VEC.Y2
                 .X2 = PRIESECIK.X + COS_ALFA_ZMENENY(BETA, x)
                 .Y2 = PRIESECIK.Y + SIN_ALFA_ZMENENY(BETA, x)
-                .FARBA = L1.FARBA
-                .Hrubka_Ciary = L1.Hrubka_Ciary
-                .KOTVA = L1.KOTVA
-                .Typ_Ciary = L1.Typ_Ciary
+                .FARBA = L2.FARBA
+                .Hrubka_Ciary = L2.Hrubka_Ciary
+                .KOTVA = L2.KOTVA
+                .Typ_Ciary = L2.Typ_Ciary
             End With
             With Var_V.ZRAZENIE
                 .Nazov = "ZRAZENIE"
