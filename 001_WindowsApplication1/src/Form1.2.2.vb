@@ -37,7 +37,7 @@ Partial Public Class Form1
         Dim b As Double
         Dim f As Double
         If DVE_HODNOTY_ROVNOST(UHOL1, UHOL2, 0.001) = True Then
-            Return UHOL1
+            Return 0.0
         End If
         f = 0.0
         b = 0.0
