@@ -55,22 +55,22 @@ Partial Public Class Form1
             VLOZ_BOD_X_Y_F_GRID.X = Math.Round(BOD_NOVY.X_new, 3, MidpointRounding.AwayFromZero)
             BOD_NOVY = OTOCXY_Vloz(SURADNICA_MYS_OD_BODU_P0(MYS, S, POHLAD(INDEX_POHLADU)).X, SURADNICA_MYS_OD_BODU_P0(MYS, S, POHLAD(INDEX_POHLADU)).Y)
             VLOZ_BOD_X_Y_F_GRID.Y = Math.Round(BOD_NOVY.Y_new, 3, MidpointRounding.AwayFromZero)
-        ElseIf POHLAD(INDEX_POHLADU).Mierka < 100000 And POHLAD(INDEX_POHLADU).Mierka > 10000 = True Then
+        ElseIf POHLAD(INDEX_POHLADU).Mierka >= 10000 = True Then
             BOD_NOVY = OTOCXY_Vloz(SURADNICA_MYS_OD_BODU_P0(MYS, S, POHLAD(INDEX_POHLADU)).X, SURADNICA_MYS_OD_BODU_P0(MYS, S, POHLAD(INDEX_POHLADU)).Y)
             VLOZ_BOD_X_Y_F_GRID.X = Math.Round(BOD_NOVY.X_new, 3, MidpointRounding.AwayFromZero)
             BOD_NOVY = OTOCXY_Vloz(SURADNICA_MYS_OD_BODU_P0(MYS, S, POHLAD(INDEX_POHLADU)).X, SURADNICA_MYS_OD_BODU_P0(MYS, S, POHLAD(INDEX_POHLADU)).Y)
             VLOZ_BOD_X_Y_F_GRID.Y = Math.Round(BOD_NOVY.Y_new, 3, MidpointRounding.AwayFromZero)
-        ElseIf POHLAD(INDEX_POHLADU).Mierka < 10000 And POHLAD(INDEX_POHLADU).Mierka > 1000 = True Then
+        ElseIf POHLAD(INDEX_POHLADU).Mierka < 10000 And POHLAD(INDEX_POHLADU).Mierka >= 1000 = True Then
             BOD_NOVY = OTOCXY_Vloz(SURADNICA_MYS_OD_BODU_P0(MYS, S, POHLAD(INDEX_POHLADU)).X, SURADNICA_MYS_OD_BODU_P0(MYS, S, POHLAD(INDEX_POHLADU)).Y)
             VLOZ_BOD_X_Y_F_GRID.X = Math.Round(BOD_NOVY.X_new, 2, MidpointRounding.AwayFromZero)
             BOD_NOVY = OTOCXY_Vloz(SURADNICA_MYS_OD_BODU_P0(MYS, S, POHLAD(INDEX_POHLADU)).X, SURADNICA_MYS_OD_BODU_P0(MYS, S, POHLAD(INDEX_POHLADU)).Y)
             VLOZ_BOD_X_Y_F_GRID.Y = Math.Round(BOD_NOVY.Y_new, 2, MidpointRounding.AwayFromZero)
-        ElseIf POHLAD(INDEX_POHLADU).Mierka < 1000 And POHLAD(INDEX_POHLADU).Mierka > 100 = True Then
+        ElseIf POHLAD(INDEX_POHLADU).Mierka < 1000 And POHLAD(INDEX_POHLADU).Mierka >= 100 = True Then
             BOD_NOVY = OTOCXY_Vloz(SURADNICA_MYS_OD_BODU_P0(MYS, S, POHLAD(INDEX_POHLADU)).X, SURADNICA_MYS_OD_BODU_P0(MYS, S, POHLAD(INDEX_POHLADU)).Y)
             VLOZ_BOD_X_Y_F_GRID.X = Math.Round(BOD_NOVY.X_new, 1, MidpointRounding.AwayFromZero)
             BOD_NOVY = OTOCXY_Vloz(SURADNICA_MYS_OD_BODU_P0(MYS, S, POHLAD(INDEX_POHLADU)).X, SURADNICA_MYS_OD_BODU_P0(MYS, S, POHLAD(INDEX_POHLADU)).Y)
             VLOZ_BOD_X_Y_F_GRID.Y = Math.Round(BOD_NOVY.Y_new, 1, MidpointRounding.AwayFromZero)
-        ElseIf POHLAD(INDEX_POHLADU).Mierka < 100 And POHLAD(INDEX_POHLADU).Mierka > 10 = True Then
+        ElseIf POHLAD(INDEX_POHLADU).Mierka < 100 And POHLAD(INDEX_POHLADU).Mierka >= 10 = True Then
             BOD_NOVY = OTOCXY_Vloz(SURADNICA_MYS_OD_BODU_P0(MYS, S, POHLAD(INDEX_POHLADU)).X, SURADNICA_MYS_OD_BODU_P0(MYS, S, POHLAD(INDEX_POHLADU)).Y)
             VLOZ_BOD_X_Y_F_GRID.X = Math.Round(BOD_NOVY.X_new, 0, MidpointRounding.AwayFromZero)
             BOD_NOVY = OTOCXY_Vloz(SURADNICA_MYS_OD_BODU_P0(MYS, S, POHLAD(INDEX_POHLADU)).X, SURADNICA_MYS_OD_BODU_P0(MYS, S, POHLAD(INDEX_POHLADU)).Y)
@@ -80,12 +80,12 @@ Partial Public Class Form1
             VLOZ_BOD_X_Y_F_GRID.X = Math.Round(BOD_NOVY.X_new / 10, 0, MidpointRounding.AwayFromZero) * 10
             BOD_NOVY = OTOCXY_Vloz(SURADNICA_MYS_OD_BODU_P0(MYS, S, POHLAD(INDEX_POHLADU)).X, SURADNICA_MYS_OD_BODU_P0(MYS, S, POHLAD(INDEX_POHLADU)).Y)
             VLOZ_BOD_X_Y_F_GRID.Y = Math.Round(BOD_NOVY.Y_new / 10, 0, MidpointRounding.AwayFromZero) * 10
-        ElseIf POHLAD(INDEX_POHLADU).Mierka < 1 And POHLAD(INDEX_POHLADU).Mierka > 0.1 = True Then
+        ElseIf POHLAD(INDEX_POHLADU).Mierka < 1 And POHLAD(INDEX_POHLADU).Mierka >= 0.1 = True Then
             BOD_NOVY = OTOCXY_Vloz(SURADNICA_MYS_OD_BODU_P0(MYS, S, POHLAD(INDEX_POHLADU)).X, SURADNICA_MYS_OD_BODU_P0(MYS, S, POHLAD(INDEX_POHLADU)).Y)
             VLOZ_BOD_X_Y_F_GRID.X = Math.Round(BOD_NOVY.X_new / 100, 0, MidpointRounding.AwayFromZero) * 100
             BOD_NOVY = OTOCXY_Vloz(SURADNICA_MYS_OD_BODU_P0(MYS, S, POHLAD(INDEX_POHLADU)).X, SURADNICA_MYS_OD_BODU_P0(MYS, S, POHLAD(INDEX_POHLADU)).Y)
             VLOZ_BOD_X_Y_F_GRID.Y = Math.Round(BOD_NOVY.Y_new / 100, 0, MidpointRounding.AwayFromZero) * 100
-        ElseIf POHLAD(INDEX_POHLADU).Mierka < 0.1 And POHLAD(INDEX_POHLADU).Mierka > 0.01 = True Then
+        ElseIf POHLAD(INDEX_POHLADU).Mierka < 0.1 = True Then
             BOD_NOVY = OTOCXY_Vloz(SURADNICA_MYS_OD_BODU_P0(MYS, S, POHLAD(INDEX_POHLADU)).X, SURADNICA_MYS_OD_BODU_P0(MYS, S, POHLAD(INDEX_POHLADU)).Y)
             VLOZ_BOD_X_Y_F_GRID.X = Math.Round(BOD_NOVY.X_new / 1000, 0, MidpointRounding.AwayFromZero) * 1000
             BOD_NOVY = OTOCXY_Vloz(SURADNICA_MYS_OD_BODU_P0(MYS, S, POHLAD(INDEX_POHLADU)).X, SURADNICA_MYS_OD_BODU_P0(MYS, S, POHLAD(INDEX_POHLADU)).Y)
@@ -148,21 +148,21 @@ Partial Public Class Form1
             OTOCXY_Vloz.X_new = SIN_ALFA_ZMENENY(UHOL_2_EPSILON, F_ABS(Y, X)) + POHLAD(INDEX_POHLADU).X
             OTOCXY_Vloz.Y_new = COS_ALFA_ZMENENY(UHOL_2_EPSILON, F_ABS(Y, X)) + POHLAD(INDEX_POHLADU).Y
         End If
-        ' The origin maps to (0,0), not to the view origin that other inputs are shifted by.
+        ' The origin maps to the view origin that other inputs are shifted by.
         If X = 0 And Y = 0 = True Then
-            OTOCXY_Vloz.X_new = 0
-            OTOCXY_Vloz.Y_new = 0
+            OTOCXY_Vloz.X_new = POHLAD(INDEX_POHLADU).X
+            OTOCXY_Vloz.Y_new = POHLAD(INDEX_POHLADU).Y
         End If
     End Function
 
     Public Function OTOC_ABS_ALFA_VLOZ(ByVal ABS As Double, ByVal ALFA As Double) As BOD_NOVY
         Dim ALFA_BOD_NOVY As Double = ALFA
         OTOC_ABS_ALFA_VLOZ = New BOD_NOVY
-        ' Only one 360 is taken off. 400 becomes 40, but 800 stays 440 and a negative ALFA stays
-        ' negative. Neither matches a branch below, so X_new and Y_new keep the values New
-        ' BOD_NOVY gave them.
-        If ALFA_BOD_NOVY > 360 = True Then
-            ALFA_BOD_NOVY = ALFA_BOD_NOVY - 360
+        ' The angle is brought into 0 to 360, so 400 becomes 40, 800 becomes 80 and -30 becomes
+        ' 330.
+        ALFA_BOD_NOVY = ALFA_BOD_NOVY Mod 360
+        If ALFA_BOD_NOVY < 0 = True Then
+            ALFA_BOD_NOVY = ALFA_BOD_NOVY + 360
         End If
         If ALFA_BOD_NOVY >= 0 And ALFA_BOD_NOVY < 180 = True Then
             Dim UHOL_ALFA_do_1F_kvadrant_epsilon As Double = ALFA_BOD_NOVY - POHLAD(INDEX_POHLADU).Uhol
@@ -174,10 +174,10 @@ Partial Public Class Form1
             OTOC_ABS_ALFA_VLOZ.X_new = COS_ALFA_ZMENENY(UHOL_ALFA_do_2F_kvadrant_epsilon, ABS) + POHLAD(INDEX_POHLADU).X
             OTOC_ABS_ALFA_VLOZ.Y_new = SIN_ALFA_ZMENENY(UHOL_ALFA_do_2F_kvadrant_epsilon, ABS) + POHLAD(INDEX_POHLADU).Y
         End If
-        ' A zero distance gives (0,0) rather than the view origin.
+        ' A zero distance gives the view origin.
         If ABS = 0 = True Then
-            OTOC_ABS_ALFA_VLOZ.X_new = 0
-            OTOC_ABS_ALFA_VLOZ.Y_new = 0
+            OTOC_ABS_ALFA_VLOZ.X_new = POHLAD(INDEX_POHLADU).X
+            OTOC_ABS_ALFA_VLOZ.Y_new = POHLAD(INDEX_POHLADU).Y
         End If
     End Function
 
