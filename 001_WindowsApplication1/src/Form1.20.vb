@@ -567,7 +567,7 @@ Partial Public Class Form1
             Panel1.Height = ROZLISENIE_OBRAZOVKY_Y - 200 - STAVOVY_RIADOK_VYSKA
 
             Stavovy_riadok.Location = New System.Drawing.Point(20, ROZLISENIE_OBRAZOVKY_Y - 20)
-            Stavovy_riadok.Text = "halo !!!"
+            AKTUALIZUJ_STAVOVY_RIADOK()
 
         ElseIf MAXIMIZED_FORM = True Then
         ElseIf MAXIMIZED_FORM = False Then
