@@ -523,7 +523,7 @@ Partial Public Class Form1
 
         CITATEL = (P3.X * P4.X + P3.Y * P4.Y)
         MENOVATEL = Sqrt(Pow(P3.X, 2) + Pow(P3.Y, 2)) * Sqrt(Pow(P4.X, 2) + Pow(P4.Y, 2))
-        Dim UHOL As Double = (Acos((CITATEL / MENOVATEL)) * (180 / PI))
+        Dim UHOL As Double = (Acos(Max(-1.0, Min(1.0, CITATEL / MENOVATEL))) * (180 / PI))
         ' A point equal to the origin gives 0/0 = NaN, which is reported as 180.
         If (Double.IsInfinity(UHOL) = True) Or (Double.IsNaN(UHOL) = True) Then
             UHOL = 180
