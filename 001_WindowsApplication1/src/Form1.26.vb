@@ -127,7 +127,7 @@ Partial Public Class Form1
             VOLNY_BOD = X.START_P
         End If
 
-        If ID_PROF > -1 Then
+        If X.START_P_USED = True And X.END_P_USED = True Then
             MsgBox("OBA BODY SU TRUE CHYBA - NEJE MOZNE URCIT VOLNY BOD")
         End If
         ' Returns True when the free point meets no end of any remaining element, including when
@@ -306,7 +306,7 @@ Partial Public Class Form1
             MsgBox("CHYBA")
 
         End If
-        Dim VYSLEDOK As Integer = CISLO
+        Dim VYSLEDOK As Integer = If(CISLO = 0, 1, CISLO)
         ' The loop multiplies by CISLO-1 down to 2; for CISLO = 4 it gives 4*3*2 = 24.
         For i = 0 To CISLO - 1
             Dim POMOCNY As Integer = CISLO - (i + 1)
