@@ -104,18 +104,18 @@ Partial Public Class Form1
             ' Without profiles, the offset-from-profile option and its inputs are disabled.
             If UNIVERZALNY_PROFIL.Length - 1 = -1 Then
                 PROFIL_can_load = False
+            End If
 
-                If UNIVERZALNY_PROFIL.Length - 1 = -1 Then
-                    Form_POLOTOVAR.RadioButton_pridavkom_ku_profilu.Enabled = False
-                    Form_POLOTOVAR.ComboBox_profily.Enabled = False
-                    Form_POLOTOVAR.NumericUpDown_profil_x.Enabled = False
-                    Form_POLOTOVAR.NumericUpDown_profil_y.Enabled = False
-                Else
-                    Form_POLOTOVAR.RadioButton_pridavkom_ku_profilu.Enabled = True
-                    Form_POLOTOVAR.ComboBox_profily.Enabled = True
-                    Form_POLOTOVAR.NumericUpDown_profil_x.Enabled = True
-                    Form_POLOTOVAR.NumericUpDown_profil_y.Enabled = True
-                End If
+            If UNIVERZALNY_PROFIL.Length - 1 = -1 Then
+                Form_POLOTOVAR.RadioButton_pridavkom_ku_profilu.Enabled = False
+                Form_POLOTOVAR.ComboBox_profily.Enabled = False
+                Form_POLOTOVAR.NumericUpDown_profil_x.Enabled = False
+                Form_POLOTOVAR.NumericUpDown_profil_y.Enabled = False
+            Else
+                Form_POLOTOVAR.RadioButton_pridavkom_ku_profilu.Enabled = True
+                Form_POLOTOVAR.ComboBox_profily.Enabled = True
+                Form_POLOTOVAR.NumericUpDown_profil_x.Enabled = True
+                Form_POLOTOVAR.NumericUpDown_profil_y.Enabled = True
             End If
             If UNIVERZALNY_PROFIL.Length - 1 > -1 Then PROFIL_can_load = True
             If PROFIL_can_load = True Then Form_POLOTOVAR.ComboBox_profily.SelectedIndex = 0
@@ -196,6 +196,7 @@ Partial Public Class Form1
                 ' selecting a zero point already recompute the rows from this array.
                 ReDim Preserve FORMULAR_DRAHA_Z_PROFILU_LISTBOX_ITEMS_ADDED(-1)
                 ReDim Preserve FORMULAR_DRAHA_Z_PROFILU_VYSTUP(-1)
+                Form_draha_RIADKY_Z_PROFILU.ComboBox1.Items.Clear()
                 For I = 0 To NULOVY_BOD.Length - 1
                     Form_draha_RIADKY_Z_PROFILU.ComboBox1.Items.Add(NULOVY_BOD(I).NAZOV)
                 Next
