@@ -104,9 +104,9 @@ Partial Public Class Form1
         C(14) = (Color.DarkGray)
 
         Dim INT_R As Integer
-        ' Rnd returns a value in [0, 1), so 14 * Rnd() + 1 lies in [1, 15) and Int gives 1 to 14.
-        ' C(0) is never chosen.
-        INT_R = VB.Int(14 * Rnd() + 1)
+        ' Rnd returns a value in [0, 1), so 15 * Rnd() lies in [0, 15) and Int gives 0 to 14.
+        ' Every entry of C can be chosen.
+        INT_R = VB.Int(15 * Rnd())
 
         NAHODNA_ZAKLADNA_FARBA = (C(INT_R))
     End Function
