@@ -97,9 +97,10 @@ Partial Public Class Form1
                 Exit For
             End If
         Next
-        ' Shown as a message only. When the distance is past the end, INDEX_TVORIACEHO_PRVKU
-        ' keeps -1 from the search above.
+        ' Shown as a message. When the distance is past the end, INDEX_TVORIACEHO_PRVKU keeps
+        ' -1 from the search above and the empty result is returned.
         If OD_ZACIATKU > CELKOVA_DLZKA_OBJEKTOV Then MsgBox("Prekročeny limit dlzky! OD ZACIATKU:=" & OD_ZACIATKU & " > DLZKA=:" & CELKOVA_DLZKA_OBJEKTOV)
+        If INDEX_TVORIACEHO_PRVKU = -1 Then Return VYSLEDOK
 
 
         If INDEX_LENGHT(INDEX_TVORIACEHO_PRVKU).JE_L = True Then
@@ -412,7 +413,7 @@ Partial Public Class Form1
         ReDim Preserve P_VYSLEDOK.POLE_OBJEKTOV(P.POLE_OBJEKTOV.Length - 1 - VYSLEDOK.INDEX_PRVKU_PROFILU_NA_KTOROM_JE_BOD + 0)
 
         ' With DD1 = 0 the point is at the element's end and this block is skipped.
-        ' UPRAVENY_PROFIL_OD_BODU_DO_KONCA then stays the empty profile created at the top.
+        ' UPRAVENY_PROFIL_OD_BODU_DO_KONCA is then built from the elements after it only.
         If DD1 <> 0 Then
             If P.POLE_OBJEKTOV(VYSLEDOK.INDEX_PRVKU_PROFILU_NA_KTOROM_JE_BOD).JE_L = True Then
 
@@ -502,6 +503,13 @@ Partial Public Class Form1
             VYSLEDOK.UPRAVENY_PROFIL_OD_BODU_DO_KONCA.POLE_OBJEKTOV = P_VYSLEDOK.POLE_OBJEKTOV
             VYSLEDOK.DLZKA_PROFILU_OD_BODU_PO_KONIEC = DLZKA_PROFILU(VYSLEDOK.UPRAVENY_PROFIL_OD_BODU_DO_KONCA)
 
+        Else
+            ReDim P_VYSLEDOK.POLE_OBJEKTOV(P.POLE_OBJEKTOV.Length - 2 - VYSLEDOK.INDEX_PRVKU_PROFILU_NA_KTOROM_JE_BOD)
+            For dx = VYSLEDOK.INDEX_PRVKU_PROFILU_NA_KTOROM_JE_BOD + 1 To INDEX_LENGHT.Length - 1
+                P_VYSLEDOK.POLE_OBJEKTOV(dx - VYSLEDOK.INDEX_PRVKU_PROFILU_NA_KTOROM_JE_BOD - 1) = P.POLE_OBJEKTOV(dx)
+            Next
+            VYSLEDOK.UPRAVENY_PROFIL_OD_BODU_DO_KONCA.POLE_OBJEKTOV = P_VYSLEDOK.POLE_OBJEKTOV
+            VYSLEDOK.DLZKA_PROFILU_OD_BODU_PO_KONIEC = DLZKA_PROFILU(VYSLEDOK.UPRAVENY_PROFIL_OD_BODU_DO_KONCA)
         End If
 
         Return VYSLEDOK
