@@ -109,6 +109,7 @@ Partial Public Class Form1
         ' When the sweep passes 0 degrees, the negated difference is used as the start. Example:
         ' vector angle 30 and sweep 90 give a start of 60 and a span of 90.
         If LINEARNY_SECTOR_START_P_CENTER - UHOL_KRESLENY < 0 Then VYSLEDNY_KRUH.START_UHOL = (LINEARNY_SECTOR_START_P_CENTER - UHOL_KRESLENY) * -1 : VYSLEDNY_KRUH.rozstupovy_uhol = UHOL_KRESLENY
+        If LINEARNY_SECTOR_START_P_CENTER - UHOL_KRESLENY = 0 Then VYSLEDNY_KRUH.START_UHOL = 0.0# : VYSLEDNY_KRUH.rozstupovy_uhol = UHOL_KRESLENY
       End If
       ' Counterclockwise starts at the mirrored vector angle. A vector angle of 0 would store 360,
       ' which KONTROLA_KRUZNICE reports, so anything within 0.000001 of 360 is set to 0.
@@ -119,8 +120,8 @@ Partial Public Class Form1
       If SMER_HOD_RUC = True Then
         If LINEARNY_SECTOR_START_P_CENTER - UHOL_KRESLENY > 0 Then VYSLEDNY_KRUH.START_UHOL = 360.0# - (LINEARNY_SECTOR_START_P_CENTER - UHOL_KRESLENY) : VYSLEDNY_KRUH.rozstupovy_uhol = UHOL_KRESLENY
         If LINEARNY_SECTOR_START_P_CENTER - UHOL_KRESLENY < 0 Then VYSLEDNY_KRUH.START_UHOL = (LINEARNY_SECTOR_START_P_CENTER - UHOL_KRESLENY) * -1 : VYSLEDNY_KRUH.rozstupovy_uhol = UHOL_KRESLENY
-        ' An exact match of the vector angle and the sweep puts the start at 0. This branch has
-        ' this case; the length branch above does not.
+        ' An exact match of the vector angle and the sweep puts the start at 0. The length branch
+        ' above has the same case.
         If LINEARNY_SECTOR_START_P_CENTER - UHOL_KRESLENY = 0 Then VYSLEDNY_KRUH.START_UHOL = 0.0# : VYSLEDNY_KRUH.rozstupovy_uhol = UHOL_KRESLENY
       End If
       If SMER_HOD_RUC = False Then VYSLEDNY_KRUH.START_UHOL = 360.0# - LINEARNY_SECTOR_START_P_CENTER : VYSLEDNY_KRUH.rozstupovy_uhol = UHOL_KRESLENY : If DVE_HODNOTY_ROVNOST(VYSLEDNY_KRUH.START_UHOL, 360.0#, 0.000001) = True Then VYSLEDNY_KRUH.START_UHOL = 0.0#
