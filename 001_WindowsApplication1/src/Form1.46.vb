@@ -85,7 +85,7 @@ Partial Public Class Form1
 
                         Dim UBOUND1 As Integer
                         UBOUND1 = POINTER_1.POLE_OBJEKTOV.Length
-                        ReDim Preserve POINTER_1.POLE_OBJEKTOV(POINTER_1.POLE_OBJEKTOV.Length - 1 + PREVRATENE2.POLE_OBJEKTOV.Length + 1)
+                        ReDim Preserve POINTER_1.POLE_OBJEKTOV(POINTER_1.POLE_OBJEKTOV.Length - 1 + PREVRATENE2.POLE_OBJEKTOV.Length)
                         Dim fg As Integer = -1
                         For g2 As Integer = UBOUND1 To POINTER_1.POLE_OBJEKTOV.Length - 1
                             fg = fg + 1
@@ -94,7 +94,7 @@ Partial Public Class Form1
 
                         Dim UBOUND2 As Integer
                         UBOUND2 = POINTER_1.POLE_OBJEKTOV.Length
-                        ReDim Preserve POINTER_1.POLE_OBJEKTOV(POINTER_1.POLE_OBJEKTOV.Length - 1 + PREVRATENE.POLE_OBJEKTOV.Length + 1)
+                        ReDim Preserve POINTER_1.POLE_OBJEKTOV(POINTER_1.POLE_OBJEKTOV.Length - 1 + PREVRATENE.POLE_OBJEKTOV.Length)
                         Dim fg2 As Integer = -1
                         For g2 As Integer = UBOUND2 To POINTER_1.POLE_OBJEKTOV.Length - 1
                             fg2 = fg2 + 1
