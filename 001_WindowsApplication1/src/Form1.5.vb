@@ -50,12 +50,12 @@ Partial Public Class Form1
 
         If POSUVNIK_STROMU_MYS_STLACENA = True Then
 
-            If POSUVNIK_STROMU.Location.Y < 0 Then
+            If e.Y < 0 Then
                 POSUVNIK_STROMU_PERCENTUALNA_Y = 0
                 POSUVNIK_STROMU.Location = New Point(POSUVNIK_STROMU.Location.X, 0)
             Else
 
-                If POSUVNIK_STROMU.Location.Y + 10 > Panel1.Height Then
+                If e.Y + 10 > Panel1.Height Then
                     POSUVNIK_STROMU.Location = New Point(POSUVNIK_STROMU.Location.X, Panel1.Height - 10)
                     POSUVNIK_STROMU_PERCENTUALNA_Y = POSUVNIK_STROMU.Location.Y / (Panel1.Height - 10) * 100
                 Else
@@ -121,10 +121,13 @@ Partial Public Class Form1
             Me.Cursor = Cursors.Arrow
         End If
 
-        ' MYS still holds the coordinates stored by an earlier event at this point. This event's
-        ' e.X and e.Y are copied into MYS only further down, and only when not rotating and not
-        ' dragging the slider. So this drawing point and every dimension preview below trail the
-        ' cursor by one move.
+        ' This event's e.X and e.Y are copied into MYS here, and only when not rotating and not
+        ' dragging the slider. So this drawing point and every dimension preview below follow
+        ' the cursor of this move.
+        If ROTACIA_ROTOVANIE = False And POSUVNIK_STROMU_MYS_STLACENA = False Then
+            MYS.X = e.X
+            MYS.Y = e.Y
+        End If
         SKUTOCNY_YX_Z_PANELU = VLOZ_BOD_X_Y_F(SURADNICA_MYS_OD_BODU_P0(MYS, S, POHLAD(INDEX_POHLADU)).X, SURADNICA_MYS_OD_BODU_P0(MYS, S, POHLAD(INDEX_POHLADU)).Y, Color.Red, SURADNICA_MYS_OD_BODU_P0(MYS, S, POHLAD(INDEX_POHLADU)).Popis)
         SKUTOCNY_YX_Z_PANELU_GRID = VLOZ_BOD_X_Y_F_GRID(SURADNICA_MYS_OD_BODU_P0(MYS, S, POHLAD(INDEX_POHLADU)).X, SURADNICA_MYS_OD_BODU_P0(MYS, S, POHLAD(INDEX_POHLADU)).Y, Color.Red, SURADNICA_MYS_OD_BODU_P0(MYS, S, POHLAD(INDEX_POHLADU)).Popis)
         'PRI ZOBRAZENOM FORMULARI PRE DEFINOVANIE KÓTY A AKTIVNOM CHECKBOX-e "SLEDOVANIA MYSI"
