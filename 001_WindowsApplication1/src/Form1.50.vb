@@ -204,9 +204,10 @@ Partial Public Class Form1
 
     Public Function SPIRALOVE_ZAREZANIE_V_Z(ByVal P As B, ByVal PRIEMER_ZAREZANIA As Double, ByVal D_NASTROJ As Double, ByVal VYSKY_HLBKY As VYSKY_HLBKY, ByVal SMER_HOD_RUC As Boolean, ByVal UHOL_ZACIATKU As Double, ByVal S_STARTOM_ZO_STREDU As Boolean, ByVal S_NAVRATOM_DO_STREDU As Boolean) As OBJEKTY_PROFILU()
 
-        ' This only warns. The plan is still built with a path radius of zero or less.
+        ' This warns and returns an empty plan when the path radius would be zero or less.
         If PRIEMER_ZAREZANIA <= D_NASTROJ Then
             MsgBox("Zarezanie sa nedá realizovať!")
+            Return New OBJEKTY_PROFILU() {}
         End If
         Dim OUTPUT(-1) As OBJEKTY_PROFILU
         Dim HU As VYSKY_HLBKY_VYSLEDOK = VYSKY_A_HLBKY_VYPOCET(VYSKY_HLBKY)                         'vyhodnotenie pozadovanych parametrov
@@ -284,13 +285,13 @@ Partial Public Class Form1
         End If
 
         ' The two flat half-turns at CIELOVA_Z make one full circle at the final depth. They read
-        ' the element before them, so at least one descent arc must exist. A depth difference of
-        ' zero leaves none.
+        ' the element before them, or start at B_START when a depth difference of zero leaves no
+        ' descent arc.
         ReDim Preserve OUTPUT(OUTPUT.Length - 1 + 1)
         OUTPUT(OUTPUT.Length - 1).JE_K = True
         OUTPUT(OUTPUT.Length - 1).JE_L = False
-        OUTPUT(OUTPUT.Length - 1).K = KRUZNICA_START_BODOM_A_STREDOM(OUTPUT(OUTPUT.Length - 2).END_P, P, False, SMER_HOD_RUC, 180)
-        OUTPUT(OUTPUT.Length - 1).START_P = OUTPUT(OUTPUT.Length - 2).END_P
+        OUTPUT(OUTPUT.Length - 1).K = KRUZNICA_START_BODOM_A_STREDOM(If(OUTPUT.Length > 1, OUTPUT(OUTPUT.Length - 2).END_P, B_START), P, False, SMER_HOD_RUC, 180)
+        OUTPUT(OUTPUT.Length - 1).START_P = If(OUTPUT.Length > 1, OUTPUT(OUTPUT.Length - 2).END_P, B_START)
         OUTPUT(OUTPUT.Length - 1).END_P = OPACNY_BOD_VYBERU_K(OUTPUT(OUTPUT.Length - 1).START_P, OUTPUT(OUTPUT.Length - 1).K)
 
         OUTPUT(OUTPUT.Length - 1).START_P_Z_VALUE = VYSKY_HLBKY.CIELOVA_Z
@@ -433,14 +434,14 @@ deklarace_nasledujici:
 
     Public Function BOD_V_ROVINE__UHOL__Y_SIDE(ByVal POCIATOK As B, ByVal Y As Double, ByVal UHOL As Double) As B
         ' At 0 and 180 degrees the ray runs parallel to the constant-Y line, so the angle is
-        ' replaced.
+        ' moved slightly off that value.
         If DVE_HODNOTY_ROVNOST(UHOL, 0.0, 0.001) = True Then
             MsgBox(PREKLAD_DEFINICIA_BODU_PARAMETRAMI_MSG_NEPLATNA_HODNOTA_Y)
-            UHOL = 90.01
+            UHOL = 0.01
         End If
         If DVE_HODNOTY_ROVNOST(UHOL, 180.0, 0.001) = True Then
             MsgBox(PREKLAD_DEFINICIA_BODU_PARAMETRAMI_MSG_NEPLATNA_HODNOTA_Y)
-            UHOL = 270.01
+            UHOL = 180.01
         End If
 
 

@@ -67,9 +67,10 @@ Public Class Form_spiralove_zarezanie_Z
                     SPIRALA = Form1.SPIRALOVE_ZAREZANIE_V_Z(Form1.FORMULAR_ZAREZANIE_PO_SROBOVICI_STRED_BOD, NumericUpDown_priemer_zarezania.Value, NumericUpDown_priemer_nastroja.Value, VYSKY, RadioButton_SMER_HOD_RUC.Checked, NumericUpDown_uhol_zaciatku.Value, CheckBox_s_zaciatkom_v_strede.Checked, CheckBox_s_koncom_v_strede.Checked)
 
                     Form1.FORMULAR_ZAREZANIE_PO_SROBOVICI_VYSTUP = SPIRALA
-                    Form1.FORMULAR_ZAREZANIE_PO_SROBOVICI_VYSTUP_LEGITIMITA = True
+                    Form1.FORMULAR_ZAREZANIE_PO_SROBOVICI_VYSTUP_LEGITIMITA = SPIRALA.Length > 0
+                    If SPIRALA.Length = 0 Then Form1.KRESLIC() : Exit Sub
                     ' This gives exactly two entries: index 0 labels the start point and index 1
-                    ' labels the end point. It expects SPIRALA to hold at least one object.
+                    ' labels the end point. SPIRALA holds at least one object here.
                     ReDim Preserve Form1.ZNACKA_POPIS(1)
                     Form1.ZNACKA_POPIS(0).POPIS = "Start_px=: " & SPIRALA(0).START_P.X & vbNewLine & "Start_py=: " & SPIRALA(0).START_P.Y & vbNewLine & "Start_pz=: " & SPIRALA(0).START_P_Z_VALUE
                     Form1.ZNACKA_POPIS(0).POZICIA = SPIRALA(0).START_P
