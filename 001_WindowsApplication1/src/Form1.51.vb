@@ -68,8 +68,8 @@ Partial Public Class Form1
         Dim JE_SO_ZBYTKOM_KU_ZECI As Boolean
         Dim ZBYTOK_KU_ZECI As Double
 
-        ' This only shows a message. The function goes on and computes with the given percent
-        ' anyway.
+        ' This only shows a message. A percent of zero or below leaves LEGITIMITA False; other
+        ' values are computed as given.
         If ZABER_PERCENT_Z_POLOMERU <= 0 Or ZABER_PERCENT_Z_POLOMERU >= 100 Then MsgBox("Chyba percent min 0>%. max <100%")
         VYSTUP.LEGITIMITA = False
         VYSTUP.PRIEMER_ZAREZANIA_JE_VELKYM_PRIEMEROM = False
@@ -84,7 +84,7 @@ Partial Public Class Form1
             VYSTUP.RETAZEC_CHYBY = "Priemer otvoru nesmie biť menší alebo rovný priemeru nástroja!"
         End If
 
-        If PRIEMER_OTVORU > PRIEMER_NASTROJA Then
+        If PRIEMER_OTVORU > PRIEMER_NASTROJA And ZABER_PERCENT_Z_POLOMERU > 0 Then
             VYSTUP.LEGITIMITA = True
             ' Dividing by 2 and then by 100 gives one percent of the tool radius, so ZABER_V_MM is
             ' the percent of the radius in mm. For example, tool 10 and 40 % give 5 / 100 * 40 = 2
