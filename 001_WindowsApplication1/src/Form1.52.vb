@@ -184,7 +184,7 @@ Partial Public Class Form1
 
                 Next
 
-                ReDim CV.BOD_A_INDEX(i)
+                ReDim Preserve CV.BOD_A_INDEX(i)
                 If i = 0 Then
                     ReDim CV.BOD_A_INDEX(0)
                 End If
@@ -211,11 +211,11 @@ Partial Public Class Form1
 
             For j = 0 To .VH.PREJAZD
 
-                ReDim CV.CIARY(j)
+                ReDim Preserve CV.CIARY(j)
                 ReDim CV.CIARY(j).CIARA(CV.BOD_A_INDEX(j).INDEX_V_POLY_BODOV - 1)
 
                 For i = 0 To CV.BOD_A_INDEX(j).INDEX_V_POLY_BODOV - 1
-                    CV.CIARY(j).CIARA(i).BOD2 = PKBv.A_POLOMER_SUB(i).PRAVA_STRANA(i + 1)
+                    CV.CIARY(j).CIARA(i).BOD2 = PKBv.A_POLOMER_SUB(j).PRAVA_STRANA(i + 1)
                 Next
 
             Next
@@ -270,6 +270,7 @@ Partial Public Class Form1
             CV(0).START_Z = VH.START_Z
             CV(0).CIEL_Z = VH.CIELOVA_Z
 
+            CIELOVE_PROFILY_A_POLOMERY = CV
             Exit Function
 
         End If
@@ -300,9 +301,11 @@ Partial Public Class Form1
                 CV(CV.Length - 1).CIEL_Z = VH.CIELOVA_Z
 
             End If
+            CIELOVE_PROFILY_A_POLOMERY = CV
             Exit Function
 
         End If
+        CIELOVE_PROFILY_A_POLOMERY = CV
 
     End Function
 
