@@ -180,11 +180,10 @@ Partial Public Class Form1
             PLATNE_CISLO = Integer.Parse(POSLEDNY.Substring(INDEX, POCET_PRVKOV))
             Dim NOVY_CISLO As Integer
             NOVY_CISLO = Integer.Parse(POSLEDNY.Substring(INDEX, POCET_PRVKOV)) + 1
-            ' The found digits are parsed and turned back into text, so leading zeros are dropped:
-            ' "NB001" gives PLATNE_CISLO "1" and NOVY_CISLO 2, and the result is "NB002". Replace
-            ' then acts on every occurrence of that text anywhere in the name, not only inside the
-            ' digit run.
-            NOVY_NAZOV_NULOVEHO_BODU = POSLEDNY.Replace(PLATNE_CISLO, NOVY_CISLO)
+            ' The found digits are parsed and the next number is padded with zeros to the run's
+            ' length: "NB001" gives NOVY_CISLO 2, and the result is "NB002". Only the digit run
+            ' itself is replaced; the rest of the name is kept as it is.
+            NOVY_NAZOV_NULOVEHO_BODU = POSLEDNY.Substring(0, INDEX) & NOVY_CISLO.ToString().PadLeft(POCET_PRVKOV, "0"c) & POSLEDNY.Substring(INDEX + POCET_PRVKOV)
 
         End If
 
@@ -246,7 +245,7 @@ Partial Public Class Form1
             NOVY_CISLO = Integer.Parse(POSLEDNY.Substring(INDEX, POCET_PRVKOV)) + 1
             ' This uses the same first-digit-run rule as NOVY_NAZOV_NULOVEHO_BODU, so "V001" gives
             ' "V002" and "V" gives "V001".
-            NOVY_NAZOV_POHLADU = POSLEDNY.Replace(PLATNE_CISLO, NOVY_CISLO)
+            NOVY_NAZOV_POHLADU = POSLEDNY.Substring(0, INDEX) & NOVY_CISLO.ToString().PadLeft(POCET_PRVKOV, "0"c) & POSLEDNY.Substring(INDEX + POCET_PRVKOV)
 
         End If
 
