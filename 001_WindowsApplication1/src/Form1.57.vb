@@ -398,7 +398,9 @@ Partial Public Class Form1
         gr.FillRectangle(Brushes.Red, 0.0F, 0.0F, Single.Parse(CStr(INKREMENT_POSUNUTIA)), CSng(Form_ZAVADZAM_POSTUP.Panel1.Height))
         ' Drawing through CreateGraphics is not kept by the panel, so any later repaint of Panel1
         ' wipes the bar until the next call redraws it.
-        Form_ZAVADZAM_POSTUP.Panel1.CreateGraphics().DrawImage(bmp, 0, 0) 'draw the image
+        Using grPanel As Graphics = Form_ZAVADZAM_POSTUP.Panel1.CreateGraphics()
+            grPanel.DrawImage(bmp, 0, 0) 'draw the image
+        End Using
         bmp.Dispose()
         gr.Dispose()
 
