@@ -135,7 +135,7 @@ Partial Public Class Form1
         End If
 
         'specialny pripad ak sa jedna o rovnske body kde je rozdiel suradnici nula
-        If BODY_POROVNAJ_IBA_X_ZLOZKU(BOD_A, BOD_B, 0.0001) = True Then
+        If BODY_POROVNAJ_IBA_Y_ZLOZKU(BOD_A, BOD_B, 0.0001) = True Then
             vysledok.KOTA.X1 = BOD_SMEROVY.X
             vysledok.KOTA.Y1 = BOD_A.Y
             vysledok.KOTA.X2 = BOD_SMEROVY.X
@@ -193,7 +193,7 @@ Partial Public Class Form1
         End If
 
         'vysledna hodnota
-        vysledok.HODNOTA = VZDIALENOST_DVOCH_BODOV_V_ROVINE_X_VZDY_KLADNA(BOD_A, BOD_B)
+        vysledok.HODNOTA = VZDIALENOST_DVOCH_BODOV_V_ROVINE_Y_VZDY_KLADNA(BOD_A, BOD_B)
 
         'vystup funkcie
         Return vysledok
@@ -201,7 +201,7 @@ Partial Public Class Form1
     End Function
     ''' <summary>
     ''' Builds the same dimension graphics as KOTA_DVA_BODY_Y from the two ends of L. The special
-    ''' case tests Y instead of X, and the value is the Y distance.
+    ''' case tests Y, and the value is the Y distance.
     ''' </summary>
     Function KOTA_PRIAMKA_Y(ByVal L As USECKA, ByVal BOD_SMEROVY As B) As GRAFIKA_KOTY_PRIAMKOVEJ
 
