@@ -395,7 +395,7 @@ Partial Public Class Form1
 
     ''' <summary>
     ''' Mirror of the LEFT function: offsets use the direction angle minus 90. It also differs in
-    ''' the zero radius test and in the arc normal flags of both branches.
+    ''' the arc normal flags of both branches.
     ''' </summary>
     Public Function EKVIDISTANTA_PRIAMKA_PRIAMKA_RIGHT(ByVal L1 As USECKA, ByVal L2 As USECKA, ByVal START_P As B, ByVal ODSADENIE As Double, ByVal MINIMALNY_RADIUS_V_ROHU As Double) As OBJEKTY_PROFILU()
         ' OBJEKTOV  OD START_BOD PO KONIEC
@@ -478,9 +478,9 @@ Partial Public Class Form1
 
 
         Dim PODMIENKA_JEDNOPRVKOVEHO_LOMU As Boolean = False
-        ' Compares the radius with 0.001 in tolerance 0.001, where the LEFT function tests for
-        ' exactly 0.0.
-        If DVE_HODNOTY_ROVNOST(MINIMALNY_RADIUS_V_ROHU, 0.001, 0.001) = True Then
+        ' Exact comparison, as in the LEFT function: only a radius of exactly 0.0 gives the
+        ' two-line corner.
+        If MINIMALNY_RADIUS_V_ROHU = 0.0 Then
             PODMIENKA_JEDNOPRVKOVEHO_LOMU = True
         Else
             PODMIENKA_JEDNOPRVKOVEHO_LOMU = False
