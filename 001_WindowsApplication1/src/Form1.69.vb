@@ -431,16 +431,16 @@ Partial Public Class Form1
                     vysledok_objekty(0).K = KA_EKV_OUT
                     vysledok_objekty(0).START_P = OPACNY_BOD_VYBERU_K(BOD_DOTYKU(0), KA_EKV_OUT)
                     vysledok_objekty(0).END_P = BOD_DOTYKU(0)
-                    vysledok_objekty(0).NORMALA_RIGHT = NORMALA_L(L_TEMP_1_ARC_TEMP, 20, True)
-                    vysledok_objekty(0).NORMALA_LEFT = NORMALA_L(L_TEMP_1_ARC_TEMP, 20, False)
+                    vysledok_objekty(0).NORMALA_RIGHT = NORMALA_C(KA_EKV_OUT, 20, True)
+                    vysledok_objekty(0).NORMALA_LEFT = NORMALA_C(KA_EKV_OUT, 20, False)
 
                     vysledok_objekty(1).JE_L = True
                     vysledok_objekty(1).JE_K = False
                     vysledok_objekty(1).L = L_TEMP_1_ARC_TEMP
                     vysledok_objekty(1).START_P = BOD_DOTYKU(0)
                     vysledok_objekty(1).END_P = OPACNY_BOD_VYBERU_L(BOD_DOTYKU(0), L_TEMP_1_ARC_TEMP)
-                    vysledok_objekty(1).NORMALA_RIGHT = NORMALA_C(KA_EKV_OUT, 20, True)
-                    vysledok_objekty(1).NORMALA_LEFT = NORMALA_C(KA_EKV_OUT, 20, False)
+                    vysledok_objekty(1).NORMALA_RIGHT = NORMALA_L(L_TEMP_1_ARC_TEMP, 20, True)
+                    vysledok_objekty(1).NORMALA_LEFT = NORMALA_L(L_TEMP_1_ARC_TEMP, 20, False)
 
                     Return vysledok_objekty
                 End If
@@ -671,16 +671,16 @@ Partial Public Class Form1
                     vysledok_objekty(0).K = KA_EKV_OUT
                     vysledok_objekty(0).START_P = OPACNY_BOD_VYBERU_K(BOD_DOTYKU(0), KA_EKV_OUT)
                     vysledok_objekty(0).END_P = BOD_DOTYKU(0)
-                    vysledok_objekty(0).NORMALA_RIGHT = NORMALA_L(L_TEMP_1_ARC_TEMP, 20, True)
-                    vysledok_objekty(0).NORMALA_LEFT = NORMALA_L(L_TEMP_1_ARC_TEMP, 20, False)
+                    vysledok_objekty(0).NORMALA_RIGHT = NORMALA_C(KA_EKV_OUT, 20, False)
+                    vysledok_objekty(0).NORMALA_LEFT = NORMALA_C(KA_EKV_OUT, 20, True)
 
                     vysledok_objekty(1).JE_L = True
                     vysledok_objekty(1).JE_K = False
                     vysledok_objekty(1).L = L_TEMP_1_ARC_TEMP
                     vysledok_objekty(1).START_P = BOD_DOTYKU(0)
                     vysledok_objekty(1).END_P = OPACNY_BOD_VYBERU_L(BOD_DOTYKU(0), L_TEMP_1_ARC_TEMP)
-                    vysledok_objekty(1).NORMALA_RIGHT = NORMALA_C(KA_EKV_OUT, 20, False)
-                    vysledok_objekty(1).NORMALA_LEFT = NORMALA_C(KA_EKV_OUT, 20, True)
+                    vysledok_objekty(1).NORMALA_RIGHT = NORMALA_L(L_TEMP_1_ARC_TEMP, 20, True)
+                    vysledok_objekty(1).NORMALA_LEFT = NORMALA_L(L_TEMP_1_ARC_TEMP, 20, False)
 
                     Return vysledok_objekty
                 End If
