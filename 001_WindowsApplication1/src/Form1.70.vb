@@ -387,15 +387,15 @@ Partial Public Class Form1
                     KOMPLET(0).K = OBLUK_K
                     KOMPLET(0).START_P = OPACNY_BOD_VYBERU_K(ZOZNAM_BODOV_L1K1L2(0), OBLUK_K)
                     KOMPLET(0).END_P = ZOZNAM_BODOV_L1K1L2(0)
-                    KOMPLET(0).NORMALA_RIGHT = NORMALA_C(OBLUK_K, 20, True)
-                    KOMPLET(0).NORMALA_LEFT = NORMALA_C(OBLUK_K, 20, False)
+                    KOMPLET(0).NORMALA_RIGHT = NORMALA_C(OBLUK_K, 20, False)
+                    KOMPLET(0).NORMALA_LEFT = NORMALA_C(OBLUK_K, 20, True)
                     KOMPLET(1).JE_L = True
                     KOMPLET(1).JE_K = False
                     KOMPLET(1).L = L_E
                     KOMPLET(1).START_P = ZOZNAM_BODOV_L1K1L2(0)
                     KOMPLET(1).END_P = OPACNY_BOD_VYBERU_L(ZOZNAM_BODOV_L1K1L2(0), L_E)
-                    KOMPLET(1).NORMALA_RIGHT = NORMALA_L(L_E, 20, False)
-                    KOMPLET(1).NORMALA_LEFT = NORMALA_L(L_E, 20, True)
+                    KOMPLET(1).NORMALA_RIGHT = NORMALA_L(L_E, 20, True)
+                    KOMPLET(1).NORMALA_LEFT = NORMALA_L(L_E, 20, False)
 
                     Return KOMPLET
                 End If
