@@ -142,7 +142,7 @@ Partial Public Class Form1
         End If
 
 
-        ' No positivity check here; a non-positive radius is caught by the A_STRANA test below.
+        ' No positivity check here; a non-positive radius is caught by the test after A_STRANA below.
         If SMER_HOD_RUC1.AD = False Then
             EKV_K1.Polomer = K1.Polomer - ODSADENIE
             PLUS_MINUS_K1 = False
@@ -222,7 +222,7 @@ Partial Public Class Form1
             ' more, an offset that drives the radius to zero or below ends here with an empty
             ' result and no message.
             A_STRANA = EKV_K1.Polomer - MINIMALNY_RADIUS_V_ROHU
-            If A_STRANA <= 0 Then
+            If EKV_K1.Polomer <= 0 Then
                 Return RESULT_PROFIL
             End If
         End If
@@ -237,7 +237,7 @@ Partial Public Class Form1
 
         If PLUS_MINUS_K2 = False Then
             B_STRANA = EKV_K2.Polomer - MINIMALNY_RADIUS_V_ROHU
-            If B_STRANA <= 0 Then
+            If EKV_K2.Polomer <= 0 Then
                 Return RESULT_PROFIL
             End If
         End If
@@ -329,6 +329,9 @@ Partial Public Class Form1
         ' negative corner radius matches neither inner branch, and the function then returns an
         ' empty profile.
         If SPOLOCNY_BOD_EKV_USECKY.JE = False And JE_PRIESECNIK = True Then
+            If A_STRANA <= 0 Or B_STRANA <= 0 Then
+                Return RESULT_PROFIL
+            End If
             If SMER_HOD_RUC1.AD = True And SMER_HOD_RUC2.AD = False Then
                 Dim BOD_PRIAMKY_A As B
                 ' Ray from K1's center at GAMA off the center line. The sign is minus when the two
