@@ -198,6 +198,9 @@ Partial Public Class Form1
                 End If
             End If
         Next
+        ' A lone full-circle arc yields no pairs, so it is offset directly.
+        If CELKOVY_EKVIDISTANTY_PROFIL.Length = 0 And X.POLE_OBJEKTOV.Length = 1 And X.POLE_OBJEKTOV(0).JE_K = True Then Return EKVIDISTANTA_KRUZNICA_LEFT(X, ODSADENIE, MENO)
+
         ' For a closed profile, the junction between the last and the first segment is computed
         ' the same way. In the example above, the closing pair gives [s3'', r30, s0'']. Element 0
         ' takes the start of s0'', the last element takes the end of s3'', and r30 is appended,
