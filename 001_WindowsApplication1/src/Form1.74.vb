@@ -131,7 +131,7 @@ Partial Public Class Form1
                 End If
             Next
 
-            ' Z1 starts empty, so a profile that yields no pairs gives a zero-length result.
+            ' Z1 starts empty. A lone full-circle arc yields no pairs and is offset directly below.
             ReDim Z1(-1)
             For I = 0 To ZAOBLENIE_EKVIDISTANTY.Length - 1
                 If I = 0 Then
@@ -239,6 +239,8 @@ Partial Public Class Form1
                 End If
 20:
             Next
+
+            If Z1.Length = 0 And X.POLE_OBJEKTOV.Length = 1 And X.POLE_OBJEKTOV(0).JE_K = True Then Return EKVIDISTANTA_KRUZNICA_RIGHT(X, ODSADENIE, MENO)
 
             ' On a closed profile, the last and first source objects form one more corner. Its
             ' entry moves the start of Z1(0) and the end of the last object. Any fillet is
