@@ -257,7 +257,7 @@ Partial Public Class Form1
         P2 = EKVIDISTANTA_KRUH_PRIAMKA_LEFT(X.POLE_OBJEKTOV(1).L, X.POLE_OBJEKTOV(0).K, X.POLE_OBJEKTOV(0).START_P, ODSADENIE, MIN_R)
         P1 = EKVIDISTANTA_PRIAMKA_KRUH_LEFT(X.POLE_OBJEKTOV(1).L, X.POLE_OBJEKTOV(0).K, X.POLE_OBJEKTOV(1).START_P, ODSADENIE, MIN_R)
 
-        For A As Integer = 0 To P1.Length - 1
+        For A As Integer = 0 To P2.Length - 1
             ReDim Preserve T.POLE_OBJEKTOV(T.POLE_OBJEKTOV.Length - 1 + 1)
             T.POLE_OBJEKTOV(T.POLE_OBJEKTOV.Length - 1) = P2(A)
         Next
@@ -323,7 +323,7 @@ Partial Public Class Form1
         P2 = EKVIDISTANTA_KRUH_PRIAMKA_RIGHT(X.POLE_OBJEKTOV(1).L, X.POLE_OBJEKTOV(0).K, X.POLE_OBJEKTOV(0).START_P, ODSADENIE, MIN_R)
         P1 = EKVIDISTANTA_PRIAMKA_KRUH_RIGHT(X.POLE_OBJEKTOV(1).L, X.POLE_OBJEKTOV(0).K, X.POLE_OBJEKTOV(1).START_P, ODSADENIE, MIN_R)
 
-        For A As Integer = 0 To P1.Length - 1
+        For A As Integer = 0 To P2.Length - 1
             ReDim Preserve T.POLE_OBJEKTOV(T.POLE_OBJEKTOV.Length - 1 + 1)
             T.POLE_OBJEKTOV(T.POLE_OBJEKTOV.Length - 1) = P2(A)
         Next
