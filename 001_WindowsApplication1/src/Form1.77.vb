@@ -909,7 +909,12 @@ Partial Public Class Form1
         ' several lines. A ";" typed inside any text starts a new record and shifts everything
         ' after it. Split keeps empty pieces, so "x;y;" gives three elements "x", "y" and "". A
         ' line break written after a semicolon stays at the start of the next element.
-        Dim riadok() As String = Split(citaj_adresar.ReadToEnd, ";")
+        Dim riadok() As String
+        Try
+            riadok = Split(citaj_adresar.ReadToEnd, ";")
+        Finally
+            citaj_adresar.Close()
+        End Try
 
         Dim NAZOV_FORMULARU As String
 
