@@ -203,13 +203,13 @@ Partial Public Class Form1
                 My.Forms.Form_coordinate_point_dialog.ComboBox1.SelectedIndex = My.Forms.Form_coordinate_point_dialog.FUNKCIA
             End If
 
-            ' NP_INDEX is written into ComboBox1 here, after FUNKCIA, so this value is the one
-            ' left selected. A stored -1 falls back to item 0. Any other value must lie within 0
-            ' to 11, or SelectedIndex throws ArgumentOutOfRangeException.
+            ' NP_INDEX selects the zero point in ComboBox_nul_bod. A stored -1 falls back to item
+            ' 0, or to no selection when there are no zero points. Any other value must lie within
+            ' the zero-point list, or SelectedIndex throws ArgumentOutOfRangeException.
             If My.Forms.Form_coordinate_point_dialog.NP_INDEX = -1 Then
-                My.Forms.Form_coordinate_point_dialog.ComboBox1.SelectedIndex = 0
+                My.Forms.Form_coordinate_point_dialog.ComboBox_nul_bod.SelectedIndex = Math.Min(0, My.Forms.Form_coordinate_point_dialog.ComboBox_nul_bod.Items.Count - 1)
             Else
-                My.Forms.Form_coordinate_point_dialog.ComboBox1.SelectedIndex = My.Forms.Form_coordinate_point_dialog.NP_INDEX
+                My.Forms.Form_coordinate_point_dialog.ComboBox_nul_bod.SelectedIndex = My.Forms.Form_coordinate_point_dialog.NP_INDEX
             End If
         End If
 
