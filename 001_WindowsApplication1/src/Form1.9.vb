@@ -414,11 +414,19 @@ Partial Public Class Form1
         ' redrawn in (0,0,1), which looks the same but survives. Color equality also compares the
         ' known-color name, so only a pen color equal to Color.Black takes this path.
         If LINIA.Color = Color.Black Then
-            GRAFIKA_OBAZKU_LINIE.DrawLine(New Pen(New SolidBrush(Color.FromArgb(0, 0, 1)), X.HRUBKA), 0, 16, 32, 16)
+            Using PERO_KOREKCIE As New Pen(Color.FromArgb(0, 0, 1), X.HRUBKA)
+                PERO_KOREKCIE.DashStyle = X.STYL
+                GRAFIKA_OBAZKU_LINIE.DrawLine(PERO_KOREKCIE, 0, 16, 32, 16)
+            End Using
         End If
+        LINIA.Dispose()
+        POMOCNY_REGISTER_KOREKCIE.Dispose()
+        GRAFIKA_OBAZKU_LINIE.Dispose()
 
         OBAZOK_LINIE.MakeTransparent(Color.Black)
+        Dim STARY_OBRAZOK As Image = Panel_line_definition.BackgroundImage
         Panel_line_definition.BackgroundImage = OBAZOK_LINIE
+        If STARY_OBRAZOK IsNot Nothing Then STARY_OBRAZOK.Dispose()
     End Sub
     Private Sub Panel4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Panel_line_definition.Click
         ' Clicking the tool that is already active only cancels. Otherwise everything is cancelled
