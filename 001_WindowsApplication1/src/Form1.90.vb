@@ -97,11 +97,11 @@ Partial Public Class Form1
         Return J
     End Function
     Public Function TAZISKO_TROJUHOLNIKA(ByVal P1 As B, ByVal P2 As B, ByVal P3 As B) As B
-        Dim X, Y As Integer
+        Dim X, Y As Double
         Dim BOD As B
         BOD.Popis = "T"
-        ' X and Y are Integer, so the mean is rounded when assigned. For example, X values 0, 1, 1
-        ' give 0.667, stored as 1.
+        ' X and Y are Double, so the mean keeps its fraction. For example, X values 0, 1, 1
+        ' give 0.667.
         X = (P1.X + P2.X + P3.X) / 3
         Y = (P1.Y + P2.Y + P3.Y) / 3
         BOD.X = X
@@ -533,6 +533,25 @@ Partial Public Class Form1
                 End If
             End If
         Next
+        If samples.Count >= 2 AndAlso samples.Count Mod 2 = 0 Then
+            BOD1.Popis = "X1Y1"
+            BOD1.X = samples(samples.Count - 2).X
+            BOD1.Y = samples(samples.Count - 2).Y
+
+            BOD2.Popis = "X2Y2"
+            BOD2.X = samples(samples.Count - 1).X
+            BOD2.Y = samples(samples.Count - 1).Y
+
+            L = PRIAMKA_Z_DVOCH_BODOV(BOD1, BOD2)
+            L.Nazov = NAZOV
+            L.FARBA = Color.Red
+            L.Hrubka_Ciary = 1
+            L.Typ_Ciary = DashStyle.Solid
+            If IMPORT = True Then
+                ReDim Preserve DXF_IMPORT_STR.L(DXF_IMPORT_STR.L.Length - 1 + 1)
+                DXF_IMPORT_STR.L(DXF_IMPORT_STR.L.Length - 1) = L
+            End If
+        End If
         Return i
     End Function
 
