@@ -50,8 +50,11 @@ Partial Public Class Form1
                 Case "42" 'HODNOTA BULGE
                     'IDENTIFIKUJU OBLOUKY A ICH SMER
                     Dim bulge As Single = Single.Parse(Var_value)
-                    ' Bulges are stored in the order they are read, not per vertex. So bulges(i)
-                    ' belongs to segment i only if every earlier vertex carried a 42 code.
+                    ' Earlier vertices without a 42 code are padded with 0, so bulges(i) always
+                    ' belongs to segment i.
+                    Do While bulges.Count < polylinePoints.Count - 1
+                        bulges.Add(0)
+                    Loop
                     bulges.Add(bulge)
                 Case Else
                     If Var_code = "0" Then
@@ -388,7 +391,7 @@ Partial Public Class Form1
 
                 polylinePoints.Add(New PointF(x, y))
                 ' Every vertex adds exactly one bulge, 0 when it has no 42 code, so bulges(i)
-                ' always pairs with vertex i here, unlike in ParseLwPolyline.
+                ' always pairs with vertex i here.
                 bulges.Add(bulge)
 
                 currentLine = c
