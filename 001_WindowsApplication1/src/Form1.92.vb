@@ -470,8 +470,8 @@ Partial Public Class Form1
 
         Dim _VYSLEDNE_INDEXI() As Integer = {}
 
-        For X = 0 To PRIAMKA.Length - 1
-            If PRIAMKA(X).Nazov.Contains(STR) = True Then
+        For X = 0 To PRIAMKY.Length - 1
+            If PRIAMKY(X).Nazov.Contains(STR) = True Then
                 ReDim Preserve _VYSLEDNE_INDEXI(_VYSLEDNE_INDEXI.Length - 1 + 1)
                 _VYSLEDNE_INDEXI(_VYSLEDNE_INDEXI.Length - 1) = X
             End If
@@ -484,8 +484,8 @@ Partial Public Class Form1
 
         Dim _VYSLEDNE_INDEXI() As Integer = {}
 
-        For X = 0 To KRUZNICA.Length - 1
-            If KRUZNICA(X).nazov.Contains(STR) = True Then
+        For X = 0 To OBLUKY.Length - 1
+            If OBLUKY(X).nazov.Contains(STR) = True Then
                 ReDim Preserve _VYSLEDNE_INDEXI(_VYSLEDNE_INDEXI.Length - 1 + 1)
                 _VYSLEDNE_INDEXI(_VYSLEDNE_INDEXI.Length - 1) = X
 
