@@ -519,7 +519,7 @@ Partial Public Class Form1
 
         Dim imageList As List(Of Bitmap) = New List(Of Bitmap)
         '   Umiestnenie obrázka pre ikony  ** bmp **
-        Dim bmp As Bitmap = Bitmap.FromFile(Application.StartupPath & Path.DirectorySeparatorChar & "SILEXDATA" & Path.DirectorySeparatorChar & "IMAGE" & Path.DirectorySeparatorChar & "MENU_STRIP_IKONY.bmp")
+        Using bmp As Bitmap = Bitmap.FromFile(Application.StartupPath & Path.DirectorySeparatorChar & "SILEXDATA" & Path.DirectorySeparatorChar & "IMAGE" & Path.DirectorySeparatorChar & "MENU_STRIP_IKONY.bmp")
         ' Bitmap.FromFile throws if the file is missing or is not an image. White becomes
         ' transparent before cropping, so every slice inherits it.
         bmp.MakeTransparent(Color.White)
@@ -548,6 +548,7 @@ Partial Public Class Form1
         imageList.Add(CROP_IMAGE(bmp, 1, 39, 16, 16))
         imageList.Add(CROP_IMAGE(bmp, 20, 39, 16, 16))
         imageList.Add(CROP_IMAGE(bmp, 39, 39, 16, 16))
+        End Using
 
         ' These indices follow the bitmap layout, not the button order. The texts set here must
         ' stay in step with PREKLAD_TOOLSRIP.
