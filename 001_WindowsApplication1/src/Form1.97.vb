@@ -383,10 +383,8 @@ Partial Public Class Form1
                     Dim vyska As String = iu.U.Height.ToString
                     Dim Mnozstvo As String = iu.Mnozstvo.ToString
 
-                    ' The bbox size is used only when no shape list was passed at all. If the list
-                    ' has entries but none matches the colour, the placeholder's size values are
-                    ' printed.
-                    If Name = "--" AndAlso (utvaryNeumiestnene Is Nothing OrElse utvaryNeumiestnene.Length = 0) Then
+                    ' The bbox size is used whenever no shape matches the polygon's colour.
+                    If Name = "--" Then
                         ' bez udajov o utvare sa rozmer berie z obalu polygonu
                         Dim dObal = BBoxOfPoly(p)
 
@@ -464,7 +462,9 @@ Partial Public Class Form1
         g.DrawImage(LOGO_GARLATIX, 0, 0, 180, 24)
         ' Drawing through CreateGraphics is not kept, so it is lost when the panel repaints, and
         ' this must then be called again.
-        Panel2.CreateGraphics.DrawImage(scaledImage, 10, 0)
+        Using panelG As Graphics = Panel2.CreateGraphics()
+            panelG.DrawImage(scaledImage, 10, 0)
+        End Using
         ' Disposed only after the bitmap has been drawn onto the panel.
         g.Dispose()
         scaledImage.Dispose()
