@@ -546,7 +546,7 @@ Partial Public Class Form1
         'ak je formular vyvolan˝ ako dialog tak vykon·vacie a prekresliacie procedury pred formularom
         'ho nemozu ovplyvnit, iba po jeho zatvoreni
         'aby sa prekreslovali priebezne zmeny bodu pomocou formularu musi byt formular vyvolan˝ ako nemodalny
-        Form3_Vloz_bod.ShowDialog()
+        Form3_Vloz_bod.Show()
     End Sub
 
 
