@@ -83,7 +83,7 @@ Public Class Form2_Uecky_zbodov
             MsgBox("prazdne1")
 
         Else
-            If NOVE_USECKY_PRE_VLOZENIE.Length = -1 Then
+            If NOVE_USECKY_PRE_VLOZENIE.Length = 0 Then
                 MsgBox("prazdne2")
             Else
 
@@ -122,7 +122,9 @@ Public Class Form2_Uecky_zbodov
         e.DrawBackground()
         ' FromArgb with R, G and B only draws an opaque swatch, whatever the alpha of the stored
         ' colour.
-        e.Graphics.FillRectangle(New SolidBrush(Color.FromArgb(BODY_NACITANE(e.Index).FARBA.R, BODY_NACITANE(e.Index).FARBA.G, BODY_NACITANE(e.Index).FARBA.B)), 5, e.Bounds.Y + 3, 10, 10)
+        Using stetec As New SolidBrush(Color.FromArgb(BODY_NACITANE(e.Index).FARBA.R, BODY_NACITANE(e.Index).FARBA.G, BODY_NACITANE(e.Index).FARBA.B))
+            e.Graphics.FillRectangle(stetec, 5, e.Bounds.Y + 3, 10, 10)
+        End Using
         e.Graphics.DrawString(ListBox1.Items(e.Index).ToString, e.Font, Brushes.Black, 20, e.Bounds.Y, StringFormat.GenericDefault)
 
         e.Graphics.DrawString("X=:" & BODY_NACITANE(e.Index).X.ToString, e.Font, Brushes.Black, 150, e.Bounds.Y, StringFormat.GenericDefault)
@@ -163,7 +165,9 @@ Public Class Form2_Uecky_zbodov
     Private Sub ListBox2_DrawItem(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DrawItemEventArgs) Handles ListBox2.DrawItem
 
         e.DrawBackground()
-        e.Graphics.FillRectangle(New SolidBrush(Color.FromArgb(BODY_DO_LIST_BOXU(e.Index).FARBA.R, BODY_DO_LIST_BOXU(e.Index).FARBA.G, BODY_DO_LIST_BOXU(e.Index).FARBA.B)), 5, e.Bounds.Y + 3, 10, 10)
+        Using stetec As New SolidBrush(Color.FromArgb(BODY_DO_LIST_BOXU(e.Index).FARBA.R, BODY_DO_LIST_BOXU(e.Index).FARBA.G, BODY_DO_LIST_BOXU(e.Index).FARBA.B))
+            e.Graphics.FillRectangle(stetec, 5, e.Bounds.Y + 3, 10, 10)
+        End Using
         e.Graphics.DrawString(ListBox2.Items(e.Index).ToString, e.Font, Brushes.Black, 20, e.Bounds.Y, StringFormat.GenericDefault)
         e.Graphics.DrawString("X=:" & BODY_DO_LIST_BOXU(e.Index).X.ToString, e.Font, Brushes.Black, 150, e.Bounds.Y, StringFormat.GenericDefault)
         e.Graphics.DrawString("Y=:" & BODY_DO_LIST_BOXU(e.Index).Y.ToString, e.Font, Brushes.Black, 200, e.Bounds.Y, StringFormat.GenericDefault)
@@ -505,6 +509,7 @@ Public Class Form2_Uecky_zbodov
     Private Sub Form2_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
         ' Close from Ok or Cancel also ends up here, so the flag is reset on every exit path.
         Form1.zmen_premennu_formular_aktivny_usecka()
+        ReDim Form1.USECKA_VLOZENIE(-1)
         Form1.KRESLIC()
 
     End Sub
