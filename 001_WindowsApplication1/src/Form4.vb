@@ -55,12 +55,14 @@ Public Class Form4
         e.DrawBackground()
         ' Only R, G and B are used, so the swatch is drawn opaque whatever the stored alpha. The
         ' text columns sit 50 px apart, starting at x = 150.
-        e.Graphics.FillRectangle(New SolidBrush(Color.FromArgb(PRIESECNIK_USECKY_NACITANE(e.Index).FARBA.R, PRIESECNIK_USECKY_NACITANE(e.Index).FARBA.G, PRIESECNIK_USECKY_NACITANE(e.Index).FARBA.B)), 5, e.Bounds.Y + 3, 10, 10)
-        e.Graphics.DrawString(ListBox1.Items(e.Index).ToString(), New Font("Courier New", 8), Brushes.Black, 20, e.Bounds.Y, StringFormat.GenericDefault)
-        e.Graphics.DrawString("X1=:" & PRIESECNIK_USECKY_NACITANE(e.Index).X1.ToString(), New Font("Courier New", 8), Brushes.Black, 150, e.Bounds.Y, StringFormat.GenericDefault)
-        e.Graphics.DrawString("Y1=:" & PRIESECNIK_USECKY_NACITANE(e.Index).Y1.ToString(), New Font("Courier New", 8), Brushes.Black, 200, e.Bounds.Y, StringFormat.GenericDefault)
-        e.Graphics.DrawString("X2=:" & PRIESECNIK_USECKY_NACITANE(e.Index).X2.ToString(), New Font("Courier New", 8), Brushes.Black, 250, e.Bounds.Y, StringFormat.GenericDefault)
-        e.Graphics.DrawString("Y2=:" & PRIESECNIK_USECKY_NACITANE(e.Index).Y2.ToString(), New Font("Courier New", 8), Brushes.Black, 300, e.Bounds.Y, StringFormat.GenericDefault)
+        Using stetec As New SolidBrush(Color.FromArgb(PRIESECNIK_USECKY_NACITANE(e.Index).FARBA.R, PRIESECNIK_USECKY_NACITANE(e.Index).FARBA.G, PRIESECNIK_USECKY_NACITANE(e.Index).FARBA.B)), pismo As New Font("Courier New", 8)
+            e.Graphics.FillRectangle(stetec, 5, e.Bounds.Y + 3, 10, 10)
+            e.Graphics.DrawString(ListBox1.Items(e.Index).ToString(), pismo, Brushes.Black, 20, e.Bounds.Y, StringFormat.GenericDefault)
+            e.Graphics.DrawString("X1=:" & PRIESECNIK_USECKY_NACITANE(e.Index).X1.ToString(), pismo, Brushes.Black, 150, e.Bounds.Y, StringFormat.GenericDefault)
+            e.Graphics.DrawString("Y1=:" & PRIESECNIK_USECKY_NACITANE(e.Index).Y1.ToString(), pismo, Brushes.Black, 200, e.Bounds.Y, StringFormat.GenericDefault)
+            e.Graphics.DrawString("X2=:" & PRIESECNIK_USECKY_NACITANE(e.Index).X2.ToString(), pismo, Brushes.Black, 250, e.Bounds.Y, StringFormat.GenericDefault)
+            e.Graphics.DrawString("Y2=:" & PRIESECNIK_USECKY_NACITANE(e.Index).Y2.ToString(), pismo, Brushes.Black, 300, e.Bounds.Y, StringFormat.GenericDefault)
+        End Using
     End Sub
 
     Private Sub Button4_Click(sender As Object, e As EventArgs)
