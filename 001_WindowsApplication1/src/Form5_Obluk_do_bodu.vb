@@ -44,11 +44,13 @@ Public Class Form5_Obluk_do_bodu
         e.DrawBackground()
         ' Rebuilding the colour from R, G and B alone gives an opaque swatch even if the point
         ' colour has alpha.
-        e.Graphics.FillRectangle(New SolidBrush(Color.FromArgb(BODY_PRE_VKLADANIE_KRUZNIC(e.Index).FARBA.R, BODY_PRE_VKLADANIE_KRUZNIC(e.Index).FARBA.G, BODY_PRE_VKLADANIE_KRUZNIC(e.Index).FARBA.B)), 5, e.Bounds.Y + 3, 10, 10)
-        e.Graphics.DrawString(ListBox1.Items(e.Index).ToString, New Font("Courier New", 8), Brushes.Black, 20, e.Bounds.Y, StringFormat.GenericDefault)
+        Using _brush As New SolidBrush(Color.FromArgb(BODY_PRE_VKLADANIE_KRUZNIC(e.Index).FARBA.R, BODY_PRE_VKLADANIE_KRUZNIC(e.Index).FARBA.G, BODY_PRE_VKLADANIE_KRUZNIC(e.Index).FARBA.B)), _font As New Font("Courier New", 8)
+            e.Graphics.FillRectangle(_brush, 5, e.Bounds.Y + 3, 10, 10)
+            e.Graphics.DrawString(ListBox1.Items(e.Index).ToString, _font, Brushes.Black, 20, e.Bounds.Y, StringFormat.GenericDefault)
 
-        e.Graphics.DrawString("X1=:" & BODY_PRE_VKLADANIE_KRUZNIC(e.Index).X.ToString, New Font("Courier New", 8), Brushes.Black, 150, e.Bounds.Y, StringFormat.GenericDefault)
-        e.Graphics.DrawString("Y1=:" & BODY_PRE_VKLADANIE_KRUZNIC(e.Index).Y.ToString, New Font("Courier New", 8), Brushes.Black, 200, e.Bounds.Y, StringFormat.GenericDefault)
+            e.Graphics.DrawString("X1=:" & BODY_PRE_VKLADANIE_KRUZNIC(e.Index).X.ToString, _font, Brushes.Black, 150, e.Bounds.Y, StringFormat.GenericDefault)
+            e.Graphics.DrawString("Y1=:" & BODY_PRE_VKLADANIE_KRUZNIC(e.Index).Y.ToString, _font, Brushes.Black, 200, e.Bounds.Y, StringFormat.GenericDefault)
+        End Using
     End Sub
     Private Sub ComboBox1_DrawItem(sender As Object, e As DrawItemEventArgs) Handles ComboBox1.DrawItem
         e.DrawBackground()
@@ -114,9 +116,9 @@ Public Class Form5_Obluk_do_bodu
     Private Sub Button1_Click(sender As System.Object, e As System.EventArgs) Handles Button1.Click
         ' The order matters. The arcs are inserted before the history entry is made, so the
         ' snapshot includes them.
-        Form1.VLOZ_KRUZNICU_X_Y(NOVY_KRUH)
+        If ListBox1.SelectedItems.Count > 0 Then Form1.VLOZ_KRUZNICU_X_Y(NOVY_KRUH)
         Form1.zmen_premennu_formular_vloz_kruh_do_bodu(False)
-        Form1.PROCEDURA_VYTVOR_HYSTORIU("Oblúk do bodu")
+        If ListBox1.SelectedItems.Count > 0 Then Form1.PROCEDURA_VYTVOR_HYSTORIU("Oblúk do bodu")
         Me.Close()
         Form1.KRESLIC()
     End Sub
