@@ -193,17 +193,21 @@ Public Class Form6
         e.Graphics.SmoothingMode = SmoothingMode.AntiAlias
 
         ' Alpha is dropped, so the swatch is always opaque.
-        e.Graphics.FillRectangle(New SolidBrush(Color.FromArgb(EKVIDISTATA_USECKY_NACITANE(e.Index).FARBA.R, EKVIDISTATA_USECKY_NACITANE(e.Index).FARBA.G, EKVIDISTATA_USECKY_NACITANE(e.Index).FARBA.B)), 5, e.Bounds.Y + 3, 10, 7)
+        Using b As New SolidBrush(Color.FromArgb(EKVIDISTATA_USECKY_NACITANE(e.Index).FARBA.R, EKVIDISTATA_USECKY_NACITANE(e.Index).FARBA.G, EKVIDISTATA_USECKY_NACITANE(e.Index).FARBA.B))
+            e.Graphics.FillRectangle(b, 5, e.Bounds.Y + 3, 10, 7)
+        End Using
 
 
         e.Graphics.DrawString(ListBox1.Items(e.Index).ToString, e.Font, Brushes.Black, 20, e.Bounds.Y, StringFormat.GenericDefault)
-        e.Graphics.DrawString("X1=:" & EKVIDISTATA_USECKY_NACITANE(e.Index).X1.ToString, New Font("Courier New", 8), Brushes.Black, 150, e.Bounds.Y, StringFormat.GenericDefault)
-        e.Graphics.DrawString("Y1=:" & EKVIDISTATA_USECKY_NACITANE(e.Index).Y1.ToString, New Font("Courier New", 8), Brushes.Black, 230, e.Bounds.Y, StringFormat.GenericDefault)
+        Using f As New Font("Courier New", 8)
+            e.Graphics.DrawString("X1=:" & EKVIDISTATA_USECKY_NACITANE(e.Index).X1.ToString, f, Brushes.Black, 150, e.Bounds.Y, StringFormat.GenericDefault)
+            e.Graphics.DrawString("Y1=:" & EKVIDISTATA_USECKY_NACITANE(e.Index).Y1.ToString, f, Brushes.Black, 230, e.Bounds.Y, StringFormat.GenericDefault)
 
-        e.Graphics.DrawString("X2=:" & EKVIDISTATA_USECKY_NACITANE(e.Index).X2.ToString, New Font("Courier New", 8), Brushes.Black, 310, e.Bounds.Y, StringFormat.GenericDefault)
-        e.Graphics.DrawString("Y2=:" & EKVIDISTATA_USECKY_NACITANE(e.Index).Y2.ToString, New Font("Courier New", 8), Brushes.Black, 390, e.Bounds.Y, StringFormat.GenericDefault)
+            e.Graphics.DrawString("X2=:" & EKVIDISTATA_USECKY_NACITANE(e.Index).X2.ToString, f, Brushes.Black, 310, e.Bounds.Y, StringFormat.GenericDefault)
+            e.Graphics.DrawString("Y2=:" & EKVIDISTATA_USECKY_NACITANE(e.Index).Y2.ToString, f, Brushes.Black, 390, e.Bounds.Y, StringFormat.GenericDefault)
 
-        e.Graphics.DrawString(vrat_smer(EKVIDISTATA_USECKY_NACITANE(e.Index)), New Font("Courier New", 8), Brushes.Black, 480, e.Bounds.Y, StringFormat.GenericDefault)
+            e.Graphics.DrawString(vrat_smer(EKVIDISTATA_USECKY_NACITANE(e.Index)), f, Brushes.Black, 480, e.Bounds.Y, StringFormat.GenericDefault)
+        End Using
 
         If (e.State And DrawItemState.Focus) <> 0 Then
             e.Graphics.DrawRectangle(Pens.Red, 1, e.Bounds.Y + 1, 590, 10)
@@ -214,8 +218,8 @@ Public Class Form6
 
         ' Active segments are marked with a red dot that has a yellow centre.
         If EKVIDISTATA_USECKY_NACITANE(e.Index).AKTIVNY = True Then
-            e.Graphics.FillEllipse(New SolidBrush(Color.Red), 575, e.Bounds.Y + 1, 10, 10)
-            e.Graphics.FillEllipse(New SolidBrush(Color.Yellow), 577, e.Bounds.Y + 3, 6, 6)
+            e.Graphics.FillEllipse(Brushes.Red, 575, e.Bounds.Y + 1, 10, 10)
+            e.Graphics.FillEllipse(Brushes.Yellow, 577, e.Bounds.Y + 3, 6, 6)
 
         End If
 
