@@ -129,20 +129,24 @@ Public Class Form8_r_medzi_priamkami
             e.DrawBackground()
             ' Only R, G and B are copied, so the swatch is always opaque whatever alpha the line
             ' colour has.
-            e.Graphics.FillRectangle(New SolidBrush(Color.FromArgb(USECKY_VYBRANE_V_LISTBOXE(e.Index).FARBA.R, USECKY_VYBRANE_V_LISTBOXE(e.Index).FARBA.G, USECKY_VYBRANE_V_LISTBOXE(e.Index).FARBA.B)), 5, e.Bounds.Y + 3, 10, 10)
-            e.Graphics.DrawString(ListBox1.Items.Item(e.Index).ToString, New Font("Courier New", 8), Brushes.Black, 20, e.Bounds.Y, StringFormat.GenericDefault)
+            Dim stetec As New SolidBrush(Color.FromArgb(USECKY_VYBRANE_V_LISTBOXE(e.Index).FARBA.R, USECKY_VYBRANE_V_LISTBOXE(e.Index).FARBA.G, USECKY_VYBRANE_V_LISTBOXE(e.Index).FARBA.B))
+            Dim pismo As New Font("Courier New", 8)
+            e.Graphics.FillRectangle(stetec, 5, e.Bounds.Y + 3, 10, 10)
+            e.Graphics.DrawString(ListBox1.Items.Item(e.Index).ToString, pismo, Brushes.Black, 20, e.Bounds.Y, StringFormat.GenericDefault)
 
 
-            e.Graphics.DrawString("X1=:" & USECKY_VYBRANE_V_LISTBOXE(e.Index).X1.ToString, New Font("Courier New", 8), Brushes.Black, 150, e.Bounds.Y, StringFormat.GenericDefault)
-            e.Graphics.DrawString("Y1=:" & USECKY_VYBRANE_V_LISTBOXE(e.Index).Y1.ToString, New Font("Courier New", 8), Brushes.Black, 250, e.Bounds.Y, StringFormat.GenericDefault)
-            e.Graphics.DrawString("X2=:" & USECKY_VYBRANE_V_LISTBOXE(e.Index).X2.ToString, New Font("Courier New", 8), Brushes.Black, 350, e.Bounds.Y, StringFormat.GenericDefault)
-            e.Graphics.DrawString("Y2=:" & USECKY_VYBRANE_V_LISTBOXE(e.Index).Y2.ToString, New Font("Courier New", 8), Brushes.Black, 450, e.Bounds.Y, StringFormat.GenericDefault)
+            e.Graphics.DrawString("X1=:" & USECKY_VYBRANE_V_LISTBOXE(e.Index).X1.ToString, pismo, Brushes.Black, 150, e.Bounds.Y, StringFormat.GenericDefault)
+            e.Graphics.DrawString("Y1=:" & USECKY_VYBRANE_V_LISTBOXE(e.Index).Y1.ToString, pismo, Brushes.Black, 250, e.Bounds.Y, StringFormat.GenericDefault)
+            e.Graphics.DrawString("X2=:" & USECKY_VYBRANE_V_LISTBOXE(e.Index).X2.ToString, pismo, Brushes.Black, 350, e.Bounds.Y, StringFormat.GenericDefault)
+            e.Graphics.DrawString("Y2=:" & USECKY_VYBRANE_V_LISTBOXE(e.Index).Y2.ToString, pismo, Brushes.Black, 450, e.Bounds.Y, StringFormat.GenericDefault)
 
             ' The red number is the source index the line was picked with; it moves with the row
             ' when the order changes.
-            e.Graphics.DrawString(INDEXI_USECIEK(e.Index).ToString, New Font("Courier New", 8), Brushes.Red, 520, e.Bounds.Y, StringFormat.GenericDefault)
+            e.Graphics.DrawString(INDEXI_USECIEK(e.Index).ToString, pismo, Brushes.Red, 520, e.Bounds.Y, StringFormat.GenericDefault)
             ' The row number is drawn in white over the colour swatch at the same x.
-            e.Graphics.DrawString(e.Index.ToString, New Font("Courier New", 8), Brushes.White, 5, e.Bounds.Y, StringFormat.GenericDefault)
+            e.Graphics.DrawString(e.Index.ToString, pismo, Brushes.White, 5, e.Bounds.Y, StringFormat.GenericDefault)
+            pismo.Dispose()
+            stetec.Dispose()
         End If
 
     End Sub
@@ -442,8 +446,9 @@ KONIEC:
                         System.Media.SystemSounds.Beep.Play()
                     Else
                         If ListBox1.SelectedIndex = ListBox1.SelectedIndex Then
-                            odstran_prvok_s_indexom(ListBox1.SelectedIndex)
-                            odstran_INDEX_s_indexom(ListBox1.SelectedIndex)
+                            Dim vybrany_index As Integer = ListBox1.SelectedIndex
+                            odstran_prvok_s_indexom(vybrany_index)
+                            odstran_INDEX_s_indexom(vybrany_index)
                         Else
                         End If
 
@@ -675,7 +680,7 @@ KONIEC:
 
     Private Sub Button8_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button8.Click
         Dim vypis As String = ""
-        For I As Integer = 0 To INDEXI_USECIEK.Length - 1
+        For I As Integer = 0 To If(INDEXI_USECIEK Is Nothing, -1, INDEXI_USECIEK.Length - 1)
             vypis = vypis & Environment.NewLine & "INDEX(" & I & ")=:" & INDEXI_USECIEK(I)
         Next
         MsgBox(vypis)
