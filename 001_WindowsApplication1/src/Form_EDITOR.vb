@@ -76,14 +76,14 @@ Public Class Form_EDITOR
 
     Public Sub HIGHLIGHTLINE(ByVal LINETEXT As String, ByVal LINESTART As Integer, ByVal FANUC_HEIDENHEIN As Boolean)
         If FANUC_HEIDENHEIN = True Then
-            HIGHLIGHTPATTERN("\[XYZABCRQIJKFGMSTHOD][+-]?\d*\.?\d+", LINETEXT, LINESTART, Color.Black, Color.White) ' Obsah za nasledujúcimi znakmi
+            HIGHLIGHTPATTERN("[XYZABCRQIJKFGMSTHOD][+-]?\d*\.?\d+", LINETEXT, LINESTART, Color.Black, Color.White) ' Obsah za nasledujúcimi znakmi
             ' The lookahead colours only the letter; the number after it keeps its colour.
             HIGHLIGHTPATTERN("([XYZABCRQIJKFGMSTHOD])(?=[-+]?\d*\.?\d+)", LINETEXT, LINESTART, Color.Red, Color.White) ' nasledujúce znaky
             HIGHLIGHTPATTERN("N\d+", LINETEXT, LINESTART, Color.SteelBlue, Color.WhiteSmoke)
             HIGHLIGHTPATTERN("\(.*?\)", LINETEXT, LINESTART, Color.Red, Color.Yellow)
         End If
         If FANUC_HEIDENHEIN = False Then
-            HIGHLIGHTPATTERN("\[XYZFSMQLR][+-]?\d*\.?\d+", LINETEXT, LINESTART, Color.Black, Color.White) ' Obsah za nasledujúcimi znakmi
+            HIGHLIGHTPATTERN("[XYZFSMQLR][+-]?\d*\.?\d+", LINETEXT, LINESTART, Color.Black, Color.White) ' Obsah za nasledujúcimi znakmi
             HIGHLIGHTPATTERN("([XYZFSMQLR])(?=[-+]?\d*\.?\d+)", LINETEXT, LINESTART, Color.Red, Color.White) ' nasledujúce znaky
             HIGHLIGHTPATTERN("^\d+", LINETEXT, LINESTART, Color.SteelBlue, Color.WhiteSmoke)
             HIGHLIGHTPATTERN("\(.*?\)", LINETEXT, LINESTART, Color.Red, Color.Yellow)
