@@ -17,8 +17,12 @@ Public Class Form_GRID_SETTING
         kresli.DrawRectangle(pnc, 16, 16, 10, 10)
         kresli.DrawLine(pnc, 21, 12, 21, 30)
         kresli.DrawLine(pnc, 12, 21, 30, 21)
-        Me.Panel7.CreateGraphics.DrawImage(mapa, 0, 0, 42, 42)
+        Using panel_g As Graphics = Me.Panel7.CreateGraphics
+            panel_g.DrawImage(mapa, 0, 0, 42, 42)
+        End Using
 
+        pnc.Dispose()
+        vypln.Dispose()
         kresli.Dispose()
         mapa.Dispose()
     End Sub
@@ -40,9 +44,16 @@ Public Class Form_GRID_SETTING
         kresli.DrawRectangle(pnc, 0, 0, 79, 41)
 
         ' The text is a fixed sample, used only to show the chosen colours.
-        kresli.DrawString("1mm" & Environment.NewLine & "X=:150.0" & Environment.NewLine & "Y=:-2500.0", New Font("Courier New", 8), text_brush, 2, 2)
+        Using pismo As New Font("Courier New", 8)
+            kresli.DrawString("1mm" & Environment.NewLine & "X=:150.0" & Environment.NewLine & "Y=:-2500.0", pismo, text_brush, 2, 2)
+        End Using
 
-        Me.Panel6.CreateGraphics.DrawImage(mapa, 0, 0, 80, 42)
+        Using panel_g As Graphics = Me.Panel6.CreateGraphics
+            panel_g.DrawImage(mapa, 0, 0, 80, 42)
+        End Using
+        pnc.Dispose()
+        vypln.Dispose()
+        text_brush.Dispose()
         kresli.Dispose()
         mapa.Dispose()
     End Sub
