@@ -749,10 +749,10 @@ Public Class Form_KOTA_HODNOTA
 
             End If
             ' Rotates the secondary line about its intersection with the primary. uhol_K_L2 is the
-            ' direction from the intersection to BODY(1). Both new endpoints lie on one ray at
-            ' that angle plus the entered value, each at its old distance from the intersection.
-            ' Example: distances 3 and 8, BODY(1) at 30°, value 45 put both endpoints at 75°, 3
-            ' and 8 away.
+            ' direction from the intersection to BODY(1). Each endpoint on the side of BODY(1) lies
+            ' on the ray at that angle plus the entered value, one on the other side on the
+            ' opposite ray, each at its old distance. Example: distances 3 and 8 on one side,
+            ' BODY(1) at 30°, value 45 put both endpoints at 75°, 3 and 8 away.
             If Form1.FORMULAR_HODNOTA_KOTY_RETAZEC_VSTUPU = "KOTA_DVE_PRIAMKY_UHOL_SECIALNA_TYP_1" Then
                 If Form1.UPRAVA_KOTY = False Then
 
@@ -773,8 +773,11 @@ Public Class Form_KOTA_HODNOTA
                     Dim dlzka_L3 As Double = Form1.DLZKA_USECKY(priesecnik_L1_L2, Form1.PARAMETER_L_X1Y1(sekundarna_L_K0))
                     Dim dlzka_L4 As Double = Form1.DLZKA_USECKY(priesecnik_L1_L2, Form1.PARAMETER_L_X2Y2(sekundarna_L_K0))
 
-                    Dim L3 As Form1.B = Form1.BOD_V_ROVINE(priesecnik_L1_L2, dlzka_L3, uhol_K_L2 + NumericUpDown_hodnota_koty.Value)
-                    Dim L4 As Form1.B = Form1.BOD_V_ROVINE(priesecnik_L1_L2, dlzka_L4, uhol_K_L2 + NumericUpDown_hodnota_koty.Value)
+                    Dim B1 As Form1.B = Form1.KOTOVANIE_VSTUPNE_DATA.BODY(1)
+                    Dim opacne_L3 As Boolean = (Form1.PARAMETER_L_X1Y1(sekundarna_L_K0).X - priesecnik_L1_L2.X) * (B1.X - priesecnik_L1_L2.X) + (Form1.PARAMETER_L_X1Y1(sekundarna_L_K0).Y - priesecnik_L1_L2.Y) * (B1.Y - priesecnik_L1_L2.Y) < 0
+                    Dim opacne_L4 As Boolean = (Form1.PARAMETER_L_X2Y2(sekundarna_L_K0).X - priesecnik_L1_L2.X) * (B1.X - priesecnik_L1_L2.X) + (Form1.PARAMETER_L_X2Y2(sekundarna_L_K0).Y - priesecnik_L1_L2.Y) * (B1.Y - priesecnik_L1_L2.Y) < 0
+                    Dim L3 As Form1.B = Form1.BOD_V_ROVINE(priesecnik_L1_L2, dlzka_L3, uhol_K_L2 + NumericUpDown_hodnota_koty.Value + If(opacne_L3, 180, 0))
+                    Dim L4 As Form1.B = Form1.BOD_V_ROVINE(priesecnik_L1_L2, dlzka_L4, uhol_K_L2 + NumericUpDown_hodnota_koty.Value + If(opacne_L4, 180, 0))
 
                     Dim L3_L4 As Form1.USECKA = Form1.PRIAMKA_Z_DVOCH_BODOV(L3, L4)
 
