@@ -139,7 +139,7 @@ Public Class Form_KOTA_PRIAMKA
             ' The line is stored as picked, not reversed, even for types 3 to 5; only the graphic
             ' above is built from the reversed line.
             Form1.KOTA(Form1.KOTA.Length - 1).PRIAMKA_KOTA.PRIMARNA_L = Form1.FORMULAR_KOTOVACI_PRVOK_PRIAMKA_PRIMARNA_L
-            Form1.KOTA(Form1.KOTA.Length - 1).PRIAMKA_KOTA.UMIESTNENIE_P = Form1.FORMULAR_KOTOVACI_PRVOK_PRIAMKA_UMIESTNENIE_KOTY_BOD
+            Form1.KOTA(Form1.KOTA.Length - 1).PRIAMKA_KOTA.UMIESTNENIE_P = PRIAMKA_KOTA.UMIESTNENIE_P
             Form1.KOTA(Form1.KOTA.Length - 1).PRIAMKA_KOTA.TYP = TYP
         Else : MsgBox("Kótovací prvok nieje plne definovany!") : Exit Sub
         End If
