@@ -23,6 +23,14 @@ Public Class Form_KVADRATURA
                     MsgBox("Tento názov polotovaru už existuje!")
                     Exit Sub
                 End If
+                If NumericUpDown_mnozstvo.Value > 1 Then
+                    For k = 1 To CInt(NumericUpDown_mnozstvo.Value)
+                        If Form1.FORMULAR_KVADRATURA_POLOTOVAR(i).Nazov = TextBox_nazov.Text & k Then
+                            MsgBox("Tento názov polotovaru už existuje!")
+                            Exit Sub
+                        End If
+                    Next
+                End If
             Next
 
 
@@ -153,7 +161,9 @@ Public Class Form_KVADRATURA
 
         txt = txt & txt_1 & "[" & uty.Mnozstvo & "] " & txt_2 & "[" & uty.Nazov & "]" & Environment.NewLine
         txt = txt & "X[" & uty.U.Width & "]" & " " & "Y[" & uty.U.Height & "]"
-        g.DrawString(txt, New Font("Courier New", 8.0F), Brushes.Black, popisok.X, popisok.Y)
+        Using pismo As New Font("Courier New", 8.0F)
+            g.DrawString(txt, pismo, Brushes.Black, popisok.X, popisok.Y)
+        End Using
 
         e.DrawFocusRectangle()
     End Sub
@@ -199,7 +209,9 @@ Public Class Form_KVADRATURA
 
         txt = txt & txt_1 & "[" & uty.Mnozstvo & "] " & txt_2 & "[" & uty.Nazov & "]" & Environment.NewLine
         txt = txt & "X[" & uty.U.Width & "]" & " " & "Y[" & uty.U.Height & "]"
-        g.DrawString(txt, New Font("Courier New", 8.0F), Brushes.Black, popisok.X, popisok.Y)
+        Using pismo As New Font("Courier New", 8.0F)
+            g.DrawString(txt, pismo, Brushes.Black, popisok.X, popisok.Y)
+        End Using
 
         e.DrawFocusRectangle()
 
@@ -845,7 +857,6 @@ Public Class Form_KVADRATURA
 
                 Dim extrahuj = Form_OpenFile.EXTRAHUJ_PREMENNE("{", "}", itemBUSK)
 
-                MsgBox(itemBUSK)
 
                 ' The first {...} field selects the record type. Records with any other value are
                 ' skipped.
@@ -854,9 +865,10 @@ Public Class Form_KVADRATURA
 
                     Dim extrahuj_polotovar As String() = Form_OpenFile.EXTRAHUJ_PREMENNE("[", "]", extrahuj(1))
                     ' Field order must match the save code above. Mnozstvo is not stored for
-                    ' sheets, so it keeps the structure default.
+                    ' sheets, so it is set to 1, as each entry stands for one piece.
                     Dim polotovar As New Form1.Utvar
                     polotovar.Nazov = extrahuj_polotovar(0)
+                    polotovar.Mnozstvo = 1
                     polotovar.U.Width = extrahuj_polotovar(1)
                     polotovar.U.Height = extrahuj_polotovar(2)
                     ' Colour components must be 0 to 255, or Color.FromArgb throws.
