@@ -79,6 +79,9 @@ Public Class Form_LANG
     End Sub
 
     Private Sub ListBox1_DrawItem(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DrawItemEventArgs) Handles ListBox1.DrawItem
+        If e.Index < 0 Then
+            Exit Sub
+        End If
         Dim key As String = _
             SKRATKY_JAZYKOV(e.Index)
 
@@ -118,7 +121,9 @@ Public Class Form_LANG
 
         If e.Index = ListBox1.SelectedIndex Then
             ' The 52 × 30 frame (32 × 1.625 wide) surrounds the 50 × 32 icon drawn at offset 2.
-            e.Graphics.DrawRectangle(New Pen(Brushes.LimeGreen, 4), e.Bounds.X + 1, e.Bounds.Y + 1, CSng(32 * 1.625), 32 - 2)
+            Using framePen As New Pen(Brushes.LimeGreen, 4)
+                e.Graphics.DrawRectangle(framePen, e.Bounds.X + 1, e.Bounds.Y + 1, CSng(32 * 1.625), 32 - 2)
+            End Using
         Else
         End If
     End Sub
