@@ -790,7 +790,9 @@ Public Class Form_LIST_PROFILOV
         ' 15 icon sits 1 pixel in, and the text starts at 30 so it clears the icon.
         If Form1.UNIVERZALNY_PROFIL(e.Index).POLE_OBJEKTOV(0).START_P_USED = False Then e.Graphics.DrawImage(Form1.PROFIL_NEUZATVORENY, e.Bounds.X + 1, e.Bounds.Y + 1, 26, 15)
         If Form1.UNIVERZALNY_PROFIL(e.Index).POLE_OBJEKTOV(0).START_P_USED = True Then e.Graphics.DrawImage(Form1.PROFIL_UZATVORENY, e.Bounds.X + 1, e.Bounds.Y + 1, 26, 15)
-        e.Graphics.DrawString(n, New Font("Courier New", 10), Brushes.Black, e.Bounds.X + 30, e.Bounds.Y + 1)
+        Using f As New Font("Courier New", 10)
+            e.Graphics.DrawString(n, f, Brushes.Black, e.Bounds.X + 30, e.Bounds.Y + 1)
+        End Using
     End Sub
 
     ''' <summary>
