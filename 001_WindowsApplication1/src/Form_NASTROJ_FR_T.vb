@@ -9,11 +9,12 @@ Public Class Form_NASTROJ_FR_T
         e.DrawBackground()
 
         If e.Index <> -1 Then
+            Using fnt As New Font("Courier New", 8)
 
             If e.Index = 0 Then
 
                 e.Graphics.DrawImage(Form1.OTACKY_PRAVE, e.Bounds.X + 1, e.Bounds.Y + 1)
-                e.Graphics.DrawString(Form1.PREKLAD_SMER_VRETENA_DOPREDU, New Font("Courier New", 8), System.Drawing.Brushes.Black, e.Bounds.X + 20, e.Bounds.Y, StringFormat.GenericDefault)
+                e.Graphics.DrawString(Form1.PREKLAD_SMER_VRETENA_DOPREDU, fnt, System.Drawing.Brushes.Black, e.Bounds.X + 20, e.Bounds.Y, StringFormat.GenericDefault)
 
             End If
 
@@ -21,10 +22,11 @@ Public Class Form_NASTROJ_FR_T
             If e.Index = 1 Then
 
                 e.Graphics.DrawImage(Form1.OTACKY_LAVE, e.Bounds.X + 1, e.Bounds.Y + 1)
-                e.Graphics.DrawString(Form1.PREKLAD_SMER_VRETENA_DOZADU, New Font("Courier New", 8), System.Drawing.Brushes.Black, e.Bounds.X + 20, e.Bounds.Y, StringFormat.GenericDefault)
+                e.Graphics.DrawString(Form1.PREKLAD_SMER_VRETENA_DOZADU, fnt, System.Drawing.Brushes.Black, e.Bounds.X + 20, e.Bounds.Y, StringFormat.GenericDefault)
 
             End If
 
+            End Using
         End If
 
 
@@ -38,11 +40,12 @@ Public Class Form_NASTROJ_FR_T
         e.DrawBackground()
 
         If e.Index <> -1 Then
+            Using fnt As New Font("Courier New", 8)
 
             If e.Index = 0 Then
 
                 e.Graphics.DrawImage(Form1.CHLADENIE_ZIADNE, e.Bounds.X + 1, e.Bounds.Y + 1)
-                e.Graphics.DrawString(Form1.PREKLAD_CHLADENIE_ZIADNE, New Font("Courier New", 8), System.Drawing.Brushes.Black, e.Bounds.X + 20, e.Bounds.Y, StringFormat.GenericDefault)
+                e.Graphics.DrawString(Form1.PREKLAD_CHLADENIE_ZIADNE, fnt, System.Drawing.Brushes.Black, e.Bounds.X + 20, e.Bounds.Y, StringFormat.GenericDefault)
 
             End If
 
@@ -50,14 +53,14 @@ Public Class Form_NASTROJ_FR_T
             If e.Index = 1 Then
 
                 e.Graphics.DrawImage(Form1.CHLADENIE_VODA, e.Bounds.X + 1, e.Bounds.Y + 1)
-                e.Graphics.DrawString(Form1.PREKLAD_CHLADENIE_VODA, New Font("Courier New", 8), System.Drawing.Brushes.Black, e.Bounds.X + 20, e.Bounds.Y, StringFormat.GenericDefault)
+                e.Graphics.DrawString(Form1.PREKLAD_CHLADENIE_VODA, fnt, System.Drawing.Brushes.Black, e.Bounds.X + 20, e.Bounds.Y, StringFormat.GenericDefault)
 
             End If
 
             If e.Index = 2 Then
 
                 e.Graphics.DrawImage(Form1.CHLADENIE_VZDUCH, e.Bounds.X + 1, e.Bounds.Y + 1)
-                e.Graphics.DrawString(Form1.PREKLAD_CHLADENIE_VZDUCH, New Font("Courier New", 8), System.Drawing.Brushes.Black, e.Bounds.X + 20, e.Bounds.Y, StringFormat.GenericDefault)
+                e.Graphics.DrawString(Form1.PREKLAD_CHLADENIE_VZDUCH, fnt, System.Drawing.Brushes.Black, e.Bounds.X + 20, e.Bounds.Y, StringFormat.GenericDefault)
 
             End If
 
@@ -65,10 +68,11 @@ Public Class Form_NASTROJ_FR_T
             If e.Index = 3 Then
 
                 e.Graphics.DrawImage(Form1.CHLADENIE_VNUTORNE, e.Bounds.X + 1, e.Bounds.Y + 1)
-                e.Graphics.DrawString(Form1.PREKLAD_CHLADENIE_VNUTORNE, New Font("Courier New", 8), System.Drawing.Brushes.Black, e.Bounds.X + 20, e.Bounds.Y, StringFormat.GenericDefault)
+                e.Graphics.DrawString(Form1.PREKLAD_CHLADENIE_VNUTORNE, fnt, System.Drawing.Brushes.Black, e.Bounds.X + 20, e.Bounds.Y, StringFormat.GenericDefault)
 
             End If
 
+            End Using
         End If
 
     End Sub
