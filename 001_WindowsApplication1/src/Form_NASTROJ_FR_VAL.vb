@@ -139,11 +139,15 @@ Public Class Form_NASTROJ_FR_VAL
         If (e.Index = 0) Then
             e.Graphics.DrawImage(Form1.OTACKY_PRAVE, e.Bounds.X + 1, e.Bounds.Y + 1)
             ' The text starts 20 px in to clear the icon drawn at +1. An item is 18 px high.
-            e.Graphics.DrawString(Form1.PREKLAD_SMER_VRETENA_DOPREDU, New Font("Courier New", 8), Brushes.Black, e.Bounds.X + 20, e.Bounds.Y, StringFormat.GenericDefault)
+            Using pismo As New Font("Courier New", 8)
+                e.Graphics.DrawString(Form1.PREKLAD_SMER_VRETENA_DOPREDU, pismo, Brushes.Black, e.Bounds.X + 20, e.Bounds.Y, StringFormat.GenericDefault)
+            End Using
         End If
         If (e.Index = 1) Then
             e.Graphics.DrawImage(Form1.OTACKY_LAVE, e.Bounds.X + 1, e.Bounds.Y + 1)
-            e.Graphics.DrawString(Form1.PREKLAD_SMER_VRETENA_DOZADU, New Font("Courier New", 8), Brushes.Black, e.Bounds.X + 20, e.Bounds.Y, StringFormat.GenericDefault)
+            Using pismo As New Font("Courier New", 8)
+                e.Graphics.DrawString(Form1.PREKLAD_SMER_VRETENA_DOZADU, pismo, Brushes.Black, e.Bounds.X + 20, e.Bounds.Y, StringFormat.GenericDefault)
+            End Using
         End If
     End Sub
 
@@ -154,19 +158,27 @@ Public Class Form_NASTROJ_FR_VAL
         If e.Index = -1 Then Return
         If (e.Index = 0) Then
             e.Graphics.DrawImage(Form1.CHLADENIE_ZIADNE, e.Bounds.X + 1, e.Bounds.Y + 1)
-            e.Graphics.DrawString(Form1.PREKLAD_CHLADENIE_ZIADNE, New Font("Courier New", 8), Brushes.Black, e.Bounds.X + 20, e.Bounds.Y, StringFormat.GenericDefault)
+            Using pismo As New Font("Courier New", 8)
+                e.Graphics.DrawString(Form1.PREKLAD_CHLADENIE_ZIADNE, pismo, Brushes.Black, e.Bounds.X + 20, e.Bounds.Y, StringFormat.GenericDefault)
+            End Using
         End If
         If (e.Index = 1) Then
             e.Graphics.DrawImage(Form1.CHLADENIE_VODA, e.Bounds.X + 1, e.Bounds.Y + 1)
-            e.Graphics.DrawString(Form1.PREKLAD_CHLADENIE_VODA, New Font("Courier New", 8), Brushes.Black, e.Bounds.X + 20, e.Bounds.Y, StringFormat.GenericDefault)
+            Using pismo As New Font("Courier New", 8)
+                e.Graphics.DrawString(Form1.PREKLAD_CHLADENIE_VODA, pismo, Brushes.Black, e.Bounds.X + 20, e.Bounds.Y, StringFormat.GenericDefault)
+            End Using
         End If
         If (e.Index = 2) Then
             e.Graphics.DrawImage(Form1.CHLADENIE_VZDUCH, e.Bounds.X + 1, e.Bounds.Y + 1)
-            e.Graphics.DrawString(Form1.PREKLAD_CHLADENIE_VZDUCH, New Font("Courier New", 8), Brushes.Black, e.Bounds.X + 20, e.Bounds.Y, StringFormat.GenericDefault)
+            Using pismo As New Font("Courier New", 8)
+                e.Graphics.DrawString(Form1.PREKLAD_CHLADENIE_VZDUCH, pismo, Brushes.Black, e.Bounds.X + 20, e.Bounds.Y, StringFormat.GenericDefault)
+            End Using
         End If
         If (e.Index = 3) Then
             e.Graphics.DrawImage(Form1.CHLADENIE_VNUTORNE, e.Bounds.X + 1, e.Bounds.Y + 1)
-            e.Graphics.DrawString(Form1.PREKLAD_CHLADENIE_VNUTORNE, New Font("Courier New", 8), Brushes.Black, e.Bounds.X + 20, e.Bounds.Y, StringFormat.GenericDefault)
+            Using pismo As New Font("Courier New", 8)
+                e.Graphics.DrawString(Form1.PREKLAD_CHLADENIE_VNUTORNE, pismo, Brushes.Black, e.Bounds.X + 20, e.Bounds.Y, StringFormat.GenericDefault)
+            End Using
         End If
 
     End Sub
