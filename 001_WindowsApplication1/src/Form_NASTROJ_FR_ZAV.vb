@@ -4,6 +4,8 @@
 ''' </summary>
 Public Class Form_NASTROJ_FR_ZAV
 
+    Private Shared ReadOnly FONT_POLOZKY As New Font("Courier New", 8)          'spolocny font pre kreslene polozky
+
 
     Private Sub ComboBox_OTACANIE_VRETENA_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBox_OTACANIE_VRETENA.SelectedIndexChanged
         ' Only indexes 0 and 1 change the icon. With no selection (-1) the panel keeps whatever
@@ -42,12 +44,12 @@ Public Class Form_NASTROJ_FR_ZAV
                 e.Graphics.DrawImage(Form1.OTACKY_PRAVE, e.Bounds.X + 1, e.Bounds.Y + 1)
                 ' The text starts 20 px in so it sits to the right of the icon drawn at X+1. Keep
                 ' both offsets in step if the icons change size.
-                e.Graphics.DrawString(Form1.PREKLAD_SMER_VRETENA_DOPREDU, New Font("Courier New", 8), Brushes.Black, e.Bounds.X + 20, e.Bounds.Y, _
+                e.Graphics.DrawString(Form1.PREKLAD_SMER_VRETENA_DOPREDU, FONT_POLOZKY, Brushes.Black, e.Bounds.X + 20, e.Bounds.Y, _
                                       StringFormat.GenericDefault)
             End If
             If (e.Index = 1) Then
                 e.Graphics.DrawImage(Form1.OTACKY_LAVE, e.Bounds.X + 1, e.Bounds.Y + 1)
-                e.Graphics.DrawString(Form1.PREKLAD_SMER_VRETENA_DOZADU, New Font("Courier New", 8), Brushes.Black, e.Bounds.X + 20, e.Bounds.Y, _
+                e.Graphics.DrawString(Form1.PREKLAD_SMER_VRETENA_DOZADU, FONT_POLOZKY, Brushes.Black, e.Bounds.X + 20, e.Bounds.Y, _
                                       StringFormat.GenericDefault)
             End If
         End If
@@ -63,22 +65,22 @@ Public Class Form_NASTROJ_FR_ZAV
         If (e.Index <> -1) Then
             If (e.Index = 0) Then
                 e.Graphics.DrawImage(Form1.CHLADENIE_ZIADNE, e.Bounds.X + 1, e.Bounds.Y + 1)
-                e.Graphics.DrawString(Form1.PREKLAD_CHLADENIE_ZIADNE, New Font("Courier New", 8), Brushes.Black, e.Bounds.X + 20, e.Bounds.Y, _
+                e.Graphics.DrawString(Form1.PREKLAD_CHLADENIE_ZIADNE, FONT_POLOZKY, Brushes.Black, e.Bounds.X + 20, e.Bounds.Y, _
                                       StringFormat.GenericDefault)
             End If
             If (e.Index = 1) Then
                 e.Graphics.DrawImage(Form1.CHLADENIE_VODA, e.Bounds.X + 1, e.Bounds.Y + 1)
-                e.Graphics.DrawString(Form1.PREKLAD_CHLADENIE_VODA, New Font("Courier New", 8), Brushes.Black, e.Bounds.X + 20, e.Bounds.Y, _
+                e.Graphics.DrawString(Form1.PREKLAD_CHLADENIE_VODA, FONT_POLOZKY, Brushes.Black, e.Bounds.X + 20, e.Bounds.Y, _
                                       StringFormat.GenericDefault)
             End If
             If (e.Index = 2) Then
                 e.Graphics.DrawImage(Form1.CHLADENIE_VZDUCH, e.Bounds.X + 1, e.Bounds.Y + 1)
-                e.Graphics.DrawString(Form1.PREKLAD_CHLADENIE_VZDUCH, New Font("Courier New", 8), Brushes.Black, e.Bounds.X + 20, e.Bounds.Y, _
+                e.Graphics.DrawString(Form1.PREKLAD_CHLADENIE_VZDUCH, FONT_POLOZKY, Brushes.Black, e.Bounds.X + 20, e.Bounds.Y, _
                                       StringFormat.GenericDefault)
             End If
             If (e.Index = 3) Then
                 e.Graphics.DrawImage(Form1.CHLADENIE_VNUTORNE, e.Bounds.X + 1, e.Bounds.Y + 1)
-                e.Graphics.DrawString(Form1.PREKLAD_CHLADENIE_VNUTORNE, New Font("Courier New", 8), Brushes.Black, e.Bounds.X + 20, e.Bounds.Y, _
+                e.Graphics.DrawString(Form1.PREKLAD_CHLADENIE_VNUTORNE, FONT_POLOZKY, Brushes.Black, e.Bounds.X + 20, e.Bounds.Y, _
                                       StringFormat.GenericDefault)
             End If
         End If
