@@ -100,12 +100,16 @@ Public Class Form_NASTROJ_VRTAK
                 ' The icon sits at X+1, Y+1 inside the 18 px item, and the text starts at X+20 to
                 ' clear it.
                 e.Graphics.DrawImage(Form1.OTACKY_PRAVE, (e.Bounds.X + 1), (e.Bounds.Y + 1)) 'kresliť cestu kde som uložil obrázok narozmer v PIXEL Graph budeme KRESLIŤ DVE OBRAZOVKY A TO PRE UPDOWN tlačítka jedna b bude pre hodnotu hore a pre dolu rovnako
-                e.Graphics.DrawString(Form1.PREKLAD_SMER_VRETENA_DOPREDU, New Font("Courier New", 8), Brushes.Black, (e.Bounds.X + 20), e.Bounds.Y, StringFormat.GenericDefault) 'kresliť string font hranica xz a y typovanie liniek .genericdefault normalka!!
+                Using pismo As New Font("Courier New", 8)
+                    e.Graphics.DrawString(Form1.PREKLAD_SMER_VRETENA_DOPREDU, pismo, Brushes.Black, (e.Bounds.X + 20), e.Bounds.Y, StringFormat.GenericDefault) 'kresliť string font hranica xz a y typovanie liniek .genericdefault normalka!!
+                End Using
             End If
 
             If e.Index = 1 Then
                 e.Graphics.DrawImage(Form1.OTACKY_LAVE, (e.Bounds.X + 1), (e.Bounds.Y + 1)) 'kresliť cestu kde som uložil obrázok narozmer v PIXEL Graph budeme KRESLIŤ DVE OBRAZOVKY A TO PRE UPDOWN tlačítka jedna b bude pre hodnotu hore a pre dolu rovnako
-                e.Graphics.DrawString(Form1.PREKLAD_SMER_VRETENA_DOZADU, New Font("Courier New", 8), Brushes.Black, (e.Bounds.X + 20), e.Bounds.Y, StringFormat.GenericDefault) 'kresliť string font hranica xz a y typovanie liniek .genericdefault normalka!!
+                Using pismo As New Font("Courier New", 8)
+                    e.Graphics.DrawString(Form1.PREKLAD_SMER_VRETENA_DOZADU, pismo, Brushes.Black, (e.Bounds.X + 20), e.Bounds.Y, StringFormat.GenericDefault) 'kresliť string font hranica xz a y typovanie liniek .genericdefault normalka!!
+                End Using
             End If
 
         End If
@@ -143,22 +147,30 @@ Public Class Form_NASTROJ_VRTAK
 
             If e.Index = 0 Then
                 e.Graphics.DrawImage(Form1.CHLADENIE_ZIADNE, (e.Bounds.X + 1), (e.Bounds.Y + 1)) 'kresliť cestu kde som uložil obrázok narozmer v PIXEL Graph budeme KRESLIŤ DVE OBRAZOVKY A TO PRE UPDOWN tlačítka jedna b bude pre hodnotu hore a pre dolu rovnako
-                e.Graphics.DrawString(Form1.PREKLAD_CHLADENIE_ZIADNE, New Font("Courier New", 8), Brushes.Black, (e.Bounds.X + 20), e.Bounds.Y, StringFormat.GenericDefault) 'kresliť string font hranica xz a y typovanie liniek .genericdefault normalka!!
+                Using pismo As New Font("Courier New", 8)
+                    e.Graphics.DrawString(Form1.PREKLAD_CHLADENIE_ZIADNE, pismo, Brushes.Black, (e.Bounds.X + 20), e.Bounds.Y, StringFormat.GenericDefault) 'kresliť string font hranica xz a y typovanie liniek .genericdefault normalka!!
+                End Using
             End If
 
             If e.Index = 1 Then
                 e.Graphics.DrawImage(Form1.CHLADENIE_VODA, (e.Bounds.X + 1), (e.Bounds.Y + 1)) 'kresliť cestu kde som uložil obrázok narozmer v PIXEL Graph budeme KRESLIŤ DVE OBRAZOVKY A TO PRE UPDOWN tlačítka jedna b bude pre hodnotu hore a pre dolu rovnako
-                e.Graphics.DrawString(Form1.PREKLAD_CHLADENIE_VODA, New Font("Courier New", 8), Brushes.Black, (e.Bounds.X + 20), e.Bounds.Y, StringFormat.GenericDefault) 'kresliť string font hranica xz a y typovanie liniek .genericdefault normalka!!
+                Using pismo As New Font("Courier New", 8)
+                    e.Graphics.DrawString(Form1.PREKLAD_CHLADENIE_VODA, pismo, Brushes.Black, (e.Bounds.X + 20), e.Bounds.Y, StringFormat.GenericDefault) 'kresliť string font hranica xz a y typovanie liniek .genericdefault normalka!!
+                End Using
             End If
 
             If e.Index = 2 Then
                 e.Graphics.DrawImage(Form1.CHLADENIE_VZDUCH, (e.Bounds.X + 1), (e.Bounds.Y + 1)) 'kresliť cestu kde som uložil obrázok narozmer v PIXEL Graph budeme KRESLIŤ DVE OBRAZOVKY A TO PRE UPDOWN tlačítka jedna b bude pre hodnotu hore a pre dolu rovnako
-                e.Graphics.DrawString(Form1.PREKLAD_CHLADENIE_VZDUCH, New Font("Courier New", 8), Brushes.Black, (e.Bounds.X + 20), e.Bounds.Y, StringFormat.GenericDefault) 'kresliť string font hranica xz a y typovanie liniek .genericdefault normalka!!
+                Using pismo As New Font("Courier New", 8)
+                    e.Graphics.DrawString(Form1.PREKLAD_CHLADENIE_VZDUCH, pismo, Brushes.Black, (e.Bounds.X + 20), e.Bounds.Y, StringFormat.GenericDefault) 'kresliť string font hranica xz a y typovanie liniek .genericdefault normalka!!
+                End Using
             End If
 
             If e.Index = 3 Then
                 e.Graphics.DrawImage(Form1.CHLADENIE_VNUTORNE, (e.Bounds.X + 1), (e.Bounds.Y + 1)) 'kresliť cestu kde som uložil obrázok narozmer v PIXEL Graph budeme KRESLIŤ DVE OBRAZOVKY A TO PRE UPDOWN tlačítka jedna b bude pre hodnotu hore a pre dolu rovnako
-                e.Graphics.DrawString(Form1.PREKLAD_CHLADENIE_VNUTORNE, New Font("Courier New", 8), Brushes.Black, (e.Bounds.X + 20), e.Bounds.Y, StringFormat.GenericDefault) 'kresliť string font hranica xz a y typovanie liniek .genericdefault normalka!!
+                Using pismo As New Font("Courier New", 8)
+                    e.Graphics.DrawString(Form1.PREKLAD_CHLADENIE_VNUTORNE, pismo, Brushes.Black, (e.Bounds.X + 20), e.Bounds.Y, StringFormat.GenericDefault) 'kresliť string font hranica xz a y typovanie liniek .genericdefault normalka!!
+                End Using
             End If
 
         End If
