@@ -112,36 +112,40 @@ Public Class Form_NASTROJ_ZAVITNIK
         e.DrawBackground()
         Dim myBrush As System.Drawing.Brush = System.Drawing.Brushes.Black
         If e.Index = -1 Then Exit Sub
-        If e.Index = 0 Then
-            e.Graphics.DrawImage(Form1.OTACKY_PRAVE, e.Bounds.X + 1, e.Bounds.Y + 1)
-            e.Graphics.DrawString(Form1.PREKLAD_SMER_VRETENA_DOPREDU, New Font("Courier New", 8), myBrush, e.Bounds.X + 20, e.Bounds.Y, StringFormat.GenericDefault)
-        End If
-        If e.Index = 1 Then
-            e.Graphics.DrawImage(Form1.OTACKY_LAVE, e.Bounds.X + 1, e.Bounds.Y + 1)
-            e.Graphics.DrawString(Form1.PREKLAD_SMER_VRETENA_DOZADU, New Font("Courier New", 8), myBrush, e.Bounds.X + 20, e.Bounds.Y, StringFormat.GenericDefault)
-        End If
+        Using myFont As New Font("Courier New", 8)
+            If e.Index = 0 Then
+                e.Graphics.DrawImage(Form1.OTACKY_PRAVE, e.Bounds.X + 1, e.Bounds.Y + 1)
+                e.Graphics.DrawString(Form1.PREKLAD_SMER_VRETENA_DOPREDU, myFont, myBrush, e.Bounds.X + 20, e.Bounds.Y, StringFormat.GenericDefault)
+            End If
+            If e.Index = 1 Then
+                e.Graphics.DrawImage(Form1.OTACKY_LAVE, e.Bounds.X + 1, e.Bounds.Y + 1)
+                e.Graphics.DrawString(Form1.PREKLAD_SMER_VRETENA_DOZADU, myFont, myBrush, e.Bounds.X + 20, e.Bounds.Y, StringFormat.GenericDefault)
+            End If
+        End Using
     End Sub
 
     Private Sub ComboBox_CHLADENIE_DrawItem(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DrawItemEventArgs) Handles ComboBox_CHLADENIE.DrawItem
         e.DrawBackground()
         Dim myBrush As System.Drawing.Brush = System.Drawing.Brushes.Black
         If e.Index = -1 Then Exit Sub
-        If e.Index = 0 Then
-            e.Graphics.DrawImage(Form1.CHLADENIE_ZIADNE, e.Bounds.X + 1, e.Bounds.Y + 1)
-            e.Graphics.DrawString(Form1.PREKLAD_CHLADENIE_ZIADNE, New Font("Courier New", 8), myBrush, e.Bounds.X + 20, e.Bounds.Y, StringFormat.GenericDefault)
-        End If
-        If e.Index = 1 Then
-            e.Graphics.DrawImage(Form1.CHLADENIE_VODA, e.Bounds.X + 1, e.Bounds.Y + 1)
-            e.Graphics.DrawString(Form1.PREKLAD_CHLADENIE_VODA, New Font("Courier New", 8), myBrush, e.Bounds.X + 20, e.Bounds.Y, StringFormat.GenericDefault)
-        End If
-        If e.Index = 2 Then
-            e.Graphics.DrawImage(Form1.CHLADENIE_VZDUCH, e.Bounds.X + 1, e.Bounds.Y + 1)
-            e.Graphics.DrawString(Form1.PREKLAD_CHLADENIE_VZDUCH, New Font("Courier New", 8), myBrush, e.Bounds.X + 20, e.Bounds.Y, StringFormat.GenericDefault)
-        End If
-        If e.Index = 3 Then
-            e.Graphics.DrawImage(Form1.CHLADENIE_VNUTORNE, e.Bounds.X + 1, e.Bounds.Y + 1)
-            e.Graphics.DrawString(Form1.PREKLAD_CHLADENIE_VNUTORNE, New Font("Courier New", 8), myBrush, e.Bounds.X + 20, e.Bounds.Y, StringFormat.GenericDefault)
-        End If
+        Using myFont As New Font("Courier New", 8)
+            If e.Index = 0 Then
+                e.Graphics.DrawImage(Form1.CHLADENIE_ZIADNE, e.Bounds.X + 1, e.Bounds.Y + 1)
+                e.Graphics.DrawString(Form1.PREKLAD_CHLADENIE_ZIADNE, myFont, myBrush, e.Bounds.X + 20, e.Bounds.Y, StringFormat.GenericDefault)
+            End If
+            If e.Index = 1 Then
+                e.Graphics.DrawImage(Form1.CHLADENIE_VODA, e.Bounds.X + 1, e.Bounds.Y + 1)
+                e.Graphics.DrawString(Form1.PREKLAD_CHLADENIE_VODA, myFont, myBrush, e.Bounds.X + 20, e.Bounds.Y, StringFormat.GenericDefault)
+            End If
+            If e.Index = 2 Then
+                e.Graphics.DrawImage(Form1.CHLADENIE_VZDUCH, e.Bounds.X + 1, e.Bounds.Y + 1)
+                e.Graphics.DrawString(Form1.PREKLAD_CHLADENIE_VZDUCH, myFont, myBrush, e.Bounds.X + 20, e.Bounds.Y, StringFormat.GenericDefault)
+            End If
+            If e.Index = 3 Then
+                e.Graphics.DrawImage(Form1.CHLADENIE_VNUTORNE, e.Bounds.X + 1, e.Bounds.Y + 1)
+                e.Graphics.DrawString(Form1.PREKLAD_CHLADENIE_VNUTORNE, myFont, myBrush, e.Bounds.X + 20, e.Bounds.Y, StringFormat.GenericDefault)
+            End If
+        End Using
     End Sub
 #End Region
 
