@@ -117,12 +117,14 @@ Public Class Form_OPERACIE_DEGRESIVNE_VRTAT
         e.Graphics.SmoothingMode = Drawing2D.SmoothingMode.AntiAlias
         ' The 12 px circle at offset 1 fits the 15 px ItemHeight, and the text at X+16 starts just
         ' right of it.
-        e.Graphics.DrawEllipse(New Pen(Brushes.Black, 1), e.Bounds.X + 1, e.Bounds.Y + 1, 12, 12)
+        e.Graphics.DrawEllipse(Pens.Black, e.Bounds.X + 1, e.Bounds.Y + 1, 12, 12)
         Dim Formatovany_retazec_na_vypis_listbox As String
         ' The text comes from the point buffer by e.Index, not from the item. The ListBox items
         ' must match the buffer in count and order.
         Formatovany_retazec_na_vypis_listbox = "X" + CStr(Form1.FORMULAR_OPERACIA_VRTANIE_DEGRESIVNE_VRTANIE_DIER_B(e.Index).X) + " Y" + CStr(Form1.FORMULAR_OPERACIA_VRTANIE_DEGRESIVNE_VRTANIE_DIER_B(e.Index).Y)
-        e.Graphics.DrawString(Formatovany_retazec_na_vypis_listbox, New Font("Courier New", 8), Brushes.Black, e.Bounds.X + 16, e.Bounds.Y + 1)
+        Using pismo As New Font("Courier New", 8)
+            e.Graphics.DrawString(Formatovany_retazec_na_vypis_listbox, pismo, Brushes.Black, e.Bounds.X + 16, e.Bounds.Y + 1)
+        End Using
     End Sub
 
 
