@@ -131,10 +131,14 @@ Public Class Form_OPERACIE_NAVRTAT
         e.DrawBackground()
         e.Graphics.SmoothingMode = Drawing2D.SmoothingMode.AntiAlias
         ' A 12-pixel circle marks each hole. The text starts 16 pixels in so it clears the circle.
-        e.Graphics.DrawEllipse(New Pen(Brushes.Black, 1), e.Bounds.X + 1, e.Bounds.Y + 1, 12, 12)
+        Using pero As New Pen(Brushes.Black, 1)
+            e.Graphics.DrawEllipse(pero, e.Bounds.X + 1, e.Bounds.Y + 1, 12, 12)
+        End Using
         ' Coordinates are shown with 3 decimals, matching the DecimalPlaces of the inputs.
         Dim txt As String = "X" + FormatNumber(Form1.FORMULAR_OPERACIA_VRTANIE_NAVRTAVANIE_B(b).X, 3) & " Y" + FormatNumber(Form1.FORMULAR_OPERACIA_VRTANIE_NAVRTAVANIE_B(b).Y, 3)
-        e.Graphics.DrawString(txt, New Font("Courier New", 8), Brushes.Black, e.Bounds.X + 16, e.Bounds.Y + 1)
+        Using pismo As New Font("Courier New", 8)
+            e.Graphics.DrawString(txt, pismo, Brushes.Black, e.Bounds.X + 16, e.Bounds.Y + 1)
+        End Using
     End Sub
     Private Sub ListBox1_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ListBox1.SelectedIndexChanged
     End Sub
