@@ -199,6 +199,7 @@ Partial Public Class Form_OPERACIE_PROFILOVAT
         OBNOV_INSTRUKCIU_PROFILOVAT_POSTUP()
     End Sub
     Private Sub NumericUpDown_priemer_nastroja_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NumericUpDown_priemer_nastroja.ValueChanged
+        OBNOV_INSTRUKCIU_PROFILOVAT_POSTUP()
     End Sub
     Private Sub NumericUpDown_pridavok_XY_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NumericUpDown_pridavok_XY.ValueChanged
         OBNOV_INSTRUKCIU_PROFILOVAT_POSTUP()
@@ -392,6 +393,8 @@ Partial Public Class Form_OPERACIE_PROFILOVAT
         End If
         ' The name is drawn after the icons, at a fixed offset of 79 px from the left edge of the
         ' row.
-        e.Graphics.DrawString(POLOZKA, New Font("Courier New", 10), Brushes.Black, e.Bounds.X + 79, e.Bounds.Y + 1)
+        Using PISMO As New Font("Courier New", 10)
+            e.Graphics.DrawString(POLOZKA, PISMO, Brushes.Black, e.Bounds.X + 79, e.Bounds.Y + 1)
+        End Using
     End Sub
 End Class
