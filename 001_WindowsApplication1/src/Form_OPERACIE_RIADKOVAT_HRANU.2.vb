@@ -16,6 +16,10 @@ Partial Public Class Form_OPERACIE_RIADKOVAT_HRANU
                 MsgBox(Form1.PREKLAD_OPERACIA_RIADKOVAT_HRANU_MSG_NIEJE_PROFIL)
                 Exit Sub
             End If
+            If ComboBox_strategia.SelectedIndex = -1 Then
+                MsgBox("Chyba nieje zadany index")
+                Exit Sub
+            End If
 
 
             Dim FREZA As Form1.VYSKY_HLBKY
@@ -193,6 +197,10 @@ Partial Public Class Form_OPERACIE_RIADKOVAT_HRANU
             ' and on exit the stored operation is left untouched.
             If Form1.FORMULAR_OPERACIA_RIADKOVAT_HRANU_LISTBOX_ITEMS_ADDED.Length - 1 = -1 Then
                 MsgBox(Form1.PREKLAD_OPERACIA_RIADKOVAT_HRANU_MSG_NIEJE_PROFIL)
+                Exit Sub
+            End If
+            If ComboBox_strategia.SelectedIndex = -1 Then
+                MsgBox("CHYBA VEBRU STRATEGIA")
                 Exit Sub
             End If
 
