@@ -245,7 +245,9 @@ Partial Public Class Form_OPERACIE_RIADKOVAT_HRANU
         g.SmoothingMode = Drawing2D.SmoothingMode.AntiAlias
 
         If Form1.FORMULAR_OPERACIA_RIADKOVAT_HRANU_LISTBOX_ITEMS_ADDED.Length - 1 = -1 Then
-            g.DrawString("No imput path", New Font("Courier New", 8), Brushes.Black, 0, 0)
+            Using FONT_SPRAVA As New Font("Courier New", 8)
+                g.DrawString("No imput path", FONT_SPRAVA, Brushes.Black, 0, 0)
+            End Using
         Else
             '' spravim výpočet pre Panel nahľad 
             Dim xo As Integer
@@ -287,6 +289,8 @@ Partial Public Class Form_OPERACIE_RIADKOVAT_HRANU
             PANEL_VYSKA = CELK_VYSKA / RealnyZZZZZZ222
 
             Dim MERITKO_NAHLADU As Double = Math.Min(PANEL_SIRKA, PANEL_VYSKA)
+            ' A zero length makes both ratios infinite, so a scale of zero is used then.
+            If RealnyXXXXX1111 = 0 Then MERITKO_NAHLADU = 0
 
             ' Assigning to Integer rounds to the nearest whole pixel, with halves going to the
             ' even value.
@@ -311,9 +315,15 @@ Partial Public Class Form_OPERACIE_RIADKOVAT_HRANU
             ' corner. The white triangle completes the bounding rectangle above the slope.
             g.FillPolygon(Brush_OBJECt_LIGHT_BLUE, New Point() {StartPoint, StartPointRIGHT, StartPointHighRIGHT})
             g.FillPolygon(Brush_OBJECt_POMOC_SNOW_WHITE, New Point() {StartPointRIGHT, StartPointHighRIGHT, StartPointTRIANGLEHGROUND})
+            Brush_OBJECt_LIGHT_BLUE.Dispose()
+            Brush_OBJECt_POMOC_SNOW_WHITE.Dispose()
+            ' A zero length or angle gives no passes, so there is no tool position to show.
+            If Form1.FORMULAR_OPERACIA_RIADKOVAT_HRANU_PRE_SIMULATOR.Length = 0 Then Exit Sub
 
             ' X is shown as stored, while Z is shown as the start depth minus the step's Z_COOR.
-            g.DrawString("X=: " & FormatNumber(Form1.FORMULAR_OPERACIA_RIADKOVAT_HRANU_PRE_SIMULATOR(POSITIONSELECTED).X_COOR, 3) & Environment.NewLine & "Z=:" & FormatNumber(NumericUpDown_start_hlbka.Value - Form1.FORMULAR_OPERACIA_RIADKOVAT_HRANU_PRE_SIMULATOR(POSITIONSELECTED).Z_COOR, 3), New Font("Courier New", 6), Brushes.Black, 0, Panel_nahlad.Height - BORDER)
+            Using FONT_6 As New Font("Courier New", 6)
+                g.DrawString("X=: " & FormatNumber(Form1.FORMULAR_OPERACIA_RIADKOVAT_HRANU_PRE_SIMULATOR(POSITIONSELECTED).X_COOR, 3) & Environment.NewLine & "Z=:" & FormatNumber(NumericUpDown_start_hlbka.Value - Form1.FORMULAR_OPERACIA_RIADKOVAT_HRANU_PRE_SIMULATOR(POSITIONSELECTED).Z_COOR, 3), FONT_6, Brushes.Black, 0, Panel_nahlad.Height - BORDER)
+            End Using
 
             Dim PositionX As Double = Form1.FORMULAR_OPERACIA_RIADKOVAT_HRANU_PRE_SIMULATOR(POSITIONSELECTED).X_COOR
             Dim PositionZ As Double = Form1.FORMULAR_OPERACIA_RIADKOVAT_HRANU_PRE_SIMULATOR(POSITIONSELECTED).Z_COOR
@@ -322,17 +332,21 @@ Partial Public Class Form_OPERACIE_RIADKOVAT_HRANU
             ' triangle, so PositionX and PositionZ are measured from there.
             DRAWFREZAAT(g, StartPoint, StartPointRIGHT, StartPointHighRIGHT, MERITKO_NAHLADU, PositionX, PositionZ)
 
-            g.DrawString("  ɑ=" & FormatNumber(NumericUpDown_uhol_hrany.Value, 2) & "°", New Font("Courier New", 8), Brushes.Blue, StartPointHighRIGHT.X, StartPointHighRIGHT.Y)
+            Using FONT_8 As New Font("Courier New", 8)
+            g.DrawString("  ɑ=" & FormatNumber(NumericUpDown_uhol_hrany.Value, 2) & "°", FONT_8, Brushes.Blue, StartPointHighRIGHT.X, StartPointHighRIGHT.Y)
 
-            Dim sizeL As SizeF = g.MeasureString("L=" & FormatNumber(NumericUpDown_dlzka_hrany.Value, 2), New Font("Courier New", 8))
+            Dim sizeL As SizeF = g.MeasureString("L=" & FormatNumber(NumericUpDown_dlzka_hrany.Value, 2), FONT_8)
 
             ' Centres the label under the bottom edge: the left end plus half of xo, minus half
             ' the text width, 12 px above the bottom border.
-            g.DrawString("L=" & FormatNumber(NumericUpDown_dlzka_hrany.Value, 2), New Font("Courier New", 8), Brushes.Red, StartPointHighRIGHT.X + (xo / 2) - (sizeL.Width / 2), Panel_nahlad.Height - BORDER - 12)
+            g.DrawString("L=" & FormatNumber(NumericUpDown_dlzka_hrany.Value, 2), FONT_8, Brushes.Red, StartPointHighRIGHT.X + (xo / 2) - (sizeL.Width / 2), Panel_nahlad.Height - BORDER - 12)
+            End Using
 
             If CheckBox_strma_stena_na_zaciatku.Checked = True Then
                 ' A vertical line through the origin across the full panel height.
-                g.DrawLine(New Pen(Brushes.LightSkyBlue, 2), StartPoint.X, 0, StartPoint.X, Panel_nahlad.Height)
+                Using PEN_STENA As New Pen(Brushes.LightSkyBlue, 2)
+                    g.DrawLine(PEN_STENA, StartPoint.X, 0, StartPoint.X, Panel_nahlad.Height)
+                End Using
 
             Else
 
@@ -340,7 +354,9 @@ Partial Public Class Form_OPERACIE_RIADKOVAT_HRANU
 
             If CheckBox_rovinna_oblast_na_spodu.Checked = True Then
                 ' A horizontal line along the bottom edge across the full panel width.
-                g.DrawLine(New Pen(Brushes.LightSkyBlue, 2), 0, StartPoint.Y, Panel_nahlad.Width, StartPoint.Y)
+                Using PEN_SPODOK As New Pen(Brushes.LightSkyBlue, 2)
+                    g.DrawLine(PEN_SPODOK, 0, StartPoint.Y, Panel_nahlad.Width, StartPoint.Y)
+                End Using
             Else
             End If
         End If
