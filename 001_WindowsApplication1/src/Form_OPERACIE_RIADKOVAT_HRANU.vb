@@ -199,7 +199,9 @@ Partial Public Class Form_OPERACIE_RIADKOVAT_HRANU
 
         Dim POPIS_LISTBOX As String = Form1.FORMULAR_OPERACIA_RIADKOVAT_HRANU_LISTBOX_ITEMS_ADDED(e.Index).NAZOV
         ' The text starts at X + 79, to the right of the 26 px wide icon.
-        e.Graphics.DrawString(POPIS_LISTBOX, New Font("Courier New", 10), Brushes.Black, e.Bounds.X + 79, e.Bounds.Y + 1)
+        Using FONT_LISTBOX As New Font("Courier New", 10)
+            e.Graphics.DrawString(POPIS_LISTBOX, FONT_LISTBOX, Brushes.Black, e.Bounds.X + 79, e.Bounds.Y + 1)
+        End Using
 
 
     End Sub
