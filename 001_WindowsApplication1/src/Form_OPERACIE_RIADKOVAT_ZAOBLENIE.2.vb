@@ -56,7 +56,10 @@ Partial Public Class Form_OPERACIE_RIADKOVAT_ZAOBLENIE
 
         ' An empty item array stops here, before anything else is drawn.
         If Form1.FORMULAR_OPERACIA_RIADKOVAT_ZAOBLENIE_LISTBOX_ITEMS_ADDED.Length - 1 = -1 Then
-            g.DrawString("No imput path", New System.Drawing.Font("Courier New", 8), Brushes.Black, 0, 0) : Exit Sub
+            Using FONT_SPRAVA As New System.Drawing.Font("Courier New", 8)
+                g.DrawString("No imput path", FONT_SPRAVA, Brushes.Black, 0, 0)
+            End Using
+            Exit Sub
         End If
 
         Dim angleDegrees As Double = 0
@@ -78,9 +81,10 @@ Partial Public Class Form_OPERACIE_RIADKOVAT_ZAOBLENIE
         Dim scaleX As Double = availableWidth / radiusA
         Dim scaleY As Double = availableHeight / radiusB
         ' The smaller scale keeps proportions. Example: a 300x200 client area leaves 260x160 px,
-        ' and a 10 mm radius gives 26 and 16 px/mm, so 16 is used. A zero radius makes the scale
-        ' infinite.
+        ' and a 10 mm radius gives 26 and 16 px/mm, so 16 is used. A zero radius would make the
+        ' scale infinite, so a scale of zero is used then.
         Dim scale As Double = Math.Min(scaleX, scaleY)
+        If radiusA = 0 Then scale = 0
         Dim scaledRadiusA As Integer = CInt(radiusA * scale)
         Dim scaledRadiusB As Integer = CInt(radiusB * scale)
 
@@ -97,6 +101,7 @@ Partial Public Class Form_OPERACIE_RIADKOVAT_ZAOBLENIE
         ACTION_STEP = TrackBar1.Value
         g.FillPolygon(brush1, {startPoint, rightPoint, topPoint})
         g.FillPolygon(brush2, {rightPoint, topPoint, secondtopPoint})
+        brush1.Dispose() : brush2.Dispose()
 
         ' Indexes 0 and 1 hold the two anchor corners. The 40 arc points follow, 42 elements in
         ' all.
@@ -125,25 +130,35 @@ Partial Public Class Form_OPERACIE_RIADKOVAT_ZAOBLENIE
             End If
         Next
         g.FillPolygon(Brushes.LightSkyBlue, arcPoints)
+        ' A zero radius gives no passes, so there is no tool position to show.
+        If Form1.FORMULAR_OPERACIA_RIADKOVAT_ZAOBLENIE_PRE_SIMULATOR.Length = 0 Then Exit Sub
         ' ACTION_STEP indexes the simulator array directly, so the trackbar maximum must stay
         ' within its bounds. Z is shown as start depth minus the simulator Z.
-        g.DrawString("X=: " & FormatNumber(Form1.FORMULAR_OPERACIA_RIADKOVAT_ZAOBLENIE_PRE_SIMULATOR(ACTION_STEP).X_COOR, 3) & Environment.NewLine & "Z=:" &
+        Using FONT_6 As New System.Drawing.Font("Courier New", 6)
+            g.DrawString("X=: " & FormatNumber(Form1.FORMULAR_OPERACIA_RIADKOVAT_ZAOBLENIE_PRE_SIMULATOR(ACTION_STEP).X_COOR, 3) & Environment.NewLine & "Z=:" &
                 FormatNumber(Convert.ToDouble(NumericUpDown_start_hlbka.Value) - Form1.FORMULAR_OPERACIA_RIADKOVAT_ZAOBLENIE_PRE_SIMULATOR(ACTION_STEP).Z_COOR, 3),
-                New System.Drawing.Font("Courier New", 6), Brushes.Black, 0, Panel_nahlad.Height - W_B_siroky)
+                FONT_6, Brushes.Black, 0, Panel_nahlad.Height - W_B_siroky)
+        End Using
         '   --------- DRAW TOOL aka KOLIKO VYCNIVA
         Dim actionX As Double = Form1.FORMULAR_OPERACIA_RIADKOVAT_ZAOBLENIE_PRE_SIMULATOR(ACTION_STEP).X_COOR
         Dim actionZ As Double = Form1.FORMULAR_OPERACIA_RIADKOVAT_ZAOBLENIE_PRE_SIMULATOR(ACTION_STEP).Z_COOR
         DRAWFREZAAT(g, startPoint, rightPoint, topPoint, scale, actionX, actionZ)
         'pomocne rozmery tu
-        Dim textSize As SizeF = g.MeasureString("R=" & FormatNumber(NumericUpDown_polomer_zaoblenia.Value, 2), New System.Drawing.Font("Courier New", 8))
+        Dim labelFont As New System.Drawing.Font("Courier New", 8)
+        Dim textSize As SizeF = g.MeasureString("R=" & FormatNumber(NumericUpDown_polomer_zaoblenia.Value, 2), labelFont)
         ' Centres the label horizontally under the middle of the triangle base.
-        g.DrawString("R=" & FormatNumber(NumericUpDown_polomer_zaoblenia.Value, 2), New System.Drawing.Font("Courier New", 8), Brushes.Red, (topPoint.X) + (scaledRadiusA / 2) - textSize.Width / 2, Panel_nahlad.Height - W_B_siroky - 12)
+        g.DrawString("R=" & FormatNumber(NumericUpDown_polomer_zaoblenia.Value, 2), labelFont, Brushes.Red, (topPoint.X) + (scaledRadiusA / 2) - textSize.Width / 2, Panel_nahlad.Height - W_B_siroky - 12)
+        labelFont.Dispose()
         If CheckBox_strma_stena_na_zaciatku.Checked = True Then
             ' Drawn after the fills so the line stays visible on top of them.
-            g.DrawLine(New System.Drawing.Pen(Brushes.LightSkyBlue, 2), startPoint.X, 0, startPoint.X, Panel_nahlad.Height)
+            Using linePen As New System.Drawing.Pen(Brushes.LightSkyBlue, 2)
+                g.DrawLine(linePen, startPoint.X, 0, startPoint.X, Panel_nahlad.Height)
+            End Using
         End If
         If CheckBox_rovinna_oblast_na_spodu.Checked = True Then
-            g.DrawLine(New System.Drawing.Pen(Brushes.LightSkyBlue, 2), 0, startPoint.Y, Panel_nahlad.Width, startPoint.Y)
+            Using linePen As New System.Drawing.Pen(Brushes.LightSkyBlue, 2)
+                g.DrawLine(linePen, 0, startPoint.Y, Panel_nahlad.Width, startPoint.Y)
+            End Using
         End If
     End Sub
 
