@@ -18,6 +18,11 @@ Partial Public Class Form_OPERACIE_RIADKOVAT_ZAOBLENIE
                 Exit Sub
             End If
 
+            If ComboBox_strategia.SelectedIndex = -1 Then
+                MsgBox("Chyba nieje zadany index")
+                Exit Sub
+            End If
+
             Dim _VYSKY_HLBKY As Form1.VYSKY_HLBKY
             _VYSKY_HLBKY.PREJAZD = Convert.ToDouble(NumericUpDown_prejazd.Value)
             _VYSKY_HLBKY.START_Z = Convert.ToDouble(NumericUpDown_start_hlbka.Value)
@@ -164,6 +169,11 @@ Partial Public Class Form_OPERACIE_RIADKOVAT_ZAOBLENIE
                 Exit Sub
             End If
 
+            If ComboBox_strategia.SelectedIndex = -1 Then
+                MsgBox("CHYBA VEBRU STRATEGIA")
+                Exit Sub
+            End If
+
             Dim index_POSTUP As Integer = Form_POSTUP.ComboBox_POSTUP.SelectedIndex
             ' This is the index of the operation being edited as set on Form1. It must point into
             ' OPERACIE_FREZA of the plan selected in Form_POSTUP.
@@ -242,7 +252,7 @@ Partial Public Class Form_OPERACIE_RIADKOVAT_ZAOBLENIE
         ' edited entry.
         Form1.OBNOV_LISTBOX_POSTUP()
 
-        ' This is reached only after a save, since both early exits above keep the dialog open.
+        ' This is reached only after a save, since the early exits above keep the dialog open.
         Me.Close()
 
     End Sub
