@@ -189,7 +189,9 @@ Partial Public Class Form_OPERACIE_RIADKOVAT_ZAOBLENIE
 
         Dim MYTEXT As String = Form1.FORMULAR_OPERACIA_RIADKOVAT_ZAOBLENIE_LISTBOX_ITEMS_ADDED(e.Index).NAZOV
         ' Text starts at X + 79, to the right of the 26 x 15 status icon drawn at X + 1.
-        e.Graphics.DrawString(MYTEXT, New Font("Courier New", 10), Brushes.Black, e.Bounds.X + 79, e.Bounds.Y + 1)
+        Using FONT_POLOZKY As New Font("Courier New", 10)
+            e.Graphics.DrawString(MYTEXT, FONT_POLOZKY, Brushes.Black, e.Bounds.X + 79, e.Bounds.Y + 1)
+        End Using
     End Sub
 
     Private Sub CheckBox_rovinna_oblast_na_spodu_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckBox_rovinna_oblast_na_spodu.CheckedChanged
