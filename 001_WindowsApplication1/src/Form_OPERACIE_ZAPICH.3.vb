@@ -75,7 +75,9 @@ Partial Public Class Form_OPERACIE_ZAPICH
         End If
         ' Icons sit at fixed x offsets 1, 28, 45 and 62 and the last one is 15 px wide, so the
         ' name starts at 79 to clear it.
-        e.Graphics.DrawString(t, New Font("Courier New", 10), Brushes.Black, e.Bounds.X + 79, e.Bounds.Y + 1)
+        Using pismo As New Font("Courier New", 10)
+            e.Graphics.DrawString(t, pismo, Brushes.Black, e.Bounds.X + 79, e.Bounds.Y + 1)
+        End Using
     End Sub
 
     Private Sub Button_ZRUSIT_Click(sender As System.Object, e As System.EventArgs) Handles Button_ZRUSIT.Click
@@ -212,7 +214,9 @@ Partial Public Class Form_OPERACIE_ZAPICH
             GR.Clear(Color.LightSkyBlue)
             ' With a setup error, the red warning text replaces the preview.
             If premenna_legitimita = False Then
-                GR.DrawString(VAROVANIE, New Font("Courier New", 8), Brushes.Red, 0, 0)
+                Using pismo As New Font("Courier New", 8)
+                    GR.DrawString(VAROVANIE, pismo, Brushes.Red, 0, 0)
+                End Using
             Else
                 '### KRESLIM
                 '## ZISTIT JAKY POMER JE MEDZI PREJAZDOM A ROZSAHOM VYSKY
@@ -312,6 +316,7 @@ Partial Public Class Form_OPERACIE_ZAPICH
                         Else
                             GR.DrawRectangle(renderPen, OBDLZNIK_SIVY)
                         End If
+                        renderPen.Dispose()
                     Next
 
                     ' A leftover depth below 0.001 counts as zero and gets no box.
@@ -329,12 +334,15 @@ Partial Public Class Form_OPERACIE_ZAPICH
                         Dim renderPen2 = New Pen(Brushes.Blue, 1)
                         renderPen2.DashStyle = Drawing2D.DashStyle.Solid
                         GR.DrawRectangle(renderPen2, OBDLZNIK_smallest_zvysok)
+                        renderPen2.Dispose()
                     End If
                 End If
             End If
             ' The bitmap is painted straight onto the panel surface, not kept as its image, so it
             ' shows again only when this method runs again.
-            Panel2.CreateGraphics.DrawImage(BM, 0, 0)
+            Using panelGR As Graphics = Panel2.CreateGraphics
+                panelGR.DrawImage(BM, 0, 0)
+            End Using
             BM.Dispose()
             GR.Dispose()
 
