@@ -6,11 +6,14 @@ Public Class Form_OPERACIE_ZAVITOVAT
     ''' </summary>
     Private Sub ListBox1_DrawItem(ByVal sender As Object, ByVal e As System.Windows.Forms.DrawItemEventArgs) Handles ListBox1.DrawItem
         e.DrawBackground()
+        If e.Index < 0 Then Exit Sub
         e.Graphics.SmoothingMode = System.Drawing.Drawing2D.SmoothingMode.AntiAlias
-        e.Graphics.DrawEllipse(New Pen(Brushes.Black, 1), e.Bounds.X + 1, e.Bounds.Y + 1, 12, 12)
+        e.Graphics.DrawEllipse(Pens.Black, e.Bounds.X + 1, e.Bounds.Y + 1, 12, 12)
         Dim DISPLAY As String = "X" & Form1.FORMULAR_OPERACIA_VRTANIE_ZAVITOVANIE_B(e.Index).X & " Y" & Form1.FORMULAR_OPERACIA_VRTANIE_ZAVITOVANIE_B(e.Index).Y
         ' The text starts at +16 so it clears the 12-pixel circle drawn at +1.
-        e.Graphics.DrawString(DISPLAY, New Font("Courier New", 8), Brushes.Black, e.Bounds.X + 16, e.Bounds.Y + 1)
+        Using FONT_RIADOK As New Font("Courier New", 8)
+            e.Graphics.DrawString(DISPLAY, FONT_RIADOK, Brushes.Black, e.Bounds.X + 16, e.Bounds.Y + 1)
+        End Using
     End Sub
 
     Private Sub Button_ok_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button_ok.Click
@@ -263,7 +266,7 @@ Public Class Form_OPERACIE_ZAVITOVAT
         End If
 
         If RadioButton_stupanim.Checked = True Then
-            NumericUpDown_posuv_f.Value = NumericUpDown_otacky_s.Value * NumericUpDown_stupanie_p.Value
+            NumericUpDown_posuv_f.Value = Math.Min(NumericUpDown_otacky_s.Value * NumericUpDown_stupanie_p.Value, NumericUpDown_posuv_f.Maximum)
         End If
 
     End Sub
