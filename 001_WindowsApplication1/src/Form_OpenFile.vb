@@ -212,8 +212,11 @@ Partial Public Class Form_OpenFile
             ' This is a 300 x 300 placeholder, the same size as Panel1.
             Form1.G2.FillRectangle(Brushes.LightSkyBlue, 0, 0, 300, 300)
             Form1.G2.DrawString(PREKLAD_TEXT_NAHLAD, fnt1, Brushes.White, 20.0F, 50.0F)
+            fnt1.Dispose()
 
-            Panel1.CreateGraphics.DrawImage(Form1.BMP2, 0, 0, 300, 300)
+            Using gPanel As Graphics = Panel1.CreateGraphics
+                gPanel.DrawImage(Form1.BMP2, 0, 0, 300, 300)
+            End Using
             Panel1.BackgroundImage = Form1.BMP2
             SUBOR_NACITANY = False
         End If
@@ -605,7 +608,7 @@ KONIEC:
                 For ii = 0 To STR_D_2.Length - 1
                     If STR_D_2(ii).JUMPER = True Then
 
-                        If STR_D_1(i).INDEX < STR_D_2(ii).INDEX Then
+                        If STR_D_1(i).INDEX + START_CHAR.Length <= STR_D_2(ii).INDEX Then
                             INDEX_START = STR_D_1(i).INDEX + START_CHAR.Length
                             ' INDEX_END is the length of the inner text, not an end position.
                             INDEX_END = STR_D_2(ii).INDEX - INDEX_START
