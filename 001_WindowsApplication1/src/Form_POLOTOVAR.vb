@@ -400,6 +400,10 @@ Public Class Form_POLOTOVAR
         EDITUJEM_TEXT_BOX_NAZOV = True
     End Sub
 
+    Private Sub TextBox_polotovar_nazov_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TextBox_polotovar_nazov.Leave
+        EDITUJEM_TEXT_BOX_NAZOV = False
+    End Sub
+
     Private Sub TextBox_polotovar_nazov_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TextBox_polotovar_nazov.KeyDown
         ' Enter ends name editing, which lets later updates move focus to OK again.
         If e.KeyCode = Keys.Enter Then
