@@ -199,12 +199,12 @@ Partial Public Class Form_POSTUP
                 PREDOSLY_NASTROJ = POSTUP_PREDOSLI_NASTROJ(ListBox_POSTUP.Items.Count - 1)
                 ' When no matching entry is found, PRIEMER_PREDOSLEHO is still -1 here, as it also
                 ' is for code 100.
-                Form_OPERACIE_DRAZKA_WAVE.NumericUpDown_priemer_nastroja.Value = PREDOSLY_NASTROJ.PRIEMER_PREDOSLEHO
+                If PREDOSLY_NASTROJ.PRIEMER_PREDOSLEHO <> -1 Then Form_OPERACIE_DRAZKA_WAVE.NumericUpDown_priemer_nastroja.Value = PREDOSLY_NASTROJ.PRIEMER_PREDOSLEHO
             End If
 
             If ListBox_POSTUP.SelectedIndex <> -1 Then
                 PREDOSLY_NASTROJ = POSTUP_PREDOSLI_NASTROJ(ListBox_POSTUP.SelectedIndex)
-                Form_OPERACIE_DRAZKA_WAVE.NumericUpDown_priemer_nastroja.Value = PREDOSLY_NASTROJ.PRIEMER_PREDOSLEHO
+                If PREDOSLY_NASTROJ.PRIEMER_PREDOSLEHO <> -1 Then Form_OPERACIE_DRAZKA_WAVE.NumericUpDown_priemer_nastroja.Value = PREDOSLY_NASTROJ.PRIEMER_PREDOSLEHO
             End If
 
             Form1.FORMULAR_OPERACIA_DRAZKA_WAVE = True
