@@ -205,11 +205,11 @@ Partial Public Class Form_POSTUP
                     ' NumericUpDown.Value throws ArgumentOutOfRangeException for a value outside
                     ' its Minimum..Maximum, so the stored diameter and radius must fit the
                     ' dialog's ranges.
-                    Form_OPERACIE_RIADKOVAT_HRANU.NumericUpDown_priemer_nastroja.Value = POSTUP_PREDOSLI_NASTROJ(ListBox_POSTUP.Items.Count - 1).PRIEMER_PREDOSLEHO
+                    If POSTUP_PREDOSLI_NASTROJ(ListBox_POSTUP.Items.Count - 1).PRIEMER_PREDOSLEHO <> -1 Then Form_OPERACIE_RIADKOVAT_HRANU.NumericUpDown_priemer_nastroja.Value = POSTUP_PREDOSLI_NASTROJ(ListBox_POSTUP.Items.Count - 1).PRIEMER_PREDOSLEHO
                     Form_OPERACIE_RIADKOVAT_HRANU.NumericUpDown_radius_nastroja.Value = POSTUP_PREDOSLI_NASTROJ(ListBox_POSTUP.Items.Count - 1).RADIUS_PREDOSLEHO
                 End If
                 If ListBox_POSTUP.SelectedIndex <> -1 Then
-                    Form_OPERACIE_RIADKOVAT_HRANU.NumericUpDown_priemer_nastroja.Value = POSTUP_PREDOSLI_NASTROJ(ListBox_POSTUP.SelectedIndex).PRIEMER_PREDOSLEHO
+                    If POSTUP_PREDOSLI_NASTROJ(ListBox_POSTUP.SelectedIndex).PRIEMER_PREDOSLEHO <> -1 Then Form_OPERACIE_RIADKOVAT_HRANU.NumericUpDown_priemer_nastroja.Value = POSTUP_PREDOSLI_NASTROJ(ListBox_POSTUP.SelectedIndex).PRIEMER_PREDOSLEHO
                     Form_OPERACIE_RIADKOVAT_HRANU.NumericUpDown_radius_nastroja.Value = POSTUP_PREDOSLI_NASTROJ(ListBox_POSTUP.SelectedIndex).RADIUS_PREDOSLEHO
                 End If
                 ' Cleared first so each opening does not append a second set of entries. The texts
@@ -278,11 +278,11 @@ Partial Public Class Form_POSTUP
                 ' With no selection the last step supplies diameter and radius. Otherwise the
                 ' selected step supplies them.
                 If ListBox_POSTUP.SelectedIndex = -1 Then
-                    Form_OPERACIE_RIADKOVAT_ZAOBLENIE.NumericUpDown_priemer_nastroja.Value = POSTUP_PREDOSLI_NASTROJ(ListBox_POSTUP.Items.Count - 1).PRIEMER_PREDOSLEHO
+                    If POSTUP_PREDOSLI_NASTROJ(ListBox_POSTUP.Items.Count - 1).PRIEMER_PREDOSLEHO <> -1 Then Form_OPERACIE_RIADKOVAT_ZAOBLENIE.NumericUpDown_priemer_nastroja.Value = POSTUP_PREDOSLI_NASTROJ(ListBox_POSTUP.Items.Count - 1).PRIEMER_PREDOSLEHO
                     Form_OPERACIE_RIADKOVAT_ZAOBLENIE.NumericUpDown_radius_nastroja.Value = POSTUP_PREDOSLI_NASTROJ(ListBox_POSTUP.Items.Count - 1).RADIUS_PREDOSLEHO
                 End If
                 If ListBox_POSTUP.SelectedIndex <> -1 Then
-                    Form_OPERACIE_RIADKOVAT_ZAOBLENIE.NumericUpDown_priemer_nastroja.Value = POSTUP_PREDOSLI_NASTROJ(ListBox_POSTUP.SelectedIndex).PRIEMER_PREDOSLEHO
+                    If POSTUP_PREDOSLI_NASTROJ(ListBox_POSTUP.SelectedIndex).PRIEMER_PREDOSLEHO <> -1 Then Form_OPERACIE_RIADKOVAT_ZAOBLENIE.NumericUpDown_priemer_nastroja.Value = POSTUP_PREDOSLI_NASTROJ(ListBox_POSTUP.SelectedIndex).PRIEMER_PREDOSLEHO
                     Form_OPERACIE_RIADKOVAT_ZAOBLENIE.NumericUpDown_radius_nastroja.Value = POSTUP_PREDOSLI_NASTROJ(ListBox_POSTUP.SelectedIndex).RADIUS_PREDOSLEHO
                 End If
                 Form_OPERACIE_RIADKOVAT_ZAOBLENIE.ComboBox_zaciatok_nabehu.Items.Clear()
