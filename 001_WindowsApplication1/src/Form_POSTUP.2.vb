@@ -11,6 +11,8 @@ Partial Public Class Form_POSTUP
     ''' </summary>
     Private Sub ComboBox1_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBox_POSTUP.SelectedIndexChanged
 
+        If ComboBox_POSTUP.SelectedIndex < 0 Then Exit Sub
+
         'vypis nazov nul bodu
         Me.Label_NAZOV_NUL_BODU.Text = Form1.POSTUP(ComboBox_POSTUP.SelectedIndex).NUL_BOD.NAZOV
 
