@@ -3,6 +3,8 @@ Imports System.Drawing.Printing
 Partial Public Class Form_POSTUP
     Inherits System.Windows.Forms.Form
 
+    Private Shared ReadOnly POPIS_FONT As New Font("Courier New", 10)
+
     Private Sub ListBox1_DrawItem(ByVal sender As Object, ByVal e As System.Windows.Forms.DrawItemEventArgs) Handles ListBox_POSTUP.DrawItem
         ' DrawItem can arrive with Index = -1, for example while the list is empty. Leaving here
         ' keeps OPERACIE_FREZA from being indexed with -1.
@@ -67,7 +69,7 @@ Partial Public Class Form_POSTUP
             Dim POPIS_NASTROJA_3 As String = " [D" & Form1.POSTUP(ComboBox_POSTUP.SelectedIndex).OPERACIE_FREZA(e.Index).PLAVAJUCE_CISLO(0) & "]"
 
 
-            e.Graphics.DrawString(POPIS_NASTROJA_1 + POPIS_NASTROJA_2 + POPIS_NASTROJA_3, New Font("Courier New", 10), Brushes.Black, e.Bounds.X + 69, e.Bounds.Y + 1)
+            e.Graphics.DrawString(POPIS_NASTROJA_1 + POPIS_NASTROJA_2 + POPIS_NASTROJA_3, POPIS_FONT, Brushes.Black, e.Bounds.X + 69, e.Bounds.Y + 1)
 
         End If
 
@@ -106,7 +108,7 @@ Partial Public Class Form_POSTUP
             Dim POPIS_NASTROJA_2 As String = " [T" & Form1.POSTUP(ComboBox_POSTUP.SelectedIndex).OPERACIE_FREZA(e.Index).CELE_CISLO(0) & "]"
             Dim POPIS_NASTROJA_3 As String = " [D" & Form1.POSTUP(ComboBox_POSTUP.SelectedIndex).OPERACIE_FREZA(e.Index).PLAVAJUCE_CISLO(0) & "]"
 
-            e.Graphics.DrawString(POPIS_NASTROJA_1 + POPIS_NASTROJA_2 + POPIS_NASTROJA_3, New Font("Courier New", 10), Brushes.Black, e.Bounds.X + 69, e.Bounds.Y + 1)
+            e.Graphics.DrawString(POPIS_NASTROJA_1 + POPIS_NASTROJA_2 + POPIS_NASTROJA_3, POPIS_FONT, Brushes.Black, e.Bounds.X + 69, e.Bounds.Y + 1)
 
         End If
 
@@ -142,7 +144,7 @@ Partial Public Class Form_POSTUP
             Dim POPIS_NASTROJA_2 As String = " [T" & Form1.POSTUP(ComboBox_POSTUP.SelectedIndex).OPERACIE_FREZA(e.Index).CELE_CISLO(0) & "]"
             Dim POPIS_NASTROJA_3 As String = " [D" & Form1.POSTUP(ComboBox_POSTUP.SelectedIndex).OPERACIE_FREZA(e.Index).PLAVAJUCE_CISLO(0) & "]"
 
-            e.Graphics.DrawString(POPIS_NASTROJA_1 + POPIS_NASTROJA_2 + POPIS_NASTROJA_3, New Font("Courier New", 10), Brushes.Black, e.Bounds.X + 69, e.Bounds.Y + 1)
+            e.Graphics.DrawString(POPIS_NASTROJA_1 + POPIS_NASTROJA_2 + POPIS_NASTROJA_3, POPIS_FONT, Brushes.Black, e.Bounds.X + 69, e.Bounds.Y + 1)
         End If
 
 
@@ -177,7 +179,7 @@ Partial Public Class Form_POSTUP
             Dim POPIS_NASTROJA_2 As String = " [T" & Form1.POSTUP(ComboBox_POSTUP.SelectedIndex).OPERACIE_FREZA(e.Index).CELE_CISLO(0) & "]"
             Dim POPIS_NASTROJA_3 As String = " [D" & Form1.POSTUP(ComboBox_POSTUP.SelectedIndex).OPERACIE_FREZA(e.Index).PLAVAJUCE_CISLO(0) & "]"
 
-            e.Graphics.DrawString(POPIS_NASTROJA_1 + POPIS_NASTROJA_2 + POPIS_NASTROJA_3, New Font("Courier New", 10), Brushes.Black, e.Bounds.X + 69, e.Bounds.Y + 1)
+            e.Graphics.DrawString(POPIS_NASTROJA_1 + POPIS_NASTROJA_2 + POPIS_NASTROJA_3, POPIS_FONT, Brushes.Black, e.Bounds.X + 69, e.Bounds.Y + 1)
         End If
 
 
@@ -214,7 +216,7 @@ Partial Public Class Form_POSTUP
             Dim POPIS_NASTROJA_2 As String = " [T=:" & Form1.POSTUP(ComboBox_POSTUP.SelectedIndex).OPERACIE_FREZA(e.Index).CELE_CISLO(0) & "]"
             Dim POPIS_NASTROJA_3 As String = " [D=:" & Form1.POSTUP(ComboBox_POSTUP.SelectedIndex).OPERACIE_FREZA(e.Index).PLAVAJUCE_CISLO(0) & "]"
 
-            e.Graphics.DrawString(POPIS_NASTROJA_1 + POPIS_NASTROJA_2 + POPIS_NASTROJA_3, New Font("Courier New", 10), Brushes.Black, e.Bounds.X + 69, e.Bounds.Y + 1)
+            e.Graphics.DrawString(POPIS_NASTROJA_1 + POPIS_NASTROJA_2 + POPIS_NASTROJA_3, POPIS_FONT, Brushes.Black, e.Bounds.X + 69, e.Bounds.Y + 1)
         End If
 
 
@@ -234,7 +236,7 @@ Partial Public Class Form_POSTUP
             ' sits at 52 and the operation icon at 69, and the text starts 33 pixels further, at
             ' 102.
             e.Graphics.DrawImage(Form1.POSTUP_OPERACIA_NAVRTAT, e.Bounds.X + 69, e.Bounds.Y + 1)
-            e.Graphics.DrawString(Form1.POSTUP(ComboBox_POSTUP.SelectedIndex).OPERACIE_FREZA(e.Index).RETAZEC(0), New Font("Courier New", 10), Brushes.Black, e.Bounds.X + 102, e.Bounds.Y + 1)
+            e.Graphics.DrawString(Form1.POSTUP(ComboBox_POSTUP.SelectedIndex).OPERACIE_FREZA(e.Index).RETAZEC(0), POPIS_FONT, Brushes.Black, e.Bounds.X + 102, e.Bounds.Y + 1)
         End If
 
         If Form1.POSTUP(ComboBox_POSTUP.SelectedIndex).OPERACIE_FREZA(e.Index).OPERACIA = 11 Then
@@ -245,7 +247,7 @@ Partial Public Class Form_POSTUP
                 e.Graphics.DrawImage(Form1.POSTUP_OPERACIA_PODSTROM_ALERT, e.Bounds.X + 52, e.Bounds.Y + 1)
             End If
             e.Graphics.DrawImage(Form1.POSTUP_OPERACIA_DEGRESIVNE_VRTAT, e.Bounds.X + 69, e.Bounds.Y + 1)
-            e.Graphics.DrawString(Form1.POSTUP(ComboBox_POSTUP.SelectedIndex).OPERACIE_FREZA(e.Index).RETAZEC(0), New Font("Courier New", 10), Brushes.Black, e.Bounds.X + 102, e.Bounds.Y + 1)
+            e.Graphics.DrawString(Form1.POSTUP(ComboBox_POSTUP.SelectedIndex).OPERACIE_FREZA(e.Index).RETAZEC(0), POPIS_FONT, Brushes.Black, e.Bounds.X + 102, e.Bounds.Y + 1)
         End If
 
         If Form1.POSTUP(ComboBox_POSTUP.SelectedIndex).OPERACIE_FREZA(e.Index).OPERACIA = 12 Then
@@ -258,7 +260,7 @@ Partial Public Class Form_POSTUP
                 e.Graphics.DrawImage(Form1.POSTUP_OPERACIA_PODSTROM_ALERT, e.Bounds.X + 52, e.Bounds.Y + 1)
             End If
             e.Graphics.DrawImage(Form1.POSTUP_OPERACIA_ZAVITOVAT, e.Bounds.X + 69, e.Bounds.Y + 1)
-            e.Graphics.DrawString(Form1.POSTUP(ComboBox_POSTUP.SelectedIndex).OPERACIE_FREZA(e.Index).RETAZEC(0), New Font("Courier New", 10), Brushes.Black, e.Bounds.X + 102, e.Bounds.Y + 1)
+            e.Graphics.DrawString(Form1.POSTUP(ComboBox_POSTUP.SelectedIndex).OPERACIE_FREZA(e.Index).RETAZEC(0), POPIS_FONT, Brushes.Black, e.Bounds.X + 102, e.Bounds.Y + 1)
         End If
 
         If Form1.POSTUP(ComboBox_POSTUP.SelectedIndex).OPERACIE_FREZA(e.Index).OPERACIA = 20 Then
@@ -271,7 +273,7 @@ Partial Public Class Form_POSTUP
                 e.Graphics.DrawImage(Form1.POSTUP_OPERACIA_PODSTROM_ALERT, e.Bounds.X + 52, e.Bounds.Y + 1)
             End If
             e.Graphics.DrawImage(Form1.POSTUP_OPERACIA_FREZOVAT_ROVINU, e.Bounds.X + 69, e.Bounds.Y + 1)
-            e.Graphics.DrawString(Form1.POSTUP(ComboBox_POSTUP.SelectedIndex).OPERACIE_FREZA(e.Index).RETAZEC(0), New Font("Courier New", 10), Brushes.Black, e.Bounds.X + 102, e.Bounds.Y + 1)
+            e.Graphics.DrawString(Form1.POSTUP(ComboBox_POSTUP.SelectedIndex).OPERACIE_FREZA(e.Index).RETAZEC(0), POPIS_FONT, Brushes.Black, e.Bounds.X + 102, e.Bounds.Y + 1)
         End If
 
         If Form1.POSTUP(ComboBox_POSTUP.SelectedIndex).OPERACIE_FREZA(e.Index).OPERACIA = 21 Then
@@ -282,7 +284,7 @@ Partial Public Class Form_POSTUP
                 e.Graphics.DrawImage(Form1.POSTUP_OPERACIA_PODSTROM_ALERT, e.Bounds.X + 52, e.Bounds.Y + 1)
             End If
             e.Graphics.DrawImage(Form1.POSTUP_OPERACIA_FREZOVAT_PROFIL, e.Bounds.X + 69, e.Bounds.Y + 1)
-            e.Graphics.DrawString(Form1.POSTUP(ComboBox_POSTUP.SelectedIndex).OPERACIE_FREZA(e.Index).RETAZEC(0), New Font("Courier New", 10), Brushes.Black, e.Bounds.X + 102, e.Bounds.Y + 1)
+            e.Graphics.DrawString(Form1.POSTUP(ComboBox_POSTUP.SelectedIndex).OPERACIE_FREZA(e.Index).RETAZEC(0), POPIS_FONT, Brushes.Black, e.Bounds.X + 102, e.Bounds.Y + 1)
         End If
 
         If Form1.POSTUP(ComboBox_POSTUP.SelectedIndex).OPERACIE_FREZA(e.Index).OPERACIA = 22 Then
@@ -293,7 +295,7 @@ Partial Public Class Form_POSTUP
                 e.Graphics.DrawImage(Form1.POSTUP_OPERACIA_PODSTROM_ALERT, e.Bounds.X + 52, e.Bounds.Y + 1)
             End If
             e.Graphics.DrawImage(Form1.POSTUP_OPERACIA_FREZOVAT_DRAZKU, e.Bounds.X + 69, e.Bounds.Y + 1)
-            e.Graphics.DrawString(Form1.POSTUP(ComboBox_POSTUP.SelectedIndex).OPERACIE_FREZA(e.Index).RETAZEC(0), New Font("Courier New", 10), Brushes.Black, e.Bounds.X + 102, e.Bounds.Y + 1)
+            e.Graphics.DrawString(Form1.POSTUP(ComboBox_POSTUP.SelectedIndex).OPERACIE_FREZA(e.Index).RETAZEC(0), POPIS_FONT, Brushes.Black, e.Bounds.X + 102, e.Bounds.Y + 1)
         End If
 
         If Form1.POSTUP(ComboBox_POSTUP.SelectedIndex).OPERACIE_FREZA(e.Index).OPERACIA = 23 Then
@@ -304,7 +306,7 @@ Partial Public Class Form_POSTUP
                 e.Graphics.DrawImage(Form1.POSTUP_OPERACIA_PODSTROM_ALERT, e.Bounds.X + 52, e.Bounds.Y + 1)
             End If
             e.Graphics.DrawImage(Form1.POSTUP_OPERACIA_FREZOVAT_DRAZKU_WAVE, e.Bounds.X + 69, e.Bounds.Y + 1)
-            e.Graphics.DrawString(Form1.POSTUP(ComboBox_POSTUP.SelectedIndex).OPERACIE_FREZA(e.Index).RETAZEC(0), New Font("Courier New", 10), Brushes.Black, e.Bounds.X + 102, e.Bounds.Y + 1)
+            e.Graphics.DrawString(Form1.POSTUP(ComboBox_POSTUP.SelectedIndex).OPERACIE_FREZA(e.Index).RETAZEC(0), POPIS_FONT, Brushes.Black, e.Bounds.X + 102, e.Bounds.Y + 1)
         End If
 
         If Form1.POSTUP(ComboBox_POSTUP.SelectedIndex).OPERACIE_FREZA(e.Index).OPERACIA = 24 Then
@@ -315,7 +317,7 @@ Partial Public Class Form_POSTUP
                 e.Graphics.DrawImage(Form1.POSTUP_OPERACIA_PODSTROM_ALERT, e.Bounds.X + 52, e.Bounds.Y + 1)
             End If
             e.Graphics.DrawImage(Form1.POSTUP_OPERACIA_RIADKOVAT_HRANU_SMAL, e.Bounds.X + 69, e.Bounds.Y + 1)
-            e.Graphics.DrawString(Form1.POSTUP(ComboBox_POSTUP.SelectedIndex).OPERACIE_FREZA(e.Index).RETAZEC(0), New Font("Courier New", 10), Brushes.Black, e.Bounds.X + 102, e.Bounds.Y + 1)
+            e.Graphics.DrawString(Form1.POSTUP(ComboBox_POSTUP.SelectedIndex).OPERACIE_FREZA(e.Index).RETAZEC(0), POPIS_FONT, Brushes.Black, e.Bounds.X + 102, e.Bounds.Y + 1)
         End If
 
         If Form1.POSTUP(ComboBox_POSTUP.SelectedIndex).OPERACIE_FREZA(e.Index).OPERACIA = 25 Then
@@ -326,7 +328,7 @@ Partial Public Class Form_POSTUP
                 e.Graphics.DrawImage(Form1.POSTUP_OPERACIA_PODSTROM_ALERT, e.Bounds.X + 52, e.Bounds.Y + 1)
             End If
             e.Graphics.DrawImage(Form1.POSTUP_OPERACIA_RIADKOVAT_ZAOBLENIE_SMAL, e.Bounds.X + 69, e.Bounds.Y + 1)
-            e.Graphics.DrawString(Form1.POSTUP(ComboBox_POSTUP.SelectedIndex).OPERACIE_FREZA(e.Index).RETAZEC(0), New Font("Courier New", 10), Brushes.Black, e.Bounds.X + 102, e.Bounds.Y + 1)
+            e.Graphics.DrawString(Form1.POSTUP(ComboBox_POSTUP.SelectedIndex).OPERACIE_FREZA(e.Index).RETAZEC(0), POPIS_FONT, Brushes.Black, e.Bounds.X + 102, e.Bounds.Y + 1)
         End If
 
         If Form1.POSTUP(ComboBox_POSTUP.SelectedIndex).OPERACIE_FREZA(e.Index).OPERACIA = 30 Then
@@ -338,7 +340,7 @@ Partial Public Class Form_POSTUP
                 e.Graphics.DrawImage(Form1.POSTUP_OPERACIA_PODSTROM_ALERT, e.Bounds.X + 52, e.Bounds.Y + 1)
             End If
             e.Graphics.DrawImage(Form1.POSTUP_OPERACIA_FREZOVAT_ZAPICH_SMAL, e.Bounds.X + 69, e.Bounds.Y + 1)
-            e.Graphics.DrawString(Form1.POSTUP(ComboBox_POSTUP.SelectedIndex).OPERACIE_FREZA(e.Index).RETAZEC(0), New Font("Courier New", 10), Brushes.Black, e.Bounds.X + 102, e.Bounds.Y + 1)
+            e.Graphics.DrawString(Form1.POSTUP(ComboBox_POSTUP.SelectedIndex).OPERACIE_FREZA(e.Index).RETAZEC(0), POPIS_FONT, Brushes.Black, e.Bounds.X + 102, e.Bounds.Y + 1)
         End If
 
         If Form1.POSTUP(ComboBox_POSTUP.SelectedIndex).OPERACIE_FREZA(e.Index).OPERACIA = 40 Then
@@ -350,7 +352,7 @@ Partial Public Class Form_POSTUP
                 e.Graphics.DrawImage(Form1.POSTUP_OPERACIA_PODSTROM_ALERT, e.Bounds.X + 52, e.Bounds.Y + 1)
             End If
             e.Graphics.DrawImage(Form1.POSTUP_OPERACIA_FREZOVAT_ZAVIT_SMAL, e.Bounds.X + 69, e.Bounds.Y + 1)
-            e.Graphics.DrawString(Form1.POSTUP(ComboBox_POSTUP.SelectedIndex).OPERACIE_FREZA(e.Index).RETAZEC(0), New Font("Courier New", 10), Brushes.Black, e.Bounds.X + 102, e.Bounds.Y + 1)
+            e.Graphics.DrawString(Form1.POSTUP(ComboBox_POSTUP.SelectedIndex).OPERACIE_FREZA(e.Index).RETAZEC(0), POPIS_FONT, Brushes.Black, e.Bounds.X + 102, e.Bounds.Y + 1)
         End If
 
         If Form1.POSTUP(ComboBox_POSTUP.SelectedIndex).OPERACIE_FREZA(e.Index).OPERACIA = 100 Then
@@ -363,7 +365,7 @@ Partial Public Class Form_POSTUP
             Else
                 e.Graphics.DrawImage(Form1.POSTUP_POLOTOVAR_STROM_ALERT, e.Bounds.X + 1, e.Bounds.Y + 1)
             End If
-            e.Graphics.DrawString(Form1.POSTUP(ComboBox_POSTUP.SelectedIndex).OPERACIE_FREZA(e.Index).RETAZEC(0), New Font("Courier New", 10), Brushes.Black, e.Bounds.X + 18, e.Bounds.Y + 1)
+            e.Graphics.DrawString(Form1.POSTUP(ComboBox_POSTUP.SelectedIndex).OPERACIE_FREZA(e.Index).RETAZEC(0), POPIS_FONT, Brushes.Black, e.Bounds.X + 18, e.Bounds.Y + 1)
         End If
 
     End Sub
