@@ -92,11 +92,11 @@ Partial Public Class Form_POSTUP
                 If ListBox_POSTUP.SelectedIndex = -1 Then
                     ' NumericUpDown.Value throws ArgumentOutOfRangeException if the stored
                     ' diameter is outside the control's Minimum to Maximum range.
-                    Form_OPERACIE_FREZOVAT_ROVINU.NumericUpDown_priemer_nastroja.Value = POSTUP_PREDOSLI_NASTROJ(ListBox_POSTUP.Items.Count - 1).PRIEMER_PREDOSLEHO
+                    If POSTUP_PREDOSLI_NASTROJ(ListBox_POSTUP.Items.Count - 1).PRIEMER_PREDOSLEHO <> -1 Then Form_OPERACIE_FREZOVAT_ROVINU.NumericUpDown_priemer_nastroja.Value = POSTUP_PREDOSLI_NASTROJ(ListBox_POSTUP.Items.Count - 1).PRIEMER_PREDOSLEHO
                 End If
 
                 If ListBox_POSTUP.SelectedIndex <> -1 Then
-                    Form_OPERACIE_FREZOVAT_ROVINU.NumericUpDown_priemer_nastroja.Value = POSTUP_PREDOSLI_NASTROJ(ListBox_POSTUP.SelectedIndex).PRIEMER_PREDOSLEHO
+                    If POSTUP_PREDOSLI_NASTROJ(ListBox_POSTUP.SelectedIndex).PRIEMER_PREDOSLEHO <> -1 Then Form_OPERACIE_FREZOVAT_ROVINU.NumericUpDown_priemer_nastroja.Value = POSTUP_PREDOSLI_NASTROJ(ListBox_POSTUP.SelectedIndex).PRIEMER_PREDOSLEHO
                 End If
 
                 ''''''''' nastavenie potrebnych premennych ''''''''''''''''
@@ -132,13 +132,14 @@ Partial Public Class Form_POSTUP
                     Exit Sub
                 End If
                 If ListBox_POSTUP.SelectedIndex = -1 Then
-                    Form_OPERACIE_FR_ZAVIT.NumericUpDown_priemer_nastroja.Value = POSTUP_PREDOSLI_NASTROJ(ListBox_POSTUP.Items.Count - 1).PRIEMER_PREDOSLEHO
+                    If POSTUP_PREDOSLI_NASTROJ(ListBox_POSTUP.Items.Count - 1).PRIEMER_PREDOSLEHO <> -1 Then Form_OPERACIE_FR_ZAVIT.NumericUpDown_priemer_nastroja.Value = POSTUP_PREDOSLI_NASTROJ(ListBox_POSTUP.Items.Count - 1).PRIEMER_PREDOSLEHO
+                    Form_OPERACIE_FR_ZAVIT.NumericUpDown_pocet_stupani_nastroja.Value = POSTUP_PREDOSLI_NASTROJ(ListBox_POSTUP.Items.Count - 1).PRE_ZAVITOVU_POCET_STUPANI_PLATKU
                 End If
 
                 If ListBox_POSTUP.SelectedIndex <> -1 Then
-                    Form_OPERACIE_FR_ZAVIT.NumericUpDown_priemer_nastroja.Value = POSTUP_PREDOSLI_NASTROJ(ListBox_POSTUP.SelectedIndex).PRIEMER_PREDOSLEHO
-                    ' The pitch count is copied only when an entry is selected. With no selection
-                    ' the field keeps whatever value it had before.
+                    If POSTUP_PREDOSLI_NASTROJ(ListBox_POSTUP.SelectedIndex).PRIEMER_PREDOSLEHO <> -1 Then Form_OPERACIE_FR_ZAVIT.NumericUpDown_priemer_nastroja.Value = POSTUP_PREDOSLI_NASTROJ(ListBox_POSTUP.SelectedIndex).PRIEMER_PREDOSLEHO
+                    ' The pitch count is copied from the selected entry here, and from the last
+                    ' entry when nothing is selected.
                     Form_OPERACIE_FR_ZAVIT.NumericUpDown_pocet_stupani_nastroja.Value = POSTUP_PREDOSLI_NASTROJ(ListBox_POSTUP.SelectedIndex).PRE_ZAVITOVU_POCET_STUPANI_PLATKU
                 End If
 
@@ -170,13 +171,13 @@ Partial Public Class Form_POSTUP
                 End If
 
                 If ListBox_POSTUP.SelectedIndex = -1 Then
-                    Form_OPERACIE_ZAPICH.NumericUpDown_priemer_nastroja.Value = POSTUP_PREDOSLI_NASTROJ(ListBox_POSTUP.Items.Count - 1).PRIEMER_PREDOSLEHO
+                    If POSTUP_PREDOSLI_NASTROJ(ListBox_POSTUP.Items.Count - 1).PRIEMER_PREDOSLEHO <> -1 Then Form_OPERACIE_ZAPICH.NumericUpDown_priemer_nastroja.Value = POSTUP_PREDOSLI_NASTROJ(ListBox_POSTUP.Items.Count - 1).PRIEMER_PREDOSLEHO
                     Form_OPERACIE_ZAPICH.NumericUpDown_dlzka_ostria.Value = POSTUP_PREDOSLI_NASTROJ(ListBox_POSTUP.Items.Count - 1).VYSKA_OSTRIA_T_FREZY
                 End If
 
 
                 If ListBox_POSTUP.SelectedIndex <> -1 Then
-                    Form_OPERACIE_ZAPICH.NumericUpDown_priemer_nastroja.Value = POSTUP_PREDOSLI_NASTROJ(ListBox_POSTUP.SelectedIndex).PRIEMER_PREDOSLEHO
+                    If POSTUP_PREDOSLI_NASTROJ(ListBox_POSTUP.SelectedIndex).PRIEMER_PREDOSLEHO <> -1 Then Form_OPERACIE_ZAPICH.NumericUpDown_priemer_nastroja.Value = POSTUP_PREDOSLI_NASTROJ(ListBox_POSTUP.SelectedIndex).PRIEMER_PREDOSLEHO
                     Form_OPERACIE_ZAPICH.NumericUpDown_dlzka_ostria.Value = POSTUP_PREDOSLI_NASTROJ(ListBox_POSTUP.SelectedIndex).VYSKA_OSTRIA_T_FREZY
                 End If
 
@@ -263,7 +264,7 @@ Partial Public Class Form_POSTUP
 
         ' The captions above are always refreshed. The operation-name box is filled only when this
         ' flag is False, so when it is True the name already in the box is kept.
-        If Form1.FORMULAR_OPERACIA_VRTANIE_NAVRTAVANIE_UPRAVA = True Then
+        If Form1.FORMULAR_OPERACIA_VRTANIE_ZAVITOVANIE_UPRAVA = True Then
             Exit Sub
         End If
 
