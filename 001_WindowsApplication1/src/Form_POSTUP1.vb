@@ -1,6 +1,8 @@
 Partial Public Class Form_POSTUP
     Inherits System.Windows.Forms.Form
 
+    Private Shared ReadOnly POLOZKA_FONT As New Font("Courier New", 8)
+
 
     Private Sub ComboBox2_DrawItem(ByVal sender As Object, ByVal e As System.Windows.Forms.DrawItemEventArgs)
 
@@ -11,22 +13,22 @@ Partial Public Class Form_POSTUP
             If e.Index = 0 Then
                 e.Graphics.DrawImage(Form1.CHLADENIE_ZIADNE, e.Bounds.X + 1, e.Bounds.Y + 1)
                 ' The text starts 20 px right of the item so the icon drawn at X + 1 has room.
-                e.Graphics.DrawString("Žiadne", New Font("Courier New", 8), Brushes.Black, e.Bounds.X + 20, e.Bounds.Y, StringFormat.GenericDefault)
+                e.Graphics.DrawString("Žiadne", POLOZKA_FONT, Brushes.Black, e.Bounds.X + 20, e.Bounds.Y, StringFormat.GenericDefault)
 
             End If
             If e.Index = 1 Then
                 e.Graphics.DrawImage(Form1.CHLADENIE_VODA, e.Bounds.X + 1, e.Bounds.Y + 1)
-                e.Graphics.DrawString("Prúdom vody", New Font("Courier New", 8), Brushes.Black, e.Bounds.X + 20, e.Bounds.Y, StringFormat.GenericDefault)
+                e.Graphics.DrawString("Prúdom vody", POLOZKA_FONT, Brushes.Black, e.Bounds.X + 20, e.Bounds.Y, StringFormat.GenericDefault)
 
             End If
             If e.Index = 2 Then
                 e.Graphics.DrawImage(Form1.CHLADENIE_VNUTORNE, e.Bounds.X + 1, e.Bounds.Y + 1)
-                e.Graphics.DrawString("Vnútorné chladenie", New Font("Courier New", 8), Brushes.Black, e.Bounds.X + 20, e.Bounds.Y, StringFormat.GenericDefault)
+                e.Graphics.DrawString("Vnútorné chladenie", POLOZKA_FONT, Brushes.Black, e.Bounds.X + 20, e.Bounds.Y, StringFormat.GenericDefault)
 
             End If
             If e.Index = 3 Then
                 e.Graphics.DrawImage(Form1.CHLADENIE_VZDUCH, e.Bounds.X + 1, e.Bounds.Y + 1)
-                e.Graphics.DrawString("Chladenie vzduchom", New Font("Courier New", 8), Brushes.Black, e.Bounds.X + 20, e.Bounds.Y, StringFormat.GenericDefault)
+                e.Graphics.DrawString("Chladenie vzduchom", POLOZKA_FONT, Brushes.Black, e.Bounds.X + 20, e.Bounds.Y, StringFormat.GenericDefault)
 
             End If
 
@@ -55,12 +57,12 @@ Partial Public Class Form_POSTUP
 
             If e.Index = 0 Then
                 e.Graphics.DrawImage(Form1.OTACKY_PRAVE, e.Bounds.X + 1, e.Bounds.Y + 1)
-                e.Graphics.DrawString("Dopredu", New Font("Courier New", 8), Brushes.Black, e.Bounds.X + 20, e.Bounds.Y, StringFormat.GenericDefault)
+                e.Graphics.DrawString("Dopredu", POLOZKA_FONT, Brushes.Black, e.Bounds.X + 20, e.Bounds.Y, StringFormat.GenericDefault)
 
             End If
             If e.Index = 1 Then
                 e.Graphics.DrawImage(Form1.OTACKY_LAVE, e.Bounds.X + 1, e.Bounds.Y + 1)
-                e.Graphics.DrawString("Dozadu", New Font("Courier New", 8), Brushes.Black, e.Bounds.X + 20, e.Bounds.Y, StringFormat.GenericDefault)
+                e.Graphics.DrawString("Dozadu", POLOZKA_FONT, Brushes.Black, e.Bounds.X + 20, e.Bounds.Y, StringFormat.GenericDefault)
 
             End If
 
