@@ -38,7 +38,8 @@ Public Class Form_PROFIL
         string_profil = "[" & e.Index & "] L[" & FormatNumber(Form1.PROFIL(e.Index).DLZKA_PROFILU, 2) & "]"
         velkost = New SizeF
         ' The label width sets where the icon goes: a 120 px label puts the icon at x = 130.
-        velkost = e.Graphics.MeasureString(string_profil, New Font("Courier New", 8))
+        Using pismo As New Font("Courier New", 8)
+        velkost = e.Graphics.MeasureString(string_profil, pismo)
         velkost_LABEL_A = velkost.Width
 
         ' A profile counts as closed when its first object has both start and end points used.
@@ -48,7 +49,8 @@ Public Class Form_PROFIL
         Else
             je_kruhovy = False
         End If
-        e.Graphics.DrawString("[" & e.Index & "] L[" & FormatNumber(Form1.PROFIL(e.Index).DLZKA_PROFILU, 2) & "]", New Font("Courier New", 8), Brushes.Black, 0, e.Bounds.Y)
+        e.Graphics.DrawString("[" & e.Index & "] L[" & FormatNumber(Form1.PROFIL(e.Index).DLZKA_PROFILU, 2) & "]", pismo, Brushes.Black, 0, e.Bounds.Y)
+        End Using
 
         If je_kruhovy Then
             e.Graphics.DrawImage(Form1.IKONA_NEKONECNY_PROFIL, velkost_LABEL_A + 10, e.Bounds.Y)
