@@ -106,19 +106,21 @@ Public Class Form_SCALE
         Dim original_identifikator_id As Integer = Form1.FORMULAR_ZMENA_MIERKY_INDENTIFIKATORY_ID(e.Index)
         Dim typ_id As Integer = Form1.TYP_OBJEKTU_PODLA_ID(original_identifikator_id)
 
+        Using pismo As New Font("Courier New", 8)
         If typ_id = 0 Then
             e.Graphics.DrawImage(Form1.IKONA_SELECTED_POINT, e.Bounds.X + 1, e.Bounds.Y + 1)
             ' Text starts 16 px in to leave room for the icon drawn at +1.
-            e.Graphics.DrawString(Form1.PREKLAD_SKICA_BOD, New Font("Courier New", 8), Brushes.Black, CSng(e.Bounds.X + 16), CSng(e.Bounds.Y + 1))
+            e.Graphics.DrawString(Form1.PREKLAD_SKICA_BOD, pismo, Brushes.Black, CSng(e.Bounds.X + 16), CSng(e.Bounds.Y + 1))
         End If
         If typ_id = 1 Then
             e.Graphics.DrawImage(Form1.IKONA_SELECTED_LINE, e.Bounds.X + 1, e.Bounds.Y + 1)
-            e.Graphics.DrawString(Form1.PREKLAD_SKICA_USECKA, New Font("Courier New", 8), Brushes.Black, CSng(e.Bounds.X + 16), CSng(e.Bounds.Y + 1))
+            e.Graphics.DrawString(Form1.PREKLAD_SKICA_USECKA, pismo, Brushes.Black, CSng(e.Bounds.X + 16), CSng(e.Bounds.Y + 1))
         End If
         If typ_id = 2 Then
             e.Graphics.DrawImage(Form1.IKONA_SELECTED_C, e.Bounds.X + 1, e.Bounds.Y + 1)
-            e.Graphics.DrawString(Form1.PREKLAD_SKICA_OBLUK, New Font("Courier New", 8), Brushes.Black, CSng(e.Bounds.X + 16), CSng(e.Bounds.Y + 1))
+            e.Graphics.DrawString(Form1.PREKLAD_SKICA_OBLUK, pismo, Brushes.Black, CSng(e.Bounds.X + 16), CSng(e.Bounds.Y + 1))
         End If
+        End Using
     End Sub
 
     Private Sub NumericUpDown1_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NumericUpDown1.ValueChanged
