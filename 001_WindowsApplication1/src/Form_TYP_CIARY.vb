@@ -42,6 +42,7 @@ Public Class Form_TYP_CIARY
 
         Dim liv_farba_brush As New SolidBrush(Form1.FARBA_POZADIA)
         liv_grafika.FillRectangle(liv_farba_brush, 0, 0, 150, 150)
+        liv_farba_brush.Dispose()
 
         Dim liv_pen_ciary As New Pen(X.FARBA, X.HRUBKA)
         liv_pen_ciary.DashStyle = X.STYL
@@ -49,10 +50,13 @@ Public Class Form_TYP_CIARY
         liv_grafika.DrawRectangle(liv_pen_ciary, 10, 10, 50, 50)
         liv_grafika.DrawEllipse(liv_pen_ciary, 20, 20, 100, 100)
         liv_grafika.DrawLine(liv_pen_ciary, 135, 20, 135, 135)
+        liv_pen_ciary.Dispose()
 
         ' The preview is drawn straight onto the panel and not in a Paint handler, so each change
         ' handler calls this method again. The 150 x 150 bitmap matches Panel2's size.
-        Panel2.CreateGraphics.DrawImage(liv_bitmapa, 0, 0)
+        Using liv_grafika_panel As Graphics = Panel2.CreateGraphics()
+            liv_grafika_panel.DrawImage(liv_bitmapa, 0, 0)
+        End Using
 
         liv_bitmapa.Dispose()
         liv_grafika.Dispose()
