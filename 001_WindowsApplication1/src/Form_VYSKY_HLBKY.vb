@@ -72,10 +72,14 @@ Public Class Form_VYSKY_HLBKY
                 Dim H2 As Double = VSTUP.UBYTOK_NA_ZABER * FAKTOR_NA_VYSKU
                 gr.FillRectangle(Brushes.Red, Single.Parse(X2), Single.Parse(Y2), Single.Parse(W2), Single.Parse(H2))
                 ' The green outline keeps adjacent red bands visually separate.
-                gr.DrawRectangle(New Pen(Color.LimeGreen, 1), Single.Parse(X2), Single.Parse(Y2), Single.Parse(W2), Single.Parse(H2))
+                Using PERO As New Pen(Color.LimeGreen, 1)
+                    gr.DrawRectangle(PERO, Single.Parse(X2), Single.Parse(Y2), Single.Parse(W2), Single.Parse(H2))
+                End Using
             Next
 
-            Panel1.CreateGraphics.DrawImage(bm, 0, 0)
+            Dim STARY_OBRAZOK As Image = Panel1.BackgroundImage
+            Panel1.BackgroundImage = New Bitmap(bm)
+            If STARY_OBRAZOK IsNot Nothing Then STARY_OBRAZOK.Dispose()
             bm.Dispose()
             gr.Dispose()
 
