@@ -821,23 +821,23 @@ Public Class Form_coordinate_point_dialog
                 Form1.FORMULAR_DEFINICA_BODU_KLAVESNICOU_BOD = BOD_B
                 Form1.FORMULAR_DEFINICA_BODU_KLAVESNICOU_BOD_DEFINOVANY = True
 
-                N_BOD.X = 1000
+                N_BOD.X = BOD_A.X + 1000
                 N_BOD.Y = BOD_A.Y
                 N_USECKA_X_PLUS_AXIS = Form1.PRIAMKA_Z_DVOCH_BODOV(BOD_A, N_BOD)
                 Form1.FORMULAR_DEFINICA_BODU_X_PLUS_PLANE_AXIS = N_USECKA_X_PLUS_AXIS
 
-                N_BOD.X = -1000
+                N_BOD.X = BOD_A.X - 1000
                 N_BOD.Y = BOD_A.Y
                 N_USECKA_X_MINUS_AXIS = Form1.PRIAMKA_Z_DVOCH_BODOV(BOD_A, N_BOD)
                 Form1.FORMULAR_DEFINICA_BODU_X_MINUS_PLANE_AXIS = N_USECKA_X_MINUS_AXIS
 
                 N_BOD.X = BOD_A.X
-                N_BOD.Y = 1000
+                N_BOD.Y = BOD_A.Y + 1000
                 N_USECKA_Y_PLUS_AXIS = Form1.PRIAMKA_Z_DVOCH_BODOV(BOD_A, N_BOD)
                 Form1.FORMULAR_DEFINICA_BODU_Y_PLUS_PLANE_AXIS = N_USECKA_Y_PLUS_AXIS
 
                 N_BOD.X = BOD_A.X
-                N_BOD.Y = -1000
+                N_BOD.Y = BOD_A.Y - 1000
                 N_USECKA_Y_MINUS_AXIS = Form1.PRIAMKA_Z_DVOCH_BODOV(BOD_A, N_BOD)
                 Form1.FORMULAR_DEFINICA_BODU_Y_MINUS_PLANE_AXIS = N_USECKA_Y_MINUS_AXIS
 
@@ -909,23 +909,23 @@ Public Class Form_coordinate_point_dialog
                 Form1.FORMULAR_DEFINICA_BODU_KLAVESNICOU_BOD = BOD_B
                 Form1.FORMULAR_DEFINICA_BODU_KLAVESNICOU_BOD_DEFINOVANY = True
 
-                N_BOD.X = 1000
+                N_BOD.X = BOD_A.X + 1000
                 N_BOD.Y = BOD_A.Y
                 N_USECKA_X_PLUS_AXIS = Form1.PRIAMKA_Z_DVOCH_BODOV(BOD_A, N_BOD)
                 Form1.FORMULAR_DEFINICA_BODU_X_PLUS_PLANE_AXIS = N_USECKA_X_PLUS_AXIS
 
-                N_BOD.X = -1000
+                N_BOD.X = BOD_A.X - 1000
                 N_BOD.Y = BOD_A.Y
                 N_USECKA_X_MINUS_AXIS = Form1.PRIAMKA_Z_DVOCH_BODOV(BOD_A, N_BOD)
                 Form1.FORMULAR_DEFINICA_BODU_X_MINUS_PLANE_AXIS = N_USECKA_X_MINUS_AXIS
 
                 N_BOD.X = BOD_A.X
-                N_BOD.Y = 1000
+                N_BOD.Y = BOD_A.Y + 1000
                 N_USECKA_Y_PLUS_AXIS = Form1.PRIAMKA_Z_DVOCH_BODOV(BOD_A, N_BOD)
                 Form1.FORMULAR_DEFINICA_BODU_Y_PLUS_PLANE_AXIS = N_USECKA_Y_PLUS_AXIS
 
                 N_BOD.X = BOD_A.X
-                N_BOD.Y = -1000
+                N_BOD.Y = BOD_A.Y - 1000
                 N_USECKA_Y_MINUS_AXIS = Form1.PRIAMKA_Z_DVOCH_BODOV(BOD_A, N_BOD)
                 Form1.FORMULAR_DEFINICA_BODU_Y_MINUS_PLANE_AXIS = N_USECKA_Y_MINUS_AXIS
 
