@@ -695,6 +695,10 @@ Public Class Form_detekovane_klikom
         End If
         ' ========================================================================================================
 
+        ' The drawing branches below read the selected row without their own check, so with no
+        ' row selected (an empty list) nothing is applied and the dialog stays open.
+        If ListBox1.SelectedIndex = -1 Then Exit Sub
+
         ' ============= KRESLENIE USECKY NA POZADI ====================
         If Form1.DEFINICIA_BODU_KLIKOM_RETAZEC_VSTUPU = "KRESLENIE_USECKY_NX" Then
             ' Chains segments. With more than one element, the picked point starts the last
@@ -945,8 +949,9 @@ Public Class Form_detekovane_klikom
         If Form1.DEFINICIA_BODU_KLIKOM_POLE_BODOV_V_LIST_BOXE(e.Index).Popis = "PLANE_POINT" Then e.Graphics.DrawImage(Form1.PLANE_POINT_DETECTED, e.Bounds.X + 1, e.Bounds.Y + 1, 16, 16)
 
         popis = Form1.DEFINICIA_BODU_KLIKOM_POLE_BODOV_V_LIST_BOXE(e.Index).Popis
+        Using pismoPopis As New Font("Courier New", 10, FontStyle.Bold), pismo As New Font("Courier New", 12)
         e.Graphics.DrawString(popis, _
-                            New Font("Courier New", 10, FontStyle.Bold), _
+                            pismoPopis, _
                             Brushes.Black, _
                             e.Bounds.X + 20, _
                             e.Bounds.Y + 0)
@@ -956,23 +961,24 @@ Public Class Form_detekovane_klikom
         copy = "X=: " & Form1.DEFINICIA_BODU_KLIKOM_POLE_BODOV_V_LIST_BOXE(e.Index).X
 
         e.Graphics.DrawString(copy, _
-                              New Font("Courier New", 12), _
+                              pismo, _
                               Brushes.Black, _
                               e.Bounds.X + 20, _
                               e.Bounds.Y + 12)
         Dim ddd As String
         ddd = ("Y=: " & Form1.DEFINICIA_BODU_KLIKOM_POLE_BODOV_V_LIST_BOXE(e.Index).Y)
         e.Graphics.DrawString(ddd, _
-                        New Font("Courier New", 12), _
+                        pismo, _
                         Brushes.Black, _
                         e.Bounds.X + 20, _
                         e.Bounds.Y + 24)
         ID = "ID=: " & Form1.DEFINICIA_BODU_KLIKOM_POLE_BODOV_V_LIST_BOXE(e.Index).ID
         e.Graphics.DrawString(ID, _
-                     New Font("Courier New", 12), _
+                     pismo, _
                      Brushes.Black, _
                      e.Bounds.X + 20, _
                      e.Bounds.Y + 36)
+        End Using
 
     End Sub
     ''' <summary>
@@ -982,6 +988,7 @@ Public Class Form_detekovane_klikom
     ''' selected row.
     ''' </summary>
     Public Sub ListBox1_Click(ByVal sender As Object, ByVal e As EventArgs) Handles ListBox1.Click
+        If ListBox1.SelectedIndex = -1 Then Exit Sub
         ' ============= KRESLENIE USECKY NA POZADI ====================
         If Form1.DEFINICIA_BODU_KLIKOM_RETAZEC_VSTUPU = "KRESLENIE_USECKY_NX" Then
             ' This branch and the circle branches do not call KRESLIC themselves. Their redraw
