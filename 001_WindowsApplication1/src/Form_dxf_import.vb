@@ -8,7 +8,7 @@ Public Class Form_dxf_import
     ''' Indices of the selected list items in ascending order. Rebuilt on every selection change and
     ''' read by KRESLIC_DXF_IMPORT.
     ''' </summary>
-    Private VYBRANE_INDEXI() As Integer
+    Private VYBRANE_INDEXI() As Integer = {}
     ''' <summary>
     ''' S.X and S.Y are the panel pixel where the drawing origin is placed. Dragging moves this
     ''' point.
@@ -53,9 +53,14 @@ Public Class Form_dxf_import
 
             X = ROZM.MAX_X - ROZM.MIN_X
             Y = ROZM.MAX_Y - ROZM.MIN_Y
-            ' Only the width is fitted: 100 drawing units across a 389 px panel gives 3.89 px per
-            ' unit. If the bounds have zero width, this Double division gives Infinity.
-            S.Mierka = (Panel1.Width / X)
+            ' The width is fitted: 100 drawing units across a 389 px panel gives 3.89 px per
+            ' unit. If the bounds have zero width, the height is fitted instead; with no extent
+            ' at all the previous scale stays.
+            If X > 0 Then
+                S.Mierka = (Panel1.Width / X)
+            ElseIf Y > 0 Then
+                S.Mierka = (Panel1.Height / Y)
+            End If
 
             Dim obrazok_graf As New Bitmap(Panel1.Width, Panel1.Height)
             Dim g As Graphics = Graphics.FromImage(obrazok_graf)
@@ -65,30 +70,33 @@ Public Class Form_dxf_import
 
             g.Clear(Color.Black)
 
+            ' A file without entries has nothing to select, so the message is drawn before the loop.
+            If Form1.FORMULAR_IMPORT_DXF_IMPORTED_DATA_FOR_VIEW_PORT.Length() - 1 = -1 Then
+                Using PISMO As New Font("Courier New", 12)
+                    g.DrawString(Form1.PREKLAD_DXF_IMPORT_GRAFIKA_TEXT_NIEJE_ZIADNA_GEOMETRIA, PISMO, Brushes.Yellow, 0, 0) 'nepripajane data z indexu 
+                End Using
+            End If
+            ' With no selection the loop body never runs and the panel is just cleared to black.
             For I = 0 To VYBRANE_INDEXI.Length - 1
-                ' Only reached when something is selected. With no selection the loop body never
-                ' runs and the panel is just cleared to black.
-                If Form1.FORMULAR_IMPORT_DXF_IMPORTED_DATA_FOR_VIEW_PORT.Length() - 1 = -1 Then
-                    g.DrawString(Form1.PREKLAD_DXF_IMPORT_GRAFIKA_TEXT_NIEJE_ZIADNA_GEOMETRIA, New Font("Courier New", 12), Brushes.Yellow, 0, 0) 'nepripajane data z indexu 
-                    Exit For
-                End If
-                For Z = 0 To Form1.FORMULAR_IMPORT_DXF_IMPORTED_DATA_FOR_VIEW_PORT(I).L.Length() - 1
+                For Z = 0 To Form1.FORMULAR_IMPORT_DXF_IMPORTED_DATA_FOR_VIEW_PORT(VYBRANE_INDEXI(I)).L.Length() - 1
                     Dim A As Form1.USECKA
-                    A = Form1.FORMULAR_IMPORT_DXF_IMPORTED_DATA_FOR_VIEW_PORT(I).L(Z)
+                    A = Form1.FORMULAR_IMPORT_DXF_IMPORTED_DATA_FOR_VIEW_PORT(VYBRANE_INDEXI(I)).L(Z)
                     ' The Y value is subtracted because screen Y grows downward.
-                    g.DrawLine(New Pen(Brushes.White), Single.Parse(S.X + S.X_Posun + OTOC_DXF(A.X1, A.Y1, S.Mierka, S.X_Posun, S.Y_Posun).X_new), Single.Parse(S.Y - S.Y_Posun - OTOC_DXF(A.X1, A.Y1, S.Mierka, S.X_Posun, S.Y_Posun).Y_new), Single.Parse(S.X + S.X_Posun + OTOC_DXF(A.X2, A.Y2, S.Mierka, S.X_Posun, S.Y_Posun).X_new), Single.Parse(S.Y - S.Y_Posun - OTOC_DXF(A.X2, A.Y2, S.Mierka, S.X_Posun, S.Y_Posun).Y_new))
+                    g.DrawLine(Pens.White, Single.Parse(S.X + S.X_Posun + OTOC_DXF(A.X1, A.Y1, S.Mierka, S.X_Posun, S.Y_Posun).X_new), Single.Parse(S.Y - S.Y_Posun - OTOC_DXF(A.X1, A.Y1, S.Mierka, S.X_Posun, S.Y_Posun).Y_new), Single.Parse(S.X + S.X_Posun + OTOC_DXF(A.X2, A.Y2, S.Mierka, S.X_Posun, S.Y_Posun).X_new), Single.Parse(S.Y - S.Y_Posun - OTOC_DXF(A.X2, A.Y2, S.Mierka, S.X_Posun, S.Y_Posun).Y_new))
                 Next
-                For Z = 0 To Form1.FORMULAR_IMPORT_DXF_IMPORTED_DATA_FOR_VIEW_PORT(I).K.Length() - 1
+                For Z = 0 To Form1.FORMULAR_IMPORT_DXF_IMPORTED_DATA_FOR_VIEW_PORT(VYBRANE_INDEXI(I)).K.Length() - 1
                     Dim A As Form1.KRUH
-                    A = Form1.FORMULAR_IMPORT_DXF_IMPORTED_DATA_FOR_VIEW_PORT(I).K(Z)
+                    A = Form1.FORMULAR_IMPORT_DXF_IMPORTED_DATA_FOR_VIEW_PORT(VYBRANE_INDEXI(I)).K(Z)
 
                     ' DrawArc takes the top-left corner of the bounding square: centre minus
                     ' radius, with side 2 x radius. Radius 5 at 3.89 px per unit gives a 38.9 px
                     ' square. The sweep is negated because GDI+ angles run clockwise on screen.
-                    g.DrawArc(New Pen(Brushes.White), Single.Parse(S.X + S.X_Posun + OTOC_DXF(A.X, A.Y, S.Mierka, S.X_Posun, S.Y_Posun).X_new) - Single.Parse(A.Polomer * S.Mierka), Single.Parse(S.Y - S.Y_Posun - OTOC_DXF(A.X, A.Y, S.Mierka, S.X_Posun, S.Y_Posun).Y_new) - Single.Parse(A.Polomer * S.Mierka), Single.Parse(A.Polomer * S.Mierka * 2), Single.Parse(A.Polomer * S.Mierka * 2), Single.Parse(A.START_UHOL - S.Uhol), Single.Parse(-A.rozstupovy_uhol))
+                    g.DrawArc(Pens.White, Single.Parse(S.X + S.X_Posun + OTOC_DXF(A.X, A.Y, S.Mierka, S.X_Posun, S.Y_Posun).X_new) - Single.Parse(A.Polomer * S.Mierka), Single.Parse(S.Y - S.Y_Posun - OTOC_DXF(A.X, A.Y, S.Mierka, S.X_Posun, S.Y_Posun).Y_new) - Single.Parse(A.Polomer * S.Mierka), Single.Parse(A.Polomer * S.Mierka * 2), Single.Parse(A.Polomer * S.Mierka * 2), Single.Parse(A.START_UHOL - S.Uhol), Single.Parse(-A.rozstupovy_uhol))
                 Next
             Next
-            Panel1.CreateGraphics().DrawImage(obrazok_graf, 0, 0)
+            Using gPanel As Graphics = Panel1.CreateGraphics()
+                gPanel.DrawImage(obrazok_graf, 0, 0)
+            End Using
 
             obrazok_graf.Dispose()
             g.Dispose()
