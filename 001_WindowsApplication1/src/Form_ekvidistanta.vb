@@ -46,7 +46,9 @@ Public Class Form_ekvidistanta
         ' The text is measured only so the icon can be drawn 10 px after it. The string and font
         ' here must match the DrawString call below, or the icon will overlap the text or leave a
         ' gap.
-        local_vel = e.Graphics.MeasureString(local_text, New Font("Courier New", 8))
+        Using local_font As New Font("Courier New", 8)
+            local_vel = e.Graphics.MeasureString(local_text, local_font)
+        End Using
         local_S = CInt(local_vel.Width)
 
 
@@ -59,8 +61,10 @@ Public Class Form_ekvidistanta
             local_nekonecny = False
         End If
 
-        e.Graphics.DrawString("[" & e.Index & "]" & _
-        " L[" & FormatNumber(Form1.EKVIDISTANTA_VSTUPNE_PROFILY(e.Index).DLZKA_PROFILU, 2) & "]", New Font("Courier New", 8), Brushes.Black, 0, e.Bounds.Y)
+        Using local_font As New Font("Courier New", 8)
+            e.Graphics.DrawString("[" & e.Index & "]" & _
+            " L[" & FormatNumber(Form1.EKVIDISTANTA_VSTUPNE_PROFILY(e.Index).DLZKA_PROFILU, 2) & "]", local_font, Brushes.Black, 0, e.Bounds.Y)
+        End Using
 
         If local_nekonecny = True Then e.Graphics.DrawImage(Form1.IKONA_NEKONECNY_PROFIL, local_S + 10, e.Bounds.Y)
         If local_nekonecny = False Then e.Graphics.DrawImage(Form1.IKONA_OBYCAJNY_PROFIL, local_S + 10, e.Bounds.Y)
