@@ -172,14 +172,15 @@ Partial Public Class Form_geometria_z_textu
 
             'LEN BODY PRE SKORAVANIE
 
-            Dim VACIE_BODY(TextPath.PathPoints.Length - 1) As Form1.B
+            Dim VACIE_BODY(TextPath.PointCount - 1) As Form1.B
 
             ' The copied points are sorted next by X descending, so index 0 holds the rightmost
             ' point of the text and its X is the text's width from the origin.
-            For T = 0 To TextPath.PathPoints.Length - 1 Step 1
+            For T = 0 To TextPath.PointCount - 1 Step 1
                 VACIE_BODY(T).X = TextPath.PathPoints(T).X
                 VACIE_BODY(T).Y = TextPath.PathPoints(T).Y
             Next
+            TextPath.Dispose()
 
 
             ' ZORADZ VACIE_BODY PODLA X
@@ -189,7 +190,7 @@ Partial Public Class Form_geometria_z_textu
 
             ' TEXT JE PRILIS DLHY -> UPOZORNI UZIVATELA
 
-            If PROFIL_L < VACIE_BODY(0).X Then
+            If VACIE_BODY.Length > 0 AndAlso PROFIL_L < VACIE_BODY(0).X Then
 
 
                 MsgBox(Form1.PREKLAD_GEOMETRIA_Z_TEXTU_MSG_TEXT_JE_DLZSI_AKO_PROFIL)
