@@ -175,6 +175,9 @@ Public Class Form_kolmica_na_priamku
 
 
     Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button_ok.Click
+        If Form1.KOLMICA_NA_PRIAMKU_USECKA_PRE_KOLMICU_SELEKTOVANA = False Then
+            Exit Sub
+        End If
         ' The join routine takes a list, so the single result is wrapped in a one-element array.
         Dim LISTA_PRIAMOK(0) As Form1.USECKA
         LISTA_PRIAMOK(0) = Form1.KOLMICA_VYSLEDOK
