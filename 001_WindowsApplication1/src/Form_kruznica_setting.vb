@@ -164,6 +164,7 @@ Public Class Form_kruznica_setting
 
     Private Sub ComboBox1_TYP_CIARY_DrawItem(sender As System.Object, e As System.Windows.Forms.DrawItemEventArgs) Handles ComboBox1_TYP_CIARY.DrawItem
         e.DrawBackground() 'Nakreslenie pozadia
+        If e.Index < 0 Then Exit Sub
         ' Text starts at x = 60 to leave room for the 55-pixel sample line drawn below.
         e.Graphics.DrawString(ComboBox1_TYP_CIARY.Items.Item(e.Index), e.Font, Brushes.Black, 60, e.Bounds.Y, StringFormat.GenericDefault)
         Dim solidpen As New Pen(Brushes.Black, 1.0F)
