@@ -23,8 +23,10 @@ Public Class Form_n_hran
         Form1.FORMULAR_N_UHOLNIK_TYP = 2
 
         ' N_HRAN reads the type from Form1.FORMULAR_N_UHOLNIK_TYP, so it must be set above first.
-        Form1.FORMULAR_N_UHOLNIK_OBJEKT = Form1.N_HRAN(Form1.FORMULAR_N_UHOLNIK_STRED_BOD, Form1.FORMULAR_N_UHOLNIK_START_BOD, CInt(NumericUpDown1.Value), Form1.FORMULAR_N_UHOLNIK_TYP)
-        Form1.KRESLIC()
+        If Form1.FORMULAR_N_UHOLNIK_START_BOD_DEFINOVANY = True And Form1.FORMULAR_N_UHOLNIK_STRED_BOD_DEFINOVANY = True Then
+            Form1.FORMULAR_N_UHOLNIK_OBJEKT = Form1.N_HRAN(Form1.FORMULAR_N_UHOLNIK_STRED_BOD, Form1.FORMULAR_N_UHOLNIK_START_BOD, CInt(NumericUpDown1.Value), Form1.FORMULAR_N_UHOLNIK_TYP)
+            Form1.KRESLIC()
+        End If
     End Sub
 
     Private Sub Panel_N_HRAN_TYP1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Panel_N_HRAN_TYP1.Click
@@ -32,8 +34,10 @@ Public Class Form_n_hran
         Panel_N_HRAN_TYP2.BackgroundImage = Form1.DRAW_N_TYPE2_OFF
         Form1.FORMULAR_N_UHOLNIK_TYP = 1
 
-        Form1.FORMULAR_N_UHOLNIK_OBJEKT = Form1.N_HRAN(Form1.FORMULAR_N_UHOLNIK_STRED_BOD, Form1.FORMULAR_N_UHOLNIK_START_BOD, CInt(NumericUpDown1.Value), Form1.FORMULAR_N_UHOLNIK_TYP)
-        Form1.KRESLIC()
+        If Form1.FORMULAR_N_UHOLNIK_START_BOD_DEFINOVANY = True And Form1.FORMULAR_N_UHOLNIK_STRED_BOD_DEFINOVANY = True Then
+            Form1.FORMULAR_N_UHOLNIK_OBJEKT = Form1.N_HRAN(Form1.FORMULAR_N_UHOLNIK_STRED_BOD, Form1.FORMULAR_N_UHOLNIK_START_BOD, CInt(NumericUpDown1.Value), Form1.FORMULAR_N_UHOLNIK_TYP)
+            Form1.KRESLIC()
+        End If
     End Sub
 
     Private Sub NumericUpDown1_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NumericUpDown1.ValueChanged
