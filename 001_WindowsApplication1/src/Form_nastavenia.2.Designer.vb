@@ -2079,7 +2079,7 @@ Partial Class Form_NASTAVENIA
         '
         'NumericUpDown_cas_po_poslednom_vykresleni
         '
-        Me.NumericUpDown_cas_po_poslednom_vykresleni.Increment = New Decimal(New Integer() {1, 0, 0, 327680})
+        Me.NumericUpDown_cas_po_poslednom_vykresleni.Increment = New Decimal(New Integer() {1, 0, 0, 0})
         Me.NumericUpDown_cas_po_poslednom_vykresleni.Location = New System.Drawing.Point(269, 78)
         Me.NumericUpDown_cas_po_poslednom_vykresleni.Maximum = New Decimal(New Integer() {10000, 0, 0, 0})
         Me.NumericUpDown_cas_po_poslednom_vykresleni.Minimum = New Decimal(New Integer() {1, 0, 0, 0})
