@@ -125,6 +125,8 @@ Public Class Form_obluk_start_bodom_a_stredom
 
     Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button_ok.Click
 
+        If Not (My.Forms.Form1.FORMULAR_C_START_BODOM_A_STREDOM_START_BOD_DEFINOVANY And My.Forms.Form1.FORMULAR_C_START_BODOM_A_STREDOM_STRED_BOD_DEFINOVANY) Then Exit Sub
+
         Dim kr As WindowsApplication1.Form1.KRUH
         ' The OK button takes the last stored preview result.
         kr = My.Forms.Form1.FORMULAR_C_START_BODOM_A_STREDOM_VYSLEDOK
