@@ -1,4 +1,6 @@
 Public Class Form_obluk_useckou
+    Private NAHLAD_ZOBRAZENY As Boolean = False
+
     Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
         Me.Close()
     End Sub
@@ -13,6 +15,11 @@ Public Class Form_obluk_useckou
         Form1.FORMULAR_KRUZNICA_PRIAMKOV_USECKA_DEFINOVANA = False
         Form1.FORMULAR_KRUZNICA_PRIAMKOV_USECKA = Nothing
         Form1.FORMULAR_KRUZNICA_PRIAMKOV_VYSLEDOK = Nothing
+        If NAHLAD_ZOBRAZENY Then
+            NAHLAD_ZOBRAZENY = False
+            ReDim Preserve Form1.ZNACKA_BODU(-1)
+            Form1.KRESLIC()
+        End If
     End Sub
 
     ''' <summary>
@@ -40,6 +47,7 @@ Public Class Form_obluk_useckou
             Form1.ZNACKA_BODU(0).KOMENTAR = "ST-ANGLE:" & FormatNumber(Form1.FORMULAR_KRUZNICA_PRIAMKOV_VYSLEDOK.START_UHOL, 3) & " ROZST_ANGLE:" & FormatNumber(Form1.FORMULAR_KRUZNICA_PRIAMKOV_VYSLEDOK.rozstupovy_uhol, 3)
             Form1.ZNACKA_BODU(0).RADIUS = 150
             Form1.ZNACKA_BODU(0).UHOL = Form1.GENEROVANE_NAHODNE_OSEMIESTNE_CISLO()
+            NAHLAD_ZOBRAZENY = True
 
             Form1.KRESLIC()
         End If
