@@ -342,11 +342,11 @@ Public Class Form_operacie_s_profilom
             B = Form1.PARAMETER_L_X2Y2(Form1.UNIVERZALNY_PROFIL(ListBox1.SelectedIndex).POLE_OBJEKTOV(ListBox2.SelectedIndex).NORMALA_LEFT)
             Form1.ZNACKA_BODU(0).BOD = A
             Form1.ZNACKA_BODU(0).KOMENTAR = "X1Y1"
-            Form1.ZNACKA_BODU(0).RADIUS = Form1.GENERUJ_NAHODNE_CISLO_0_DO_360
+            Form1.ZNACKA_BODU(0).UHOL = Form1.GENERUJ_NAHODNE_CISLO_0_DO_360
             Form1.ZNACKA_BODU(0).RADIUS = 150
             Form1.ZNACKA_BODU(1).BOD = B
             Form1.ZNACKA_BODU(1).KOMENTAR = "X2Y2"
-            Form1.ZNACKA_BODU(1).RADIUS = Form1.GENERUJ_NAHODNE_CISLO_0_DO_360
+            Form1.ZNACKA_BODU(1).UHOL = Form1.GENERUJ_NAHODNE_CISLO_0_DO_360
             Form1.ZNACKA_BODU(1).RADIUS = 150
             Form1.KRESLIC()
         End If
@@ -359,11 +359,11 @@ Public Class Form_operacie_s_profilom
             B = Form1.PARAMETER_L_X2Y2(Form1.UNIVERZALNY_PROFIL(ListBox1.SelectedIndex).POLE_OBJEKTOV(ListBox2.SelectedIndex).NORMALA_RIGHT)
             Form1.ZNACKA_BODU(0).BOD = A
             Form1.ZNACKA_BODU(0).KOMENTAR = "X1Y1"
-            Form1.ZNACKA_BODU(0).RADIUS = Form1.GENERUJ_NAHODNE_CISLO_0_DO_360
+            Form1.ZNACKA_BODU(0).UHOL = Form1.GENERUJ_NAHODNE_CISLO_0_DO_360
             Form1.ZNACKA_BODU(0).RADIUS = 150
             Form1.ZNACKA_BODU(1).BOD = B
             Form1.ZNACKA_BODU(1).KOMENTAR = "X2Y2"
-            Form1.ZNACKA_BODU(1).RADIUS = Form1.GENERUJ_NAHODNE_CISLO_0_DO_360
+            Form1.ZNACKA_BODU(1).UHOL = Form1.GENERUJ_NAHODNE_CISLO_0_DO_360
             Form1.ZNACKA_BODU(1).RADIUS = 150
             Form1.KRESLIC()
         End If
