@@ -23,6 +23,7 @@ Public Class Form_rozdelit_obluk
                 Form1.ROZDELENIE_KRUZNICE_VYSTUP.SU_PRIAMKY = Form1.PARAMETER_C_ROZBIT_NA_PRVKY(Form1.KRUZNICA(Form1.ROZDELENIE_KRUZNICE_KRUZNICA_INDEX), NumericUpDown_POCET_SEGMENTOV.Value, 0).SU_PRIAMKY
                 ' One blue arrow marker per line segment, resized to match the line count.
                 ReDim Preserve Form1.ZNACKA_SIPKA_VEKTORA(Form1.ROZDELENIE_KRUZNICE_VYSTUP.PRIAMKY.Length - 1)
+                ReDim Preserve Form1.ZNACKA_BODU(-1)
                 For i As Integer = 0 To Form1.ROZDELENIE_KRUZNICE_VYSTUP.PRIAMKY.Length - 1
                     Form1.ROZDELENIE_KRUZNICE_VYSTUP.PRIAMKY(i) = Form1.PARAMETER_C_ROZBIT_NA_PRVKY(Form1.KRUZNICA(Form1.ROZDELENIE_KRUZNICE_KRUZNICA_INDEX), NumericUpDown_POCET_SEGMENTOV.Value, 0).PRIAMKY(i)
                     Form1.ZNACKA_SIPKA_VEKTORA(i).PRIAMKA = Form1.ROZDELENIE_KRUZNICE_VYSTUP.PRIAMKY(i)
@@ -36,6 +37,7 @@ Public Class Form_rozdelit_obluk
                 ' Arrows are only for the line preview. They are emptied here so they do not
                 ' linger after switching modes.
                 ReDim Preserve Form1.ZNACKA_SIPKA_VEKTORA(-1)
+                ReDim Preserve Form1.ZNACKA_BODU(-1)
                 For i As Integer = 0 To Form1.ROZDELENIE_KRUZNICE_VYSTUP.BODY.Length - 1
                     Form1.ROZDELENIE_KRUZNICE_VYSTUP.BODY(i) = Form1.PARAMETER_C_ROZBIT_NA_PRVKY(Form1.KRUZNICA(Form1.ROZDELENIE_KRUZNICE_KRUZNICA_INDEX), NumericUpDown_POCET_SEGMENTOV.Value, 1).BODY(i)
                 Next
