@@ -1390,8 +1390,8 @@ Partial Public Class Form1
             .NumericUpDown_Y1.Value = PRIAMKA(INDEX).Y1
             .NumericUpDown_X2.Value = PRIAMKA(INDEX).X2
             .NumericUpDown_Y2.Value = PRIAMKA(INDEX).Y2
-            .NumericUpDown_DLZKA.Value = DLZKA_USECKY(PRIAMKA(INDEX))
-            .NumericUpDown_UHOL_V_ROVINE.Value = uhol_vektora_v_rovine360(PRIAMKA(INDEX))
+            .NumericUpDown_DLZKA.Value = Math.Max(.NumericUpDown_DLZKA.Minimum, CDec(DLZKA_USECKY(PRIAMKA(INDEX))))
+            If DLZKA_USECKY(PRIAMKA(INDEX)) > 0 Then .NumericUpDown_UHOL_V_ROVINE.Value = uhol_vektora_v_rovine360(PRIAMKA(INDEX))
             .NumericUpDown_hrubka_ciary.Value = Math.Max(1, PRIAMKA(INDEX).Hrubka_Ciary)
             .Panel_FARBA.BackColor = Color.FromArgb(255, PRIAMKA(INDEX).FARBA)
             .Label_color_r.Text = PRIAMKA(INDEX).FARBA.R

@@ -148,9 +148,10 @@ Public Class Form_usecka_seting
             Form1.PRIAMKA(Integer.Parse(label_index.Text)) = bb
             Form1.FORMULAR_USECKA_SETTING_VYKONAVAM_ZMENY = True
             ' A NumericUpDown throws if Value is outside Minimum..Maximum. The angle range is
-            ' 0..360 and the length range is 0.001..1,000,000.
-            NumericUpDown_UHOL_V_ROVINE.Value = Form1.uhol_vektora_v_rovine360(bb)
-            NumericUpDown_DLZKA.Value = Form1.DLZKA_USECKY(bb)
+            ' 0..360 and the length range is 0.001..1,000,000. A line of length 0 has no angle, so
+            ' the angle control keeps its value and the length control shows its minimum.
+            If Form1.DLZKA_USECKY(bb) > 0 Then NumericUpDown_UHOL_V_ROVINE.Value = Form1.uhol_vektora_v_rovine360(bb)
+            NumericUpDown_DLZKA.Value = Math.Max(NumericUpDown_DLZKA.Minimum, CDec(Form1.DLZKA_USECKY(bb)))
             ' The flags are cleared only after the controls are written. The nested handlers have
             ' just raised ZMENA_UHLA and ZMENA_DLZKY, and a leftover flag would send the next edit
             ' to the wrong branch.
@@ -168,8 +169,8 @@ Public Class Form_usecka_seting
             bb.Y1 = NumericUpDown_Y1.Value
             Form1.PRIAMKA(Integer.Parse(label_index.Text)) = bb
             Form1.FORMULAR_USECKA_SETTING_VYKONAVAM_ZMENY = True
-            NumericUpDown_UHOL_V_ROVINE.Value = Form1.uhol_vektora_v_rovine360(bb)
-            NumericUpDown_DLZKA.Value = Form1.DLZKA_USECKY(bb)
+            If Form1.DLZKA_USECKY(bb) > 0 Then NumericUpDown_UHOL_V_ROVINE.Value = Form1.uhol_vektora_v_rovine360(bb)
+            NumericUpDown_DLZKA.Value = Math.Max(NumericUpDown_DLZKA.Minimum, CDec(Form1.DLZKA_USECKY(bb)))
             Form1.FORMULAR_USECKA_SETTING_ZMENA_DLZKY = False
             Form1.FORMULAR_USECKA_SETTING_ZMENA_UHLA = False
             Form1.FORMULAR_USECKA_SETTING_ZMENA_SUR_X1 = False
@@ -184,8 +185,8 @@ Public Class Form_usecka_seting
             bb.X2 = NumericUpDown_X2.Value
             Form1.PRIAMKA(Integer.Parse(label_index.Text)) = bb
             Form1.FORMULAR_USECKA_SETTING_VYKONAVAM_ZMENY = True
-            NumericUpDown_UHOL_V_ROVINE.Value = Form1.uhol_vektora_v_rovine360(bb)
-            NumericUpDown_DLZKA.Value = Form1.DLZKA_USECKY(bb)
+            If Form1.DLZKA_USECKY(bb) > 0 Then NumericUpDown_UHOL_V_ROVINE.Value = Form1.uhol_vektora_v_rovine360(bb)
+            NumericUpDown_DLZKA.Value = Math.Max(NumericUpDown_DLZKA.Minimum, CDec(Form1.DLZKA_USECKY(bb)))
             Form1.FORMULAR_USECKA_SETTING_ZMENA_DLZKY = False
             Form1.FORMULAR_USECKA_SETTING_ZMENA_UHLA = False
             Form1.FORMULAR_USECKA_SETTING_ZMENA_SUR_X1 = False
@@ -200,8 +201,8 @@ Public Class Form_usecka_seting
             bb.Y2 = NumericUpDown_Y2.Value
             Form1.PRIAMKA(Integer.Parse(label_index.Text)) = bb
             Form1.FORMULAR_USECKA_SETTING_VYKONAVAM_ZMENY = True
-            NumericUpDown_UHOL_V_ROVINE.Value = Form1.uhol_vektora_v_rovine360(bb)
-            NumericUpDown_DLZKA.Value = Form1.DLZKA_USECKY(bb)
+            If Form1.DLZKA_USECKY(bb) > 0 Then NumericUpDown_UHOL_V_ROVINE.Value = Form1.uhol_vektora_v_rovine360(bb)
+            NumericUpDown_DLZKA.Value = Math.Max(NumericUpDown_DLZKA.Minimum, CDec(Form1.DLZKA_USECKY(bb)))
             Form1.FORMULAR_USECKA_SETTING_ZMENA_DLZKY = False
             Form1.FORMULAR_USECKA_SETTING_ZMENA_UHLA = False
             Form1.FORMULAR_USECKA_SETTING_ZMENA_SUR_X1 = False
