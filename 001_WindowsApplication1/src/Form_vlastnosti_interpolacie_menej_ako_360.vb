@@ -578,13 +578,12 @@ Public Class Form_vlastnosti_interpolacie_menej_ako_360
             Dim BOD_ZACIATKU_NASTROJA As Form1.B = Form1.PARAMETER_C_STRED_KRUZNICE(Form1.TYP_INTERPOLACIE_MENSI_AKO_360(Form1.VLASTNOSTI_INTERPOLACIE_OBLUKU__OBLUK, Form1.VLASTNOSTI_INTERPOLACIE_OBLUKU_STARTOVACI_BOD, NABEHOVE_PARAMETRE, VYBEHOVE_PARAMETRE, NABEHOVE_POLOMER_NASTROJA).GRAFIKA_NASTROJ_START_OUT)
             ' The block order is: rapid move to the start position, compensated straight approach,
             ' lead-in line, lead-in arc, main arc. Every coordinate is rounded to 3 decimals and
-            ' converted to text by the & operator. The decimal separator therefore follows the
-            ' current culture, and whole values print without a point: 12.34567 gives "X12.346",
-            ' 5.0 gives "X5". The rapid target is the centre of the tool circle drawn at the
-            ' start.
+            ' written with a decimal point, whatever the current culture. Whole values print
+            ' without a point: 12.34567 gives "X12.346", 5.0 gives "X5". The rapid target is the
+            ' centre of the tool circle drawn at the start.
             Dim zostava_priblizenie_LINE As String = "G00 X" _
-                                        & Math.Round(BOD_ZACIATKU_NASTROJA.X, 3) _
-                                        & " Y" & Math.Round(BOD_ZACIATKU_NASTROJA.Y, 3) _
+                                        & SURADNICA_TEXT(BOD_ZACIATKU_NASTROJA.X) _
+                                        & " Y" & SURADNICA_TEXT(BOD_ZACIATKU_NASTROJA.Y) _
                                         & Environment.NewLine
             Dim STRED_KOLME_PRIBLIZENIE_OUT_START As Form1.B = Form1.PARAMETER_L_X2Y2(Form1.TYP_INTERPOLACIE_MENSI_AKO_360(Form1.VLASTNOSTI_INTERPOLACIE_OBLUKU__OBLUK, Form1.VLASTNOSTI_INTERPOLACIE_OBLUKU_STARTOVACI_BOD, NABEHOVE_PARAMETRE, VYBEHOVE_PARAMETRE, NABEHOVE_POLOMER_NASTROJA).L_KOLME_PRIBLIZENIE_START_OUT)
             Dim KOREKCIA_OUT As String = Form1.TYP_INTERPOLACIE_MENSI_AKO_360(Form1.VLASTNOSTI_INTERPOLACIE_OBLUKU__OBLUK, Form1.VLASTNOSTI_INTERPOLACIE_OBLUKU_STARTOVACI_BOD, NABEHOVE_PARAMETRE, VYBEHOVE_PARAMETRE, NABEHOVE_POLOMER_NASTROJA).KOREKCIA_START_OUT
@@ -594,8 +593,8 @@ Public Class Form_vlastnosti_interpolacie_menej_ako_360
             ' line.
             Dim PRIBLIZENIE_PRED_START_OUT As String = "G01 " _
                                         & KOREKCIA_OUT & " D01 F200.0 X" _
-                                        & Math.Round(STRED_KOLME_PRIBLIZENIE_OUT_START.X, 3) _
-                                        & " Y" & Math.Round(STRED_KOLME_PRIBLIZENIE_OUT_START.Y, 3) _
+                                        & SURADNICA_TEXT(STRED_KOLME_PRIBLIZENIE_OUT_START.X) _
+                                        & " Y" & SURADNICA_TEXT(STRED_KOLME_PRIBLIZENIE_OUT_START.Y) _
                                         & Environment.NewLine
 
             ' NABEH
@@ -604,8 +603,8 @@ Public Class Form_vlastnosti_interpolacie_menej_ako_360
             ' A straight move to the second end of the lead-in line, where the lead-in arc begins.
             ' It runs with the compensation and feed set one block earlier, which stay modal.
             Dim NABEH_PRED_KOLME_PRIBLIZENIE_OUT_START As String = "G01 X" _
-                                        & Math.Round(STRED_NABEHU.X, 3) _
-                                        & " Y" & Math.Round(STRED_NABEHU.Y, 3) _
+                                        & SURADNICA_TEXT(STRED_NABEHU.X) _
+                                        & " Y" & SURADNICA_TEXT(STRED_NABEHU.Y) _
                                         & Environment.NewLine
             Dim KONIEC_NABEHU As Form1.B
             KONIEC_NABEHU = Form1.TYP_INTERPOLACIE_MENSI_AKO_360(Form1.VLASTNOSTI_INTERPOLACIE_OBLUKU__OBLUK, Form1.VLASTNOSTI_INTERPOLACIE_OBLUKU_STARTOVACI_BOD, NABEHOVE_PARAMETRE, VYBEHOVE_PARAMETRE, NABEHOVE_POLOMER_NASTROJA).K_NABEH_END_OUT_P
@@ -615,9 +614,9 @@ Public Class Form_vlastnosti_interpolacie_menej_ako_360
             Dim ROVINA As String = Form1.TYP_INTERPOLACIE_MENSI_AKO_360(Form1.VLASTNOSTI_INTERPOLACIE_OBLUKU__OBLUK, Form1.VLASTNOSTI_INTERPOLACIE_OBLUKU_STARTOVACI_BOD, NABEHOVE_PARAMETRE, VYBEHOVE_PARAMETRE, NABEHOVE_POLOMER_NASTROJA).INTERPOLACIA_NABEH_OUT_NORMAL
             Dim RADIUS_NABEHU As Double = Form1.TYP_INTERPOLACIE_MENSI_AKO_360(Form1.VLASTNOSTI_INTERPOLACIE_OBLUKU__OBLUK, Form1.VLASTNOSTI_INTERPOLACIE_OBLUKU_STARTOVACI_BOD, NABEHOVE_PARAMETRE, VYBEHOVE_PARAMETRE, NABEHOVE_POLOMER_NASTROJA).K_NABEH_OUT_START.Polomer
             Dim INT_NABEH_OUT_NORMAL As String = ROVINA _
-                                     & " X" & Math.Round(KONIEC_NABEHU.X, 3) _
-                                      & " Y" & Math.Round(KONIEC_NABEHU.Y, 3) _
-                                      & " R" & Math.Round(RADIUS_NABEHU, 3) _
+                                     & " X" & SURADNICA_TEXT(KONIEC_NABEHU.X) _
+                                      & " Y" & SURADNICA_TEXT(KONIEC_NABEHU.Y) _
+                                      & " R" & SURADNICA_TEXT(RADIUS_NABEHU) _
                                       & Environment.NewLine
 
             ' HLAVNA INTERPOLACIA PRIMAL C
@@ -630,9 +629,9 @@ Public Class Form_vlastnosti_interpolacie_menej_ako_360
             If Form1.VLASTNOSTI_INTERPOLACIE_OBLUKU__OBLUK.rozstupovy_uhol <= 180 Then
                 Dim KONIEC_INT_PRIMAL_C As Form1.B = Form1.TYP_INTERPOLACIE_MENSI_AKO_360(Form1.VLASTNOSTI_INTERPOLACIE_OBLUKU__OBLUK, Form1.VLASTNOSTI_INTERPOLACIE_OBLUKU_STARTOVACI_BOD, NABEHOVE_PARAMETRE, VYBEHOVE_PARAMETRE, NABEHOVE_POLOMER_NASTROJA).END_P
                 INT_PRIMAL_C = Form1.TYP_INTERPOLACIE_MENSI_AKO_360(Form1.VLASTNOSTI_INTERPOLACIE_OBLUKU__OBLUK, Form1.VLASTNOSTI_INTERPOLACIE_OBLUKU_STARTOVACI_BOD, NABEHOVE_PARAMETRE, VYBEHOVE_PARAMETRE, NABEHOVE_POLOMER_NASTROJA).INTERPOLACIA_PRIMAL_C _
-                             & " X" & Math.Round(KONIEC_INT_PRIMAL_C.X, 3) _
-                             & " Y" & Math.Round(KONIEC_INT_PRIMAL_C.Y, 3) _
-                              & " R" & Math.Round(Form1.VLASTNOSTI_INTERPOLACIE_OBLUKU__OBLUK.Polomer, 3) _
+                             & " X" & SURADNICA_TEXT(KONIEC_INT_PRIMAL_C.X) _
+                             & " Y" & SURADNICA_TEXT(KONIEC_INT_PRIMAL_C.Y) _
+                              & " R" & SURADNICA_TEXT(Form1.VLASTNOSTI_INTERPOLACIE_OBLUKU__OBLUK.Polomer) _
                              & Environment.NewLine
             End If
 
@@ -644,10 +643,10 @@ Public Class Form_vlastnosti_interpolacie_menej_ako_360
                 Dim KONIEC_PERIMETRA As Form1.B = Form1.INKREMENTALNA_VZDIALENOST_V_ROVINE(STRED_KRUZNICE, ZACIATOK_INT_PRIMAL_C)
 
                 INT_PRIMAL_C = ROVINA_INT_PRIMAL_C _
-                              & " X" & Math.Round(KONIEC_INT_PRIMAL_C.X, 3) _
-                              & " Y" & Math.Round(KONIEC_INT_PRIMAL_C.Y, 3) _
-                              & " I" & Math.Round(KONIEC_PERIMETRA.X, 3) _
-                              & " J" & Math.Round(KONIEC_PERIMETRA.Y, 3)
+                              & " X" & SURADNICA_TEXT(KONIEC_INT_PRIMAL_C.X) _
+                              & " Y" & SURADNICA_TEXT(KONIEC_INT_PRIMAL_C.Y) _
+                              & " I" & SURADNICA_TEXT(KONIEC_PERIMETRA.X) _
+                              & " J" & SURADNICA_TEXT(KONIEC_PERIMETRA.Y)
             End If
             ' Concatenation order is machining order. Moving or dropping a block changes where
             ' compensation starts and where each move begins.
@@ -663,6 +662,14 @@ Public Class Form_vlastnosti_interpolacie_menej_ako_360
         ' selected.
         RichTextBox1.Text = oZ
     End Sub
+
+    ''' <summary>
+    ''' Rounds a value to 3 decimals and writes it with a point as decimal separator, independent
+    ''' of the current culture.
+    ''' </summary>
+    Private Function SURADNICA_TEXT(ByVal hodnota As Double) As String
+        Return Math.Round(hodnota, 3).ToString(System.Globalization.CultureInfo.InvariantCulture)
+    End Function
 
     Private Sub RadioButton_fanuc_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RadioButton_fanuc.CheckedChanged
 
