@@ -55,15 +55,18 @@ Public Class Form_vloz_usecky
     ''' </summary>
     Private Sub ListBox1_DrawItem(sender As Object, e As System.Windows.Forms.DrawItemEventArgs) Handles ListBox1.DrawItem
         e.DrawBackground() 'vybersiem default pozadie
+        If e.Index < 0 Then Return
+        Using stetec As New SolidBrush(Color.FromArgb(USECKY_NACITANE(e.Index).FARBA.R, USECKY_NACITANE(e.Index).FARBA.G, USECKY_NACITANE(e.Index).FARBA.B)), pismo As New Font("Courier New", 8)
         e.Graphics.FillRectangle( _
-        New SolidBrush(Color.FromArgb(USECKY_NACITANE(e.Index).FARBA.R, USECKY_NACITANE(e.Index).FARBA.G, USECKY_NACITANE(e.Index).FARBA.B)), _
+        stetec, _
         5, _
         e.Bounds.Y + 3, 10, 10)
-        e.Graphics.DrawString(ListBox1.Items(e.Index).ToString(), New Font("Courier New", 8), Brushes.Black, 20, e.Bounds.Y, StringFormat.GenericDefault) 'mierne posuniem od OKRAJA kvoli 5-timu pixelu pri kreslení vyššie 10x10 štvorček
-        e.Graphics.DrawString("X1=:" + USECKY_NACITANE(e.Index).X1.ToString(), New Font("Courier New", 8), Brushes.Black, 150, e.Bounds.Y, StringFormat.GenericDefault)
-        e.Graphics.DrawString("Y1=:" + USECKY_NACITANE(e.Index).Y1.ToString(), New Font("Courier New", 8), Brushes.Black, 250, e.Bounds.Y, StringFormat.GenericDefault)
-        e.Graphics.DrawString("X2=:" + USECKY_NACITANE(e.Index).X2.ToString(), New Font("Courier New", 8), Brushes.Black, 350, e.Bounds.Y, StringFormat.GenericDefault)
-        e.Graphics.DrawString("Y2=:" + USECKY_NACITANE(e.Index).Y2.ToString(), New Font("Courier New", 8), Brushes.Black, 450, e.Bounds.Y, StringFormat.GenericDefault)
+        e.Graphics.DrawString(ListBox1.Items(e.Index).ToString(), pismo, Brushes.Black, 20, e.Bounds.Y, StringFormat.GenericDefault) 'mierne posuniem od OKRAJA kvoli 5-timu pixelu pri kreslení vyššie 10x10 štvorček
+        e.Graphics.DrawString("X1=:" + USECKY_NACITANE(e.Index).X1.ToString(), pismo, Brushes.Black, 150, e.Bounds.Y, StringFormat.GenericDefault)
+        e.Graphics.DrawString("Y1=:" + USECKY_NACITANE(e.Index).Y1.ToString(), pismo, Brushes.Black, 250, e.Bounds.Y, StringFormat.GenericDefault)
+        e.Graphics.DrawString("X2=:" + USECKY_NACITANE(e.Index).X2.ToString(), pismo, Brushes.Black, 350, e.Bounds.Y, StringFormat.GenericDefault)
+        e.Graphics.DrawString("Y2=:" + USECKY_NACITANE(e.Index).Y2.ToString(), pismo, Brushes.Black, 450, e.Bounds.Y, StringFormat.GenericDefault)
+        End Using
     End Sub
 
     Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click 'tlacidlo ok. na stlacenie sa vložia čiary a uzavrie sa form_vloz_usecky
