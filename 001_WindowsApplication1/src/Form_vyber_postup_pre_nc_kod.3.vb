@@ -191,9 +191,9 @@ Partial Public Class Form_vyber_postup_pre_nc_kod
                     Return RETAZEC & CISLO_RIADKU(RIADOK + 1) & " " & Form_NASTAVENIA.TextBox_fanuc_otacky_vypnut.Text & System.Environment.NewLine & CISLO_RIADKU(RIADOK + 2) & " " & Form_NASTAVENIA.TextBox_fanuc_koniec_programu.Text & System.Environment.NewLine & Form_NASTAVENIA.TextBox_fanuc_koniec_suboru.Text
                 End If
                 If FANUC_OR_HEIDENHAIN = False Then
-                    ' The Heidenhain text here starts with a newline instead of ending with one,
-                    ' and holds only the program end line.
-                    Return RETAZEC & System.Environment.NewLine & CStr(RIADOK + 1) & " " & Form_NASTAVENIA.TextBox_H_koniec_programu.Text
+                    ' The Heidenhain text here has no trailing newline and holds only the program
+                    ' end line.
+                    Return RETAZEC & CStr(RIADOK + 1) & " " & Form_NASTAVENIA.TextBox_H_koniec_programu.Text
                 End If
             End If
 
