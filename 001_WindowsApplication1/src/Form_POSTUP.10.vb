@@ -68,8 +68,8 @@ Partial Public Class Form_POSTUP
                 ' With no row selected, the diameter comes from the last row. With three rows,
                 ' that is index 2. POSTUP_PREDOSLI_NASTROJ must have at least as many entries as
                 ' the list box has rows.
-                If ListBox_POSTUP.SelectedIndex = -1 Then Form_OPERACIE_DRAZKA.NumericUpDown_priemer_nastroja.Value = POSTUP_PREDOSLI_NASTROJ(ListBox_POSTUP.Items.Count - 1).PRIEMER_PREDOSLEHO
-                If ListBox_POSTUP.SelectedIndex <> -1 Then Form_OPERACIE_DRAZKA.NumericUpDown_priemer_nastroja.Value = POSTUP_PREDOSLI_NASTROJ(ListBox_POSTUP.SelectedIndex).PRIEMER_PREDOSLEHO
+                If ListBox_POSTUP.SelectedIndex = -1 AndAlso POSTUP_PREDOSLI_NASTROJ(ListBox_POSTUP.Items.Count - 1).PRIEMER_PREDOSLEHO <> -1 Then Form_OPERACIE_DRAZKA.NumericUpDown_priemer_nastroja.Value = POSTUP_PREDOSLI_NASTROJ(ListBox_POSTUP.Items.Count - 1).PRIEMER_PREDOSLEHO
+                If ListBox_POSTUP.SelectedIndex <> -1 AndAlso POSTUP_PREDOSLI_NASTROJ(ListBox_POSTUP.SelectedIndex).PRIEMER_PREDOSLEHO <> -1 Then Form_OPERACIE_DRAZKA.NumericUpDown_priemer_nastroja.Value = POSTUP_PREDOSLI_NASTROJ(ListBox_POSTUP.SelectedIndex).PRIEMER_PREDOSLEHO
 
                 ' All three flags are set before Show, so the dialog sees a displayed, new (not
                 ' edited) slot operation from its first event.

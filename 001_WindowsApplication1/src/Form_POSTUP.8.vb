@@ -192,12 +192,12 @@ Partial Public Class Form_POSTUP
                     ' With no selection, the diameter comes from the last row. Setting Value
                     ' outside the control's Minimum to Maximum range throws.
                     If ListBox_POSTUP.SelectedIndex = -1 Then
-                        Form_OPERACIE_PROFILOVAT.NumericUpDown_priemer_nastroja.Value = POSTUP_PREDOSLI_NASTROJ(Me.ListBox_POSTUP.Items.Count - 1).PRIEMER_PREDOSLEHO
+                        If POSTUP_PREDOSLI_NASTROJ(Me.ListBox_POSTUP.Items.Count - 1).PRIEMER_PREDOSLEHO <> -1 Then Form_OPERACIE_PROFILOVAT.NumericUpDown_priemer_nastroja.Value = POSTUP_PREDOSLI_NASTROJ(Me.ListBox_POSTUP.Items.Count - 1).PRIEMER_PREDOSLEHO
                     End If
 
 
                     If ListBox_POSTUP.SelectedIndex <> -1 Then
-                        Form_OPERACIE_PROFILOVAT.NumericUpDown_priemer_nastroja.Value = POSTUP_PREDOSLI_NASTROJ(ListBox_POSTUP.SelectedIndex).PRIEMER_PREDOSLEHO
+                        If POSTUP_PREDOSLI_NASTROJ(ListBox_POSTUP.SelectedIndex).PRIEMER_PREDOSLEHO <> -1 Then Form_OPERACIE_PROFILOVAT.NumericUpDown_priemer_nastroja.Value = POSTUP_PREDOSLI_NASTROJ(ListBox_POSTUP.SelectedIndex).PRIEMER_PREDOSLEHO
                     End If
 
 
