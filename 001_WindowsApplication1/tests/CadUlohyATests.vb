@@ -199,6 +199,10 @@ Public Class CadUlohyATests
             KLIK(33, 18)
             Assert.Equal(30.0, F.BOD(0).X)
             Assert.Equal(20.0, F.BOD(0).Y)
+            ' pri mierke presne 10 je krok mriezky 1
+            POHLAD(400, 500, 10) : F.GRID_LOCKING = True
+            KLIK(3.3, 1.8)
+            Assert.Equal({3.0, 2.0}, {F.BOD(1).X, F.BOD(1).Y})
             UDALOST(F.Panel_GRID_LOOKING, "OnClick")
             Assert.False(F.GRID_LOCKING)
         End Sub)
@@ -243,6 +247,10 @@ Public Class CadUlohyATests
             PRIDAJ(USECKA(0, 0, 50, 0))
             UDALOST(F.Panel_MAGNET, "OnClick")
             Assert.True(F.MAGNET)
+            ' Skutocny kurzor stoji nad koncom usecky ako u pouzivatela a jeho cakajuce pohyby z X servera
+            ' prebehnu pred pohybom mysi testu, z ktoreho sa bod mysi pocita.
+            Cursor.Position = F.Panel1.PointToScreen(NA_PANELI(50, 0))
+            For I = 1 To 10 : Application.DoEvents() : Threading.Thread.Sleep(10) : Next
             MYS("OnMouseMove", MouseButtons.None, NA_PANELI(50, 0))
             Dim KONIEC = Date.Now.AddSeconds(5)
             While F.DETEKOVANE_USECKY_DETEKCIA.Length = 0 And Date.Now < KONIEC
@@ -323,6 +331,9 @@ Public Class CadUlohyATests
             KLIK_BOD(40, 0, "POINT")
             KLIK_BOD(40, 30)
             MYS("OnMouseMove", MouseButtons.None, NA_PANELI(70, 70))
+            ' nahlad rozpracovanej usecky ide za kurzorom tohto pohybu
+            Dim NAHLAD = F.KRESLENIE_USECKY_NX_POLE(F.KRESLENIE_USECKY_NX_POLE.Length - 1)
+            BLIZKO(70, NAHLAD.X2) : BLIZKO(70, NAHLAD.Y2)
             PRAVY_KLIK()
             Assert.Equal(2, F.PRIAMKA.Length)
             BLIZKO(0, F.PRIAMKA(0).X1) : BLIZKO(0, F.PRIAMKA(0).Y1)
@@ -410,6 +421,10 @@ Public Class CadUlohyATests
             Assert.Equal(50.0, F.KRUZNICA(1).X)
             Assert.Equal(12.0, F.KRUZNICA(1).Polomer)
             Assert.Equal(180.0, F.KRUZNICA(1).rozstupovy_uhol)
+            ' OK bez vybraneho bodu nevlozi obluky z predosleho vyberu
+            V_MODALNOM(Sub() F.VložiťToolStripMenuItem1.PerformClick(),
+                       Sub() UDALOST(WindowsApplication1.My.MyProject.Forms.Form5_Obluk_do_bodu.Button1, "OnClick"))
+            Assert.Equal(2, F.KRUZNICA.Length)
         End Sub)
     End Sub
 
@@ -444,6 +459,9 @@ Public Class CadUlohyATests
             D.RadioButton_uhlom.Checked = True
             D.RadioButton_protismere_hod_ruc.Checked = True
             D.NumericUpDown1.Value = 90
+            ' OK pred zvolenim bodov nic neprida
+            UDALOST(D.Button_ok, "OnClick")
+            Assert.Empty(F.KRUZNICA)
             KLIK_BOD(30, 0, "POINT")
             KLIK_BOD(0, 0, "POINT")
             UDALOST(D.Button_ok, "OnClick")
@@ -520,6 +538,11 @@ Public Class CadUlohyATests
             Dim A = F.PARAMETER_C_START_P(F.KRUZNICA(0))
             Dim B = F.PARAMETER_C_END_P(F.KRUZNICA(0))
             Assert.True(Math.Min(A.X, B.X) < -19)
+            ' plna kruznica s priesecnikmi v 60 a 300 stupnoch: klik presne v uhle 0 ostrihne cast cez 0
+            PRIDAJ_OBLUK(100, 0, 20, 0, 360)
+            PRIDAJ(USECKA(110, -30, 110, 30))
+            KLIK(120, 0)
+            BLIZKO(240, F.KRUZNICA.Single(Function(K) K.X = 100).rozstupovy_uhol, 0.01)
         End Sub)
     End Sub
 
@@ -617,6 +640,15 @@ Public Class CadUlohyATests
             Assert.Equal("KOPIA", F.PRIAMKA(0).Nazov)
             BLIZKO(100, F.PRIAMKA(0).X1, 0.001) : BLIZKO(50, F.PRIAMKA(0).Y1, 0.001)
             BLIZKO(100, F.PRIAMKA(0).X2, 0.001) : BLIZKO(60, F.PRIAMKA(0).Y2, 0.001)
+            ' vyber, ktory po nahlade ostane prazdny, nevlozi pri OK kopie z nahladu
+            UDALOST(F.Panel_move, "OnClick")
+            D = WindowsApplication1.My.MyProject.Forms.Form_POSUN
+            UDALOST(D.Panel_pociatok, "OnClick") : KLIK_BOD(0, 0, "POINT")
+            UDALOST(D.Panel_ciel, "OnClick") : KLIK_BOD(100, 50, "POINT")
+            D.TextBox_insert_geometry_names.Text = "KOPIA" : UDALOST(D.Button_pridat, "OnClick")
+            D.TextBox_insert_geometry_names.Text = "NIC" : UDALOST(D.Button_pridat, "OnClick")
+            UDALOST(D.Button_OK, "OnClick")
+            Assert.Single(F.PRIAMKA)
         End Sub)
     End Sub
 
@@ -645,6 +677,9 @@ Public Class CadUlohyATests
             PRIDAJ(USECKA(0, 0, 40, 0))
             UDALOST(F.Panel_KOLMICA_PRIAMKA, "OnClick")
             Dim D = WindowsApplication1.My.MyProject.Forms.Form_kolmica_na_priamku
+            ' OK pred vyberom priamky nepridá nič a dialóg ostane otvorený
+            UDALOST(D.Button_ok, "OnClick")
+            Assert.Single(F.PRIAMKA)
             KLIK(10, 0)
             D.RadioButton_v_strede_priamky.Checked = True
             D.NumericUpDown_dlzka1.Value = 15

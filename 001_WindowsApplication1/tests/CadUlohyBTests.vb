@@ -84,6 +84,14 @@ Public Class CadUlohyBTests
                        V.Button1.PerformClick()
                    End Sub)
         Assert.Equal(2, D.ListBox1.Items.Count)
+        ' odobratie posledneho riadku a opatovne pridanie tej istej usecky zachova zdrojove indexy
+        D.ListBox1.SelectedIndex = 1
+        D.Button7.PerformClick()
+        V_MODALNOM(AddressOf D.Button5.PerformClick,
+                   Sub()
+                       V.ListBox1.SetSelected(1, True)
+                       V.Button1.PerformClick()
+                   End Sub)
         D.Button1.PerformClick()
 
         Assert.Single(F.KRUZNICA)
@@ -162,6 +170,20 @@ Public Class CadUlohyBTests
         Assert.Equal(50.0, F.KOTA(0).DVA_BODY_KOTA.GRAFIKA.HODNOTA, 6)
         ROVNAKY_BOD(30, 40, F.KOTA(0).DVA_BODY_KOTA.SEKUNDARNY_P)
         Assert.False(D.Visible)
+
+        ' kota v smere Y (typ 2) ukazuje zvislu vzdialenost
+        PRIPRAV()
+        F.PriamkováToolStripMenuItem.PerformClick()
+        D = WindowsApplication1.My.MyProject.Forms.Form_KOTA_DVA_BODY
+        D.RadioButton_typ2.Checked = True
+        D.Button1.PerformClick()
+        KLIK_BOD(0, 0)
+        D.Button2.PerformClick()
+        KLIK_BOD(30, 40)
+        D.Button3.PerformClick()
+        KLIK_BOD(50, 10)
+        Assert.Empty(SPRAVY(AddressOf D.Button4.PerformClick))
+        Assert.Equal(40.0, F.KOTA(0).DVA_BODY_KOTA.GRAFIKA.HODNOTA, 6)
     End Sub
 
     <Fact>
@@ -293,6 +315,11 @@ Public Class CadUlohyBTests
         ROVNAKY_BOD(60, 80, F.PARAMETER_L_X2Y2(F.PRIAMKA(0)))
         U.NumericUpDown_X1.Value = 10
         Assert.Equal(10.0, F.PRIAMKA(0).X1)
+        ' konce usecky splynu (dlzka 0), dalsia uprava sa este prejavi
+        U.NumericUpDown_X1.Value = 60
+        U.NumericUpDown_Y1.Value = 80
+        U.NumericUpDown_X1.Value = 0
+        Assert.Equal(0.0, F.PRIAMKA(0).X1)
         U.Close()
 
         ' skupina oblukov je teraz stvrty riadok (usecka je pod svojou skupinou)
@@ -400,6 +427,8 @@ Public Class CadUlohyBTests
         Dim D = WindowsApplication1.My.MyProject.Forms.Form_bod_na_profile
         VYBER_PROFIL(D.Button1, 0)
         Assert.Equal(40D, D.NumericUpDown1.Value)
+        ' bod v rohu medzi prvkami: zvysok profilu su dalsie dva prvky
+        Assert.Equal(40.0, F.FORMULAR_BOD_NA_PROFILE_VYSLEDOK.DLZKA_PROFILU_OD_BODU_PO_KONIEC, 6)
         D.NumericUpDown1.Value = 30
         Assert.Equal(30.0, F.FORMULAR_BOD_NA_PROFILE_VYSLEDOK.DLZKA_PROFILU_OD_ZACIATKU_PO_BOD, 6)
         D.Button4.PerformClick()
@@ -440,6 +469,26 @@ Public Class CadUlohyBTests
         Assert.Equal(8, F.PRIAMKA.Length)
         Assert.True(F.PRIAMKA.Skip(4).All(Function(L) Math.Min(L.X1, L.X2) >= 2 - 0.001 And Math.Max(L.Y1, L.Y2) <= 18 + 0.001))
         Assert.False(F.EKVIDISTANTA_OPERACIA)
+
+        ' profil z jednej celej kruznice: obe strany daju kruznicu o 2 mensiu a o 2 vacsiu
+        PRIPRAV()
+        F.PRIPOJ_KRUZNICE_S_AUTENTICKYMI_ID_DO_KRUZNIC({OBLUK(0, 0, 20, 0, 360, "P")})
+        SPRAVY(Sub()
+                   F.PRIPOJ_UNIVERZALNE_PROFILY(F.PROFILY_PODLA_RETAZCOV("P", "P"), "P")
+                   UDALOST(F.Panel_EKVIDISTANTA, "OnClick")
+                   KLIK(0, 20)
+                   D = WindowsApplication1.My.MyProject.Forms.Form_ekvidistanta
+                   D.ListBox_formular_ekvidistanta.SelectedIndex = 0
+                   D.CheckBox_LEFT.Checked = True
+                   D.CheckBox_RIGHT.Checked = True
+                   D.CheckBox_tvoriť_profily.Checked = True
+                   D.NumericUpDown_odsadenie.Value = 2
+                   D.Button_ok.PerformClick()
+               End Sub)
+        Dim R = F.UNIVERZALNY_PROFIL.Skip(1).Select(Function(P) P.POLE_OBJEKTOV.Single().K.Polomer).OrderBy(Function(X) X).ToArray()
+        Assert.Equal(2, R.Length)
+        Assert.Equal(18.0, R(0), 6)
+        Assert.Equal(22.0, R(1), 6)
     End Sub
 
     ''' <summary>
@@ -709,12 +758,18 @@ Public Class CadUlohyBTests
             UDALOST(F.Panel_DXF_import, "OnClick")
             Dim D = WindowsApplication1.My.MyProject.Forms.Form_dxf_import
             ' v dialogu suborov sa cesta zada do pola nazvu suboru a stlaci sa Open
-            V_MODALNOM(AddressOf D.Button_open_dxf.PerformClick,
-                       Sub(O)
-                           Dim OVLADACE = VSETKY_OVLADACE(O)
-                           OVLADACE.OfType(Of ComboBox)().First(Function(C) C.GetType() Is GetType(ComboBox) And C.DropDownStyle = ComboBoxStyle.DropDown).Text = CESTA
-                           OVLADACE.OfType(Of Button)().First(Function(B) B.Text.Replace("&", "") = "Open").PerformClick()
-                       End Sub)
+            Dim OTVOR As Action(Of Form) = Sub(O)
+                                               Dim OVLADACE = VSETKY_OVLADACE(O)
+                                               OVLADACE.OfType(Of ComboBox)().First(Function(C) C.GetType() Is GetType(ComboBox) And C.DropDownStyle = ComboBoxStyle.DropDown).Text = CESTA
+                                               OVLADACE.OfType(Of Button)().First(Function(B) B.Text.Replace("&", "") = "Open").PerformClick()
+                                           End Sub
+            ' subor bez geometrie sa otvori bez chyby a zoznam ostane prazdny
+            Dim DXF = File.ReadAllLines(CESTA)
+            File.WriteAllLines(CESTA, {"0", "SECTION", "2", "ENTITIES", "0", "ENDSEC", "0", "EOF"})
+            V_MODALNOM(AddressOf D.Button_open_dxf.PerformClick, OTVOR)
+            Assert.Equal(0, D.ListBox1.Items.Count)
+            File.WriteAllLines(CESTA, DXF)
+            V_MODALNOM(AddressOf D.Button_open_dxf.PerformClick, OTVOR)
             Assert.Equal(1, D.ListBox1.Items.Count)
             D.TextBox_nazov_geomerie.Text = "DXF"
             Assert.Empty(SPRAVY(AddressOf D.Button_ok.PerformClick))
@@ -729,6 +784,22 @@ Public Class CadUlohyBTests
             ROVNAKY_BOD(50, 0, F.PARAMETER_C_START_P(F.KRUZNICA(0)))
             ROVNAKY_BOD(70, 20, F.PARAMETER_C_END_P(F.KRUZNICA(0)))
             Assert.False(D.Visible)
+
+            ' LWPOLYLINE bez 42 pri prvom vrchole: oblukom je az druhy segment; SPLINE konci v poslednom bode
+            File.WriteAllLines(CESTA, {"0", "SECTION", "2", "ENTITIES",
+                                       "0", "LWPOLYLINE", "8", "OBRYS", "90", "3", "70", "0", "10", "0.0", "20", "0.0", "10", "10.0", "20", "0.0", "42", "1.0", "10", "20.0", "20", "0.0",
+                                       "0", "SPLINE", "8", "OBRYS", "10", "0.0", "20", "30.0", "10", "10.0", "20", "30.0", "10", "20.0", "20", "30.0",
+                                       "0", "ENDSEC", "0", "EOF"})
+            UDALOST(F.Panel_DXF_import, "OnClick")
+            D = WindowsApplication1.My.MyProject.Forms.Form_dxf_import
+            D.CheckBox_LWPOLYLINE.Checked = True
+            D.CheckBox_spline.Checked = True
+            V_MODALNOM(AddressOf D.Button_open_dxf.PerformClick, OTVOR)
+            Assert.Empty(SPRAVY(AddressOf D.Button_ok.PerformClick))
+            Assert.Equal(2, F.KRUZNICA.Length)
+            ROVNAKY_BOD(15, 0, F.PARAMETER_C_STRED_KRUZNICE(F.KRUZNICA(1)))
+            Assert.Contains(F.PRIAMKA, Function(L) L.X1 = 0 And L.Y1 = 0 And L.X2 = 10 And L.Y2 = 0)
+            Assert.Contains(F.PRIAMKA, Function(L) Math.Abs(L.X2 - 20) < 0.001 And Math.Abs(L.Y2 - 30) < 0.001)
         Finally
             File.Delete(CESTA)
         End Try

@@ -223,6 +223,16 @@ Public Class NcKodTests
         R = RIADKY(V.NC_KOD_POSTUPU(0, False))
         Assert.Equal(2, R.Count(Function(X) Text.RegularExpressions.Regex.IsMatch(X, "^\d+ L R[LR] X-?\d+\.\d{3} Y-?\d+\.\d{3} Z-[36]\.000 F\d+\.\d{3}$")))
         Assert.Equal(2, R.Count(Function(X) Text.RegularExpressions.Regex.IsMatch(X, "^\d+ L R0 X-?\d+\.\d{3} Y-?\d+\.\d{3} Z-[36]\.000 F\d+\.\d{3}$")))
+
+        ' nastroj bez chladenia: koniec programu ide hned za posledny blok, bez prazdneho riadku
+        P.ListBox_POSTUP.SelectedIndex = 0
+        UDALOST(P.ListBox_POSTUP, "OnDoubleClick")
+        Dim N = WindowsApplication1.My.MyProject.Forms.Form_NASTROJ_FR_VAL
+        N.ComboBox_CHLADENIE.SelectedIndex = 0
+        N.Button_ok.PerformClick()
+        R = RIADKY(V.NC_KOD_POSTUPU(0, False))
+        Assert.StartsWith(R.Length - 2 & " ", R(R.Length - 2))
+        Assert.Equal(R.Length - 1 & " END PGM POSTUP1 MM", R(R.Length - 1))
     End Sub
 
     <Fact>

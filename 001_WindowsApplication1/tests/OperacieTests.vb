@@ -229,6 +229,9 @@ Public Class OperacieTests
         D.RadioButton_strana_B.Checked = True
         D.CheckBox_POZITIVNY_NEGATIVNY.Checked = True
         D.NumericUpDown_pridavok_XY.Value = 0
+        ' polomer 0: nahlad sa nakresli
+        D.NumericUpDown_polomer_zaoblenia.Value = 0
+        D.KRESLI_NAHLAD_NA_PANEL(Graphics.FromImage(New Bitmap(300, 300)))
         D.NumericUpDown_polomer_zaoblenia.Value = 3
         D.NumericUpDown_start_hlbka.Value = 0
         D.NumericUpDown_ubytok_na_zaber.Value = 1
@@ -259,6 +262,18 @@ Public Class OperacieTests
         Assert.Equal(22, KROK.OPERACIA)
         Dim DRAHA = Assert.Single(KROK.PROFILY)
         Assert.True(DRAHA.POLE_OBJEKTOV.All(Function(O) O.JE_L Or O.JE_K))
+
+        ' po spirale s hlbkou 5 po 2: zvysok 1 prejde polovicu profilu navyse (spolu 1,5 profilu)
+        UDALOST(P.Panel_OPERACIE3, "OnDoubleClick")
+        D = FORMY.Form_OPERACIE_DRAZKA
+        VYBER_PROFIL(D.Button_pridaj_profil, 1)
+        D.ComboBox_prevedenie.SelectedIndex = 1
+        D.NumericUpDown_start_hlbka.Value = 0
+        D.NumericUpDown_cielova_hlbka.Value = -5
+        D.NumericUpDown_ubytok_na_zaber.Value = 2
+        D.Button_OK.PerformClick()
+        Dim SPIRALA = Assert.Single(ULOZENY_KROK().PROFILY)
+        Assert.Equal(1.5 * F.DLZKA_PROFILU(SPIRALA), F.DLZKA_OBJEKTOV_PROFILU(SPIRALA.POLE_OBJEKTOV_OSTAVAJUCICH1), 3)
     End Sub
 
     <Fact>

@@ -34,7 +34,12 @@ Public Class OvladaceTests
             TYPY(TYP - 3).Checked = True
             Assert.Equal(F.KOTA_PRIAMKA_GRAFIKA(F.PREVRAT_PRIAMKU(L), P, TYP), F.FORMULAR_KOTOVACI_PRVOK_PRIAMKA_VYSLEDOK)
         Next
-        D.Close()
+        ' poloha mysi zapnuta bez dalsieho pohybu nad vykresom: kota ulozi bod pod mysou, z ktoreho je jej grafika
+        UDALOST(F.Panel1, "OnMouseMove", New MouseEventArgs(MouseButtons.None, 0, NA_PANELI(5, 30).X, NA_PANELI(5, 30).Y, 0))
+        D.CheckBox_pozicia_mysi.Checked = True
+        D.Button4.PerformClick()
+        ROVNAKY_BOD(5, 30, F.KOTA(F.KOTA.Length - 1).PRIAMKA_KOTA.UMIESTNENIE_P)
+        Assert.False(D.Visible)
     End Sub
 
     <Fact>

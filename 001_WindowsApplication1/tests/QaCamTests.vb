@@ -62,6 +62,11 @@ Public Class QaCamTests
         Dim P = FORMY.Form_POSTUP
         UDALOST(P.Panel_nastroj_POLOTOVAR, "OnDoubleClick")
         FORMY.Form_LIST_POLOTOVAROV.Button1.PerformClick()
+        ' bez frezy pred polotovarom sa dialog drazky wave otvori
+        UDALOST(P.Panel_nastroj_freza, "OnClick")
+        UDALOST(P.Panel_OPERACIE4, "OnDoubleClick")
+        Assert.True(FORMY.Form_OPERACIE_DRAZKA_WAVE.Visible)
+        FORMY.Form_OPERACIE_DRAZKA_WAVE.Close()
         NASTROJ(P.Panel_nastroj_freza, FORMY.Form_NASTROJ_FR_VAL, 10)
         UDALOST(P.Panel_OPERACIE3, "OnDoubleClick")
         VYBER_PROFIL(FORMY.Form_OPERACIE_DRAZKA.Button_pridaj_profil, 1)

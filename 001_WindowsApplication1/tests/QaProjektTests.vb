@@ -82,6 +82,9 @@ Public Class QaProjektTests
         D.NumericUpDown_y.Value = 100
         D.NumericUpDown_mnozstvo.Value = 2
         D.Button_pridat.PerformClick()
+        ' rovnake meno znova: cislovane mena PLECH1, PLECH2 uz existuju, nic sa neprida
+        Assert.Equal({"Tento názov polotovaru už existuje!"}, SPRAVY(Sub() D.Button_pridat.PerformClick()))
+        Assert.Equal(2, F.FORMULAR_KVADRATURA_POLOTOVAR.Length)
         D.ComboBox_typ_objektu.SelectedIndex = 1
         D.TextBox_nazov.Text = "DIEL"
         D.NumericUpDown_x.Value = 90
@@ -97,9 +100,10 @@ Public Class QaProjektTests
             UDALOST(D.Panel_nove_rozvrhnutie, "OnClick")
             Assert.Empty(F.FORMULAR_KVADRATURA_VYSTUP)
 
-            ' nacitanie ukaze kazdy zaznam suboru v sprave (polotovary, diel, nastavenia)
-            Assert.Equal(4, SPRAVY(Sub() V_MODALNOM(Sub() UDALOST(D.Panel_nacitat_rozvrhnutie, "OnClick"), Sub(X) MENO_SUBORU(X, MENO))).Length)
+            ' nacitanie neukaze ziadnu spravu; kazdy polotovar je jeden kus
+            Assert.Empty(SPRAVY(Sub() V_MODALNOM(Sub() UDALOST(D.Panel_nacitat_rozvrhnutie, "OnClick"), Sub(X) MENO_SUBORU(X, MENO))))
             Assert.Equal({"PLECH1", "PLECH2"}, F.FORMULAR_KVADRATURA_POLOTOVAR.Select(Function(U) U.Nazov).ToArray())
+            Assert.Equal({1, 1}, F.FORMULAR_KVADRATURA_POLOTOVAR.Select(Function(U) U.Mnozstvo).ToArray())
             Assert.Equal(7, Assert.Single(F.FORMULAR_KVADRATURA_DIEL).Mnozstvo)
             Assert.Equal(2, D.ListBox_polotovary.Items.Count)
             Assert.Equal(VYSTUP, F.FORMULAR_KVADRATURA_VYSTUP.Select(Function(U) U.PolotovarID & ":" & U.U.ToString()).ToArray())
