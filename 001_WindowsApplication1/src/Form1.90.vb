@@ -482,11 +482,12 @@ Partial Public Class Form1
         Dim samples As List(Of PointF) = GenerateSplinePoints(control, 10)
         ' Triples overlap on their end sample (0-1-2, 2-3-4, ...), so consecutive pieces join. A
         ' triple touching a repeated joint sample has two points closer than 0.02, so IsValidArc
-        ' fails and a line from p1 to p3 is emitted there instead.
-        For j As Integer = 0 To samples.Count - 3 Step 2
+        ' fails and a line from p1 to p3 is emitted there instead. With an even sample count the
+        ' last triple repeats the last sample, so it becomes the line to the end.
+        For j As Integer = 0 To samples.Count - 2 Step 2
             Dim p1 As PointF = samples(j)
             Dim p2 As PointF = samples(j + 1)
-            Dim p3 As PointF = samples(j + 2)
+            Dim p3 As PointF = samples(Math.Min(j + 2, samples.Count - 1))
             If (IsValidArc(p1, p2, p3, 0.02F)) Then
                 Dim p1A, p2A, p3A As B
                 p3A.Popis = "C_XY_CENTER_ARC"
@@ -533,25 +534,6 @@ Partial Public Class Form1
                 End If
             End If
         Next
-        If samples.Count >= 2 AndAlso samples.Count Mod 2 = 0 Then
-            BOD1.Popis = "X1Y1"
-            BOD1.X = samples(samples.Count - 2).X
-            BOD1.Y = samples(samples.Count - 2).Y
-
-            BOD2.Popis = "X2Y2"
-            BOD2.X = samples(samples.Count - 1).X
-            BOD2.Y = samples(samples.Count - 1).Y
-
-            L = PRIAMKA_Z_DVOCH_BODOV(BOD1, BOD2)
-            L.Nazov = NAZOV
-            L.FARBA = Color.Red
-            L.Hrubka_Ciary = 1
-            L.Typ_Ciary = DashStyle.Solid
-            If IMPORT = True Then
-                ReDim Preserve DXF_IMPORT_STR.L(DXF_IMPORT_STR.L.Length - 1 + 1)
-                DXF_IMPORT_STR.L(DXF_IMPORT_STR.L.Length - 1) = L
-            End If
-        End If
         Return i
     End Function
 
