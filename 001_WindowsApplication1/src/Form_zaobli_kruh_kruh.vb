@@ -60,12 +60,15 @@ Public Class Form_zaobli_kruh_kruh
     Private Sub ListBox1_DrawItem(ByVal sender As Object, ByVal e As System.Windows.Forms.DrawItemEventArgs) Handles ListBox1.DrawItem
 
         e.DrawBackground()
+        If e.Index < 0 Then Exit Sub
 
-        If Form1.ZAOBLENIE_KRUH_KRUH_VYSLEDOK(e.Index).FUNKCIA_LEGITIMNA = True Then
-            e.Graphics.DrawString(Me.ListBox1.Items(e.Index).ToString(), New Font("Courier New", 8), Brushes.Black, 20, e.Bounds.Y, StringFormat.GenericDefault)
-        Else
-            e.Graphics.DrawString(Me.ListBox1.Items(e.Index).ToString(), New Font("Courier New", 8), Brushes.LightGray, 20, e.Bounds.Y, StringFormat.GenericDefault)
-        End If
+        Using PISMO As New Font("Courier New", 8)
+            If Form1.ZAOBLENIE_KRUH_KRUH_VYSLEDOK(e.Index).FUNKCIA_LEGITIMNA = True Then
+                e.Graphics.DrawString(Me.ListBox1.Items(e.Index).ToString(), PISMO, Brushes.Black, 20, e.Bounds.Y, StringFormat.GenericDefault)
+            Else
+                e.Graphics.DrawString(Me.ListBox1.Items(e.Index).ToString(), PISMO, Brushes.LightGray, 20, e.Bounds.Y, StringFormat.GenericDefault)
+            End If
+        End Using
         If Form1.ZAOBLENIE_KRUH_KRUH_VYSLEDOK(e.Index).FUNKCIA_LEGITIMNA = True Then
             e.Graphics.DrawImage(Form1.OK_SMAL, e.Bounds.X + 2, e.Bounds.Y)
         Else
