@@ -80,11 +80,14 @@ Partial Public Class Form_zaobli_piamka_kruh
     Private Sub ListBox1_DrawItem(ByVal sender As Object, ByVal e As System.Windows.Forms.DrawItemEventArgs) Handles ListBox1.DrawItem
 
         e.DrawBackground()
-        If Form1.ZAOBLENIE_KRUH_PRIAMKA_VYSLEDOK(e.Index).FUNKCIA_LEGITIMNA Then    'kodka pod nieze kely nie je legitimna sa nevypise
-            e.Graphics.DrawString(ListBox1.Items(e.Index).ToString(), New Font("Courier New", 8), Brushes.Black, 20, e.Bounds.Y, StringFormat.GenericDefault)
-        Else
-            e.Graphics.DrawString(ListBox1.Items(e.Index).ToString(), New Font("Courier New", 8), Brushes.LightGray, 20, e.Bounds.Y, StringFormat.GenericDefault)
-        End If
+        If e.Index < 0 Then Exit Sub
+        Using PISMO As New Font("Courier New", 8)
+            If Form1.ZAOBLENIE_KRUH_PRIAMKA_VYSLEDOK(e.Index).FUNKCIA_LEGITIMNA Then    'kodka pod nieze kely nie je legitimna sa nevypise
+                e.Graphics.DrawString(ListBox1.Items(e.Index).ToString(), PISMO, Brushes.Black, 20, e.Bounds.Y, StringFormat.GenericDefault)
+            Else
+                e.Graphics.DrawString(ListBox1.Items(e.Index).ToString(), PISMO, Brushes.LightGray, 20, e.Bounds.Y, StringFormat.GenericDefault)
+            End If
+        End Using
         If Form1.ZAOBLENIE_KRUH_PRIAMKA_VYSLEDOK(e.Index).FUNKCIA_LEGITIMNA = True Then ' indexon je OK
             e.Graphics.DrawImage(Form1.OK_SMAL, e.Bounds.X + 2, e.Bounds.Y)
         Else
@@ -211,9 +214,7 @@ Partial Public Class Form_zaobli_piamka_kruh
                 Exit Sub
             End If
             If RadioButton_upravit_zaobleny_prvok.Checked = True Then    'bola vybrana chybna kombinacia . zaroven fialga chyboveho vielstu zostava vyplnena potom
-                ' Only this combination is rejected; any other falls through to the flag reset
-                ' below without inserting anything.
-                If Form1.ZAOBLENIE_KRUH_PRIAMKA_VYSLEDOK(LISTBOX_SELECTED_INDEX_AKT).VYSLEDNA_UPRAVENA_PRIAMKA_LEGITIMITA = True Or Form1.ZAOBLENIE_KRUH_PRIAMKA_VYSLEDOK(LISTBOX_SELECTED_INDEX_AKT).VYSLEDNA_KRUZNICA_KRUZNICA_KP_LEGITIMITA = False Then
+                If Form1.ZAOBLENIE_KRUH_PRIAMKA_VYSLEDOK(LISTBOX_SELECTED_INDEX_AKT).VYSLEDNA_UPRAVENA_PRIAMKA_LEGITIMITA = False Or Form1.ZAOBLENIE_KRUH_PRIAMKA_VYSLEDOK(LISTBOX_SELECTED_INDEX_AKT).VYSLEDNA_KRUZNICA_KRUZNICA_KP_LEGITIMITA = False Then
                     MsgBox(Form1.PREKLAD_ZAOBLNIE_PK_MSG_TENTO_VYBER_UPRAVY_NIEJE_MOZNY)
                     Exit Sub
                 End If
