@@ -36,6 +36,7 @@ Partial Public Class Form1
                 Else
                     CURSOR_LINE += 1
                     CURSOR_POS_X = -1 ' toto je nastvenie na zaciatok textu
+                    If CURSOR_LINE > CInt((VIEWPORT_POS.Y * -1) / VELKOST_TEXTU) + CInt(Panel_CODE.Height / VELKOST_TEXTU) - 1 Then VIEWPORT_POS.Y -= VELKOST_TEXTU
 
                     ZVYRAZNI_RIADOK(CURSOR_LINE)
 
@@ -230,6 +231,10 @@ Partial Public Class Form1
             ' The cursor is on the bottom row of the view, so moving down must scroll one line
             ' first.
             If xPOSABS + xNorParts - 1 = CURSOR_LINE Then 'riadok je posledny vo viewliste
+
+                If SHIFT = False Then
+                    ZRUS_VYBER()
+                End If
 
 
 
@@ -471,6 +476,7 @@ Partial Public Class Form1
                 SF.Trimming = StringTrimming.None
 
                 vstup.BOD_X = grafic1.MeasureString(vstup.CH, FONT_TEXT, New Point(0, 0), SF).Width
+                SF.Dispose()
                 ' The cursor sits after index CURSOR_POS_X, so the space goes at the next index;
                 ' from -1 it lands at 0.
                 RETAZEC(CURSOR_LINE).RIADOK.Insert(CURSOR_POS_X + 1, vstup) ' vstupujeme na pozicii svoju stranu cim to poslunieme o jeden
@@ -506,6 +512,7 @@ Partial Public Class Form1
                 SF.Trimming = StringTrimming.None
 
                 VSTUPNE_POLE.BOD_X = grafic1.MeasureString(VSTUPNE_POLE.CH, FONT_TEXT, New Point(0, 0), SF).Width
+                SF.Dispose()
 
                 RETAZEC(CURSOR_LINE).RIADOK.Insert(CURSOR_POS_X + 1, VSTUPNE_POLE) ' vstupujeme na pozicii svoju stranu cim to poslunieme o jeden
                 CURSOR_POS_X += 1
@@ -733,6 +740,7 @@ Partial Public Class Form1
 
                 CURSOR_LINE -= 1
                 CURSOR_POS_X = LC
+                If ((VIEWPORT_POS.Y * -1) / VELKOST_TEXTU) > CURSOR_LINE Then VIEWPORT_POS.Y = (CURSOR_LINE * VELKOST_TEXTU) * -1
 
                 ZVYRAZNI_RIADOK(CURSOR_LINE)
 
