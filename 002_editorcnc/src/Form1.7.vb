@@ -172,9 +172,11 @@ Partial Public Class Form1
                         ' The search climbs from this row toward row 0, and the first row whose
                         ' stored T_ALL is set ends it.
                         If TOOL_CHANGE_FOUND = True Then Exit For '-----------
-                        ' This reads the parameters saved earlier for that row, not the ones being
-                        ' built now. For the current row they come from its previous parse.
-                        If RETAZEC(I_RIADOK).PARAMETRE_KODU.T_ALL Is Nothing = True Then
+                        ' This reads the parameters saved earlier for that row. For the current row
+                        ' it reads the ones being built now.
+                        Dim T_ALL_RIADKU As ADRESA() = RETAZEC(I_RIADOK).PARAMETRE_KODU.T_ALL
+                        If I_RIADOK = LINE Then T_ALL_RIADKU = PARAMETRE_ADRESY.T_ALL
+                        If T_ALL_RIADKU Is Nothing = True Then
                             Dim ADRESA_T As New ADRESA
                             Dim T_FOUND As Boolean = False
                             ' The T value is taken from the row being parsed, whichever row the
@@ -182,6 +184,7 @@ Partial Public Class Form1
                             ' wins.
                             For I_ADR = 0 To SPRACUJ_RIADOK.Length - 1
                                 If SPRACUJ_RIADOK(I_ADR).NAZOV = "FANUC_T" Then
+                                    If SPRACUJ_RIADOK(I_ADR).CHYBA = True Then Continue For
                                     T_FOUND = True
                                     ADRESA_T.LINE = LINE
                                     ADRESA_T.CELE_C = PREVEZMI_INTEGER_ZO_STRING(SPRACUJ_RIADOK(I_ADR).PREMENNA_ZA_ADRESOV)
@@ -198,7 +201,7 @@ Partial Public Class Form1
                             End If
                         Else
                             ' An empty stored T_ALL means no T code was recorded up to that row.
-                            If RETAZEC(I_RIADOK).PARAMETRE_KODU.T_ALL.Length - 1 = -1 Then
+                            If T_ALL_RIADKU.Length - 1 = -1 Then
                                 ' This placeholder marks a tool change with no T code before it.
                                 ' LINE and INDEX_CHAR of -1 cannot match a real row or character,
                                 ' and OP with RET "FANUC_T" flags the missing address.
@@ -214,7 +217,7 @@ Partial Public Class Form1
                                 PARAMETRE_ADRESY.T_ACT = ADRESA_T_ZACIATOK
                             Else
                                 ' Takes the last T appended to that row's stored T_ALL.
-                                PARAMETRE_ADRESY.T_ACT = RETAZEC(I_RIADOK).PARAMETRE_KODU.T_ALL(RETAZEC(I_RIADOK).PARAMETRE_KODU.T_ALL.Length - 1)
+                                PARAMETRE_ADRESY.T_ACT = T_ALL_RIADKU(T_ALL_RIADKU.Length - 1)
                                 'Nasli sme dokonca ten kod ktory tu bol naposledy pouzity, cize ide o riadok kde je M06
                             End If
                             TOOL_CHANGE_FOUND = True
