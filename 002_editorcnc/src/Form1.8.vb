@@ -77,12 +77,12 @@ Partial Public Class Form1
     End Sub
 
     ''' <summary>
-    ''' Each listed separator becomes the current culture's currency decimal separator before
+    ''' Each listed separator becomes the current culture's number decimal separator before
     ''' parsing. Example: "12.5" with {"."} on a culture using "," becomes "12,5" and parses as
     ''' 12.5.
     ''' </summary>
     Function PREVEZMI_DOUBE_ZO_STRING(STR As String, SEPARATORY() As String) As Double
-        Dim DESATINNA = System.Globalization.CultureInfo.CurrentCulture.NumberFormat.CurrencyDecimalSeparator
+        Dim DESATINNA = System.Globalization.CultureInfo.CurrentCulture.NumberFormat.NumberDecimalSeparator
 
         Dim pomocny_STR As String = STR
 
