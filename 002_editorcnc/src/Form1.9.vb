@@ -189,8 +189,9 @@ Partial Public Class Form1
             If X(cc).PARAMETRE_KODU.G_CODES(cc1).CELE_C = 57 Then ABSOLUTE_NULL_BOD = G57_POINT
             If X(cc).PARAMETRE_KODU.G_CODES(cc1).CELE_C = 58 Then ABSOLUTE_NULL_BOD = G58_POINT
 
-            ' G30 makes the tool change reference point the null point for all following lines.
-            If X(cc).PARAMETRE_KODU.G_CODES(cc1).CELE_C = 30 Then ABSOLUTE_NULL_BOD = REF_POINT_TOOL_CHANGE
+            ' G30 moves to the tool change reference point and is handled like a tool change on
+            ' the line that holds it, as the G codes carry on to later lines.
+            If X(cc).PARAMETRE_KODU.G_CODES(cc1).CELE_C = 30 And X(cc).PARAMETRE_KODU.G_CODES(cc1).LINE = cc Then GCODE_TOOL_CHANGE = True
 
             If X(cc).PARAMETRE_KODU.G_CODES(cc1).CELE_C = 90 Then POSUVNY_KOD_G90_G91 = True  'nastavenie absolutneho posuvu 
             If X(cc).PARAMETRE_KODU.G_CODES(cc1).CELE_C = 91 Then POSUVNY_KOD_G90_G91 = False  'nastavenie inkremetalneho posuvu 
@@ -280,10 +281,10 @@ Partial Public Class Form1
 
                 ' The retract height is taken once, at the first drilling cycle, from the Z value
                 ' stored on the previous line. Nothing in this function resets it, and a cycle on
-                ' the first line would index X(-1).
+                ' the first line takes the current position instead.
                 If Z_OFFSET_G98__JE_AKTIVNE_ = False Then
                     Z_OFFSET_G98__JE_AKTIVNE_ = True
-                    Z_OFFSET_G98__POCETIADKO_VRTNI = X(cc - 1).PARAMETRE_KODU.Z.PLAVAJUCE_C
+                    Z_OFFSET_G98__POCETIADKO_VRTNI = If(cc > 0, X(cc - 1).PARAMETRE_KODU.Z.PLAVAJUCE_C, POZICIA_UZLU.Z - ABSOLUTE_NULL_BOD.Z)
                 End If
 
                 'CEZ G98 G99 sa urci navrat vrtacieho cyklu
@@ -347,7 +348,7 @@ Partial Public Class Form1
 
                 If Z_OFFSET_G98__JE_AKTIVNE_ = False Then
                     Z_OFFSET_G98__JE_AKTIVNE_ = True
-                    Z_OFFSET_G98__POCETIADKO_VRTNI = X(cc - 1).PARAMETRE_KODU.Z.PLAVAJUCE_C
+                    Z_OFFSET_G98__POCETIADKO_VRTNI = If(cc > 0, X(cc - 1).PARAMETRE_KODU.Z.PLAVAJUCE_C, POZICIA_UZLU.Z - ABSOLUTE_NULL_BOD.Z)
                 End If
 
                 'CEZ G98 G99 sa urci navrat vrtacieho cyklu
@@ -400,7 +401,7 @@ Partial Public Class Form1
 
                 If Z_OFFSET_G98__JE_AKTIVNE_ = False Then
                     Z_OFFSET_G98__JE_AKTIVNE_ = True
-                    Z_OFFSET_G98__POCETIADKO_VRTNI = X(cc - 1).PARAMETRE_KODU.Z.PLAVAJUCE_C
+                    Z_OFFSET_G98__POCETIADKO_VRTNI = If(cc > 0, X(cc - 1).PARAMETRE_KODU.Z.PLAVAJUCE_C, POZICIA_UZLU.Z - ABSOLUTE_NULL_BOD.Z)
                 End If
 
                 'CEZ G98 G99 sa urci navrat vrtacieho cyklu
@@ -455,7 +456,7 @@ Partial Public Class Form1
                 Dim O_HLBKA_VRTACIEHO_CYKLU_GCODE_84 As Double = O_POLOMER_CEZ_Q_na_vrtacie_cykly
                 If Z_OFFSET_G98__JE_AKTIVNE_ = False Then
                     Z_OFFSET_G98__JE_AKTIVNE_ = True
-                    Z_OFFSET_G98__POCETIADKO_VRTNI = X(cc - 1).PARAMETRE_KODU.Z.PLAVAJUCE_C
+                    Z_OFFSET_G98__POCETIADKO_VRTNI = If(cc > 0, X(cc - 1).PARAMETRE_KODU.Z.PLAVAJUCE_C, POZICIA_UZLU.Z - ABSOLUTE_NULL_BOD.Z)
                 End If
 
                 'CEZ G98 G99 sa urci navrat vrtacieho cyklu
