@@ -222,7 +222,9 @@ Partial Public Class Form1
 
             '######################################################
             '######  LINE NUMBER
-            g.DrawString(c, New Font("Courier New", 10), Brushes.LightGray, 0, c * VELKOST_TEXTU + VIEWPORT_POS.Y)
+            Using FONT_CISLO As New Font("Courier New", 10)
+                g.DrawString(c, FONT_CISLO, Brushes.LightGray, 0, c * VELKOST_TEXTU + VIEWPORT_POS.Y)
+            End Using
             '######################################################
             '###### POSUVY riadkov na pozadie
 
@@ -240,9 +242,12 @@ Partial Public Class Form1
 
                 Dim BATTO As SolidBrush = New SolidBrush(RETAZEC(c).RIADOK(v).FARBA_TEXTU)
 
-                g.FillRectangle(New SolidBrush(RETAZEC(c).RIADOK(v).FARBA_POZADIA), (SHIFT_X - RETAZEC(c).RIADOK(v).BOD_X) + 3, (Single.Parse(c * VELKOST_TEXTU)) + 1 + VIEWPORT_POS.Y, RETAZEC(c).RIADOK(v).BOD_X, Single.Parse(VELKOST_TEXTU))
+                Using BG_ZNAK As New SolidBrush(RETAZEC(c).RIADOK(v).FARBA_POZADIA)
+                    g.FillRectangle(BG_ZNAK, (SHIFT_X - RETAZEC(c).RIADOK(v).BOD_X) + 3, (Single.Parse(c * VELKOST_TEXTU)) + 1 + VIEWPORT_POS.Y, RETAZEC(c).RIADOK(v).BOD_X, Single.Parse(VELKOST_TEXTU))
+                End Using
 
                 g.DrawString(RETAZEC(c).RIADOK(v).CH, FONT_TEXT, BATTO, SHIFT_X - RETAZEC(c).RIADOK(v).BOD_X, c * VELKOST_TEXTU + VIEWPORT_POS.Y)
+                BATTO.Dispose()
 
                 ' The selection tint and a blue copy of the character go over the normal drawing,
                 ' so the order matters.
@@ -266,8 +271,10 @@ Partial Public Class Form1
                     CHY_K.Y = (Single.Parse(c * VELKOST_TEXTU) - 3) + VIEWPORT_POS.Y + VELKOST_TEXTU
                     ' The thin yellow line must come after the wide red one so it shows as a core
                     ' inside it.
-                    g.DrawLine(New Pen(Brushes.Red, 3), CHY_P, CHY_K)
-                    g.DrawLine(New Pen(Brushes.Yellow, 1), CHY_P, CHY_K)
+                    Using PERO_CERVENE As New Pen(Brushes.Red, 3), PERO_ZLTE As New Pen(Brushes.Yellow, 1)
+                        g.DrawLine(PERO_CERVENE, CHY_P, CHY_K)
+                        g.DrawLine(PERO_ZLTE, CHY_P, CHY_K)
+                    End Using
                 End If
 
             Next
@@ -275,11 +282,15 @@ Partial Public Class Form1
             ' The stripe shades are drawn after the characters, so they tint them. They stop
             ' before the scroll bar column.
             If PREVRATENY_JUMPER = True Then
-                g.FillRectangle(New SolidBrush(Color.FromArgb((5), 0, 0, 0)), 0, (Single.Parse(c * VELKOST_TEXTU)) + 1 + VIEWPORT_POS.Y, Panel_CODE.Width - VELKOST_TEXTU, Single.Parse(VELKOST_TEXTU))
+                Using PAS_SVETLY As New SolidBrush(Color.FromArgb((5), 0, 0, 0))
+                    g.FillRectangle(PAS_SVETLY, 0, (Single.Parse(c * VELKOST_TEXTU)) + 1 + VIEWPORT_POS.Y, Panel_CODE.Width - VELKOST_TEXTU, Single.Parse(VELKOST_TEXTU))
+                End Using
             End If
 
             If PREVRATENY_JUMPER = False Then
-                g.FillRectangle(New SolidBrush(Color.FromArgb((10), 0, 0, 0)), 0, (Single.Parse(c * VELKOST_TEXTU)) + 1 + VIEWPORT_POS.Y, Panel_CODE.Width - VELKOST_TEXTU, Single.Parse(VELKOST_TEXTU))
+                Using PAS_TMAVY As New SolidBrush(Color.FromArgb((10), 0, 0, 0))
+                    g.FillRectangle(PAS_TMAVY, 0, (Single.Parse(c * VELKOST_TEXTU)) + 1 + VIEWPORT_POS.Y, Panel_CODE.Width - VELKOST_TEXTU, Single.Parse(VELKOST_TEXTU))
+                End Using
             End If
 
 END_FOR:
@@ -300,7 +311,9 @@ END_FOR:
         VR_SCR_AREA.Width = VELKOST_TEXTU
         VR_SCR_AREA.Height = Panel_CODE.Height
 
-        g.FillRectangle(New SolidBrush(Color.White), VR_SCR_AREA)
+        Using BG_SCROOL As New SolidBrush(Color.White)
+            g.FillRectangle(BG_SCROOL, VR_SCR_AREA)
+        End Using
         g.FillRectangle(Brushes.Black, Panel_CODE.Width - VELKOST_TEXTU, 0, VELKOST_TEXTU, VELKOST_TEXTU)
 
         'arrow UP
@@ -382,7 +395,9 @@ END_FOR:
             Dim BOD_Y_AREA_Y As Single
 
             BOD_Y_AREA_Y = AREA_SCR_POSY + (POSUV_LINE * RIADKOVY_POSUV)
-            g.DrawLine(New Pen(bodY_color, 0), Panel_CODE.Width - VELKOST_TEXTU, BOD_Y_AREA_Y, body_startX, BOD_Y_AREA_Y)
+            Using PERO_BOD As New Pen(bodY_color, 0)
+                g.DrawLine(PERO_BOD, Panel_CODE.Width - VELKOST_TEXTU, BOD_Y_AREA_Y, body_startX, BOD_Y_AREA_Y)
+            End Using
 
             POSUV_LINE += 1
 
@@ -428,21 +443,29 @@ END_FOR:
 
             BOD_Y_AREA_Y = (AREA_SCR_POSY_SCROLL + (POSUV_LINE_SCR * SCR_LIN_POSUV)) - (VIEWPORT_POS.Y * -1)
 
-            g.DrawLine(New Pen(bodY_color, 0), Panel_CODE.Width - VELKOST_TEXTU - 20, BOD_Y_AREA_Y, body_startX_SCR, BOD_Y_AREA_Y)
+            Using PERO_BOD_SCR As New Pen(bodY_color, 0)
+                g.DrawLine(PERO_BOD_SCR, Panel_CODE.Width - VELKOST_TEXTU - 20, BOD_Y_AREA_Y, body_startX_SCR, BOD_Y_AREA_Y)
+            End Using
             POSUV_LINE_SCR += 1
 
         Loop While POSUV_LINE_SCR <= 100
 
         ' The handle is drawn after both scales so it covers them. Its colour shows whether it was
         ' pressed, and the percent is shown without decimals.
-        If (SCROOL_VERTICAL_AREA_RANGE_IN = True) Then
-            g.FillRectangle(New SolidBrush(SCROOL_VERTICAL_AREA_RANGE_COLOR_ON), SCROOL_VERICAL_AREA_RANGE)
-            g.DrawString(FormatNumber(SCROOL_VERTICAL_PERCENT, 0), New Font("Courier New", 6), Brushes.White, SCROOL_VERICAL_AREA_RANGE.X, SCROOL_VERICAL_AREA_RANGE.Y)
+        Using FONT_PERCENT As New Font("Courier New", 6)
+            If (SCROOL_VERTICAL_AREA_RANGE_IN = True) Then
+                Using BG_ON As New SolidBrush(SCROOL_VERTICAL_AREA_RANGE_COLOR_ON)
+                    g.FillRectangle(BG_ON, SCROOL_VERICAL_AREA_RANGE)
+                End Using
+                g.DrawString(FormatNumber(SCROOL_VERTICAL_PERCENT, 0), FONT_PERCENT, Brushes.White, SCROOL_VERICAL_AREA_RANGE.X, SCROOL_VERICAL_AREA_RANGE.Y)
 
-        Else
-            g.FillRectangle(New SolidBrush(SCROOL_VERTICAL_AREA_RANGE_COLOR_OFF), SCROOL_VERICAL_AREA_RANGE)
-            g.DrawString(FormatNumber(SCROOL_VERTICAL_PERCENT, 0), New Font("Courier New", 6), Brushes.White, SCROOL_VERICAL_AREA_RANGE.X, SCROOL_VERICAL_AREA_RANGE.Y)
-        End If
+            Else
+                Using BG_OFF As New SolidBrush(SCROOL_VERTICAL_AREA_RANGE_COLOR_OFF)
+                    g.FillRectangle(BG_OFF, SCROOL_VERICAL_AREA_RANGE)
+                End Using
+                g.DrawString(FormatNumber(SCROOL_VERTICAL_PERCENT, 0), FONT_PERCENT, Brushes.White, SCROOL_VERICAL_AREA_RANGE.X, SCROOL_VERICAL_AREA_RANGE.Y)
+            End If
+        End Using
 
         P_MM.X = VIEWPORT_POS.X
         P_MM.Y = 0
@@ -451,13 +474,19 @@ END_FOR:
 
         ' The thin black line on top of the wider gray one marks the left edge of the text at
         ' VIEWPORT_POS.X.
-        g.DrawLine(New Pen(Brushes.DarkGray, 3), P_MM, P_STR)
-        g.DrawLine(New Pen(Brushes.Black, 1), P_MM, P_STR)
+        Using PERO_SIVE As New Pen(Brushes.DarkGray, 3), PERO_CIERNE As New Pen(Brushes.Black, 1)
+            g.DrawLine(PERO_SIVE, P_MM, P_STR)
+            g.DrawLine(PERO_CIERNE, P_MM, P_STR)
+        End Using
 
         ' The image goes straight onto the panel. Since the Paint handler draws nothing, anything
         ' that invalidates the panel must call this method again.
-        Panel_CODE.CreateGraphics.DrawImage(bmp, 0, 0)
+        Using PANEL_G As Graphics = Panel_CODE.CreateGraphics
+            PANEL_G.DrawImage(bmp, 0, 0)
+        End Using
 
+        kocka.Dispose()
+        BG_COLOR_PREVRATENY.Dispose()
         bmp.Dispose()
         g.Dispose()
 
