@@ -2,8 +2,12 @@ Public Class Form_set_encoding_output
 
 
     Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
-        ' With no extension picked, SelectedItem is Nothing and this throws before the dialog
-        ' opens.
+        ' With no extension picked, SelectedItem is Nothing, so the user is asked to choose one
+        ' before the dialog opens.
+        If ComboBox_koncovka_suboru.SelectedItem Is Nothing Then
+            MessageBox.Show("Please choose a file extension.")
+            Exit Sub
+        End If
         Dim koncovka_suboru As String = ComboBox_koncovka_suboru.SelectedItem.ToString()
         Dim sfd As New SaveFileDialog
         sfd.FileName = "cnc_output." & koncovka_suboru
@@ -13,6 +17,10 @@ Public Class Form_set_encoding_output
 
         If (sfd.ShowDialog() = DialogResult.OK) Then
 
+            If ComboBox_typ_kodovania.SelectedItem Is Nothing Then
+                MessageBox.Show("Please choose an encoding.")
+                Exit Sub
+            End If
             Dim typ_kodovania As String = ComboBox_typ_kodovania.SelectedItem.ToString()
             ' Throws ArgumentException when the selected name is not a known encoding name.
             Dim Encoding As System.Text.Encoding = System.Text.Encoding.GetEncoding(typ_kodovania)
