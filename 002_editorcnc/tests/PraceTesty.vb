@@ -93,6 +93,10 @@ Public Class PraceTesty
                           d.Button1.PerformClick()
                           Assert.Equal({"G0 X0 Y0 Z5", "G1 X10"}, File.ReadAllLines(cesta))
                           Assert.Equal({&HEF, &HBB, &HBF}, File.ReadAllBytes(cesta).Take(3).Select(Function(b) CInt(b)).ToArray())
+                          ' bez zvolenej koncovky sa program opyta, nespadne
+                          d.ComboBox_koncovka_suboru.SelectedIndex = -1
+                          d.Button1.PerformClick()
+                          Assert.Contains("Please choose a file extension.", Editor.Spravy)
                           d.Button2.PerformClick()
                       End Sub)
     End Sub
@@ -373,6 +377,12 @@ Public Class PraceTesty
                           Assert.Equal({CDbl(m.NumericUpDown_g55_x.Value), m.NumericUpDown_g55_y.Value, m.NumericUpDown_g55_z.Value + 5}, Editor.KoniecRiadku(f, 6))
                           Assert.Contains("Line [5] Missing coordinate Y", CType(Editor.Pole(f, "TOOLPATH_ERRORS"), String()))
 
+                          ' G30 ide na bod vymeny nastroja len na svojom riadku, nulovy bod ostava G54
+                          Editor.Otvor(f, "G0 X0 Y0 Z5", "G91 G30 Z0", "G90 G0 X10 Y0", "G1 X20")
+                          Editor.Udalost(f.Panel_3D_REFRESH, "OnClick", EventArgs.Empty)
+                          Assert.Equal({CDbl(m.NumericUpDown_TOOL_CHANGE_REF_X.Value), m.NumericUpDown_TOOL_CHANGE_REF_Y.Value, m.NumericUpDown_TOOL_CHANGE_REF_Z.Value}, Editor.KoniecRiadku(f, 1))
+                          Assert.Equal({n(0) + 10, n(1), n(0) + 20}, {Editor.KoniecRiadku(f, 2)(0), Editor.KoniecRiadku(f, 2)(1), Editor.KoniecRiadku(f, 3)(0)})
+
                           ' oblúk bez suradnic: sprava programu, nie pad
                           Editor.Spravy.Clear()
                           Editor.Otvor(f, "G0 X0 Y0 Z5", "G2")
@@ -393,6 +403,11 @@ Public Class PraceTesty
                               Assert.Equal({50.0, 2.0, c.Z, 2.0}, koncy)
                               Assert.All(draha.Where(Function(l) l.LINE = c.Riadok), Sub(l) Assert.Equal(n(0) + c.X, l.X2))
                           Next
+
+                          ' cyklus na prvom riadku programu
+                          Editor.Otvor(f, "G81 X10 Y0 Z-5 R2 F80", "X20")
+                          draha = Editor.Pole(f, "TOOLPATH")
+                          Assert.Equal({2.0, -5.0, 2.0}, draha.Where(Function(l) l.LINE = 0).Skip(1).Select(Function(l) l.Z2 - n(2)).ToArray())
                       End Sub)
     End Sub
 
