@@ -47,8 +47,7 @@ Public Class Form_ekvidistanta
         ' here must match the DrawString call below, or the icon will overlap the text or leave a
         ' gap.
         Using local_font As New Font("Courier New", 8)
-            local_vel = e.Graphics.MeasureString(local_text, local_font)
-        End Using
+        local_vel = e.Graphics.MeasureString(local_text, local_font)
         local_S = CInt(local_vel.Width)
 
 
@@ -61,9 +60,8 @@ Public Class Form_ekvidistanta
             local_nekonecny = False
         End If
 
-        Using local_font As New Font("Courier New", 8)
-            e.Graphics.DrawString("[" & e.Index & "]" & _
-            " L[" & FormatNumber(Form1.EKVIDISTANTA_VSTUPNE_PROFILY(e.Index).DLZKA_PROFILU, 2) & "]", local_font, Brushes.Black, 0, e.Bounds.Y)
+        e.Graphics.DrawString("[" & e.Index & "]" & _
+        " L[" & FormatNumber(Form1.EKVIDISTANTA_VSTUPNE_PROFILY(e.Index).DLZKA_PROFILU, 2) & "]", local_font, Brushes.Black, 0, e.Bounds.Y)
         End Using
 
         If local_nekonecny = True Then e.Graphics.DrawImage(Form1.IKONA_NEKONECNY_PROFIL, local_S + 10, e.Bounds.Y)

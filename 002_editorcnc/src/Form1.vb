@@ -177,6 +177,9 @@ Partial Public Class Form1
         End If
 
         Dim BG_COLOR_PREVRATENY As SolidBrush = New SolidBrush(Color.FromArgb((100), System.Drawing.Color.LightSkyBlue))
+        Dim FONT_CISLO As New Font("Courier New", 10)
+        Dim PAS_SVETLY As New SolidBrush(Color.FromArgb((5), 0, 0, 0))
+        Dim PAS_TMAVY As New SolidBrush(Color.FromArgb((10), 0, 0, 0))
 
         ' VELKOST_TEXTU must be a whole number here, because Integer.Parse gets its text form. For
         ' example, 400 / 16 gives 25 visible rows.
@@ -222,9 +225,7 @@ Partial Public Class Form1
 
             '######################################################
             '######  LINE NUMBER
-            Using FONT_CISLO As New Font("Courier New", 10)
-                g.DrawString(c, FONT_CISLO, Brushes.LightGray, 0, c * VELKOST_TEXTU + VIEWPORT_POS.Y)
-            End Using
+            g.DrawString(c, FONT_CISLO, Brushes.LightGray, 0, c * VELKOST_TEXTU + VIEWPORT_POS.Y)
             '######################################################
             '###### POSUVY riadkov na pozadie
 
@@ -282,15 +283,11 @@ Partial Public Class Form1
             ' The stripe shades are drawn after the characters, so they tint them. They stop
             ' before the scroll bar column.
             If PREVRATENY_JUMPER = True Then
-                Using PAS_SVETLY As New SolidBrush(Color.FromArgb((5), 0, 0, 0))
-                    g.FillRectangle(PAS_SVETLY, 0, (Single.Parse(c * VELKOST_TEXTU)) + 1 + VIEWPORT_POS.Y, Panel_CODE.Width - VELKOST_TEXTU, Single.Parse(VELKOST_TEXTU))
-                End Using
+                g.FillRectangle(PAS_SVETLY, 0, (Single.Parse(c * VELKOST_TEXTU)) + 1 + VIEWPORT_POS.Y, Panel_CODE.Width - VELKOST_TEXTU, Single.Parse(VELKOST_TEXTU))
             End If
 
             If PREVRATENY_JUMPER = False Then
-                Using PAS_TMAVY As New SolidBrush(Color.FromArgb((10), 0, 0, 0))
-                    g.FillRectangle(PAS_TMAVY, 0, (Single.Parse(c * VELKOST_TEXTU)) + 1 + VIEWPORT_POS.Y, Panel_CODE.Width - VELKOST_TEXTU, Single.Parse(VELKOST_TEXTU))
-                End Using
+                g.FillRectangle(PAS_TMAVY, 0, (Single.Parse(c * VELKOST_TEXTU)) + 1 + VIEWPORT_POS.Y, Panel_CODE.Width - VELKOST_TEXTU, Single.Parse(VELKOST_TEXTU))
             End If
 
 END_FOR:
@@ -311,9 +308,7 @@ END_FOR:
         VR_SCR_AREA.Width = VELKOST_TEXTU
         VR_SCR_AREA.Height = Panel_CODE.Height
 
-        Using BG_SCROOL As New SolidBrush(Color.White)
-            g.FillRectangle(BG_SCROOL, VR_SCR_AREA)
-        End Using
+        g.FillRectangle(Brushes.White, VR_SCR_AREA)
         g.FillRectangle(Brushes.Black, Panel_CODE.Width - VELKOST_TEXTU, 0, VELKOST_TEXTU, VELKOST_TEXTU)
 
         'arrow UP
@@ -487,6 +482,9 @@ END_FOR:
 
         kocka.Dispose()
         BG_COLOR_PREVRATENY.Dispose()
+        FONT_CISLO.Dispose()
+        PAS_SVETLY.Dispose()
+        PAS_TMAVY.Dispose()
         bmp.Dispose()
         g.Dispose()
 
