@@ -1,5 +1,5 @@
 ''' <summary>
-''' Issue 6: ulohy pohladu, kreslenia a upravy z 001 tak, ako ich spusta pouzivatel - panel alebo
+''' Ulohy pohladu, kreslenia a upravy z 001 tak, ako ich spusta pouzivatel - panel alebo
 ''' menu, kliky do vykresu s potvrdenim vo vyberovom formulari a OK dialogu.
 ''' </summary>
 Public Class CadUlohyATests

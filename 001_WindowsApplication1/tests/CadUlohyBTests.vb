@@ -1,5 +1,5 @@
 ''' <summary>
-''' Issue 6, ulohy B: zaoblenia, zrazenie, koty, nastavenia prvkov, profily, ekvidistanty, drahy,
+''' Ulohy B: zaoblenia, zrazenie, koty, nastavenia prvkov, profily, ekvidistanty, drahy,
 ''' kalkulacie, porovnanie bodov a import DXF, spustene ako ich spusta pouzivatel: panel alebo
 ''' menu, kliky do vykresu cez vyberovy formular a OK dialogu.
 ''' </summary>

@@ -1,5 +1,5 @@
 ''' <summary>
-''' Issue 7: the 12 dialogs that no file held, started as the user starts them (panel or menu),
+''' The 12 dialogs that no file held, started as the user starts them (panel or menu),
 ''' with their picks made by clicks on the drawing and the pick dialog's OK, and their own OK.
 ''' </summary>
 Public Class DialogyTests

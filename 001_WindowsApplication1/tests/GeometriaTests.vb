@@ -1,5 +1,5 @@
 ''' <summary>
-''' Issue 4: geometricke pravidla, na ktorych stoja CAD ulohy (strihanie, zachytavanie bodov,
+''' Geometricke pravidla, na ktorych stoja CAD ulohy (strihanie, zachytavanie bodov,
 ''' mazanie), cez predvolenu instanciu Form1.
 ''' </summary>
 Public Class GeometriaTests

@@ -1,5 +1,5 @@
 ''' <summary>
-''' Issue 6: KRESLIC kresli model v aktualnom pohlade, lavy klik ide do nastroja, strom sa
+''' KRESLIC kresli model v aktualnom pohlade, lavy klik ide do nastroja, strom sa
 ''' rozbaluje klikom a strihanie bezi z klikov nastroja.
 ''' </summary>
 Public Class KreslicTests

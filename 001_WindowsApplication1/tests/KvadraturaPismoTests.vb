@@ -1,5 +1,5 @@
 ''' <summary>
-''' Issue 11: kvadratura obdlznikov (Form_KVADRATURA -> GenerateRozlozenie -> HTML report) a text do
+''' Kvadratura obdlznikov (Form_KVADRATURA -> GenerateRozlozenie -> HTML report) a text do
 ''' geometrie (Form_geometria_z_textu -> PROCEDURA_PISMO -> Ok ako geometria a profily).
 ''' </summary>
 Public Class KvadraturaPismoTests

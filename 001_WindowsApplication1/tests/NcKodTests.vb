@@ -1,5 +1,5 @@
 ''' <summary>
-''' Issue 10: kroky postupu sa upravuju dvojklikom a postup sa preklada do NC kodu FANUC alebo
+''' Kroky postupu sa upravuju dvojklikom a postup sa preklada do NC kodu FANUC alebo
 ''' HEIDENHAIN. Postup ide cestou programu: nastroj v postupe, operacia z dialogu (profil stvorca 40x40
 ''' z Form_LIST_PROFILOV, diery do bufra dialogu), nulovy bod v (10, 20).
 ''' </summary>

@@ -1,5 +1,5 @@
 ''' <summary>
-''' Issue 9: operacie postupu pocitaju drahy nastroja. Kazda operacia ide cestou programu: nulovy bod
+''' Operacie postupu pocitaju drahy nastroja. Kazda operacia ide cestou programu: nulovy bod
 ''' a postup z ich panelov, nastroj z jeho dialogu, dvojklik na panel operacie vo Form_POSTUP, profil
 ''' z Form_LIST_PROFILOV (alebo stred zavitu klikom do vykresu), OK dialogu; ulozeny krok nesie drahu
 ''' z ULOZ_INSTRUKCIU_*_POSTUP.

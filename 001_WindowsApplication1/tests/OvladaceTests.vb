@@ -1,5 +1,5 @@
 ''' <summary>
-''' Issue 12 a issue 10 (bod 2): ovladace dialogov, ktore nic nespajalo, menia model alebo vysledok
+''' Ovladace dialogov, ktore nic nespajalo, menia model alebo vysledok
 ''' dialogu cez vlastne udalosti (Checked, PerformClick, KeyDown) predvolenych instancii programu.
 ''' Dialogy sa otvaraju z menu alebo panelov a prvky sa vyberaju klikmi do vykresu.
 ''' </summary>

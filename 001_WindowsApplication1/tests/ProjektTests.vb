@@ -1,5 +1,5 @@
 ''' <summary>
-''' Issue 8: projekt ulozeny programom sa otvori dialogom Form_OpenFile rovnaky, a chybajuci
+''' Projekt ulozeny programom sa otvori dialogom Form_OpenFile rovnaky, a chybajuci
 ''' predvoleny subor da prazdny projekt ako NOVY_PROJEKT.
 ''' </summary>
 Public Class ProjektTests

@@ -1,5 +1,5 @@
 ''' <summary>
-''' Issue 5: program sa spusti z vlastneho kodu s dodanymi datami SILEXDATA (bez licencie),
+''' Program sa spusti z vlastneho kodu s dodanymi datami SILEXDATA (bez licencie),
 ''' jazykovy subor da texty na ich pozicie a registracia odmietne zly email aj zly kluc.
 ''' Program cita data z Application.StartupPath, preto sa testy spustaju bezcom v priecinku testov.
 ''' </summary>

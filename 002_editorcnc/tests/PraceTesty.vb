@@ -3,7 +3,7 @@ Imports System.Reflection
 Imports Microsoft.VisualBasic.ApplicationServices
 
 ''' <summary>
-''' Issue 3: jedna uloha editora na test, cez jeho vlastne ovladace a predvolene instancie.
+''' Jedna uloha editora na test, cez jeho vlastne ovladace a predvolene instancie.
 ''' </summary>
 <Collection("Editor")>
 Public Class PraceTesty

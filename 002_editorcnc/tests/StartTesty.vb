@@ -1,5 +1,5 @@
 ''' <summary>
-''' Issue 2: program sa spusti s pravidlami a prazdnym dokumentom (otvorenie suboru a drahu skusa PraceTesty).
+''' Program sa spusti s pravidlami a prazdnym dokumentom (otvorenie suboru a drahu skusa PraceTesty).
 ''' </summary>
 <Collection("Editor")>
 Public Class StartTesty

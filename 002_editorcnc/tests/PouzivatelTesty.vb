@@ -1,8 +1,8 @@
 ''' <summary>
-''' Chyby najdene pri skusani spusteneho editora (issue 2 a 3), kazda cez ovladace programu.
+''' Chyby najdene pri skusani spusteneho editora, kazda cez ovladace programu.
 ''' </summary>
 <Collection("Editor")>
-Public Class QaTesty
+Public Class PouzivatelTesty
 
     Private Shared Function Vzdialenost_kamery(f As editor_cnc.Form1) As Double
         Dim k As editor_cnc.Point3D = Editor.Pole(f, "CameraPos")

@@ -1,8 +1,8 @@
 ''' <summary>
-''' QA issues 7 a 12: dialogy otvorene z panelov a kontextoveho menu ako ich otvara pouzivatel,
+''' Dialogy otvorene z panelov a kontextoveho menu ako ich otvara pouzivatel,
 ''' vybery klikmi do vykresu, OK so zaznamom historie (krok spat vrati stav pred nim) a zrusenie.
 ''' </summary>
-Public Class QaDialogyTests
+Public Class PouzivatelDialogyTests
     Implements IDisposable
 
     Private ReadOnly F As Form1 = SPUSTENY_FORM1()

@@ -2,7 +2,7 @@
 ''' Chyby najdene prechodom spusteneho programu ako ho pouziva pouzivatel (panel, kliky do vykresu,
 ''' OK dialogu), po ich oprave.
 ''' </summary>
-Public Class QaCadTests
+Public Class PouzivatelCadTests
     Implements IDisposable
 
     Private ReadOnly F As Form1 = SPUSTENY_FORM1()

@@ -4,7 +4,7 @@
 ''' Profily P0 (stvorec 0..40 x 0..40) a P1 (uhol (0,0)-(40,0)-(40,40)) pridane, ako ich pridava
 ''' program.
 ''' </summary>
-Public Class QaCamTests
+Public Class PouzivatelCamTests
 
     Private ReadOnly F As Form1 = SPUSTENY_FORM1()
     Private ReadOnly FORMY As WindowsApplication1.My.MyProject.MyForms = WindowsApplication1.My.MyProject.Forms

@@ -1,9 +1,9 @@
 ''' <summary>
-''' QA issues 5, 8 a 11 ako ich spusta pouzivatel: projekt ulozeny panelom Ulozit sa najde v strome
+''' Ulohy ako ich spusta pouzivatel: projekt ulozeny panelom Ulozit sa najde v strome
 ''' dialogu Otvorit aj pri jeho dalsom otvoreni, zmena jazyka prelozi aj stavovy riadok a
 ''' rozvrhnutie kvadratury sa ulozi do priecinka KVAD a nacita z neho.
 ''' </summary>
-Public Class QaProjektTests
+Public Class PouzivatelProjektTests
 
     ''' <summary>
     ''' V dialogu suboru (Mono) napise meno suboru a stlaci Save alebo Open.
@@ -17,7 +17,7 @@ Public Class QaProjektTests
     Sub Projekt_ulozeny_po_prvom_otvoreni_dialogu_je_v_strome_a_Ok_ho_otvori()
         Dim F = SPUSTENY_FORM1()
         Dim O = WindowsApplication1.My.MyProject.Forms.Form_OpenFile
-        Dim MENO As String = "QaProjekt_" & Guid.NewGuid().ToString("N") & ".silex"
+        Dim MENO As String = "Projekt_" & Guid.NewGuid().ToString("N") & ".silex"
         Dim CESTA As String = Path.Combine(Application.StartupPath, "SILEXDATA", "PROJECTS", MENO)
         ' dialog Otvorit raz otvoreny a zavrety, az potom sa projekt nakresli a ulozi
         V_MODALNOM(Sub() UDALOST(F.Panel_OPEN_FILE, "OnClick"), Sub(D) D.Close())
@@ -72,7 +72,7 @@ Public Class QaProjektTests
     Sub Rozvrhnutie_kvadratury_sa_ulozi_do_KVAD_a_nacita_rovnake()
         Dim F = SPUSTENY_FORM1()
         Dim D = WindowsApplication1.My.MyProject.Forms.Form_KVADRATURA
-        Dim MENO As String = "QaKvad_" & Guid.NewGuid().ToString("N") & ".slxkvad"
+        Dim MENO As String = "Kvad_" & Guid.NewGuid().ToString("N") & ".slxkvad"
         Dim CESTA As String = Path.Combine(Application.StartupPath, "SILEXDATA", "KVAD", MENO)
         UDALOST(F.Panel_KVADRATURA, "OnClick")
         UDALOST(D.Panel_nove_rozvrhnutie, "OnClick")
