@@ -75,13 +75,13 @@ Partial Public Class Form1
         ' The two branches differ only in the order of BOD3 and BOD_SMEROVY passed to
         ' OBLUK_TROMA_BODMI.
         If BOD_NA_OBLUKU = True Then
-            Dim VO_BOD_K_POTOK As VYSTUP_OBLUK_TROMA_BODMI = OBLUK_TROMA_BODMI(BOD2, BOD3, BOD_SMEROVY, 0.001)
-            GRAFIKA.KOTA = VO_BOD_K_POTOK.K
+            Dim OBLUK_KOTY As VYSTUP_OBLUK_TROMA_BODMI = OBLUK_TROMA_BODMI(BOD2, BOD3, BOD_SMEROVY, 0.001)
+            GRAFIKA.KOTA = OBLUK_KOTY.K
         End If
 
         If BOD_NA_OBLUKU = False Then
-            Dim VO_BOD_K_POTOK As VYSTUP_OBLUK_TROMA_BODMI = OBLUK_TROMA_BODMI(BOD2, BOD_SMEROVY, BOD3, 0.001)
-            GRAFIKA.KOTA = VO_BOD_K_POTOK.K
+            Dim OBLUK_KOTY As VYSTUP_OBLUK_TROMA_BODMI = OBLUK_TROMA_BODMI(BOD2, BOD_SMEROVY, BOD3, 0.001)
+            GRAFIKA.KOTA = OBLUK_KOTY.K
         End If
         GRAFIKA.KOTA.farba_ciary = Color.Red
 
@@ -122,13 +122,11 @@ Partial Public Class Form1
         Dim BOD2 As B
         Dim BOD3 As B
         Dim uhol As Double
-        Dim O As USECKA = New USECKA
         BOD1 = PARAMETER_L_X1Y1(L)
         BOD2 = PARAMETER_L_X2Y2(L)
         uhol = uhol_vektora_v_rovine360(BOD1, BOD2)
         BOD3 = BOD_V_ROVINE(BOD1, DLZKA_USECKY(L), uhol + 180)
-        O = PRIAMKA_Z_DVOCH_BODOV(BOD1, BOD3)
-        Return O
+        Return PRIAMKA_Z_DVOCH_BODOV(BOD1, BOD3)
     End Function
 
 
@@ -148,9 +146,7 @@ Partial Public Class Form1
     ''' 90. A zero radius gives Infinity, or NaN when the length is also zero.
     ''' </summary>
     Public Function UHOL_OBLUKU_DLZKOV_A_POMOMEROM(ByVal DLZKA As Double, ByVal POLOMER As Double) As Double
-        Dim UHOL As Double
-        UHOL = DLZKA / (Math.PI * POLOMER / 180)
-        Return UHOL
+        Return DLZKA / (Math.PI * POLOMER / 180)
     End Function
 
 
@@ -181,31 +177,31 @@ Partial Public Class Form1
     Public Function VZDIALENEJSI_BOD_PRIAMKY_OD_BODU(ByVal L As USECKA, ByRef BOD As B) As B
         Dim P As B
         P = Nothing
-        Dim PX As B = PARAMETER_L_X1Y1(L)
-        Dim PY As B = PARAMETER_L_X2Y2(L)
+        Dim BOD_X1Y1 As B = PARAMETER_L_X1Y1(L)
+        Dim BOD_X2Y2 As B = PARAMETER_L_X2Y2(L)
 
-        Dim L1 As USECKA = PRIAMKA_Z_DVOCH_BODOV(BOD, PX)
-        Dim L2 As USECKA = PRIAMKA_Z_DVOCH_BODOV(BOD, PY)
+        Dim L1 As USECKA = PRIAMKA_Z_DVOCH_BODOV(BOD, BOD_X1Y1)
+        Dim L2 As USECKA = PRIAMKA_Z_DVOCH_BODOV(BOD, BOD_X2Y2)
 
         Dim D1 As Double = DLZKA_USECKY(L1)
         Dim D2 As Double = DLZKA_USECKY(L2)
         If D1 < D2 Then
-            Return PY
+            Return BOD_X2Y2
         End If
         If D1 > D2 Then
-            Return PX
+            Return BOD_X1Y1
         End If
         ' Reached only when D1 equals D2 exactly or one of them is NaN, because any other
         ' difference has already returned. On a tie the first endpoint wins.
         If DVE_HODNOTY_ROVNOST(D1, D2, 0.0001) = True Then
-            Return PX
+            Return BOD_X1Y1
         End If
         Return P
     End Function
 
     Public Function OSA_UHLA(ByVal POCIATOK As B, ByVal P1 As B, ByVal P2 As B) As USECKA
-        Dim POCIATOK1 As USECKA
-        Dim POCIATOK2 As USECKA
+        Dim KOLMICA1 As USECKA
+        Dim KOLMICA2 As USECKA
         Dim UHOL_1 As Double = uhol_vektora_v_rovine360(POCIATOK, P1)
         Dim UHOL_2 As Double = uhol_vektora_v_rovine360(POCIATOK, P2)
         ' Both rays are cut to length 20 so the construction is symmetric about the angle; the
@@ -213,9 +209,9 @@ Partial Public Class Form1
         Dim PRIAMKA1 As USECKA = PRIAMKA_Z_DVOCH_BODOV(POCIATOK, BOD_V_ROVINE(POCIATOK, 20, UHOL_1))
         Dim PRIAMKA2 As USECKA = PRIAMKA_Z_DVOCH_BODOV(POCIATOK, BOD_V_ROVINE(POCIATOK, 20, UHOL_2))
         Dim ROVNOBEZNE As Boolean = ROVNOBEZNOST(PRIAMKA1, PRIAMKA2, 0.001)
-        POCIATOK1 = KOLMICA(PRIAMKA1, False, True, False, False, False, False, 20, 0, 2)
-        POCIATOK2 = KOLMICA(PRIAMKA2, False, True, False, False, False, False, 20, 0, 2)
-        Dim PRIESECNIK_KOLMIC As B = priesecnik(POCIATOK1, POCIATOK2)
+        KOLMICA1 = KOLMICA(PRIAMKA1, False, True, False, False, False, False, 20, 0, 2)
+        KOLMICA2 = KOLMICA(PRIAMKA2, False, True, False, False, False, False, 20, 0, 2)
+        Dim PRIESECNIK_KOLMIC As B = priesecnik(KOLMICA1, KOLMICA2)
         Return PRIAMKA_Z_DVOCH_BODOV(POCIATOK, PRIESECNIK_KOLMIC)
 
     End Function
@@ -342,9 +338,9 @@ Partial Public Class Form1
         Dim PRVY_BOD_NA_Y As B = BOD_V_ROVINE(SPOLOCNY_BOD, POLOMER, uhol_vektora_v_rovine360(SPOLOCNY_BOD, BOD2))
         Dim PRVY_BOD_NA_KOTU As B = BOD_SMEROVY
 
-        Dim VO_BOD_K_POTOK As VYSTUP_OBLUK_TROMA_BODMI = OBLUK_TROMA_BODMI(PRVY_BOD_NA_X, PRVY_BOD_NA_Y, PRVY_BOD_NA_KOTU, 0.001)
+        Dim OBLUK_KOTY As VYSTUP_OBLUK_TROMA_BODMI = OBLUK_TROMA_BODMI(PRVY_BOD_NA_X, PRVY_BOD_NA_Y, PRVY_BOD_NA_KOTU, 0.001)
 
-        GRAFIKA.KOTA = VO_BOD_K_POTOK.K
+        GRAFIKA.KOTA = OBLUK_KOTY.K
 
 PRESKOCENIE:
         GRAFIKA.KOTA.farba_ciary = Color.Red
@@ -411,9 +407,9 @@ PRESKOCENIE:
         Dim PRVY_BOD_NA_Y As B = BOD_V_ROVINE(SPOLOCNY_BOD, POLOMER, uhol_vektora_v_rovine360(SPOLOCNY_BOD, BOD2))
         Dim PRVY_BOD_NA_KOTU As B = BOD_SMEROVY
 
-        Dim VO_BOD_K_POTOK As VYSTUP_OBLUK_TROMA_BODMI = OBLUK_TROMA_BODMI(PRVY_BOD_NA_X, PRVY_BOD_NA_Y, PRVY_BOD_NA_KOTU, 0.001)
+        Dim OBLUK_KOTY As VYSTUP_OBLUK_TROMA_BODMI = OBLUK_TROMA_BODMI(PRVY_BOD_NA_X, PRVY_BOD_NA_Y, PRVY_BOD_NA_KOTU, 0.001)
 
-        GRAFIKA.KOTA = VO_BOD_K_POTOK.K
+        GRAFIKA.KOTA = OBLUK_KOTY.K
 
 PRESKOCENIE:
         GRAFIKA.KOTA.farba_ciary = Color.Red
