@@ -96,7 +96,7 @@ Partial Public Class Form1
 
 
         ' Both helper rays below use VZ_POM(0) as their length, so BODA and BODB end on one circle
-        ' around the intersection. The arc test at 146 depends on this.
+        ' around the intersection. The arc tests below depend on this.
         Dim VZ_POM(1) As Double
         VZ_POM(0) = VZ_PA(0).HODNOTA
         VZ_POM(1) = VZ_PB(0).HODNOTA
@@ -401,11 +401,7 @@ Partial Public Class Form1
         BOD_C1 = VZDIALENEJSI_BOD_PRIAMKY_OD_BODU(L1, BOD_PRIESECNIK)
         BOD_C2 = VZDIALENEJSI_BOD_PRIAMKY_OD_BODU(L2, BOD_PRIESECNIK)
 
-        Dim SKALARNY_SUCIN As Double
-
-        SKALARNY_SUCIN = SKALARNY_SUCIN_S_VOLITELNYM_POCIATKOM(BOD_C1, BOD_C2, BOD_PRIESECNIK)
-
-        Return SKALARNY_SUCIN
+        Return SKALARNY_SUCIN_S_VOLITELNYM_POCIATKOM(BOD_C1, BOD_C2, BOD_PRIESECNIK)
 
     End Function
 
@@ -414,7 +410,7 @@ Partial Public Class Form1
     ''' case-sensitive match. It returns -1 when nothing matches or X is empty. A Nothing element
     ''' throws.
     ''' </summary>
-    Function HR(ByVal X() As String, ByVal HLADANY_VYRAZ As String) As Integer
+    Function HLADAJ_RIADOK(ByVal X() As String, ByVal HLADANY_VYRAZ As String) As Integer
         Dim i As Integer
 
         For i = 0 To X.Length - 1

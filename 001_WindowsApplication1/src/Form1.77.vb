@@ -923,7 +923,7 @@ Partial Public Class Form1
         ' The value returned here is used as an index into riadok without any check. If it lies
         ' outside the array, the next line throws IndexOutOfRangeException and no later section is
         ' loaded. The same variable is reused by every section below.
-        Dim cislo_riadku As Integer = HR(riadok, NAZOV_FORMULARU)
+        Dim cislo_riadku As Integer = HLADAJ_RIADOK(riadok, NAZOV_FORMULARU)
         ' Element 0 is never read, here or in any later section; the texts are numbered from 1.
         ' Fields are taken strictly by position, so inserting a text in the middle of a record in
         ' the language file moves every later text onto the wrong control. This section reads up
@@ -949,7 +949,7 @@ Partial Public Class Form1
         '------------------------------------------SKICA INSTRUKCIE-------------------------------------
 
         NAZOV_FORMULARU = "[SKICA]"
-        cislo_riadku = HR(riadok, NAZOV_FORMULARU)
+        cislo_riadku = HLADAJ_RIADOK(riadok, NAZOV_FORMULARU)
         ' Reads up to index 8, so the record must yield at least 9 elements.
         Dim spravy_instrukscia_skica As String() = EXTRAHUJ_RETAZCE_ODDELENE_SEPARATOROM(riadok(cislo_riadku), "/")
 
@@ -966,7 +966,7 @@ Partial Public Class Form1
         '-----------------------------------------KRESLENIE CIARY----------------------------------------
 
         NAZOV_FORMULARU = "[KRESLENIE_CIARY]"
-        cislo_riadku = HR(riadok, NAZOV_FORMULARU)
+        cislo_riadku = HLADAJ_RIADOK(riadok, NAZOV_FORMULARU)
         ' Needs at least 5 elements; indices 1 to 4 are read.
         Dim spravy_instrukscia_kresliace_usecka As String() = EXTRAHUJ_RETAZCE_ODDELENE_SEPARATOROM(riadok(cislo_riadku), "/")
 
@@ -978,7 +978,7 @@ Partial Public Class Form1
         '------------------------------------------ULOZ SUBOR--------------------------------------------
 
         NAZOV_FORMULARU = "[ULOZ_SUBOR]"
-        cislo_riadku = HR(riadok, NAZOV_FORMULARU)
+        cislo_riadku = HLADAJ_RIADOK(riadok, NAZOV_FORMULARU)
         ' Only index 1 is read, so 2 elements are enough.
         Dim ulozenie_suboru_okno_save_dialogu As String() = EXTRAHUJ_RETAZCE_ODDELENE_SEPARATOROM(riadok(cislo_riadku), "/")
 
@@ -988,7 +988,7 @@ Partial Public Class Form1
         '----------------------------------------OTVOR SUBOR-------------------------------------------------
 
         NAZOV_FORMULARU = "[OTVOR_SUBOR_FORMULAR]"
-        cislo_riadku = HR(riadok, NAZOV_FORMULARU)
+        cislo_riadku = HLADAJ_RIADOK(riadok, NAZOV_FORMULARU)
         ' Needs at least 9 elements; indices 1 to 8 are read.
         Dim Settings_subory_GUI_form As String() = EXTRAHUJ_RETAZCE_ODDELENE_SEPARATOROM(riadok(cislo_riadku), "/")
 
@@ -1012,7 +1012,7 @@ Partial Public Class Form1
         '--------------------------------------------------NASTAVENIE CIARY-------------------------------------
 
         NAZOV_FORMULARU = "[NASTAVENIE_CIARY]"
-        cislo_riadku = HR(riadok, NAZOV_FORMULARU)
+        cislo_riadku = HLADAJ_RIADOK(riadok, NAZOV_FORMULARU)
         ' Needs at least 8 elements; indices 1 to 7 are read.
         Dim Settings_ciara_GUI_form As String() = EXTRAHUJ_RETAZCE_ODDELENE_SEPARATOROM(riadok(cislo_riadku), "/")
 
@@ -1027,7 +1027,7 @@ Partial Public Class Form1
         '-------------------------------------------NOVY POHLAD-------------------------------------------------
 
         NAZOV_FORMULARU = "[NOVY_POHLAD]"
-        cislo_riadku = HR(riadok, NAZOV_FORMULARU)
+        cislo_riadku = HLADAJ_RIADOK(riadok, NAZOV_FORMULARU)
         ' Needs at least 7 elements; indices 1 to 6 are read.
         Dim Novy_pohlad_GUI_form As String() = EXTRAHUJ_RETAZCE_ODDELENE_SEPARATOROM(riadok(cislo_riadku), "/")
 
@@ -1041,7 +1041,7 @@ Partial Public Class Form1
         '-----------------------------------------------KRUZNICA INSTRUKCIE----------------------------
 
         NAZOV_FORMULARU = "[KRESLENIE_KRUZNICE]"
-        cislo_riadku = HR(riadok, NAZOV_FORMULARU)
+        cislo_riadku = HLADAJ_RIADOK(riadok, NAZOV_FORMULARU)
         ' Needs at least 9 elements; indices 1 to 8 are read.
         Dim spravy_instrukscia_kresliace_kruznica As String() = EXTRAHUJ_RETAZCE_ODDELENE_SEPARATOROM(riadok(cislo_riadku), "/")
 
@@ -1057,7 +1057,7 @@ Partial Public Class Form1
         '--------------------------------------------------NASTAVENIE KRUZNICE-------------------------------------
 
         NAZOV_FORMULARU = "[KRUZNICA_SETTING]"
-        cislo_riadku = HR(riadok, NAZOV_FORMULARU)
+        cislo_riadku = HLADAJ_RIADOK(riadok, NAZOV_FORMULARU)
         ' Reads up to index 12, so at least 13 elements.
         Dim Kruznica_GUI_form As String() = EXTRAHUJ_RETAZCE_ODDELENE_SEPARATOROM(riadok(cislo_riadku), "/")
 
@@ -1077,7 +1077,7 @@ Partial Public Class Form1
         '-----------------------------------------------USECKA NASTAVENIE----------------------------------
 
         NAZOV_FORMULARU = "[USECKA_SETTING]"
-        cislo_riadku = HR(riadok, NAZOV_FORMULARU)
+        cislo_riadku = HLADAJ_RIADOK(riadok, NAZOV_FORMULARU)
         ' Reads up to index 10, so at least 11 elements.
         Dim Usecka_GUI_form As String() = EXTRAHUJ_RETAZCE_ODDELENE_SEPARATOROM(riadok(cislo_riadku), "/")
 
@@ -1096,7 +1096,7 @@ Partial Public Class Form1
         '-------------------------------------------------BOD NASTAVENIA----------------------------------
 
         NAZOV_FORMULARU = "[BOD_SETTING]"
-        cislo_riadku = HR(riadok, NAZOV_FORMULARU)
+        cislo_riadku = HLADAJ_RIADOK(riadok, NAZOV_FORMULARU)
         ' Reads up to index 5, so at least 6 elements.
         Dim body_GUI_form As String() = EXTRAHUJ_RETAZCE_ODDELENE_SEPARATOROM(riadok(cislo_riadku), "/")
 
@@ -1109,7 +1109,7 @@ Partial Public Class Form1
         '----------------------------------------------KRESLENIE BODU-------------------------------------
 
         NAZOV_FORMULARU = "[KRESLENIE_BODU]"
-        cislo_riadku = HR(riadok, NAZOV_FORMULARU)
+        cislo_riadku = HLADAJ_RIADOK(riadok, NAZOV_FORMULARU)
         ' Reads up to index 3, so at least 4 elements.
         Dim spravy_instrukscia_kresliace_body As String() = EXTRAHUJ_RETAZCE_ODDELENE_SEPARATOROM(riadok(cislo_riadku), "/")
 
@@ -1121,7 +1121,7 @@ Partial Public Class Form1
         '-------------------------------------------------SELEKTOVANIE PRVKOV---------------------------
 
         NAZOV_FORMULARU = "[SELEKTOVANIE_PRVKOV]"
-        cislo_riadku = HR(riadok, NAZOV_FORMULARU)
+        cislo_riadku = HLADAJ_RIADOK(riadok, NAZOV_FORMULARU)
         ' Reads up to index 2, so at least 3 elements.
         Dim vyber_prvkov_text As String() = EXTRAHUJ_RETAZCE_ODDELENE_SEPARATOROM(riadok(cislo_riadku), "/")
 
@@ -1132,7 +1132,7 @@ Partial Public Class Form1
         '------------------------------------------------LINEARNE POLE---------------------------------
 
         NAZOV_FORMULARU = "[LINEARNE_POLE]"
-        cislo_riadku = HR(riadok, NAZOV_FORMULARU)
+        cislo_riadku = HLADAJ_RIADOK(riadok, NAZOV_FORMULARU)
         ' Reads up to index 7, so at least 8 elements.
         Dim lineranre_pole_vitajny_string As String() = EXTRAHUJ_RETAZCE_ODDELENE_SEPARATOROM(riadok(cislo_riadku), "/")
 
@@ -1151,7 +1151,7 @@ Partial Public Class Form1
         '------------------------------------------------KRUHOVE POLE------------------------------------
 
         NAZOV_FORMULARU = "[KRUHOVE_POLE]"
-        cislo_riadku = HR(riadok, NAZOV_FORMULARU)
+        cislo_riadku = HLADAJ_RIADOK(riadok, NAZOV_FORMULARU)
         ' Reads up to index 7, so at least 8 elements.
         Dim kruhove_pole_vitajny_string As String() = EXTRAHUJ_RETAZCE_ODDELENE_SEPARATOROM(riadok(cislo_riadku), "/")
 
@@ -1166,7 +1166,7 @@ Partial Public Class Form1
         '-------------------------------------------------------EKVIDISTANTA--------------------------------------
 
         NAZOV_FORMULARU = "[EKVIDISTANTA]"
-        cislo_riadku = HR(riadok, NAZOV_FORMULARU)
+        cislo_riadku = HLADAJ_RIADOK(riadok, NAZOV_FORMULARU)
         ' Reads up to index 16, so at least 17 elements.
         Dim Text_pre_ekvidistantu_formular() As String = EXTRAHUJ_RETAZCE_ODDELENE_SEPARATOROM(riadok(cislo_riadku), "/")
 
@@ -1194,7 +1194,7 @@ Partial Public Class Form1
         '--------------------------------------------------OBLOZENIE HRANY-------------------------------------
 
         NAZOV_FORMULARU = "[ZAOBLIT_HRANU]"
-        cislo_riadku = HR(riadok, NAZOV_FORMULARU)
+        cislo_riadku = HLADAJ_RIADOK(riadok, NAZOV_FORMULARU)
         ' Reads up to index 12, so at least 13 elements.
         Dim Zaoblit_hranu_textove_retazce As String() = EXTRAHUJ_RETAZCE_ODDELENE_SEPARATOROM(riadok(cislo_riadku), "/")
 
@@ -1215,7 +1215,7 @@ Partial Public Class Form1
         '------------------------------------------------------ZRAZIT HRANU------------------------------------
 
         NAZOV_FORMULARU = "[ZRAZIT_HRANU]"
-        cislo_riadku = HR(riadok, NAZOV_FORMULARU)
+        cislo_riadku = HLADAJ_RIADOK(riadok, NAZOV_FORMULARU)
         ' Reads up to index 13, so at least 14 elements.
         Dim Zrazit_hranu_textove_retazce As String() = EXTRAHUJ_RETAZCE_ODDELENE_SEPARATOROM(riadok(cislo_riadku), "/")
 
@@ -1237,7 +1237,7 @@ Partial Public Class Form1
         '------------------------------------------------------ZRKADLENIE---------------------------------
 
         NAZOV_FORMULARU = "[ZRKADLENIE]"
-        cislo_riadku = HR(riadok, NAZOV_FORMULARU)
+        cislo_riadku = HLADAJ_RIADOK(riadok, NAZOV_FORMULARU)
         ' Reads up to index 13, so at least 14 elements.
         Dim Zrkadlenie_textove_retazce As String() = EXTRAHUJ_RETAZCE_ODDELENE_SEPARATOROM(riadok(cislo_riadku), "/")
 
@@ -1259,7 +1259,7 @@ Partial Public Class Form1
         '------------------------------------------------KOLMICA------------------------------------------------
 
         NAZOV_FORMULARU = "[KOLMICA]"
-        cislo_riadku = HR(riadok, NAZOV_FORMULARU)
+        cislo_riadku = HLADAJ_RIADOK(riadok, NAZOV_FORMULARU)
         ' Reads up to index 22, so at least 23 elements.
         Dim kolmica_pole() As String = EXTRAHUJ_RETAZCE_ODDELENE_SEPARATOROM(riadok(cislo_riadku), "/")
 
@@ -1289,7 +1289,7 @@ Partial Public Class Form1
         '----------------------------------------------TVORBA PROFILU-------------------------------------
 
         NAZOV_FORMULARU = "[TVORBA_PROFILU]"
-        cislo_riadku = HR(riadok, NAZOV_FORMULARU)
+        cislo_riadku = HLADAJ_RIADOK(riadok, NAZOV_FORMULARU)
         ' Reads up to index 8, so at least 9 elements.
         Dim tvorba_profilu_pole() As String = EXTRAHUJ_RETAZCE_ODDELENE_SEPARATOROM(riadok(cislo_riadku), "/")
 
@@ -1306,7 +1306,7 @@ Partial Public Class Form1
         '----------------------------------------------------ZAOBLNIE PK---------------------------------------
 
         NAZOV_FORMULARU = "[ZAOBLI_PRIAMKA_KRUH]"
-        cislo_riadku = HR(riadok, NAZOV_FORMULARU)
+        cislo_riadku = HLADAJ_RIADOK(riadok, NAZOV_FORMULARU)
         ' Reads up to index 16, so at least 17 elements.
         Dim ZAOBLI_PK() As String = EXTRAHUJ_RETAZCE_ODDELENE_SEPARATOROM(riadok(cislo_riadku), "/")
 
@@ -1331,7 +1331,7 @@ Partial Public Class Form1
         '----------------------------------------------------ZAOBLNIE KK-----------------------------------
 
         NAZOV_FORMULARU = "[ZAOBLI_KRUH_KRUH]"
-        cislo_riadku = HR(riadok, NAZOV_FORMULARU)
+        cislo_riadku = HLADAJ_RIADOK(riadok, NAZOV_FORMULARU)
         ' This record has the same layout of 16 fields as [ZAOBLI_PRIAMKA_KRUH], index for index,
         ' so the two can be translated side by side.
         Dim ZAOBLI_KK() As String = EXTRAHUJ_RETAZCE_ODDELENE_SEPARATOROM(riadok(cislo_riadku), "/")
@@ -1356,7 +1356,7 @@ Partial Public Class Form1
         '----------------------------------------------GEOMETRIA Z TEXTU-------------------------------------
 
         NAZOV_FORMULARU = "[GEOMETRIA_Z_TEXTU]"
-        cislo_riadku = HR(riadok, NAZOV_FORMULARU)
+        cislo_riadku = HLADAJ_RIADOK(riadok, NAZOV_FORMULARU)
         ' Reads up to index 20, so at least 21 elements.
         Dim geomeetria_z_textu_pole() As String = EXTRAHUJ_RETAZCE_ODDELENE_SEPARATOROM(riadok(cislo_riadku), "/")
 
@@ -1385,7 +1385,7 @@ Partial Public Class Form1
         '----------------------------------------------OSTRIHANIE---------------------------------------
 
         NAZOV_FORMULARU = "[STRIHANIE_PRVKOV]"
-        cislo_riadku = HR(riadok, NAZOV_FORMULARU)
+        cislo_riadku = HLADAJ_RIADOK(riadok, NAZOV_FORMULARU)
         ' Reads up to index 8, so at least 9 elements.
         Dim Ostrihanie_prvkov As String() = EXTRAHUJ_RETAZCE_ODDELENE_SEPARATOROM(riadok(cislo_riadku), "/")
 
@@ -1402,7 +1402,7 @@ Partial Public Class Form1
         '----------------------------------------------NULOVY BOD-------------------------------------------
 
         NAZOV_FORMULARU = "[NULOVY_BOD]"
-        cislo_riadku = HR(riadok, NAZOV_FORMULARU)
+        cislo_riadku = HLADAJ_RIADOK(riadok, NAZOV_FORMULARU)
         ' Reads up to index 9, so at least 10 elements.
         Dim Nulovy_bod_pole() As String = EXTRAHUJ_RETAZCE_ODDELENE_SEPARATOROM(riadok(cislo_riadku), "/")
 
@@ -1419,7 +1419,7 @@ Partial Public Class Form1
         '-------------------------------------------------OBRABACI POSTUP---------------------------------------
 
         NAZOV_FORMULARU = "[OBRABACI_POSTUP]"
-        cislo_riadku = HR(riadok, NAZOV_FORMULARU)
+        cislo_riadku = HLADAJ_RIADOK(riadok, NAZOV_FORMULARU)
         ' Reads up to index 8, so at least 9 elements.
         Dim Obrabaci_postup_pole() As String = EXTRAHUJ_RETAZCE_ODDELENE_SEPARATOROM(riadok(cislo_riadku), "/")
 
@@ -1435,7 +1435,7 @@ Partial Public Class Form1
         '------------------------------------------------NOVY OBRABACI POSTUP-----------------------------------
 
         NAZOV_FORMULARU = "[NOVY_OBRABACI_POSTUP]"
-        cislo_riadku = HR(riadok, NAZOV_FORMULARU)
+        cislo_riadku = HLADAJ_RIADOK(riadok, NAZOV_FORMULARU)
         ' Reads up to index 8, so at least 9 elements.
         Dim Novy_obrabaci_postup_pole() As String = EXTRAHUJ_RETAZCE_ODDELENE_SEPARATOROM(riadok(cislo_riadku), "/")
 
@@ -1450,7 +1450,7 @@ Partial Public Class Form1
 
         '------------------------------------------------POSTUP TOOL TEXTY------------------------------------
         NAZOV_FORMULARU = "[POSTUP_TOOL_IKONY]"
-        cislo_riadku = HR(riadok, NAZOV_FORMULARU)
+        cislo_riadku = HLADAJ_RIADOK(riadok, NAZOV_FORMULARU)
         ' Reads up to index 6, so at least 7 elements.
         Dim Postup_nastroj_ikony() As String = EXTRAHUJ_RETAZCE_ODDELENE_SEPARATOROM(riadok(cislo_riadku), "/")
 
@@ -1463,7 +1463,7 @@ Partial Public Class Form1
 
         '---------------------------------------------VRTACIE OPERACIE------------------------------------
         NAZOV_FORMULARU = "[VRTACIE_OPERACIE]"
-        cislo_riadku = HR(riadok, NAZOV_FORMULARU)
+        cislo_riadku = HLADAJ_RIADOK(riadok, NAZOV_FORMULARU)
         ' Reads up to index 3, so at least 4 elements.
         Dim Vrtacie_operacie() As String = EXTRAHUJ_RETAZCE_ODDELENE_SEPARATOROM(riadok(cislo_riadku), "/")
 
@@ -1473,7 +1473,7 @@ Partial Public Class Form1
 
         '---------------------------------------------ZAVITOVE OPERACIE------------------------------------
         NAZOV_FORMULARU = "[ZAVITOVE_OPERACIE]"
-        cislo_riadku = HR(riadok, NAZOV_FORMULARU)
+        cislo_riadku = HLADAJ_RIADOK(riadok, NAZOV_FORMULARU)
         ' Reads up to index 2, so at least 3 elements.
         Dim Zavitove_operacie() As String = EXTRAHUJ_RETAZCE_ODDELENE_SEPARATOROM(riadok(cislo_riadku), "/")
 
@@ -1483,7 +1483,7 @@ Partial Public Class Form1
 
         '---------------------------------------FREZOVACIE OPERACIE S VALCOVOU FREZOV------------------------------------
         NAZOV_FORMULARU = "[FREZOVACIE_OPERACIE_S_VAL_FREZOV]"
-        cislo_riadku = HR(riadok, NAZOV_FORMULARU)
+        cislo_riadku = HLADAJ_RIADOK(riadok, NAZOV_FORMULARU)
         ' Reads up to index 7, so at least 8 elements.
         Dim Freuc_op_val_frez() As String = EXTRAHUJ_RETAZCE_ODDELENE_SEPARATOROM(riadok(cislo_riadku), "/")
 
@@ -1497,7 +1497,7 @@ Partial Public Class Form1
 
         '---------------------------------------FREZOVACIE OPERACIE S T FREZOV------------------------------------
         NAZOV_FORMULARU = "[FREZOVACIE_OPERACIE_S_T_FREZOV]"
-        cislo_riadku = HR(riadok, NAZOV_FORMULARU)
+        cislo_riadku = HLADAJ_RIADOK(riadok, NAZOV_FORMULARU)
         ' Reads up to index 2, so at least 3 elements.
         Dim Freuc_op_s_t_freez() As String = EXTRAHUJ_RETAZCE_ODDELENE_SEPARATOROM(riadok(cislo_riadku), "/")
 
@@ -1507,7 +1507,7 @@ Partial Public Class Form1
 
         '---------------------------------------FREZOVACIE OPERACIE SO ZAVITOVOU FREZOV------------------------------------
         NAZOV_FORMULARU = "[FREZOVACIE_OPERACIE_SO_ZAVITOVOU_FREZOV]"
-        cislo_riadku = HR(riadok, NAZOV_FORMULARU)
+        cislo_riadku = HLADAJ_RIADOK(riadok, NAZOV_FORMULARU)
         ' Reads up to index 2, so at least 3 elements.
         Dim Freuc_op_zavit_frez() As String = EXTRAHUJ_RETAZCE_ODDELENE_SEPARATOROM(riadok(cislo_riadku), "/")
 
@@ -1516,7 +1516,7 @@ Partial Public Class Form1
 
         '--------------------------------------------------NASTROJ VRTAK-------------------------------------
         NAZOV_FORMULARU = "[NASTROJ_VRTAK]"
-        cislo_riadku = HR(riadok, NAZOV_FORMULARU)
+        cislo_riadku = HLADAJ_RIADOK(riadok, NAZOV_FORMULARU)
         ' Reads up to index 9, so at least 10 elements.
         Dim vrtak_formul() As String = EXTRAHUJ_RETAZCE_ODDELENE_SEPARATOROM(riadok(cislo_riadku), "/")
 
@@ -1532,7 +1532,7 @@ Partial Public Class Form1
 
         '--------------------------------------------------NASTROJ ZAVITNIK-------------------------------------
         NAZOV_FORMULARU = "[NASTROJ_ZAVITNIK]"
-        cislo_riadku = HR(riadok, NAZOV_FORMULARU)
+        cislo_riadku = HLADAJ_RIADOK(riadok, NAZOV_FORMULARU)
         ' Reads up to index 9, so at least 10 elements.
         Dim zavitnik_formul() As String = EXTRAHUJ_RETAZCE_ODDELENE_SEPARATOROM(riadok(cislo_riadku), "/")
 
@@ -1548,7 +1548,7 @@ Partial Public Class Form1
 
         '-------------------------------------------NASTROJ FREZA VALCOVA----------------------------------------
         NAZOV_FORMULARU = "[NASTROJ_FREZA_VALCOVA]"
-        cislo_riadku = HR(riadok, NAZOV_FORMULARU)
+        cislo_riadku = HLADAJ_RIADOK(riadok, NAZOV_FORMULARU)
         ' Reads up to index 10, so at least 11 elements. The radius label is the last field, after
         ' the default name.
         Dim Nastroj_freza_valcova() As String = EXTRAHUJ_RETAZCE_ODDELENE_SEPARATOROM(riadok(cislo_riadku), "/")
@@ -1566,7 +1566,7 @@ Partial Public Class Form1
 
         '---------------------------------------------NASTROJ FREZA T----------------------------------------
         NAZOV_FORMULARU = "[NASTROJ_FREZA_T]"
-        cislo_riadku = HR(riadok, NAZOV_FORMULARU)
+        cislo_riadku = HLADAJ_RIADOK(riadok, NAZOV_FORMULARU)
         ' Reads up to index 11, so at least 12 elements.
         Dim Nastroj_freza_t() As String = EXTRAHUJ_RETAZCE_ODDELENE_SEPARATOROM(riadok(cislo_riadku), "/")
 
@@ -1584,7 +1584,7 @@ Partial Public Class Form1
 
         '--------------------------------------------------NASTROJ FREZA ZAV-------------------------------------
         NAZOV_FORMULARU = "[NASTROJ_FREZA_ZAV]"
-        cislo_riadku = HR(riadok, NAZOV_FORMULARU)
+        cislo_riadku = HLADAJ_RIADOK(riadok, NAZOV_FORMULARU)
         ' Reads up to index 11, so at least 12 elements.
         Dim nastroj_freza_zav() As String = EXTRAHUJ_RETAZCE_ODDELENE_SEPARATOROM(riadok(cislo_riadku), "/")
 
@@ -1602,7 +1602,7 @@ Partial Public Class Form1
 
         '--------------------------------------------------FORMULAR POLOTOVAR------------------------------------
         NAZOV_FORMULARU = "[FORMULAR_POLOTOVAR]"
-        cislo_riadku = HR(riadok, NAZOV_FORMULARU)
+        cislo_riadku = HLADAJ_RIADOK(riadok, NAZOV_FORMULARU)
         ' Reads up to index 22, so at least 23 elements.
         Dim POLOTOVAR_formul() As String = EXTRAHUJ_RETAZCE_ODDELENE_SEPARATOROM(riadok(cislo_riadku), "/")
 
@@ -1631,7 +1631,7 @@ Partial Public Class Form1
 
         '------------------------------------------COMBO BOX ZMYSEL VRETENA----------------------------------
         NAZOV_FORMULARU = "[COMBO_BOX_ZMYSEL_VRETENA]"
-        cislo_riadku = HR(riadok, NAZOV_FORMULARU)
+        cislo_riadku = HLADAJ_RIADOK(riadok, NAZOV_FORMULARU)
         ' Reads up to index 2, so at least 3 elements.
         Dim Zmysel_vretena() As String = EXTRAHUJ_RETAZCE_ODDELENE_SEPARATOROM(riadok(cislo_riadku), "/")
 
@@ -1640,7 +1640,7 @@ Partial Public Class Form1
 
         '------------------------------------------COMBO BOX TYP CHLADENIA----------------------------------
         NAZOV_FORMULARU = "[COMBO_BOX_CHLADENIE]"
-        cislo_riadku = HR(riadok, NAZOV_FORMULARU)
+        cislo_riadku = HLADAJ_RIADOK(riadok, NAZOV_FORMULARU)
         ' Reads up to index 4, so at least 5 elements.
         Dim chladenie() As String = EXTRAHUJ_RETAZCE_ODDELENE_SEPARATOROM(riadok(cislo_riadku), "/")
 
@@ -1652,7 +1652,7 @@ Partial Public Class Form1
         '----------------------------------------------OPERACIA NAVRTAT---------------------------------------------
 
         NAZOV_FORMULARU = "[OPERACIA_NAVRTAT]"
-        cislo_riadku = HR(riadok, NAZOV_FORMULARU)
+        cislo_riadku = HLADAJ_RIADOK(riadok, NAZOV_FORMULARU)
         ' Reads up to index 17, so at least 18 elements.
         Dim OPERACIA_NAVRTAT() As String = EXTRAHUJ_RETAZCE_ODDELENE_SEPARATOROM(riadok(cislo_riadku), "/")
 
@@ -1682,7 +1682,7 @@ Partial Public Class Form1
         NAZOV_FORMULARU = "[OPERACIA_VRTAT]"
         ' The key read here is [OPERACIA_VRTAT], while the variables filled from it carry
         ' DEGRESIVNE in their names. The file has to use the key exactly as written in this line.
-        cislo_riadku = HR(riadok, NAZOV_FORMULARU)
+        cislo_riadku = HLADAJ_RIADOK(riadok, NAZOV_FORMULARU)
         ' Reads up to index 17, so at least 18 elements.
         Dim OPERACIA_DEGRESIVNE_VRTAT() As String = EXTRAHUJ_RETAZCE_ODDELENE_SEPARATOROM(riadok(cislo_riadku), "/")
 
@@ -1709,7 +1709,7 @@ Partial Public Class Form1
         '-----------------------------------------------------------OPERACIA ZAVITOVAT-------------------------------------
 
         NAZOV_FORMULARU = "[OPERACIA_ZAVITOVAT]"
-        cislo_riadku = HR(riadok, NAZOV_FORMULARU)
+        cislo_riadku = HLADAJ_RIADOK(riadok, NAZOV_FORMULARU)
         ' Reads up to index 21, so at least 22 elements.
         Dim OPERACIA_ZAVITOVAT() As String = EXTRAHUJ_RETAZCE_ODDELENE_SEPARATOROM(riadok(cislo_riadku), "/")
 
@@ -1740,7 +1740,7 @@ Partial Public Class Form1
         '---------------------------------------------------------OPERACIA FREZOVAT ROVINU------------------------------------------------
 
         NAZOV_FORMULARU = "[OPERACIA_FREZOVAT_ROVINU]"
-        cislo_riadku = HR(riadok, NAZOV_FORMULARU)
+        cislo_riadku = HLADAJ_RIADOK(riadok, NAZOV_FORMULARU)
         ' Reads up to index 34, so at least 35 elements.
         Dim OPERACIA_FREZOVAT_ROVINU() As String = EXTRAHUJ_RETAZCE_ODDELENE_SEPARATOROM(riadok(cislo_riadku), "/")
 
@@ -1782,7 +1782,7 @@ Partial Public Class Form1
         '----------------------------------------------------------DXF IMPORT--------------------------------------
 
         NAZOV_FORMULARU = "[DXF_IMPORT]"
-        cislo_riadku = HR(riadok, NAZOV_FORMULARU)
+        cislo_riadku = HLADAJ_RIADOK(riadok, NAZOV_FORMULARU)
         ' Reads up to index 9, so at least 10 elements.
         Dim dxf_import() As String = EXTRAHUJ_RETAZCE_ODDELENE_SEPARATOROM(riadok(cislo_riadku), "/")
 
@@ -1799,7 +1799,7 @@ Partial Public Class Form1
         '-----------------------------------------------------------VYSKY A HLBKI------------------------------------
 
         NAZOV_FORMULARU = "[VYSKY_A_HLBKY_LEGITIMITA]"
-        cislo_riadku = HR(riadok, NAZOV_FORMULARU)
+        cislo_riadku = HLADAJ_RIADOK(riadok, NAZOV_FORMULARU)
         ' Reads up to index 6, so at least 7 elements.
         Dim vysky_a_hlbky_legitimita() As String = EXTRAHUJ_RETAZCE_ODDELENE_SEPARATOROM(riadok(cislo_riadku), "/")
 
@@ -1813,7 +1813,7 @@ Partial Public Class Form1
         '----------------------------------------------OPERACIA PROFILOVAT----------------------------------
 
         NAZOV_FORMULARU = "[OPERACIA_PROFILOVAT]"
-        cislo_riadku = HR(riadok, NAZOV_FORMULARU)
+        cislo_riadku = HLADAJ_RIADOK(riadok, NAZOV_FORMULARU)
         ' Reads up to index 65, so at least 66 elements. This is the second longest record in the
         ' file.
         Dim OPERACIA_PROFILOVAT() As String = EXTRAHUJ_RETAZCE_ODDELENE_SEPARATOROM(riadok(cislo_riadku), "/")
@@ -1887,7 +1887,7 @@ Partial Public Class Form1
         '-----------------------------------------------------OPERACIA DRAZKA-------------------------------------
 
         NAZOV_FORMULARU = "[OPERACIA_FREZOVAT_DRAZKU]"
-        cislo_riadku = HR(riadok, NAZOV_FORMULARU)
+        cislo_riadku = HLADAJ_RIADOK(riadok, NAZOV_FORMULARU)
         ' Reads up to index 36, so at least 37 elements.
         Dim OPERACIA_DRAZKA() As String = EXTRAHUJ_RETAZCE_ODDELENE_SEPARATOROM(riadok(cislo_riadku), "/")
 
@@ -1931,7 +1931,7 @@ Partial Public Class Form1
         '---------------------------------------------------OPERACIA DRAZKA WAVE-------------------------------------
 
         NAZOV_FORMULARU = "[OPERACIA_FREZOVAT_DRAZKU_WAVE]"
-        cislo_riadku = HR(riadok, NAZOV_FORMULARU)
+        cislo_riadku = HLADAJ_RIADOK(riadok, NAZOV_FORMULARU)
         ' Reads up to index 44, so at least 45 elements.
         Dim OPERACIA_DRAZKA_WAVE() As String = EXTRAHUJ_RETAZCE_ODDELENE_SEPARATOROM(riadok(cislo_riadku), "/")
 
@@ -1985,7 +1985,7 @@ Partial Public Class Form1
         NAZOV_FORMULARU = "[OPERACIA_FREZOVAT_ZAPICH]"
         ' The key is [OPERACIA_FREZOVAT_ZAPICH], while the variables are named
         ' PREKLAD_OPERACIA_ZAPICH_.
-        cislo_riadku = HR(riadok, NAZOV_FORMULARU)
+        cislo_riadku = HLADAJ_RIADOK(riadok, NAZOV_FORMULARU)
         ' Reads up to index 76, so at least 77 elements. This is the longest record in the file.
         Dim OPERACIA_ZAPICH() As String = EXTRAHUJ_RETAZCE_ODDELENE_SEPARATOROM(riadok(cislo_riadku), "/")
 
@@ -2074,7 +2074,7 @@ Partial Public Class Form1
         '-------------------------------------------------OPERACIA FREZOVAT ZAVIT------------------------------------------------
 
         NAZOV_FORMULARU = "[OPERACIA_FREZOVAT_ZAVIT]"
-        cislo_riadku = HR(riadok, NAZOV_FORMULARU)
+        cislo_riadku = HLADAJ_RIADOK(riadok, NAZOV_FORMULARU)
         ' Reads up to index 32, so at least 33 elements.
         Dim Freuc_op_zavit_op() As String = EXTRAHUJ_RETAZCE_ODDELENE_SEPARATOROM(riadok(cislo_riadku), "/")
 
@@ -2116,7 +2116,7 @@ Partial Public Class Form1
 
 
         NAZOV_FORMULARU = "[GENEROVAT_NC_KOD]"
-        cislo_riadku = HR(riadok, NAZOV_FORMULARU)
+        cislo_riadku = HLADAJ_RIADOK(riadok, NAZOV_FORMULARU)
         ' Reads up to index 8, so at least 9 elements.
         Dim generovanie_NC_KODU_pole() As String = EXTRAHUJ_RETAZCE_ODDELENE_SEPARATOROM(riadok(cislo_riadku), "/")
 
@@ -2133,7 +2133,7 @@ Partial Public Class Form1
 
 
         NAZOV_FORMULARU = "[ZAVADZAM_POSTUP]"
-        cislo_riadku = HR(riadok, NAZOV_FORMULARU)
+        cislo_riadku = HLADAJ_RIADOK(riadok, NAZOV_FORMULARU)
         ' Reads up to index 20, so at least 21 elements.
         Dim ZAVADZAM_POSTUP_text As String() = EXTRAHUJ_RETAZCE_ODDELENE_SEPARATOROM(riadok(cislo_riadku), "/")
 
@@ -2163,7 +2163,7 @@ Partial Public Class Form1
         '-------------------------------------------------------STAVOVY RIADOK------------------------------------------------
 
         NAZOV_FORMULARU = "[STAVOVY_RIADOK]"
-        cislo_riadku = HR(riadok, NAZOV_FORMULARU)
+        cislo_riadku = HLADAJ_RIADOK(riadok, NAZOV_FORMULARU)
         ' Reads up to index 3, so at least 4 elements.
         Dim stav_ver_texty() As String = EXTRAHUJ_RETAZCE_ODDELENE_SEPARATOROM(riadok(cislo_riadku), "/")
 
@@ -2174,52 +2174,52 @@ Partial Public Class Form1
         '--------------------------------------------------------KRUZNICA TROMA BODMI------------------------------------------------
 
         NAZOV_FORMULARU = "[KRUZNICA_TROMA_BODMI]"
-        cislo_riadku = HR(riadok, NAZOV_FORMULARU)
+        cislo_riadku = HLADAJ_RIADOK(riadok, NAZOV_FORMULARU)
         ' Reads up to index 17, so at least 18 elements.
-        Dim kruic_3120_text() As String = EXTRAHUJ_RETAZCE_ODDELENE_SEPARATOROM(riadok(cislo_riadku), "/")
+        Dim kruznica_troma_bodmi_text() As String = EXTRAHUJ_RETAZCE_ODDELENE_SEPARATOROM(riadok(cislo_riadku), "/")
 
-        PREKLAD_OBLUK_TROMA_BODMI = kruic_3120_text(1)
-        PREKLAD_OBLUK_TROMA_BODMI_BUTTON_DEFINUJ_START_BOD = kruic_3120_text(2)
-        PREKLAD_OBLUK_TROMA_BODMI_BUTTON_DEFINUJ_BOD_NA_OBLUKU = kruic_3120_text(3)
-        PREKLAD_OBLUK_TROMA_BODMI_BUTTON_DEFINUJ_KONCOVY_BOD = kruic_3120_text(4)
-        PREKLAD_OBLUK_TROMA_BODMI_LABEL_ORIENTACIA = kruic_3120_text(5)
-        PREKLAD_OBLUK_TROMA_BODMI_LABEL_VACSI_AKO_180_ST = kruic_3120_text(6)
-        PREKLAD_OBLUK_TROMA_BODMI_LABEL_START_ANGLE = kruic_3120_text(7)
-        PREKLAD_OBLUK_TROMA_BODMI_LABEL_ARC_ANGLE = kruic_3120_text(8)
-        PREKLAD_OBLUK_TROMA_BODMI_LABEL_RADIUS = kruic_3120_text(9)
-        PREKLAD_OBLUK_TROMA_BODMI_LABEL_SURADNICE = kruic_3120_text(10)
-        PREKLAD_OBLUK_TROMA_BODMI_BUTTON_ZRUSIT = kruic_3120_text(11)
-        PREKLAD_OBLUK_TROMA_BODMI_BUTTON_OK = kruic_3120_text(12)
-        PREKLAD_OBLUK_TROMA_BODMI_LABEL_ANO = kruic_3120_text(13)
-        PREKLAD_OBLUK_TROMA_BODMI_LABEL_NIE = kruic_3120_text(14)
-        PREKLAD_OBLUK_TROMA_BODMI_LABEL_SMER_HOD_RUC = kruic_3120_text(15)
-        PREKLAD_OBLUK_TROMA_BODMI_LABEL_PROTI_SMER_HOD_RUC = kruic_3120_text(16)
-        PREKLAD_OBLUK_TROMA_BODMI_MSG_BOX_ZLE_BODY = kruic_3120_text(17)
+        PREKLAD_OBLUK_TROMA_BODMI = kruznica_troma_bodmi_text(1)
+        PREKLAD_OBLUK_TROMA_BODMI_BUTTON_DEFINUJ_START_BOD = kruznica_troma_bodmi_text(2)
+        PREKLAD_OBLUK_TROMA_BODMI_BUTTON_DEFINUJ_BOD_NA_OBLUKU = kruznica_troma_bodmi_text(3)
+        PREKLAD_OBLUK_TROMA_BODMI_BUTTON_DEFINUJ_KONCOVY_BOD = kruznica_troma_bodmi_text(4)
+        PREKLAD_OBLUK_TROMA_BODMI_LABEL_ORIENTACIA = kruznica_troma_bodmi_text(5)
+        PREKLAD_OBLUK_TROMA_BODMI_LABEL_VACSI_AKO_180_ST = kruznica_troma_bodmi_text(6)
+        PREKLAD_OBLUK_TROMA_BODMI_LABEL_START_ANGLE = kruznica_troma_bodmi_text(7)
+        PREKLAD_OBLUK_TROMA_BODMI_LABEL_ARC_ANGLE = kruznica_troma_bodmi_text(8)
+        PREKLAD_OBLUK_TROMA_BODMI_LABEL_RADIUS = kruznica_troma_bodmi_text(9)
+        PREKLAD_OBLUK_TROMA_BODMI_LABEL_SURADNICE = kruznica_troma_bodmi_text(10)
+        PREKLAD_OBLUK_TROMA_BODMI_BUTTON_ZRUSIT = kruznica_troma_bodmi_text(11)
+        PREKLAD_OBLUK_TROMA_BODMI_BUTTON_OK = kruznica_troma_bodmi_text(12)
+        PREKLAD_OBLUK_TROMA_BODMI_LABEL_ANO = kruznica_troma_bodmi_text(13)
+        PREKLAD_OBLUK_TROMA_BODMI_LABEL_NIE = kruznica_troma_bodmi_text(14)
+        PREKLAD_OBLUK_TROMA_BODMI_LABEL_SMER_HOD_RUC = kruznica_troma_bodmi_text(15)
+        PREKLAD_OBLUK_TROMA_BODMI_LABEL_PROTI_SMER_HOD_RUC = kruznica_troma_bodmi_text(16)
+        PREKLAD_OBLUK_TROMA_BODMI_MSG_BOX_ZLE_BODY = kruznica_troma_bodmi_text(17)
 
         '----------------------------------------------KRUZNICA STREDOM A START BODOM----------------------------------------
 
         NAZOV_FORMULARU = "[KRUZNICA_STREDOM_A_START_BODOM]"
-        cislo_riadku = HR(riadok, NAZOV_FORMULARU)
+        cislo_riadku = HLADAJ_RIADOK(riadok, NAZOV_FORMULARU)
         ' Reads up to index 12, so at least 13 elements.
-        Dim kruic_3121_text() As String = EXTRAHUJ_RETAZCE_ODDELENE_SEPARATOROM(riadok(cislo_riadku), "/")
+        Dim kruznica_stredom_a_start_bodom_text() As String = EXTRAHUJ_RETAZCE_ODDELENE_SEPARATOROM(riadok(cislo_riadku), "/")
 
-        PREKLAD_OBLUK_STREDOM_A_START_BODOM = kruic_3121_text(1)
-        PREKLAD_OBLUK_STREDOM_A_START_BODOM_BUTTON_DEFINUJ_PARAMETRE = kruic_3121_text(2)
-        PREKLAD_OBLUK_STREDOM_A_START_BODOM_LABEL_START_POINT = kruic_3121_text(3)
-        PREKLAD_OBLUK_STREDOM_A_START_BODOM_LABEL_CENTER_POINT = kruic_3121_text(4)
-        PREKLAD_OBLUK_STREDOM_A_START_BODOM_GROUPBOX_ORIENTACIA = kruic_3121_text(5)
-        PREKLAD_OBLUK_STREDOM_A_START_BODOM_GROUPBOX_DEFINICIA = kruic_3121_text(6)
-        PREKLAD_OBLUK_STREDOM_A_START_BODOM_RADIO_BUTTON_SMER_HOD_RUC = kruic_3121_text(7)
-        PREKLAD_OBLUK_STREDOM_A_START_BODOM_RADIO_BUTTON_PROTISMER_HOD_RUC = kruic_3121_text(8)
-        PREKLAD_OBLUK_STREDOM_A_START_BODOM_RADIO_BUTTON_DLZKOV = kruic_3121_text(9)
-        PREKLAD_OBLUK_STREDOM_A_START_BODOM_RADIO_BUTTON_UHLOM = kruic_3121_text(10)
-        PREKLAD_OBLUK_STREDOM_A_START_BODOM_BUTTON_ZRUSIT = kruic_3121_text(11)
-        PREKLAD_OBLUK_STREDOM_A_START_BODOM_BUTTON_OK = kruic_3121_text(12)
+        PREKLAD_OBLUK_STREDOM_A_START_BODOM = kruznica_stredom_a_start_bodom_text(1)
+        PREKLAD_OBLUK_STREDOM_A_START_BODOM_BUTTON_DEFINUJ_PARAMETRE = kruznica_stredom_a_start_bodom_text(2)
+        PREKLAD_OBLUK_STREDOM_A_START_BODOM_LABEL_START_POINT = kruznica_stredom_a_start_bodom_text(3)
+        PREKLAD_OBLUK_STREDOM_A_START_BODOM_LABEL_CENTER_POINT = kruznica_stredom_a_start_bodom_text(4)
+        PREKLAD_OBLUK_STREDOM_A_START_BODOM_GROUPBOX_ORIENTACIA = kruznica_stredom_a_start_bodom_text(5)
+        PREKLAD_OBLUK_STREDOM_A_START_BODOM_GROUPBOX_DEFINICIA = kruznica_stredom_a_start_bodom_text(6)
+        PREKLAD_OBLUK_STREDOM_A_START_BODOM_RADIO_BUTTON_SMER_HOD_RUC = kruznica_stredom_a_start_bodom_text(7)
+        PREKLAD_OBLUK_STREDOM_A_START_BODOM_RADIO_BUTTON_PROTISMER_HOD_RUC = kruznica_stredom_a_start_bodom_text(8)
+        PREKLAD_OBLUK_STREDOM_A_START_BODOM_RADIO_BUTTON_DLZKOV = kruznica_stredom_a_start_bodom_text(9)
+        PREKLAD_OBLUK_STREDOM_A_START_BODOM_RADIO_BUTTON_UHLOM = kruznica_stredom_a_start_bodom_text(10)
+        PREKLAD_OBLUK_STREDOM_A_START_BODOM_BUTTON_ZRUSIT = kruznica_stredom_a_start_bodom_text(11)
+        PREKLAD_OBLUK_STREDOM_A_START_BODOM_BUTTON_OK = kruznica_stredom_a_start_bodom_text(12)
 
         '---------------------------------------N HRAN---------------------------------------------
 
         NAZOV_FORMULARU = "[N_HRAN]"
-        cislo_riadku = HR(riadok, NAZOV_FORMULARU)
+        cislo_riadku = HLADAJ_RIADOK(riadok, NAZOV_FORMULARU)
         ' Reads up to index 9, so at least 10 elements.
         Dim N_HRAN_PRE_KRESLENIE As String() = EXTRAHUJ_RETAZCE_ODDELENE_SEPARATOROM(riadok(cislo_riadku), "/")
 
@@ -2236,7 +2236,7 @@ Partial Public Class Form1
         '-----------------------------------------------DETEGOVANE BODY------------------------------------------
 
         NAZOV_FORMULARU = "[DETEGOVANE_BODY]"
-        cislo_riadku = HR(riadok, NAZOV_FORMULARU)
+        cislo_riadku = HLADAJ_RIADOK(riadok, NAZOV_FORMULARU)
         ' Reads up to index 6, so at least 7 elements.
         Dim Detegovane_body_pole() As String = EXTRAHUJ_RETAZCE_ODDELENE_SEPARATOROM(riadok(cislo_riadku), "/")
 
@@ -2251,7 +2251,7 @@ Partial Public Class Form1
         '-----------------------------------------------GRID SETTING------------------------------------------
 
         NAZOV_FORMULARU = "[GRID_SETTING]"
-        cislo_riadku = HR(riadok, NAZOV_FORMULARU)
+        cislo_riadku = HLADAJ_RIADOK(riadok, NAZOV_FORMULARU)
         ' Reads up to index 17, so at least 18 elements.
         Dim Settings_Grid_pole() As String = EXTRAHUJ_RETAZCE_ODDELENE_SEPARATOROM(riadok(cislo_riadku), "/")
 
@@ -2276,7 +2276,7 @@ Partial Public Class Form1
         '------------------------------------------------------HYSTORIA FORM------------------------------------------
 
         NAZOV_FORMULARU = "[HYSTORIA_FORM]"
-        cislo_riadku = HR(riadok, NAZOV_FORMULARU)
+        cislo_riadku = HLADAJ_RIADOK(riadok, NAZOV_FORMULARU)
         ' Reads up to index 5, so at least 6 elements.
         Dim Hystoria_pole() As String = EXTRAHUJ_RETAZCE_ODDELENE_SEPARATOROM(riadok(cislo_riadku), "/")
 
@@ -2289,7 +2289,7 @@ Partial Public Class Form1
         '-------------------------------------------------DETEKOVANE KLIKOM FOMULAR----------------------------------------
 
         NAZOV_FORMULARU = "[DETEKOVANE_KLIKOM]"
-        cislo_riadku = HR(riadok, NAZOV_FORMULARU)
+        cislo_riadku = HLADAJ_RIADOK(riadok, NAZOV_FORMULARU)
         ' Reads up to index 2, so at least 3 elements.
         Dim Detekovane_klikom_pole() As String = EXTRAHUJ_RETAZCE_ODDELENE_SEPARATOROM(riadok(cislo_riadku), "/")
 
@@ -2299,7 +2299,7 @@ Partial Public Class Form1
         '------------------------------------------------SAVE SPRITE-------------------------------------------
 
         NAZOV_FORMULARU = "[SAVE_SPRITE]"
-        cislo_riadku = HR(riadok, NAZOV_FORMULARU)
+        cislo_riadku = HLADAJ_RIADOK(riadok, NAZOV_FORMULARU)
         ' Reads up to index 8, so at least 9 elements.
         Dim Save_sprite() As String = EXTRAHUJ_RETAZCE_ODDELENE_SEPARATOROM(riadok(cislo_riadku), "/")
 
@@ -2315,7 +2315,7 @@ Partial Public Class Form1
         '-----------------------------------------------INSERT SPRITE-------------------------------------------------
 
         NAZOV_FORMULARU = "[INSERT_SPRITE]"
-        cislo_riadku = HR(riadok, NAZOV_FORMULARU)
+        cislo_riadku = HLADAJ_RIADOK(riadok, NAZOV_FORMULARU)
         ' Reads up to index 9, so at least 10 elements.
         Dim Insert_sprite() As String = EXTRAHUJ_RETAZCE_ODDELENE_SEPARATOROM(riadok(cislo_riadku), "/")
 
@@ -2332,7 +2332,7 @@ Partial Public Class Form1
         '---------------------------------------OPERACIA RIADKOVAT HRANU-------------------------------------
 
         NAZOV_FORMULARU = "[OPERACIA_RIADKOVAT_HRANU]"
-        cislo_riadku = HR(riadok, NAZOV_FORMULARU)
+        cislo_riadku = HLADAJ_RIADOK(riadok, NAZOV_FORMULARU)
         ' Reads up to index 36, so at least 37 elements.
         Dim OPERACIA_RIADKOVAT_HRANU() As String = EXTRAHUJ_RETAZCE_ODDELENE_SEPARATOROM(riadok(cislo_riadku), "/")
 
@@ -2376,7 +2376,7 @@ Partial Public Class Form1
         '----------------------------------------------OPERACIA RIADKOVAT ZAOBLRENIE-------------------------------------
 
         NAZOV_FORMULARU = "[OPERACIA_RIADKOVAT_ZAOBLENIE]"
-        cislo_riadku = HR(riadok, NAZOV_FORMULARU)
+        cislo_riadku = HLADAJ_RIADOK(riadok, NAZOV_FORMULARU)
         ' Reads up to index 36, so at least 37 elements.
         Dim OPERACIA_RIADKOVAT_ZAOBLENIE() As String = EXTRAHUJ_RETAZCE_ODDELENE_SEPARATOROM(riadok(cislo_riadku), "/")
 
@@ -2422,7 +2422,7 @@ Partial Public Class Form1
         '------------------------------------------------------NASTAVENIE JAZYKA--------------------------------------------
 
         NAZOV_FORMULARU = "[NASTAVENIE_JAZYKA]"
-        cislo_riadku = HR(riadok, NAZOV_FORMULARU)
+        cislo_riadku = HLADAJ_RIADOK(riadok, NAZOV_FORMULARU)
         ' Reads up to index 3, so at least 4 elements.
         Dim Nastavenia_jazyka() As String = EXTRAHUJ_RETAZCE_ODDELENE_SEPARATOROM(riadok(cislo_riadku), "/")
 
@@ -2434,7 +2434,7 @@ Partial Public Class Form1
         '-------------------------------------------------------------LIST PROFILOV----------------------------------------------
 
         NAZOV_FORMULARU = "[LIST_PROFILOV]"
-        cislo_riadku = HR(riadok, NAZOV_FORMULARU)
+        cislo_riadku = HLADAJ_RIADOK(riadok, NAZOV_FORMULARU)
         ' Reads up to index 9, so at least 10 elements.
         Dim List_profilov() As String = EXTRAHUJ_RETAZCE_ODDELENE_SEPARATOROM(riadok(cislo_riadku), "/")
 
@@ -2451,7 +2451,7 @@ Partial Public Class Form1
         '--------------------------------------------------------REGISTRACIA-------------------------------------------------
 
         NAZOV_FORMULARU = "[REGISTRACIA]"
-        cislo_riadku = HR(riadok, NAZOV_FORMULARU)
+        cislo_riadku = HLADAJ_RIADOK(riadok, NAZOV_FORMULARU)
         ' Reads up to index 13, so at least 14 elements.
         Dim Registracia() As String = EXTRAHUJ_RETAZCE_ODDELENE_SEPARATOROM(riadok(cislo_riadku), "/")
 
@@ -2473,7 +2473,7 @@ Partial Public Class Form1
 
 
         NAZOV_FORMULARU = "[DEFINE_POINT_MANUALY]"
-        cislo_riadku = HR(riadok, NAZOV_FORMULARU)
+        cislo_riadku = HLADAJ_RIADOK(riadok, NAZOV_FORMULARU)
         ' Reads up to index 25, so at least 26 elements.
         Dim Define_point_manuals() As String = EXTRAHUJ_RETAZCE_ODDELENE_SEPARATOROM(riadok(cislo_riadku), "/")
 
@@ -2506,7 +2506,7 @@ Partial Public Class Form1
         '------------------------------------------------------ZMENA MIERKY-----------------------------------------------
 
         NAZOV_FORMULARU = "[ZMENA_MIERKY]"
-        cislo_riadku = HR(riadok, NAZOV_FORMULARU)
+        cislo_riadku = HLADAJ_RIADOK(riadok, NAZOV_FORMULARU)
         ' Reads up to index 11, so at least 12 elements.
         Dim zmena_mierky() As String = EXTRAHUJ_RETAZCE_ODDELENE_SEPARATOROM(riadok(cislo_riadku), "/")
 
@@ -2525,7 +2525,7 @@ Partial Public Class Form1
         '-----------------------------------------------------SPRITE NA PROFIL--------------------------------------------
 
         NAZOV_FORMULARU = "[SPRITE_NA_PROFIL]"
-        cislo_riadku = HR(riadok, NAZOV_FORMULARU)
+        cislo_riadku = HLADAJ_RIADOK(riadok, NAZOV_FORMULARU)
         ' Reads up to index 30, so at least 31 elements.
         Dim sprite_na_profil() As String = EXTRAHUJ_RETAZCE_ODDELENE_SEPARATOROM(riadok(cislo_riadku), "/")
 
@@ -2565,7 +2565,7 @@ Partial Public Class Form1
 
         '----------------------------------------------ZAKAZANE ZNAKY V NAZVE---------------------------------------
         NAZOV_FORMULARU = "[ZAKAZANE_ZNAKY_V_NAZVE]"
-        cislo_riadku = HR(riadok, NAZOV_FORMULARU)
+        cislo_riadku = HLADAJ_RIADOK(riadok, NAZOV_FORMULARU)
         Dim zakazane_znaky() As String = EXTRAHUJ_RETAZCE_ODDELENE_SEPARATOROM(riadok(cislo_riadku), "/")
 
         ' This section reads a single text, so its record needs only 2 elements.
@@ -2575,7 +2575,7 @@ Partial Public Class Form1
         '----------------------------------------------POSUNUTIE PRVKOV----------------------------------------------------
 
         NAZOV_FORMULARU = "[POSUNUTIE_PRVKOV]"
-        cislo_riadku = HR(riadok, NAZOV_FORMULARU)
+        cislo_riadku = HLADAJ_RIADOK(riadok, NAZOV_FORMULARU)
         ' Reads up to index 12, so at least 13 elements.
         Dim Posunutie_prvkov_pole() As String = EXTRAHUJ_RETAZCE_ODDELENE_SEPARATOROM(riadok(cislo_riadku), "/")
 
@@ -2596,7 +2596,7 @@ Partial Public Class Form1
 
 
         NAZOV_FORMULARU = "[KVADRATURA]"
-        cislo_riadku = HR(riadok, NAZOV_FORMULARU)
+        cislo_riadku = HLADAJ_RIADOK(riadok, NAZOV_FORMULARU)
         ' Reads up to index 35, so at least 36 elements. This is the last section, so a short
         ' record here fails only after every other text has already been replaced.
         Dim Kvadratura_pole() As String = EXTRAHUJ_RETAZCE_ODDELENE_SEPARATOROM(riadok(cislo_riadku), "/")
