@@ -87,13 +87,13 @@ Partial Public Class Form1
     Public Function OBLUK_START_BODOM_A_CIELOVYM_BODOM(ByVal K As KRUH, ByVal ST_P As B, ByVal CIEL_P As B) As KRUH
         Dim L1, L2, BOD As B
         Dim SMER As SMER_HOD_RUC
-        Dim DLZKA As Double
+        Dim UHOL_START_P As Double
         Dim UHOL_SKALARNY_SUCIN As Double
         OBLUK_START_BODOM_A_CIELOVYM_BODOM = New KRUH
         SMER = INTERPOLACIA_SMER_HOD_RUC(K, ST_P, OPACNY_BOD_VYBERU_K(ST_P, K))
         UHOL_SKALARNY_SUCIN = SKALARNY_SUCIN_S_VOLITELNYM_POCIATKOM(ST_P, CIEL_P, PARAMETER_C_STRED_KRUZNICE(K))
-        ' Despite its name, DLZKA holds the angle of ST_P seen from the centre, not a length.
-        DLZKA = uhol_vektora_v_rovine360(PARAMETER_C_STRED_KRUZNICE(K), ST_P)
+        ' The angle of ST_P seen from the centre.
+        UHOL_START_P = uhol_vektora_v_rovine360(PARAMETER_C_STRED_KRUZNICE(K), ST_P)
 
         L1 = New B
         L2 = New B
@@ -106,8 +106,8 @@ Partial Public Class Form1
         ' example, with the start at 0 degrees and an angle of 90, ad True puts L1 at 90 and L2 at
         ' -90. A target at 90 then gives a sweep of 270, and a target at -90 gives 90.
         If SMER.ad = True Then
-            L1 = BOD_V_ROVINE(PARAMETER_C_STRED_KRUZNICE(K), K.Polomer, DLZKA + UHOL_SKALARNY_SUCIN)
-            L2 = BOD_V_ROVINE(PARAMETER_C_STRED_KRUZNICE(K), K.Polomer, DLZKA - UHOL_SKALARNY_SUCIN)
+            L1 = BOD_V_ROVINE(PARAMETER_C_STRED_KRUZNICE(K), K.Polomer, UHOL_START_P + UHOL_SKALARNY_SUCIN)
+            L2 = BOD_V_ROVINE(PARAMETER_C_STRED_KRUZNICE(K), K.Polomer, UHOL_START_P - UHOL_SKALARNY_SUCIN)
             If BODY_POROVNAJ_CI_SU_V_TOLERNACII(BOD, L1, 0.001) = True Then
                 OBLUK_START_BODOM_A_CIELOVYM_BODOM = KRUZNICA_START_BODOM_A_STREDOM(ST_P, _
                 PARAMETER_C_STRED_KRUZNICE(K), False, SMER.ad, 360 - UHOL_SKALARNY_SUCIN)
@@ -128,8 +128,8 @@ Partial Public Class Form1
         ' For the other direction the two candidates swap signs, so a match on L1 still means the
         ' long sweep of 360 minus the angle.
         If SMER.ad = False Then
-            L1 = BOD_V_ROVINE(PARAMETER_C_STRED_KRUZNICE(K), K.Polomer, DLZKA - UHOL_SKALARNY_SUCIN)
-            L2 = BOD_V_ROVINE(PARAMETER_C_STRED_KRUZNICE(K), K.Polomer, DLZKA + UHOL_SKALARNY_SUCIN)
+            L1 = BOD_V_ROVINE(PARAMETER_C_STRED_KRUZNICE(K), K.Polomer, UHOL_START_P - UHOL_SKALARNY_SUCIN)
+            L2 = BOD_V_ROVINE(PARAMETER_C_STRED_KRUZNICE(K), K.Polomer, UHOL_START_P + UHOL_SKALARNY_SUCIN)
             If BODY_POROVNAJ_CI_SU_V_TOLERNACII(BOD, L1, 0.001) = True Then
                 OBLUK_START_BODOM_A_CIELOVYM_BODOM = KRUZNICA_START_BODOM_A_STREDOM(ST_P, _
                 PARAMETER_C_STRED_KRUZNICE(K), False, SMER.ad, 360 - UHOL_SKALARNY_SUCIN)
