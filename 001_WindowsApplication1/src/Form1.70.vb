@@ -163,7 +163,7 @@ Partial Public Class Form1
             If JE_TOTO_BOD = True Then
                 ' B3 and B4 turn the start of L_E by PAO-PAOK and PAO+PAOK at the distance to the
                 ' arc centre. The one that lands on the centre shows on which side of L_E the
-                ' centre lies. If both land there, B4 decides and JOJ is False.
+                ' centre lies. If both land there, B4 decides and STRED_JE_PRI_B3 is False.
                 Dim PAO As Double = uhol_vektora_v_rovine360(L_E)
                 Dim PAOK As Double = SKALARNY_SUCIN_S_VOLITELNYM_POCIATKOM(PARAMETER_L_X2Y2(L_E), PARAMETER_C_STRED_KRUZNICE(K_E), PARAMETER_L_X1Y1(L_E))
                 Dim B3 As B = BOD_V_ROVINE(PARAMETER_L_X1Y1(L_E), DLZKA_USECKY(PARAMETER_L_X1Y1(L_E), PARAMETER_C_STRED_KRUZNICE(K_E)), PAO - PAOK)
@@ -171,33 +171,33 @@ Partial Public Class Form1
 
                 Dim B4 As B = BOD_V_ROVINE(PARAMETER_L_X1Y1(L_E), DLZKA_USECKY(PARAMETER_L_X1Y1(L_E), PARAMETER_C_STRED_KRUZNICE(K_E)), PAO + PAOK)
                 B4.FARBA = Color.Blue
-                Dim JOJ As Boolean = False
-                If BODY_POROVNAJ_CI_SU_V_TOLERNACII(B3, PARAMETER_C_STRED_KRUZNICE(K_E), 0.001) Then JOJ = True
-                If BODY_POROVNAJ_CI_SU_V_TOLERNACII(B4, PARAMETER_C_STRED_KRUZNICE(K_E), 0.001) Then JOJ = False
+                Dim STRED_JE_PRI_B3 As Boolean = False
+                If BODY_POROVNAJ_CI_SU_V_TOLERNACII(B3, PARAMETER_C_STRED_KRUZNICE(K_E), 0.001) Then STRED_JE_PRI_B3 = True
+                If BODY_POROVNAJ_CI_SU_V_TOLERNACII(B4, PARAMETER_C_STRED_KRUZNICE(K_E), 0.001) Then STRED_JE_PRI_B3 = False
                 Dim OPACNA_KOLMICA As USECKA = KOLMICA_DO_BODU(L_E, PARAMETER_C_STRED_KRUZNICE(K_E))
                 ' DLZKA is the length of the perpendicular OPACNA_KOLMICA, measured between L_E
                 ' and the centre of K_E.
                 Dim DLZKA As Double = DLZKA_USECKY(OPACNA_KOLMICA)
 
                 Dim POMOCNY_POLOMER As Double
-                If JOJ = True Then
+                If STRED_JE_PRI_B3 = True Then
                     ' Centre on this side: the corner arc centre lies MINIMALNY_RADIUS_V_ROHU
                     ' closer to the arc centre, measured across L_E.
                     POMOCNY_POLOMER = DLZKA - MINIMALNY_RADIUS_V_ROHU
                 End If
 
-                If JOJ = False Then
+                If STRED_JE_PRI_B3 = False Then
                     POMOCNY_POLOMER = DLZKA + MINIMALNY_RADIUS_V_ROHU
                 End If
 
 
                 ' The corner arc sits inside the shrunken offset arc, so its centre lies at
                 ' K_E.Polomer minus the corner radius from the arc centre.
-                Dim Rkrat = K_E.Polomer - MINIMALNY_RADIUS_V_ROHU
+                Dim VZDIALENOST_STREDOV = K_E.Polomer - MINIMALNY_RADIUS_V_ROHU
                 ' Distance along L_E from the end of the perpendicular to the tangent point, by
-                ' Pythagoras. For example, Rkrat 10 and POMOCNY_POLOMER 6 give 8. Math.Sqrt
-                ' returns NaN when POMOCNY_POLOMER exceeds Rkrat.
-                Dim POMOCNE_VZDIALENOST = Math.Sqrt(Rkrat ^ 2 - POMOCNY_POLOMER ^ 2)
+                ' Pythagoras. For example, VZDIALENOST_STREDOV 10 and POMOCNY_POLOMER 6 give 8.
+                ' Math.Sqrt returns NaN when POMOCNY_POLOMER exceeds VZDIALENOST_STREDOV.
+                Dim POMOCNE_VZDIALENOST = Math.Sqrt(VZDIALENOST_STREDOV ^ 2 - POMOCNY_POLOMER ^ 2)
 
                 Dim NOVYBOD As B = PARAMETER_L_X2Y2(OPACNA_KOLMICA)
                 NOVYBOD.FARBA = Color.Red
@@ -241,10 +241,10 @@ Partial Public Class Form1
                 End If
 
 
-                ' When POMOCNY_POLOMER equals Rkrat within 0.00001, the distance along the line is
-                ' zero and no corner arc fits. The full K_E and L_E are then returned meeting at
-                ' their common point.
-                If DVE_HODNOTY_ROVNOST(POMOCNY_POLOMER, Rkrat, 0.00001) = True Then
+                ' When POMOCNY_POLOMER equals VZDIALENOST_STREDOV within 0.00001, the distance
+                ' along the line is zero and no corner arc fits. The full K_E and L_E are then
+                ' returned meeting at their common point.
+                If DVE_HODNOTY_ROVNOST(POMOCNY_POLOMER, VZDIALENOST_STREDOV, 0.00001) = True Then
                     ReDim Preserve KOMPLET(0 To 1)
                     KOMPLET(0).JE_L = False
                     KOMPLET(0).JE_K = True
@@ -413,26 +413,26 @@ Partial Public Class Form1
 
                 Dim B4 As B = BOD_V_ROVINE(PARAMETER_L_X1Y1(L_E), DLZKA_USECKY(PARAMETER_L_X1Y1(L_E), PARAMETER_C_STRED_KRUZNICE(K_E)), PAO + PAOK)
                 B4.FARBA = Color.Blue
-                Dim JOJ As Boolean = False
-                If BODY_POROVNAJ_CI_SU_V_TOLERNACII(B3, PARAMETER_C_STRED_KRUZNICE(K_E), 0.001) Then JOJ = True
-                If BODY_POROVNAJ_CI_SU_V_TOLERNACII(B4, PARAMETER_C_STRED_KRUZNICE(K_E), 0.001) Then JOJ = False
+                Dim STRED_JE_PRI_B3 As Boolean = False
+                If BODY_POROVNAJ_CI_SU_V_TOLERNACII(B3, PARAMETER_C_STRED_KRUZNICE(K_E), 0.001) Then STRED_JE_PRI_B3 = True
+                If BODY_POROVNAJ_CI_SU_V_TOLERNACII(B4, PARAMETER_C_STRED_KRUZNICE(K_E), 0.001) Then STRED_JE_PRI_B3 = False
                 Dim OPACNA_KOLMICA As USECKA = KOLMICA_DO_BODU(L_E, PARAMETER_C_STRED_KRUZNICE(K_E))
                 Dim DLZKA As Double = DLZKA_USECKY(OPACNA_KOLMICA)
 
                 Dim POMOCNY_POLOMER As Double
-                If JOJ = True Then
+                If STRED_JE_PRI_B3 = True Then
                     POMOCNY_POLOMER = DLZKA - MINIMALNY_RADIUS_V_ROHU
                 End If
 
-                If JOJ = False Then
+                If STRED_JE_PRI_B3 = False Then
                     POMOCNY_POLOMER = DLZKA + MINIMALNY_RADIUS_V_ROHU
                 End If
 
 
                 ' With K_E grown, the corner arc centre lies at K_E.Polomer plus the corner radius
                 ' from the arc centre.
-                Dim Rkrat = K_E.Polomer + MINIMALNY_RADIUS_V_ROHU
-                Dim POMOCNE_VZDIALENOST = Math.Sqrt(Rkrat ^ 2 - POMOCNY_POLOMER ^ 2)
+                Dim VZDIALENOST_STREDOV = K_E.Polomer + MINIMALNY_RADIUS_V_ROHU
+                Dim POMOCNE_VZDIALENOST = Math.Sqrt(VZDIALENOST_STREDOV ^ 2 - POMOCNY_POLOMER ^ 2)
 
                 Dim NOVYBOD As B = PARAMETER_L_X2Y2(OPACNA_KOLMICA)
                 NOVYBOD.FARBA = Color.Red
@@ -443,8 +443,8 @@ Partial Public Class Form1
                     BOD_DOTYKU_NA_USECKE.Popis = "BOD DOTYKU NA L"
                 End If
                 If MINIMALNY_RADIUS_V_ROHU = 0 Then
-                    ' With a zero corner radius, Rkrat equals K_E.Polomer, so this point is where
-                    ' L_E meets K_E.
+                    ' With a zero corner radius, VZDIALENOST_STREDOV equals K_E.Polomer, so this
+                    ' point is where L_E meets K_E.
                     BOD_DOTYKU_NA_USECKE = BOD_V_ROVINE(NOVYBOD, POMOCNE_VZDIALENOST, uhol_vektora_v_rovine360(L_E) + 180)
                     BOD_DOTYKU_NA_USECKE.FARBA = Color.Blue
                     BOD_DOTYKU_NA_USECKE.Popis = "BOD DOTYKU NA L"
@@ -468,7 +468,7 @@ Partial Public Class Form1
                     BOD_DOTYKU_NA_OBLUKU.FARBA = Color.GreenYellow
                     BOD_DOTYKU_NA_OBLUKU.Popis = "BOD DOTYKU NA K"
                 End If
-                If DVE_HODNOTY_ROVNOST(POMOCNY_POLOMER, Rkrat, 0.00001) = True Then
+                If DVE_HODNOTY_ROVNOST(POMOCNY_POLOMER, VZDIALENOST_STREDOV, 0.00001) = True Then
                     ReDim Preserve KOMPLET(0 To 1)
                     KOMPLET(0).JE_L = False
                     KOMPLET(0).JE_K = True

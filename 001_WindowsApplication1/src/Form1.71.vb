@@ -250,7 +250,7 @@ Partial Public Class Form1
         Dim EKV_P1 As B
         Dim EKV_P2 As B
         Dim BOD_STRIHANIA As B
-        Dim StrihYKrugY As KRUH
+        Dim ROHOVY_OBLUK As KRUH
 
         Dim SPOLOCNY_BOD_EKV_USECKY As SPOLOCNY_BOD_STRUKTURA
         ' JE is True when the offset arcs already share an endpoint; then no trimming or bridge is
@@ -462,8 +462,8 @@ Partial Public Class Form1
             ' Corner circle centered at BOD_STRIHANIA through EKV_P1. The offset arcs now end at
             ' the tangency points instead of at the crossing.
             If MINIMALNY_RADIUS_V_ROHU > 0 Then
-                StrihYKrugY = KRUZNICA_START_BODOM_A_STREDOM(EKV_P1, BOD_STRIHANIA, False, True, VZDIALENOST_P1_P2)
-                StrihYKrugY.farba_ciary = Color.Red
+                ROHOVY_OBLUK = KRUZNICA_START_BODOM_A_STREDOM(EKV_P1, BOD_STRIHANIA, False, True, VZDIALENOST_P1_P2)
+                ROHOVY_OBLUK.farba_ciary = Color.Red
 
                 EKV_K1 = OBLUK_START_BODOM_A_CIELOVYM_BODOM(EKV_K1, EKV_P_OPAK, EKV_P1)
                 EKV_K2 = OBLUK_START_BODOM_A_CIELOVYM_BODOM(EKV_K2, EKV_P_2_OPAK, EKV_P2)
@@ -486,11 +486,11 @@ Partial Public Class Form1
 
                 RESULT_PROFIL(1).JE_K = True
                 RESULT_PROFIL(1).JE_L = False
-                RESULT_PROFIL(1).K = StrihYKrugY
+                RESULT_PROFIL(1).K = ROHOVY_OBLUK
                 RESULT_PROFIL(1).START_P = EKV_P1
                 RESULT_PROFIL(1).END_P = EKV_P2
-                RESULT_PROFIL(1).NORMALA_RIGHT = NORMALA_C(StrihYKrugY, 20, True)
-                RESULT_PROFIL(1).NORMALA_LEFT = NORMALA_C(StrihYKrugY, 20, False)
+                RESULT_PROFIL(1).NORMALA_RIGHT = NORMALA_C(ROHOVY_OBLUK, 20, True)
+                RESULT_PROFIL(1).NORMALA_LEFT = NORMALA_C(ROHOVY_OBLUK, 20, False)
 
                 RESULT_PROFIL(2).JE_K = True
                 RESULT_PROFIL(2).JE_L = False
@@ -528,9 +528,9 @@ Partial Public Class Form1
 
             VZDIALENOST_P1_P2 = SKALARNY_SUCIN_S_VOLITELNYM_POCIATKOM(EKV_P1, EKV_P2, BOD_STRIHANIA)
 
-            StrihYKrugY = KRUZNICA_START_BODOM_A_STREDOM(EKV_P1, BOD_STRIHANIA, False, False, VZDIALENOST_P1_P2)
+            ROHOVY_OBLUK = KRUZNICA_START_BODOM_A_STREDOM(EKV_P1, BOD_STRIHANIA, False, False, VZDIALENOST_P1_P2)
 
-            StrihYKrugY.farba_ciary = Color.Red
+            ROHOVY_OBLUK.farba_ciary = Color.Red
 
             ReDim Preserve RESULT_PROFIL(2)
             RESULT_PROFIL(0).JE_K = True
@@ -550,15 +550,15 @@ Partial Public Class Form1
 
             RESULT_PROFIL(1).JE_K = True
             RESULT_PROFIL(1).JE_L = False
-            RESULT_PROFIL(1).K = StrihYKrugY
+            RESULT_PROFIL(1).K = ROHOVY_OBLUK
             RESULT_PROFIL(1).START_P = EKV_P
             RESULT_PROFIL(1).END_P = EKV_P_2
 
 
             ' These flags are the reverse of the fillet-branch bridge, which is built with the
             ' fourth argument True instead of False.
-            RESULT_PROFIL(1).NORMALA_RIGHT = NORMALA_C(StrihYKrugY, 20, False)
-            RESULT_PROFIL(1).NORMALA_LEFT = NORMALA_C(StrihYKrugY, 20, True)
+            RESULT_PROFIL(1).NORMALA_RIGHT = NORMALA_C(ROHOVY_OBLUK, 20, False)
+            RESULT_PROFIL(1).NORMALA_LEFT = NORMALA_C(ROHOVY_OBLUK, 20, True)
 
             RESULT_PROFIL(2).JE_K = True
             RESULT_PROFIL(2).JE_L = False
