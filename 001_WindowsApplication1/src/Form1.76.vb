@@ -29,10 +29,9 @@ Partial Public Class Form1
         If JAZYK = "EN" Then
 
             ''''''''''''''''''''''''''''
-            Dim LANG_EN = "LANG_EN"
             ' The texts are loaded before the flag is set, so if loading fails, the panel keeps
             ' the previous language's flag.
-            PREKLAD_ZO_SUBORU(LANG_EN)
+            PREKLAD_ZO_SUBORU("LANG_EN")
 
             ' If this icon field is Nothing, the panel background is cleared rather than left as
             ' the old flag.
@@ -43,8 +42,7 @@ Partial Public Class Form1
         If JAZYK = "PL" Then
 
             ''''''''''''''''''''''''''''
-            Dim LANG_PL = "LANG_PL"
-            PREKLAD_ZO_SUBORU(LANG_PL)
+            PREKLAD_ZO_SUBORU("LANG_PL")
 
             Panel_LANGUAGE_SETTING.BackgroundImage = IKONA_PL
 
@@ -53,8 +51,7 @@ Partial Public Class Form1
         If JAZYK = "DE" Then
 
             ''''''''''''''''''''''''''''
-            Dim LANG_DE = "LANG_DE"
-            PREKLAD_ZO_SUBORU(LANG_DE)
+            PREKLAD_ZO_SUBORU("LANG_DE")
 
             Panel_LANGUAGE_SETTING.BackgroundImage = IKONA_DE
 
@@ -63,8 +60,7 @@ Partial Public Class Form1
         If JAZYK = "CZ" Then
 
             ''''''''''''''''''''''''''''
-            Dim LANG_CZ = "LANG_CZ"
-            PREKLAD_ZO_SUBORU(LANG_CZ)
+            PREKLAD_ZO_SUBORU("LANG_CZ")
 
             Panel_LANGUAGE_SETTING.BackgroundImage = IKONA_CZ
         End If
@@ -73,8 +69,7 @@ Partial Public Class Form1
         If JAZYK = "RU" Then
 
             ''''''''''''''''''''''''''''
-            Dim LANG_RU = "LANG_RU"
-            PREKLAD_ZO_SUBORU(LANG_RU)
+            PREKLAD_ZO_SUBORU("LANG_RU")
 
             Panel_LANGUAGE_SETTING.BackgroundImage = IKONA_RU
         End If
@@ -83,8 +78,7 @@ Partial Public Class Form1
         If JAZYK = "SK" Then
 
             ''''''''''''''''''''''''''''
-            Dim LANG_SK = "LANG_SK"
-            PREKLAD_ZO_SUBORU(LANG_SK)
+            PREKLAD_ZO_SUBORU("LANG_SK")
 
             Panel_LANGUAGE_SETTING.BackgroundImage = IKONA_SK
         End If
@@ -92,8 +86,7 @@ Partial Public Class Form1
         If JAZYK = "IT" Then
 
             ''''''''''''''''''''''''''''
-            Dim LANG_IT = "LANG_IT"
-            PREKLAD_ZO_SUBORU(LANG_IT)
+            PREKLAD_ZO_SUBORU("LANG_IT")
 
             Panel_LANGUAGE_SETTING.BackgroundImage = IKONA_IT
         End If
@@ -101,8 +94,7 @@ Partial Public Class Form1
         If JAZYK = "SP" Then
 
             ''''''''''''''''''''''''''''
-            Dim LANG_SP = "LANG_SP"
-            PREKLAD_ZO_SUBORU(LANG_SP)
+            PREKLAD_ZO_SUBORU("LANG_SP")
 
             Panel_LANGUAGE_SETTING.BackgroundImage = IKONA_SP
         End If
@@ -110,8 +102,7 @@ Partial Public Class Form1
         If JAZYK = "FR" Then
 
             ''''''''''''''''''''''''''''
-            Dim LANG_FR = "LANG_FR"
-            PREKLAD_ZO_SUBORU(LANG_FR)
+            PREKLAD_ZO_SUBORU("LANG_FR")
 
             Panel_LANGUAGE_SETTING.BackgroundImage = IKONA_FR
         End If
