@@ -104,7 +104,7 @@ Partial Public Class Form1
         ' The dialog keeps the main window's X and sits 250 pixels lower, e.g. main window at
         ' (100, 80) puts the dialog at (100, 330).
         BOD.Y = Me.Location.Y + 250
-        Form_zaobli_hranu.Location = New Point(BOD)
+        Form_zaobli_hranu.Location = BOD
 
         Form_zaobli_hranu.Text = PREKLAD_ZAOBLIT_HRANU
         Form_zaobli_hranu.Label_text_polomer.Text = PREKLAD_ZAOBLIT_HRANU_LABEL_RADIUS
@@ -142,7 +142,7 @@ Partial Public Class Form1
         Dim BOD As New Point
         BOD.X = Me.Location.X
         BOD.Y = Me.Location.Y + 250
-        Form_POSUN.Location = New Point(BOD)
+        Form_POSUN.Location = BOD
         Form_POSUN.Panel_pociatok.BackgroundImage = IKONA_ZACHYT_BOD_NOT
         Form_POSUN.Panel_ciel.BackgroundImage = IKONA_ZACHYT_BOD_NOT
 
@@ -222,7 +222,7 @@ Partial Public Class Form1
         Dim BOD As New Point
         BOD.X = Me.Location.X
         BOD.Y = Me.Location.Y + 250
-        Form_SCALE.Location = New Point(BOD)
+        Form_SCALE.Location = BOD
 
         Form_SCALE.Label_X.Text = FORMULAR_ZMENA_MIERKY_POCIATOK.X
         Form_SCALE.Label_Y.Text = FORMULAR_ZMENA_MIERKY_POCIATOK.Y

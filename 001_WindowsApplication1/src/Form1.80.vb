@@ -150,11 +150,10 @@ Partial Public Class Form1
 
         Dim POZICIA As New Point
         ' The dialog opens 50 px right of the mouse position offset by Panel1's location. Example:
-        ' panel at (10,40) and mouse at (300,200) give (360,240). The Size round-trip on the next
-        ' line keeps the same X and Y.
+        ' panel at (10,40) and mouse at (300,200) give (360,240).
         POZICIA.X = CInt(Panel1.Location.X + MYS.X + 50)
         POZICIA.Y = CInt(Panel1.Location.Y + MYS.Y)
-        My.Forms.Form_coordinate_point_dialog.Location = New Point(CType(POZICIA, Size))
+        My.Forms.Form_coordinate_point_dialog.Location = POZICIA
         My.Forms.Form_coordinate_point_dialog.X_OR_Y = X_OR_Y
 
         ' The combo lists are rebuilt only when drawing a point. Otherwise the dialog keeps
@@ -250,7 +249,7 @@ Partial Public Class Form1
         ' The dialog opens 200 px right and 250 px below the main form's location.
         POZICIA.X = Location.X + 200
         POZICIA.Y = Location.Y + 250
-        My.Forms.Form_NOVY_POHLAD.Location = New Point(CType(POZICIA, Size))
+        My.Forms.Form_NOVY_POHLAD.Location = POZICIA
         My.Forms.Form_NOVY_POHLAD.Show()
     End Sub
 
@@ -263,7 +262,7 @@ Partial Public Class Form1
         Dim POZICIA As New Point
         POZICIA.X = Location.X + 200
         POZICIA.Y = Location.Y + 250
-        My.Forms.Form_dxf_import.Location = New Point(CType(POZICIA, Size))
+        My.Forms.Form_dxf_import.Location = POZICIA
         My.Forms.Form_dxf_import.PREKLAD_DXF_IMPORT()
         My.Forms.Form_dxf_import.Show()
     End Sub

@@ -154,10 +154,10 @@ Partial Public Class Form1
 
         ' The dialog goes at the main window's left edge, 250 px lower, in screen coordinates. For
         ' example, a main window at (100, 50) puts the dialog at (100, 300).
-        Dim Q As New Point
-        Q.X = Me.Location.X
-        Q.Y = Me.Location.Y + 250
-        Form_zraz_hranu.Location = Q
+        Dim POZICIA As New Point
+        POZICIA.X = Me.Location.X
+        POZICIA.Y = Me.Location.Y + 250
+        Form_zraz_hranu.Location = POZICIA
         ' Show is modeless, so the redraw below runs at once and the main window stays usable
         ' while the dialog is open.
         Form_zraz_hranu.Show()
@@ -231,10 +231,10 @@ Partial Public Class Form1
         Form_n_hran.Text = PREKLAD_N_UHOLNIK
 
 
-        Dim Q As New Point
-        Q.X = Me.Location.X
-        Q.Y = Me.Location.Y + 250
-        Form_n_hran.Location = Q
+        Dim POZICIA As New Point
+        POZICIA.X = Me.Location.X
+        POZICIA.Y = Me.Location.Y + 250
+        Form_n_hran.Location = POZICIA
         Form_n_hran.Show()
         KRESLIC()
 
@@ -285,10 +285,10 @@ Partial Public Class Form1
 
         Form_ulozit_sprite.Text = PREKLAD_ULOZIT_SPRITE_FORMULAR_NAZOV
 
-        Dim Q As New Point
-        Q.X = Me.Location.X
-        Q.Y = Me.Location.Y + 250
-        Form_ulozit_sprite.Location = Q
+        Dim POZICIA As New Point
+        POZICIA.X = Me.Location.X
+        POZICIA.Y = Me.Location.Y + 250
+        Form_ulozit_sprite.Location = POZICIA
         Form_ulozit_sprite.Show()
         KRESLIC()
 
@@ -337,10 +337,10 @@ Partial Public Class Form1
         Form_insert_sprite.Button_zrusit.Text = PREKLAD_NACITAJ_SPRITE_BUTTON_ZRUSIT
 
 
-        Dim Q As New Point
-        Q.X = Me.Location.X
-        Q.Y = Me.Location.Y + 250
-        Form_insert_sprite.Location = Q
+        Dim POZICIA As New Point
+        POZICIA.X = Me.Location.X
+        POZICIA.Y = Me.Location.Y + 250
+        Form_insert_sprite.Location = POZICIA
         Form_insert_sprite.Show()
         KRESLIC()
 
