@@ -571,7 +571,6 @@ Partial Public Class Form1
     ''' ST_USED and END_USED.
     ''' </summary>
     Function RETAZEC_OBJEKTU_PROFILU(ByVal OP As OBJEKTY_PROFILU) As String
-        Dim RESULT As String
         Dim JE_L_RETAZEC As String
         Dim JE_K_RETAZEC As String
         Dim ST_POINT_RETAZEC As String
@@ -581,7 +580,6 @@ Partial Public Class Form1
         Dim ST_USED_RETAZEC As String
         Dim END_USED_RETAZEC As String
 
-        RESULT = ""
         JE_L_RETAZEC = "JE_L=" & OP.JE_L.ToString & System.Environment.NewLine
         JE_K_RETAZEC = "JE_K=" & OP.JE_K.ToString & System.Environment.NewLine
         ST_POINT_RETAZEC = "START_P=" & RETAZEC_BODU(OP.START_P) & System.Environment.NewLine
@@ -591,9 +589,7 @@ Partial Public Class Form1
         LEFT_NORMALA_RETAZEC = "NORMALA_LEFT=" & RETAZEC_PRIAMKY(OP.NORMALA_LEFT) & System.Environment.NewLine
         RIGHT_NORMALA_RETAZEC = "NORMALA_RIGHT=" & RETAZEC_PRIAMKY(OP.NORMALA_RIGHT) & System.Environment.NewLine
 
-        RESULT = JE_L_RETAZEC & JE_K_RETAZEC & ST_POINT_RETAZEC & END_POINT_RETAZEC & ST_USED_RETAZEC & END_USED_RETAZEC & LEFT_NORMALA_RETAZEC & RIGHT_NORMALA_RETAZEC
-
-        Return RESULT
+        Return JE_L_RETAZEC & JE_K_RETAZEC & ST_POINT_RETAZEC & END_POINT_RETAZEC & ST_USED_RETAZEC & END_USED_RETAZEC & LEFT_NORMALA_RETAZEC & RIGHT_NORMALA_RETAZEC
 
     End Function
 
