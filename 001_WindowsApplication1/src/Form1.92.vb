@@ -760,7 +760,7 @@ Partial Public Class Form1
 
         Next
 
-        Array.Sort(ROTOVANE_BODY, New Comparison(Of B)(AddressOf s_X))
+        Array.Sort(ROTOVANE_BODY, New Comparison(Of B)(AddressOf POROVNAJ_PODLA_X))
 
         Dim V_BOD As B
         Dim P_BOD As B
@@ -782,7 +782,7 @@ Partial Public Class Form1
         DD_BOD.X = ROTOVANE_BODY(ROTOVANE_BODY.Length - 1).X
 
 
-        Array.Sort(ROTOVANE_BODY, New Comparison(Of B)(AddressOf t))
+        Array.Sort(ROTOVANE_BODY, New Comparison(Of B)(AddressOf POROVNAJ_PODLA_Y))
 
         V_BOD.Y = ROTOVANE_BODY(0).Y
         P_BOD.Y = ROTOVANE_BODY(0).Y
@@ -909,13 +909,13 @@ Partial Public Class Form1
 
     End Function
     ''' <summary>
-    ''' Comparisons for Array.Sort of points: s_X ascending by X, t ascending by Y. (The name s
-    ''' alone is taken by the field S, since VB names ignore case.)
+    ''' Comparisons for Array.Sort of points: POROVNAJ_PODLA_X ascending by X, POROVNAJ_PODLA_Y
+    ''' ascending by Y.
     ''' </summary>
-    Public Function s_X(ByVal A As Form1.B, ByVal C As Form1.B) As Integer
+    Public Function POROVNAJ_PODLA_X(ByVal A As Form1.B, ByVal C As Form1.B) As Integer
         Return A.X.CompareTo(C.X)
     End Function
-    Public Function t(ByVal A As Form1.B, ByVal C As Form1.B) As Integer
+    Public Function POROVNAJ_PODLA_Y(ByVal A As Form1.B, ByVal C As Form1.B) As Integer
         Return A.Y.CompareTo(C.Y)
     End Function
     ''' <summary>
