@@ -222,7 +222,7 @@ Partial Public Class Form1
     Public Function BOOLEOVSKA_OPERACIA_S_INTEGERMI(ByVal A() As Integer, ByVal B() As Integer) As Integer()
 
         Dim JEDNOTKY_KTORE_A_A_B_MAJU_SPOLOCNE() As Integer = {}
-        Dim _VYSLEDOK_PRERUSENIE_DEBUG() As Integer = {}
+        Dim JEDNOTKY_IBA_V_A() As Integer = {}
         Dim LEN_UNIKATNE_JEDNOTKY() As Integer = {}
 
         For X = 0 To A.Length - 1
@@ -230,8 +230,8 @@ Partial Public Class Form1
                 ReDim Preserve JEDNOTKY_KTORE_A_A_B_MAJU_SPOLOCNE(JEDNOTKY_KTORE_A_A_B_MAJU_SPOLOCNE.Length - 1 + 1)
                 JEDNOTKY_KTORE_A_A_B_MAJU_SPOLOCNE(JEDNOTKY_KTORE_A_A_B_MAJU_SPOLOCNE.Length - 1) = A(X)
             Else
-                ReDim Preserve _VYSLEDOK_PRERUSENIE_DEBUG(_VYSLEDOK_PRERUSENIE_DEBUG.Length - 1 + 1)
-                _VYSLEDOK_PRERUSENIE_DEBUG(_VYSLEDOK_PRERUSENIE_DEBUG.Length - 1) = A(X)
+                ReDim Preserve JEDNOTKY_IBA_V_A(JEDNOTKY_IBA_V_A.Length - 1 + 1)
+                JEDNOTKY_IBA_V_A(JEDNOTKY_IBA_V_A.Length - 1) = A(X)
             End If
         Next
 
@@ -253,9 +253,9 @@ Partial Public Class Form1
 
         Dim Z() As Integer = {}
 
-        For R = 0 To _VYSLEDOK_PRERUSENIE_DEBUG.Length - 1
+        For R = 0 To JEDNOTKY_IBA_V_A.Length - 1
             ReDim Preserve Z(Z.Length - 1 + 1)
-            Z(Z.Length - 1) = _VYSLEDOK_PRERUSENIE_DEBUG(R)
+            Z(Z.Length - 1) = JEDNOTKY_IBA_V_A(R)
         Next
 
         For R = 0 To LEN_UNIKATNE_JEDNOTKY.Length - 1
@@ -372,8 +372,8 @@ Partial Public Class Form1
         Dim BOD1 As B
         Dim BOD2 As B
 
-        Dim STARY_BOD1_ As B
-        Dim STARY_BOD2_ As B
+        Dim NOVY_BOD1 As B
+        Dim NOVY_BOD2 As B
 
 
         ' The result is built from the two scaled endpoints only. Other fields of L are not copied
@@ -381,15 +381,11 @@ Partial Public Class Form1
         BOD1 = PARAMETER_L_X1Y1(L)
         BOD2 = PARAMETER_L_X2Y2(L)
 
-        STARY_BOD1_ = ZMENA_MIERKY_BOD(REF_POINT, BOD1, MIERKA)
-        STARY_BOD2_ = ZMENA_MIERKY_BOD(REF_POINT, BOD2, MIERKA)
+        NOVY_BOD1 = ZMENA_MIERKY_BOD(REF_POINT, BOD1, MIERKA)
+        NOVY_BOD2 = ZMENA_MIERKY_BOD(REF_POINT, BOD2, MIERKA)
 
 
-        Dim USECKA_PRIAMKA As USECKA
-        USECKA_PRIAMKA = PRIAMKA_Z_DVOCH_BODOV(STARY_BOD1_, STARY_BOD2_)
-
-
-        Return USECKA_PRIAMKA
+        Return PRIAMKA_Z_DVOCH_BODOV(NOVY_BOD1, NOVY_BOD2)
 
     End Function
     Public Function ZMENA_MIERKY_KRUH(ByVal REF_POINT As Form1.B, ByVal K As Form1.KRUH, ByVal MIERKA As Double) As Form1.KRUH
