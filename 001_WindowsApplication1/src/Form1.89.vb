@@ -9,11 +9,11 @@ Partial Public Class Form1
 
     Function PREDLZ_ALEBO_SKRAT_PROFIL_NA_KONCI(ByVal PO() As OBJEKTY_PROFILU, ByVal DLZKA As Double) As OBJEKTY_PROFILU()
 
-        Dim SKRACANIE As Boolean = False
-        If DLZKA < 0 Then SKRACANIE = False
+        Dim PREDLZOVANIE As Boolean = False
+        If DLZKA < 0 Then PREDLZOVANIE = False
         ' A positive DLZKA takes the lengthening branch and a negative one the shortening branch.
         ' Zero returns the caller's own array without copying.
-        If DLZKA > 0 Then SKRACANIE = True
+        If DLZKA > 0 Then PREDLZOVANIE = True
         If DLZKA = 0 Then Return PO
 
 
@@ -38,7 +38,7 @@ Partial Public Class Form1
             Dim uhol_vektora As Double = uhol_vektora_v_rovine360(x1, x2)
             Dim dlzka_noveho As Double
 
-            If SKRACANIE = True Then
+            If PREDLZOVANIE = True Then
                 X(X.Length - 1).JE_L = True
                 X(X.Length - 1).JE_K = False
                 ' Example: an original length of 10 with DLZKA 3 gives a new length of 13.
@@ -53,7 +53,7 @@ Partial Public Class Form1
                 Return X
             End If
 
-            If SKRACANIE = False Then
+            If PREDLZOVANIE = False Then
                 ' If the shortening amount reaches or exceeds the line's length, the caller's
                 ' array is returned untouched rather than a zero or reversed line.
                 If dlzka_povodnej <= DLZKA * -1 Then
@@ -252,7 +252,7 @@ Partial Public Class Form1
         Dim TS_PRVY As B
         Dim U, V As Double
 
-        Dim STVRTINKA As SMER_HOD_RUC
+        Dim SMER_OBLUKA As SMER_HOD_RUC
 
         Dim Profil As UNIVERZALNY_PROFIL_STR
         Profil.NAZOV = MENO
@@ -280,14 +280,14 @@ Partial Public Class Form1
         TS_PRVY = X.POLE_OBJEKTOV(0).START_P
         PC1 = PARAMETER_C_CENTER_P(X.POLE_OBJEKTOV(0).K)
         PC2 = X.POLE_OBJEKTOV(0).END_P
-        ' STVRTINKA.ad selects the offset side passed to EKVIDISTANTA_KRUH and whether the
+        ' SMER_OBLUKA.ad selects the offset side passed to EKVIDISTANTA_KRUH and whether the
         ' endpoint radius grows or shrinks. The right-hand variant uses the opposite choice for
         ' each value of ad.
-        STVRTINKA = INTERPOLACIA_SMER_HOD_RUC(X.POLE_OBJEKTOV(0).K, X.POLE_OBJEKTOV(0).START_P, X.POLE_OBJEKTOV(0).END_P)
+        SMER_OBLUKA = INTERPOLACIA_SMER_HOD_RUC(X.POLE_OBJEKTOV(0).K, X.POLE_OBJEKTOV(0).START_P, X.POLE_OBJEKTOV(0).END_P)
 
         Dim KRU As KRUH
-        If STVRTINKA.ad = True Then KRU = EKVIDISTANTA_KRUH(X.POLE_OBJEKTOV(0).K, ODSADENIE, False)
-        If STVRTINKA.ad = False Then KRU = EKVIDISTANTA_KRUH(X.POLE_OBJEKTOV(0).K, ODSADENIE, True)
+        If SMER_OBLUKA.ad = True Then KRU = EKVIDISTANTA_KRUH(X.POLE_OBJEKTOV(0).K, ODSADENIE, False)
+        If SMER_OBLUKA.ad = False Then KRU = EKVIDISTANTA_KRUH(X.POLE_OBJEKTOV(0).K, ODSADENIE, True)
 
         ReDim Preserve Profil.POLE_OBJEKTOV(0)
         Profil.POLE_OBJEKTOV(0).JE_K = True
@@ -301,13 +301,13 @@ Partial Public Class Form1
         Dim TS_DRUHY As B
         ' Example: with Polomer 50 and ODSADENIE 5, ad True places the new start at radius 55 and
         ' ad False at 45.
-        If STVRTINKA.ad = True Then TS_DRUHY = BOD_V_ROVINE(PARAMETER_C_STRED_KRUZNICE(X.POLE_OBJEKTOV(0).K), X.POLE_OBJEKTOV(0).K.Polomer + ODSADENIE, U)
-        If STVRTINKA.ad = False Then TS_DRUHY = BOD_V_ROVINE(PARAMETER_C_STRED_KRUZNICE(X.POLE_OBJEKTOV(0).K), X.POLE_OBJEKTOV(0).K.Polomer - ODSADENIE, U)
+        If SMER_OBLUKA.ad = True Then TS_DRUHY = BOD_V_ROVINE(PARAMETER_C_STRED_KRUZNICE(X.POLE_OBJEKTOV(0).K), X.POLE_OBJEKTOV(0).K.Polomer + ODSADENIE, U)
+        If SMER_OBLUKA.ad = False Then TS_DRUHY = BOD_V_ROVINE(PARAMETER_C_STRED_KRUZNICE(X.POLE_OBJEKTOV(0).K), X.POLE_OBJEKTOV(0).K.Polomer - ODSADENIE, U)
 
         V = uhol_vektora_v_rovine360(PARAMETER_C_STRED_KRUZNICE(X.POLE_OBJEKTOV(0).K), X.POLE_OBJEKTOV(0).END_P)
         Dim TS_TRETI As B
-        If STVRTINKA.ad = True Then TS_TRETI = BOD_V_ROVINE(PARAMETER_C_STRED_KRUZNICE(X.POLE_OBJEKTOV(0).K), X.POLE_OBJEKTOV(0).K.Polomer + ODSADENIE, V)
-        If STVRTINKA.ad = False Then TS_TRETI = BOD_V_ROVINE(PARAMETER_C_STRED_KRUZNICE(X.POLE_OBJEKTOV(0).K), X.POLE_OBJEKTOV(0).K.Polomer - ODSADENIE, V)
+        If SMER_OBLUKA.ad = True Then TS_TRETI = BOD_V_ROVINE(PARAMETER_C_STRED_KRUZNICE(X.POLE_OBJEKTOV(0).K), X.POLE_OBJEKTOV(0).K.Polomer + ODSADENIE, V)
+        If SMER_OBLUKA.ad = False Then TS_TRETI = BOD_V_ROVINE(PARAMETER_C_STRED_KRUZNICE(X.POLE_OBJEKTOV(0).K), X.POLE_OBJEKTOV(0).K.Polomer - ODSADENIE, V)
 
 
         Profil.POLE_OBJEKTOV(0).START_P = TS_DRUHY
@@ -315,11 +315,11 @@ Partial Public Class Form1
 
         ' The normals are computed from the new K, so they must follow its assignment. Which side
         ' counts as left or right also flips with ad.
-        If STVRTINKA.ad = True Then Profil.POLE_OBJEKTOV(0).NORMALA_LEFT = NORMALA_C(Profil.POLE_OBJEKTOV(0).K, 20, False)
-        If STVRTINKA.ad = True Then Profil.POLE_OBJEKTOV(0).NORMALA_RIGHT = NORMALA_C(Profil.POLE_OBJEKTOV(0).K, 20, True)
+        If SMER_OBLUKA.ad = True Then Profil.POLE_OBJEKTOV(0).NORMALA_LEFT = NORMALA_C(Profil.POLE_OBJEKTOV(0).K, 20, False)
+        If SMER_OBLUKA.ad = True Then Profil.POLE_OBJEKTOV(0).NORMALA_RIGHT = NORMALA_C(Profil.POLE_OBJEKTOV(0).K, 20, True)
 
-        If STVRTINKA.ad = False Then Profil.POLE_OBJEKTOV(0).NORMALA_LEFT = NORMALA_C(Profil.POLE_OBJEKTOV(0).K, 20, True)
-        If STVRTINKA.ad = False Then Profil.POLE_OBJEKTOV(0).NORMALA_RIGHT = NORMALA_C(Profil.POLE_OBJEKTOV(0).K, 20, False)
+        If SMER_OBLUKA.ad = False Then Profil.POLE_OBJEKTOV(0).NORMALA_LEFT = NORMALA_C(Profil.POLE_OBJEKTOV(0).K, 20, True)
+        If SMER_OBLUKA.ad = False Then Profil.POLE_OBJEKTOV(0).NORMALA_RIGHT = NORMALA_C(Profil.POLE_OBJEKTOV(0).K, 20, False)
         Return Profil
 
     End Function
@@ -343,7 +343,7 @@ Partial Public Class Form1
         Dim TS_PRVY As B
         Dim U, V As Double
 
-        Dim STVRTINKA As SMER_HOD_RUC
+        Dim SMER_OBLUKA As SMER_HOD_RUC
 
         Dim Profil As UNIVERZALNY_PROFIL_STR
         Profil.NAZOV = MENO
@@ -371,13 +371,13 @@ Partial Public Class Form1
         TS_PRVY = X.POLE_OBJEKTOV(0).START_P
         PC1 = PARAMETER_C_CENTER_P(X.POLE_OBJEKTOV(0).K)
         PC2 = X.POLE_OBJEKTOV(0).END_P
-        STVRTINKA = INTERPOLACIA_SMER_HOD_RUC(X.POLE_OBJEKTOV(0).K, X.POLE_OBJEKTOV(0).START_P, X.POLE_OBJEKTOV(0).END_P)
+        SMER_OBLUKA = INTERPOLACIA_SMER_HOD_RUC(X.POLE_OBJEKTOV(0).K, X.POLE_OBJEKTOV(0).START_P, X.POLE_OBJEKTOV(0).END_P)
 
         Dim KRU As KRUH
         ' This mirrors the left-hand variant: ad True passes True here and shrinks the radius by
         ' ODSADENIE.
-        If STVRTINKA.ad = True Then KRU = EKVIDISTANTA_KRUH(X.POLE_OBJEKTOV(0).K, ODSADENIE, True)
-        If STVRTINKA.ad = False Then KRU = EKVIDISTANTA_KRUH(X.POLE_OBJEKTOV(0).K, ODSADENIE, False)
+        If SMER_OBLUKA.ad = True Then KRU = EKVIDISTANTA_KRUH(X.POLE_OBJEKTOV(0).K, ODSADENIE, True)
+        If SMER_OBLUKA.ad = False Then KRU = EKVIDISTANTA_KRUH(X.POLE_OBJEKTOV(0).K, ODSADENIE, False)
 
         ReDim Preserve Profil.POLE_OBJEKTOV(0)
         Profil.POLE_OBJEKTOV(0).JE_K = True
@@ -388,23 +388,23 @@ Partial Public Class Form1
         U = uhol_vektora_v_rovine360(PARAMETER_C_STRED_KRUZNICE(X.POLE_OBJEKTOV(0).K), X.POLE_OBJEKTOV(0).START_P)
         Dim TS_DRUHY As B
         ' Example: with Polomer 50 and ODSADENIE 5, ad True gives radius 45 and ad False gives 55.
-        If STVRTINKA.ad = True Then TS_DRUHY = BOD_V_ROVINE(PARAMETER_C_STRED_KRUZNICE(X.POLE_OBJEKTOV(0).K), X.POLE_OBJEKTOV(0).K.Polomer - ODSADENIE, U)
-        If STVRTINKA.ad = False Then TS_DRUHY = BOD_V_ROVINE(PARAMETER_C_STRED_KRUZNICE(X.POLE_OBJEKTOV(0).K), X.POLE_OBJEKTOV(0).K.Polomer + ODSADENIE, U)
+        If SMER_OBLUKA.ad = True Then TS_DRUHY = BOD_V_ROVINE(PARAMETER_C_STRED_KRUZNICE(X.POLE_OBJEKTOV(0).K), X.POLE_OBJEKTOV(0).K.Polomer - ODSADENIE, U)
+        If SMER_OBLUKA.ad = False Then TS_DRUHY = BOD_V_ROVINE(PARAMETER_C_STRED_KRUZNICE(X.POLE_OBJEKTOV(0).K), X.POLE_OBJEKTOV(0).K.Polomer + ODSADENIE, U)
 
         V = uhol_vektora_v_rovine360(PARAMETER_C_STRED_KRUZNICE(X.POLE_OBJEKTOV(0).K), X.POLE_OBJEKTOV(0).END_P)
         Dim TS_TRETI As B
-        If STVRTINKA.ad = True Then TS_TRETI = BOD_V_ROVINE(PARAMETER_C_STRED_KRUZNICE(X.POLE_OBJEKTOV(0).K), X.POLE_OBJEKTOV(0).K.Polomer - ODSADENIE, V)
-        If STVRTINKA.ad = False Then TS_TRETI = BOD_V_ROVINE(PARAMETER_C_STRED_KRUZNICE(X.POLE_OBJEKTOV(0).K), X.POLE_OBJEKTOV(0).K.Polomer + ODSADENIE, V)
+        If SMER_OBLUKA.ad = True Then TS_TRETI = BOD_V_ROVINE(PARAMETER_C_STRED_KRUZNICE(X.POLE_OBJEKTOV(0).K), X.POLE_OBJEKTOV(0).K.Polomer - ODSADENIE, V)
+        If SMER_OBLUKA.ad = False Then TS_TRETI = BOD_V_ROVINE(PARAMETER_C_STRED_KRUZNICE(X.POLE_OBJEKTOV(0).K), X.POLE_OBJEKTOV(0).K.Polomer + ODSADENIE, V)
 
 
         Profil.POLE_OBJEKTOV(0).START_P = TS_DRUHY
         Profil.POLE_OBJEKTOV(0).END_P = TS_TRETI
 
-        If STVRTINKA.ad = True Then Profil.POLE_OBJEKTOV(0).NORMALA_LEFT = NORMALA_C(Profil.POLE_OBJEKTOV(0).K, 20, False)
-        If STVRTINKA.ad = True Then Profil.POLE_OBJEKTOV(0).NORMALA_RIGHT = NORMALA_C(Profil.POLE_OBJEKTOV(0).K, 20, True)
+        If SMER_OBLUKA.ad = True Then Profil.POLE_OBJEKTOV(0).NORMALA_LEFT = NORMALA_C(Profil.POLE_OBJEKTOV(0).K, 20, False)
+        If SMER_OBLUKA.ad = True Then Profil.POLE_OBJEKTOV(0).NORMALA_RIGHT = NORMALA_C(Profil.POLE_OBJEKTOV(0).K, 20, True)
 
-        If STVRTINKA.ad = False Then Profil.POLE_OBJEKTOV(0).NORMALA_LEFT = NORMALA_C(Profil.POLE_OBJEKTOV(0).K, 20, True)
-        If STVRTINKA.ad = False Then Profil.POLE_OBJEKTOV(0).NORMALA_RIGHT = NORMALA_C(Profil.POLE_OBJEKTOV(0).K, 20, False)
+        If SMER_OBLUKA.ad = False Then Profil.POLE_OBJEKTOV(0).NORMALA_LEFT = NORMALA_C(Profil.POLE_OBJEKTOV(0).K, 20, True)
+        If SMER_OBLUKA.ad = False Then Profil.POLE_OBJEKTOV(0).NORMALA_RIGHT = NORMALA_C(Profil.POLE_OBJEKTOV(0).K, 20, False)
 
         Return Profil
 
