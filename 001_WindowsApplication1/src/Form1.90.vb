@@ -491,16 +491,16 @@ Partial Public Class Form1
             If (IsValidArc(p1, p2, p3, 0.02F)) Then
                 Dim p1A, p2A, p3A As B
                 p3A.Popis = "C_XY_CENTER_ARC"
-                p3A.X = CSng(p2.X)
-                p3A.Y = CSng(p2.Y)
+                p3A.X = p2.X
+                p3A.Y = p2.Y
 
                 p1A.Popis = "C_XY_START_P"
-                p1A.X = CSng(p1.X)
-                p1A.Y = CSng(p1.Y)
+                p1A.X = p1.X
+                p1A.Y = p1.Y
 
                 p2A.Popis = "C_XY_END_P"
-                p2A.X = CSng(p3.X)
-                p2A.Y = CSng(p3.Y)
+                p2A.X = p3.X
+                p2A.Y = p3.Y
 
                 Dim VYSTUP1 As VYSTUP_OBLUK_TROMA_BODMI
                 VYSTUP1 = OBLUK_TROMA_BODMI(p1A, p3A, p2A, 0.00001)
