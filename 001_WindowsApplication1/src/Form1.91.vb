@@ -22,7 +22,7 @@ Partial Public Class Form1
         Dim currentLine As Integer = startIndex
         Dim isClosed As Boolean = False
         Dim layerName As String = ""
-        Dim flags As Integer = 0
+        Dim vertexCount As Integer = 0
 
         Const DxfImport_CircleSegment As Double = 0.001
         Dim polylinePoints As New List(Of PointF)()
@@ -34,7 +34,7 @@ Partial Public Class Form1
                 Case "8" 'LAYER
                     layerName = Var_value
                 Case "90" ' Ziskaj pocet bodov krivky
-                    flags = Int32.Parse(Var_value)
+                    vertexCount = Int32.Parse(Var_value)
                 Case "70" ' uzatvarací bod MOZNE UZATVORENIE KRIVKY
                     ' Only bit 1 of code 70 is read; the other flag bits are ignored.
                     isClosed = CBool(Int32.Parse(Var_value) And 1)
