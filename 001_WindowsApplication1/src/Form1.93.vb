@@ -188,8 +188,7 @@ Partial Public Class Form1
                 ReDim Preserve R.BODY(N1 - 1)
                 R.INDEX = r1
                 ' Points sit at cell centres. With step 10 they fall at 5, 15, 25 along the edge.
-                Dim BODY2 As B = BOD_V_ROVINE(BODY, VELKOST_STVORCA_GRIDU / 2 + r1 * VELKOST_STVORCA_GRIDU, UhlovyVektor1)
-                R.BODY(r1) = BODY2
+                R.BODY(r1) = BOD_V_ROVINE(BODY, VELKOST_STVORCA_GRIDU / 2 + r1 * VELKOST_STVORCA_GRIDU, UhlovyVektor1)
 
             Next
             JJ.Add(R)
@@ -420,7 +419,7 @@ Partial Public Class Form1
         Dim pocetI As Integer
         Dim pocetJ As Integer
 
-        Dim bool(,) As Boolean
+        Dim obsadene(,) As Boolean
         Dim navratove(,) As Boolean
         Dim startX As Integer = -1
         Dim startY As Integer = -1
@@ -518,13 +517,13 @@ Partial Public Class Form1
 
         pocetJ = maxJ - minJ + 1
 
-        ' Vyplní bool pole
+        ' Vyplní pole obsadene
 
-        ReDim bool(0 To pocetI - 1, 0 To pocetJ - 1)
+        ReDim obsadene(0 To pocetI - 1, 0 To pocetJ - 1)
 
         For i = 0 To count - 1
 
-            bool(indexI(i) - minI, indexJ(i) - minJ) = True
+            obsadene(indexI(i) - minI, indexJ(i) - minJ) = True
 
         Next
 
@@ -537,10 +536,10 @@ Partial Public Class Form1
 
             For j = 0 To pocetJ - 1
 
-                If bool(i, j) = False Then Continue For
+                If obsadene(i, j) = False Then Continue For
 
                 ' preverenie ci nie je obklopena (jej okoli)
-                Dim enclosed As Boolean = False
+                Dim onBoundary As Boolean = False
 
                 For di As Integer = -1 To 1
 
@@ -551,18 +550,18 @@ Partial Public Class Form1
                         Dim ni As Integer = i + di
                         Dim nj As Integer = j + dj
 
-                        If ni < 0 OrElse nj < 0 OrElse ni >= pocetI OrElse nj >= pocetJ OrElse bool(ni, nj) = False Then
+                        If ni < 0 OrElse nj < 0 OrElse ni >= pocetI OrElse nj >= pocetJ OrElse obsadene(ni, nj) = False Then
 
-                            enclosed = True ' nie je obklopena
+                            onBoundary = True ' nie je obklopena
                             Exit For
                         End If
                     Next
 
-                    If enclosed = True Then Exit For
+                    If onBoundary = True Then Exit For
 
                 Next
 
-                navratove(i, j) = enclosed
+                navratove(i, j) = onBoundary
 
 
             Next
