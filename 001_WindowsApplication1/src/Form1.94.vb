@@ -253,9 +253,9 @@ Partial Public Class Form1
         Dim dsX, dsY, nDX, nnnX, nnnY As Integer
         Dim dZX, dZY, dX, dY As Integer
         Dim nXY_KROK As Integer
-        Dim AddedBputvaraus As Boolean
+        Dim KROK_NAJDENY As Boolean
 
-        Dim nPolomer As Integer
+        Dim nMaxKrokov As Integer
         Dim Px() As Integer = Nothing
         Dim Py() As Integer = Nothing
         Dim ddnX, dnX, dnY As Integer
@@ -265,7 +265,7 @@ Partial Public Class Form1
         ' The walk is capped at 20 steps per grid cell, e.g. a 10 x 12 grid gives 2400. A walk
         ' that never meets its closing test still ends, and its points are filtered like those of
         ' a closed contour.
-        nPolomer = nSirka * nVyska * 20
+        nMaxKrokov = nSirka * nVyska * 20
 
         For nY = 0 To nVyska - 1
 
@@ -321,7 +321,7 @@ Partial Public Class Form1
 
                         While True
 
-                            If nnX > nPolomer Then
+                            If nnX > nMaxKrokov Then
                                 Exit While
                             End If
 
@@ -360,7 +360,7 @@ Partial Public Class Form1
                                         ddnX = 0
                                         skip_Y = nXY_KROK
 
-                                        AddedBputvaraus = False
+                                        KROK_NAJDENY = False
 
                                         ' Candidate next steps are tried in a fixed order: turn to
                                         ' DRAW_RX, go straight, turn to ROTATE_RX, then go back.
@@ -391,7 +391,7 @@ Partial Public Class Form1
                                             '  Čítanie pixel
                                             If dnX >= 0 AndAlso dnY >= 0 AndAlso dnX < nSirka AndAlso dnY < nVyska AndAlso bEdge(dnX, dnY) AndAlso Not TR_EDGE(dsX, dsY, skip_Y) AndAlso dsX + dRXX(DRAW_RX(skip_Y)) >= 0 AndAlso dsY + dRYY(DRAW_RX(skip_Y)) >= 0 AndAlso dsX + dRXX(DRAW_RX(skip_Y)) < nSirka AndAlso dsY + dRYY(DRAW_RX(skip_Y)) < nVyska AndAlso Fx(dsX + dRXX(DRAW_RX(skip_Y)), dsY + dRYY(DRAW_RX(skip_Y))) Then
                                                 nXY_KROK = skip_Y
-                                                AddedBputvaraus = True
+                                                KROK_NAJDENY = True
                                                 Exit While
                                             End If
                                             ddnX += 1
@@ -401,7 +401,7 @@ Partial Public Class Form1
 
                                         ' If none of the four directions qualifies, the walk ends
                                         ' open and the points collected so far are still kept.
-                                        If Not AddedBputvaraus Then Exit While
+                                        If Not KROK_NAJDENY Then Exit While
                                         ' A contour closes only when the walk is back on the start
                                         ' pixel with the start heading nDX. Reaching the start
                                         ' pixel with another heading continues the walk, since a
