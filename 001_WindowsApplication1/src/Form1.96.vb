@@ -281,7 +281,7 @@ Partial Public Class Form1
 
 
         Dim i As Integer
-        Dim Ubd As Utvar
+        Dim chybajuciDiel As Utvar
         Dim u As Integer
         For i = 0 To (diely.Length) - 1
             Dim mnozstvoRequired As Integer = diely(i).Mnozstvo
@@ -300,11 +300,11 @@ Partial Public Class Form1
 
             If mnozstvoRemaining > 0 Then
 
-                Ubd = diely(i)
-                Ubd.Mnozstvo = mnozstvoRemaining
+                chybajuciDiel = diely(i)
+                chybajuciDiel.Mnozstvo = mnozstvoRemaining
                 ' Grows the result by one slot for each part that is kept.
                 ReDim Preserve neumiestnene(count)
-                neumiestnene(count) = Ubd
+                neumiestnene(count) = chybajuciDiel
                 count += 1
 
             End If
