@@ -89,7 +89,7 @@ Partial Public Class Form1
 
         ' START and CIEL must be equidistant from STRED within 0.001. Otherwise a message is shown
         ' and the construction goes on with the start radius.
-        If DVE_HODNOTY_ROVNOST(DLZKA_STRED_START, DLZKA_STRED_CIEL, 0.001) = True Then
+        If DVE_HODNOTY_ROVNOST(DLZKA_STRED_START, DLZKA_STRED_CIEL, Tolerancia_presnost) = True Then
         Else
             MsgBox("CHYBA POLOMERU")
         End If
