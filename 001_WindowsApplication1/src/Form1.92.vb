@@ -89,7 +89,7 @@ Partial Public Class Form1
 
         ' START and CIEL must be equidistant from STRED within 0.001. Otherwise a message is shown
         ' and the construction goes on with the start radius.
-        If DVE_HODNOTY_ROVNOST(DLZKA_STRED_START, DLZKA_STRED_CIEL, 0.001) = True Then
+        If DVE_HODNOTY_ROVNOST(DLZKA_STRED_START, DLZKA_STRED_CIEL, Tolerancia_presnost) = True Then
         Else
             MsgBox("CHYBA POLOMERU")
         End If
@@ -222,7 +222,7 @@ Partial Public Class Form1
     Public Function BOOLEOVSKA_OPERACIA_S_INTEGERMI(ByVal A() As Integer, ByVal B() As Integer) As Integer()
 
         Dim JEDNOTKY_KTORE_A_A_B_MAJU_SPOLOCNE() As Integer = {}
-        Dim _VYSLEDOK_PRERUSENIE_DEBUG() As Integer = {}
+        Dim JEDNOTKY_IBA_V_A() As Integer = {}
         Dim LEN_UNIKATNE_JEDNOTKY() As Integer = {}
 
         For X = 0 To A.Length - 1
@@ -230,8 +230,8 @@ Partial Public Class Form1
                 ReDim Preserve JEDNOTKY_KTORE_A_A_B_MAJU_SPOLOCNE(JEDNOTKY_KTORE_A_A_B_MAJU_SPOLOCNE.Length - 1 + 1)
                 JEDNOTKY_KTORE_A_A_B_MAJU_SPOLOCNE(JEDNOTKY_KTORE_A_A_B_MAJU_SPOLOCNE.Length - 1) = A(X)
             Else
-                ReDim Preserve _VYSLEDOK_PRERUSENIE_DEBUG(_VYSLEDOK_PRERUSENIE_DEBUG.Length - 1 + 1)
-                _VYSLEDOK_PRERUSENIE_DEBUG(_VYSLEDOK_PRERUSENIE_DEBUG.Length - 1) = A(X)
+                ReDim Preserve JEDNOTKY_IBA_V_A(JEDNOTKY_IBA_V_A.Length - 1 + 1)
+                JEDNOTKY_IBA_V_A(JEDNOTKY_IBA_V_A.Length - 1) = A(X)
             End If
         Next
 
@@ -253,9 +253,9 @@ Partial Public Class Form1
 
         Dim Z() As Integer = {}
 
-        For R = 0 To _VYSLEDOK_PRERUSENIE_DEBUG.Length - 1
+        For R = 0 To JEDNOTKY_IBA_V_A.Length - 1
             ReDim Preserve Z(Z.Length - 1 + 1)
-            Z(Z.Length - 1) = _VYSLEDOK_PRERUSENIE_DEBUG(R)
+            Z(Z.Length - 1) = JEDNOTKY_IBA_V_A(R)
         Next
 
         For R = 0 To LEN_UNIKATNE_JEDNOTKY.Length - 1
@@ -372,8 +372,8 @@ Partial Public Class Form1
         Dim BOD1 As B
         Dim BOD2 As B
 
-        Dim STARY_BOD1_ As B
-        Dim STARY_BOD2_ As B
+        Dim NOVY_BOD1 As B
+        Dim NOVY_BOD2 As B
 
 
         ' The result is built from the two scaled endpoints only. Other fields of L are not copied
@@ -381,15 +381,11 @@ Partial Public Class Form1
         BOD1 = PARAMETER_L_X1Y1(L)
         BOD2 = PARAMETER_L_X2Y2(L)
 
-        STARY_BOD1_ = ZMENA_MIERKY_BOD(REF_POINT, BOD1, MIERKA)
-        STARY_BOD2_ = ZMENA_MIERKY_BOD(REF_POINT, BOD2, MIERKA)
+        NOVY_BOD1 = ZMENA_MIERKY_BOD(REF_POINT, BOD1, MIERKA)
+        NOVY_BOD2 = ZMENA_MIERKY_BOD(REF_POINT, BOD2, MIERKA)
 
 
-        Dim USECKA_PRIAMKA As USECKA
-        USECKA_PRIAMKA = PRIAMKA_Z_DVOCH_BODOV(STARY_BOD1_, STARY_BOD2_)
-
-
-        Return USECKA_PRIAMKA
+        Return PRIAMKA_Z_DVOCH_BODOV(NOVY_BOD1, NOVY_BOD2)
 
     End Function
     Public Function ZMENA_MIERKY_KRUH(ByVal REF_POINT As Form1.B, ByVal K As Form1.KRUH, ByVal MIERKA As Double) As Form1.KRUH
@@ -760,7 +756,7 @@ Partial Public Class Form1
 
         Next
 
-        Array.Sort(ROTOVANE_BODY, New Comparison(Of B)(AddressOf s_X))
+        Array.Sort(ROTOVANE_BODY, New Comparison(Of B)(AddressOf POROVNAJ_PODLA_X))
 
         Dim V_BOD As B
         Dim P_BOD As B
@@ -782,7 +778,7 @@ Partial Public Class Form1
         DD_BOD.X = ROTOVANE_BODY(ROTOVANE_BODY.Length - 1).X
 
 
-        Array.Sort(ROTOVANE_BODY, New Comparison(Of B)(AddressOf t))
+        Array.Sort(ROTOVANE_BODY, New Comparison(Of B)(AddressOf POROVNAJ_PODLA_Y))
 
         V_BOD.Y = ROTOVANE_BODY(0).Y
         P_BOD.Y = ROTOVANE_BODY(0).Y
@@ -909,13 +905,13 @@ Partial Public Class Form1
 
     End Function
     ''' <summary>
-    ''' Comparisons for Array.Sort of points: s_X ascending by X, t ascending by Y. (The name s
-    ''' alone is taken by the field S, since VB names ignore case.)
+    ''' Comparisons for Array.Sort of points: POROVNAJ_PODLA_X ascending by X, POROVNAJ_PODLA_Y
+    ''' ascending by Y.
     ''' </summary>
-    Public Function s_X(ByVal A As Form1.B, ByVal C As Form1.B) As Integer
+    Public Function POROVNAJ_PODLA_X(ByVal A As Form1.B, ByVal C As Form1.B) As Integer
         Return A.X.CompareTo(C.X)
     End Function
-    Public Function t(ByVal A As Form1.B, ByVal C As Form1.B) As Integer
+    Public Function POROVNAJ_PODLA_Y(ByVal A As Form1.B, ByVal C As Form1.B) As Integer
         Return A.Y.CompareTo(C.Y)
     End Function
     ''' <summary>
