@@ -88,23 +88,19 @@ Partial Public Class Form1
             ' Colours are written as "R:G:B". Each part must parse as an integer from 0 to 255, or
             ' Parse or FromArgb throws.
             Dim FARBA_TEXTU() As String = RIADKY(17).Split(":")
-            Dim COLOR_FARBA_TEXTU As Color = Color.FromArgb(Integer.Parse(FARBA_TEXTU(0)), Integer.Parse(FARBA_TEXTU(1)), Integer.Parse(FARBA_TEXTU(2)))
-            HI_AR(HI_AR.Length - 1).FARBA_TEXTU = COLOR_FARBA_TEXTU
+            HI_AR(HI_AR.Length - 1).FARBA_TEXTU = Color.FromArgb(Integer.Parse(FARBA_TEXTU(0)), Integer.Parse(FARBA_TEXTU(1)), Integer.Parse(FARBA_TEXTU(2)))
 
             Dim FARBA_POZADIA() As String = RIADKY(18).Split(":")
-            Dim COLOR_FARBA_POZADIA As Color = Color.FromArgb(Integer.Parse(FARBA_POZADIA(0)), Integer.Parse(FARBA_POZADIA(1)), Integer.Parse(FARBA_POZADIA(2)))
-            HI_AR(HI_AR.Length - 1).FARBA_POZADIA = COLOR_FARBA_POZADIA
+            HI_AR(HI_AR.Length - 1).FARBA_POZADIA = Color.FromArgb(Integer.Parse(FARBA_POZADIA(0)), Integer.Parse(FARBA_POZADIA(1)), Integer.Parse(FARBA_POZADIA(2)))
 
             Dim FARBA_RAMCEKU() As String = RIADKY(19).Split(":")
-            Dim COLOR_FARBA_RAMCEKU As Color = Color.FromArgb(Integer.Parse(FARBA_RAMCEKU(0)), Integer.Parse(FARBA_RAMCEKU(1)), Integer.Parse(FARBA_RAMCEKU(2)))
-            HI_AR(HI_AR.Length - 1).FARBA_RAMCEKU = COLOR_FARBA_RAMCEKU
+            HI_AR(HI_AR.Length - 1).FARBA_RAMCEKU = Color.FromArgb(Integer.Parse(FARBA_RAMCEKU(0)), Integer.Parse(FARBA_RAMCEKU(1)), Integer.Parse(FARBA_RAMCEKU(2)))
 
 
             If RIADKY(20) = "true" Then HI_AR(HI_AR.Length - 1).VRATIT_IBA_PRVY_VYSKYT = True
             If RIADKY(20) = "false" Then HI_AR(HI_AR.Length - 1).VRATIT_IBA_PRVY_VYSKYT = False
 
-            Dim VYLUCENE() As String = RIADKY(21).Split(":")
-            HI_AR(HI_AR.Length - 1).VYLUCENE_Z_ADRESY = VYLUCENE
+            HI_AR(HI_AR.Length - 1).VYLUCENE_Z_ADRESY = RIADKY(21).Split(":")
 
 
         Next
