@@ -109,9 +109,7 @@ Partial Public Class Form1
     ''' </summary>
     Function PREVEZMI_INTEGER_ZO_STRING(STR As String) As Double
 
-        Dim pomocny_STR As String = STR
-
-        Return Integer.Parse(pomocny_STR)
+        Return Integer.Parse(STR)
 
     End Function
 
