@@ -275,7 +275,6 @@ Partial Public Class Form1
 
                 'vykonanie prikazu  G81
             ElseIf POSUVNY_KOD_G81_G82_G83_G84_ZCYKLUS_NA_EXECUTE = 81 Then
-                Dim O_POLOMER_GCODE_81 As Double = O_POLOMER
                 Dim O_HLBKA_VRTACIEHO_CYKLU_GCODE_81 As Double = O_POLOMER_CEZ_Q_na_vrtacie_cykly
 
 
@@ -310,7 +309,7 @@ Partial Public Class Form1
                 Dim CYKLUS_G81_DRAHA As List(Of Line3D) = New List(Of Line3D)
                 ' O_POLOMER holds the last R value seen on any line, so a cycle without R reuses
                 ' it.
-                CYKLUS_G81_DRAHA = draha_vrtaci_cyklus_G81(POSUVNY_KOD_G90_G91, POZICIA_UZLU, STOJANOVA_POZICIA_GCODE_81, ABSOLUTE_NULL_BOD, O_POLOMER_GCODE_81, Z_OFFSET_G98__POCETIADKO_VRTNI, G98_G99_ZCYKLUS_ZISTI_OFFSET_GCODE_81)
+                CYKLUS_G81_DRAHA = draha_vrtaci_cyklus_G81(POSUVNY_KOD_G90_G91, POZICIA_UZLU, STOJANOVA_POZICIA_GCODE_81, ABSOLUTE_NULL_BOD, O_POLOMER, Z_OFFSET_G98__POCETIADKO_VRTNI, G98_G99_ZCYKLUS_ZISTI_OFFSET_GCODE_81)
                 For PREPLN_1 = 0 To CYKLUS_G81_DRAHA.Count - 1
                     ReDim Preserve N(N.Length - 1 + 1)
                     N(N.Length - 1) = CYKLUS_G81_DRAHA(PREPLN_1)
@@ -343,7 +342,6 @@ Partial Public Class Form1
 
                 'vykonanie prikazu  G82
             ElseIf POSUVNY_KOD_G81_G82_G83_G84_ZCYKLUS_NA_EXECUTE = 82 Then
-                Dim O_POLOMER_GCODE_82 As Double = O_POLOMER
                 Dim O_HLBKA_VRTACIEHO_CYKLU_GCODE_82 As Double = O_POLOMER_CEZ_Q_na_vrtacie_cykly
 
                 If Z_OFFSET_G98__JE_AKTIVNE_ = False Then
@@ -367,7 +365,7 @@ Partial Public Class Form1
                 If ZADANE_MOVE_Z = True Then STOJANOVA_POZICIA_GCODE_82.Z = CIEL.Z Else STOJANOVA_POZICIA_GCODE_82.Z = REF_POINT_TOOL_CHANGE.Z - ABSOLUTE_NULL_BOD.Z : ReDim Preserve TOOLPATH_ERRORS(TOOLPATH_ERRORS.Length - 1 + 1) : TOOLPATH_ERRORS(TOOLPATH_ERRORS.Length - 1) = "Line [" & cc & "] Missing coordinate Z"
 
                 Dim CYKLUS_G82_DRAHA As List(Of Line3D) = New List(Of Line3D)
-                CYKLUS_G82_DRAHA = draha_vrtaci_cyklus_G82(POSUVNY_KOD_G90_G91, POZICIA_UZLU, STOJANOVA_POZICIA_GCODE_82, ABSOLUTE_NULL_BOD, O_POLOMER_GCODE_82, Z_OFFSET_G98__POCETIADKO_VRTNI, G98_G99_ZCYKLUS_ZISTI_OFFSET_GCODE_82)
+                CYKLUS_G82_DRAHA = draha_vrtaci_cyklus_G82(POSUVNY_KOD_G90_G91, POZICIA_UZLU, STOJANOVA_POZICIA_GCODE_82, ABSOLUTE_NULL_BOD, O_POLOMER, Z_OFFSET_G98__POCETIADKO_VRTNI, G98_G99_ZCYKLUS_ZISTI_OFFSET_GCODE_82)
 
                 For PREPLN_1 = 0 To CYKLUS_G82_DRAHA.Count - 1
                     ReDim Preserve N(N.Length - 1 + 1)
@@ -396,7 +394,6 @@ Partial Public Class Form1
 
                 'vykonanie prikazu  G83
             ElseIf POSUVNY_KOD_G81_G82_G83_G84_ZCYKLUS_NA_EXECUTE = 83 Then
-                Dim O_POLOMER_GCODE_83 As Double = O_POLOMER
                 Dim O_HLBKA_VRTACIEHO_CYKLU_GCODE_83 As Double = O_POLOMER_CEZ_Q_na_vrtacie_cykly
 
                 If Z_OFFSET_G98__JE_AKTIVNE_ = False Then
@@ -421,7 +418,7 @@ Partial Public Class Form1
                 If ZADANE_MOVE_Z = True Then STOJANOVA_POZICIA_GCODE_83.Z = CIEL.Z Else STOJANOVA_POZICIA_GCODE_83.Z = REF_POINT_TOOL_CHANGE.Z - ABSOLUTE_NULL_BOD.Z : ReDim Preserve TOOLPATH_ERRORS(TOOLPATH_ERRORS.Length - 1 + 1) : TOOLPATH_ERRORS(TOOLPATH_ERRORS.Length - 1) = "Line [" & cc & "] Missing coordinate Z"
 
                 Dim CYKLUS_G83_DRAHA As List(Of Line3D) = New List(Of Line3D)
-                CYKLUS_G83_DRAHA = draha_vrtaci_cyklus_G83(POSUVNY_KOD_G90_G91, POZICIA_UZLU, STOJANOVA_POZICIA_GCODE_83, ABSOLUTE_NULL_BOD, O_POLOMER_GCODE_83, Z_OFFSET_G98__POCETIADKO_VRTNI, G98_G99_ZCYKLUS_ZISTI_OFFSET_GCODE_83)
+                CYKLUS_G83_DRAHA = draha_vrtaci_cyklus_G83(POSUVNY_KOD_G90_G91, POZICIA_UZLU, STOJANOVA_POZICIA_GCODE_83, ABSOLUTE_NULL_BOD, O_POLOMER, Z_OFFSET_G98__POCETIADKO_VRTNI, G98_G99_ZCYKLUS_ZISTI_OFFSET_GCODE_83)
 
                 For PREPLN_1 = 0 To CYKLUS_G83_DRAHA.Count - 1
                     ReDim Preserve N(N.Length - 1 + 1)
@@ -452,7 +449,6 @@ Partial Public Class Form1
                 'vykonanie prikazu  G84
             ElseIf POSUVNY_KOD_G81_G82_G83_G84_ZCYKLUS_NA_EXECUTE = 84 Then
 
-                Dim O_POLOMER_GCODE_84 As Double = O_POLOMER
                 Dim O_HLBKA_VRTACIEHO_CYKLU_GCODE_84 As Double = O_POLOMER_CEZ_Q_na_vrtacie_cykly
                 If Z_OFFSET_G98__JE_AKTIVNE_ = False Then
                     Z_OFFSET_G98__JE_AKTIVNE_ = True
@@ -475,7 +471,7 @@ Partial Public Class Form1
                 If ZADANE_MOVE_Z = True Then STOJANOVA_POZICIA_GCODE_84.Z = CIEL.Z Else STOJANOVA_POZICIA_GCODE_84.Z = REF_POINT_TOOL_CHANGE.Z - ABSOLUTE_NULL_BOD.Z : ReDim Preserve TOOLPATH_ERRORS(TOOLPATH_ERRORS.Length - 1 + 1) : TOOLPATH_ERRORS(TOOLPATH_ERRORS.Length - 1) = "Line [" & cc & "] Missing coordinate Z"
 
                 Dim CYKLUS_G84_DRAHA As List(Of Line3D) = New List(Of Line3D)
-                CYKLUS_G84_DRAHA = draha_vrtaci_cyklus_G84(POSUVNY_KOD_G90_G91, POZICIA_UZLU, STOJANOVA_POZICIA_GCODE_84, ABSOLUTE_NULL_BOD, O_POLOMER_GCODE_84, Z_OFFSET_G98__POCETIADKO_VRTNI, G98_G99_ZCYKLUS_ZISTI_OFFSET_GCODE_84)
+                CYKLUS_G84_DRAHA = draha_vrtaci_cyklus_G84(POSUVNY_KOD_G90_G91, POZICIA_UZLU, STOJANOVA_POZICIA_GCODE_84, ABSOLUTE_NULL_BOD, O_POLOMER, Z_OFFSET_G98__POCETIADKO_VRTNI, G98_G99_ZCYKLUS_ZISTI_OFFSET_GCODE_84)
 
                 For PREPLN_1 = 0 To CYKLUS_G84_DRAHA.Count - 1
                         ReDim Preserve N(N.Length - 1 + 1)
@@ -605,8 +601,7 @@ Partial Public Class Form1
                 Dim R_SEGMENTS As List(Of Line3D) = New List(Of Line3D)
                 ' The single segment is wrapped in a list so BODY_DRAHY gets the same array input
                 ' as the other branches.
-                Dim WDEBUGEN As Line3D = N(N.Length - 1)
-                R_SEGMENTS.Add(WDEBUGEN)
+                R_SEGMENTS.Add(N(N.Length - 1))
 
                 BODYDRAHY.AddRange(BODY_DRAHY(R_SEGMENTS.ToArray, RIADOK_NA_RETAZEC(cc) & " (PRACOVNY POSUV)"))
 
