@@ -797,8 +797,7 @@ Partial Public Class Form1
     ''' </summary>
     Public Function RIADOK_NA_RETAZEC(ByVal INDEX As Integer) As String
         Dim output As String = ""
-        Dim RADEK112 As RIADKY = RETAZEC.Item(INDEX)
-        For i = 0 To RADEK112.RIADOK.Count - 1
+        For i = 0 To RETAZEC.Item(INDEX).RIADOK.Count - 1
             output = output & RETAZEC.Item(INDEX).RIADOK(i).CH
         Next
 
@@ -937,12 +936,10 @@ Partial Public Class Form1
         Form_set_encoding_output.ComboBox_koncovka_suboru.Items.Add("H")
         Form_set_encoding_output.ComboBox_koncovka_suboru.SelectedItem = "NC"
 
-        Dim X As Integer = Me.Location.X + 100
-        Dim Y As Integer = Me.Location.Y + 100
         ' The dialog opens 100 pixels right of and below this form. Show does not block, so this
         ' method returns before the user chooses.
         Form_set_encoding_output.StartPosition = FormStartPosition.Manual
-        Form_set_encoding_output.Location = New Point(X, Y)
+        Form_set_encoding_output.Location = New Point(Me.Location.X + 100, Me.Location.Y + 100)
         Form_set_encoding_output.Show()
 
     End Sub
