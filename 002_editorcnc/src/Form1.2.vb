@@ -566,10 +566,7 @@ Partial Public Class Form1
 
                     ElseIf RETAZEC(CURSOR_LINE).RIADOK.Count - 1 = CURSOR_POS_X And CURSOR_POS_X > -1 Then
 
-                        Dim VYMEN As RIADKY
-                        VYMEN = KOPIA_JEDNEHO_RIADKU(RETAZEC(CURSOR_LINE + 1))
-
-                        RETAZEC(CURSOR_LINE).RIADOK.AddRange(VYMEN.RIADOK)
+                        RETAZEC(CURSOR_LINE).RIADOK.AddRange(KOPIA_JEDNEHO_RIADKU(RETAZEC(CURSOR_LINE + 1)).RIADOK)
 
                         RETAZEC.RemoveAt(CURSOR_LINE + 1)
                         ZVYRAZNI_RIADOK(CURSOR_LINE)
@@ -580,10 +577,7 @@ Partial Public Class Form1
 
                     ElseIf RETAZEC(CURSOR_LINE).RIADOK.Count - 1 = CURSOR_POS_X And CURSOR_POS_X = -1 Then
 
-                        Dim VYMEN As RIADKY
-                        VYMEN = KOPIA_JEDNEHO_RIADKU(RETAZEC(CURSOR_LINE + 1))
-
-                        RETAZEC(CURSOR_LINE).RIADOK.AddRange(VYMEN.RIADOK)
+                        RETAZEC(CURSOR_LINE).RIADOK.AddRange(KOPIA_JEDNEHO_RIADKU(RETAZEC(CURSOR_LINE + 1)).RIADOK)
 
                         RETAZEC.RemoveAt(CURSOR_LINE + 1)
                         ZVYRAZNI_RIADOK(CURSOR_LINE)
@@ -605,13 +599,9 @@ Partial Public Class Form1
 
                 If ((VIEWPORT_POS.Y * -1) / VELKOST_TEXTU) > CURSOR_LINE Then VIEWPORT_POS.Y = (CURSOR_LINE * VELKOST_TEXTU) * -1
 
-                Dim ZOSKUPENIE As New List(Of RIADKY)
-                Dim PRVY_ZOZNAM As New List(Of CHARAKTERY)
                 Dim PRVY_RIADOK As RIADKY
-                PRVY_RIADOK.RIADOK = PRVY_ZOZNAM
+                PRVY_RIADOK.RIADOK = New List(Of CHARAKTERY)
                 PRVY_RIADOK.PARAMETRE_KODU = New PARAMETRE_ADRESY_STR
-
-                ZOSKUPENIE.Add(PRVY_RIADOK)
 
                 ' The empty line goes before the cursor line, so the cursor's line index moves
                 ' down by one while the column is kept.
