@@ -241,14 +241,14 @@ Partial Public Class Form1
                     SHIFT_X = SHIFT_X + RETAZEC(c).RIADOK(n).BOD_X
                 Next
 
-                Dim BATTO As SolidBrush = New SolidBrush(RETAZEC(c).RIADOK(v).FARBA_TEXTU)
+                Dim FG_ZNAK As SolidBrush = New SolidBrush(RETAZEC(c).RIADOK(v).FARBA_TEXTU)
 
                 Using BG_ZNAK As New SolidBrush(RETAZEC(c).RIADOK(v).FARBA_POZADIA)
                     g.FillRectangle(BG_ZNAK, (SHIFT_X - RETAZEC(c).RIADOK(v).BOD_X) + 3, (Single.Parse(c * VELKOST_TEXTU)) + 1 + VIEWPORT_POS.Y, RETAZEC(c).RIADOK(v).BOD_X, Single.Parse(VELKOST_TEXTU))
                 End Using
 
-                g.DrawString(RETAZEC(c).RIADOK(v).CH, FONT_TEXT, BATTO, SHIFT_X - RETAZEC(c).RIADOK(v).BOD_X, c * VELKOST_TEXTU + VIEWPORT_POS.Y)
-                BATTO.Dispose()
+                g.DrawString(RETAZEC(c).RIADOK(v).CH, FONT_TEXT, FG_ZNAK, SHIFT_X - RETAZEC(c).RIADOK(v).BOD_X, c * VELKOST_TEXTU + VIEWPORT_POS.Y)
+                FG_ZNAK.Dispose()
 
                 ' The selection tint and a blue copy of the character go over the normal drawing,
                 ' so the order matters.
@@ -499,7 +499,6 @@ END_FOR:
         'charakter = char_cnc , slovo = Texty , 
         Dim bmp As Bitmap
         Dim g As Graphics
-        Dim MERGED_TEXT As String
         Dim WWW As Integer
         Dim RXB As CHARAKTERY
 
@@ -517,12 +516,10 @@ END_FOR:
         StringFormatFlags.MeasureTrailingSpaces
         T.Trimming = StringTrimming.None
 
-        MERGED_TEXT = "A"
-
         'zapisie vsetko pismeno pre pismeno do string list List(Of ITEM), a premennej RIADOK
         'a vytvori sa pre kazde pismeno zvlast jeho premanna BOD
 
-        WWW = g.MeasureString(MERGED_TEXT, Me.FONT_TEXT, New Point(0, 0), T).Width
+        WWW = g.MeasureString("A", Me.FONT_TEXT, New Point(0, 0), T).Width
 
         bmp.Dispose()
         g.Dispose()
