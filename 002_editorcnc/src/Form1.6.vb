@@ -27,10 +27,9 @@ Partial Public Class Form1
             Gr.FillEllipse(Brushes.Red, X3 - 4, Y3 - 4, 8, 8)
             Dim TextSize As New SizeF
             TextSize = Gr.MeasureString(WorldPoint(i).POPIS, New Font("Courier New", 8))
-            Dim T3 As String = WorldPoint(i).POPIS
             Gr.FillRectangle(New SolidBrush(Color.Yellow), X3, Y3, TextSize.Width, TextSize.Height)
             Gr.DrawRectangle(Pens.Black, X3, Y3, TextSize.Width, TextSize.Height)
-            Gr.DrawString(T3,
+            Gr.DrawString(WorldPoint(i).POPIS,
                   New Font("Courier New", 8), Brushes.Black,
                   X3, Y3)
         Next
@@ -51,12 +50,11 @@ Partial Public Class Form1
             ' vypis textu za bodom
             Dim TextSize As New SizeF
             TextSize = Gr.MeasureString(MOUSE_POINTS(i).POPIS, New Font("Courier New", 8))
-            Dim T3 As String = MOUSE_POINTS(i).POPIS
             ' The label of the i-th mouse point is shifted down by i text heights below its
             ' marker.
             Gr.FillRectangle(New SolidBrush(Color.Yellow), X3, Y3 + i * (TextSize.Height), TextSize.Width, TextSize.Height)
             Gr.DrawRectangle(Pens.Black, X3, Y3 + i * (TextSize.Height), TextSize.Width, TextSize.Height)
-            Gr.DrawString(T3,
+            Gr.DrawString(MOUSE_POINTS(i).POPIS,
                   New Font("Courier New", 8), Brushes.Black,
                   X3, Y3 + i * (TextSize.Height))
         Next
