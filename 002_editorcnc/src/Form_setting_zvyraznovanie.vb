@@ -251,14 +251,11 @@ Public Class Form_setting_zvyraznovanie
 
         Me.CheckBox_vratit_iba_prvy_vyskyt.Checked = Form1.HI_AR(I).VRATIT_IBA_PRVY_VYSKYT
 
-        Dim F_TEXT As System.Drawing.Color = Form1.HI_AR(I).FARBA_TEXTU
-        Me.Panel_farba_pisma.BackColor = F_TEXT
+        Me.Panel_farba_pisma.BackColor = Form1.HI_AR(I).FARBA_TEXTU
 
-        Dim F_POZADIE As System.Drawing.Color = Form1.HI_AR(I).FARBA_POZADIA
-        Me.Panel_farba_pozadia.BackColor = F_POZADIE
+        Me.Panel_farba_pozadia.BackColor = Form1.HI_AR(I).FARBA_POZADIA
 
-        Dim F_RAMCIK As System.Drawing.Color = Form1.HI_AR(I).FARBA_RAMCEKU
-        Me.Panel_farba_ramcek.BackColor = F_RAMCIK
+        Me.Panel_farba_ramcek.BackColor = Form1.HI_AR(I).FARBA_RAMCEKU
 
 
         ''''''''VYLUCITZADRESY''''//////////|||||||||
@@ -266,7 +263,7 @@ Public Class Form_setting_zvyraznovanie
         For L = 0 To Form1.HI_AR(I).VYLUCENE_Z_ADRESY.Length - 1
 
             For II = 0 To Me.ListBox_vylucit_z_adresy.Items.Count - 1
-                If Form1.HI_AR(I).VYLUCENE_Z_ADRESY(L).ToString = Me.ListBox_vylucit_z_adresy.Items(II).ToString Then
+                If Form1.HI_AR(I).VYLUCENE_Z_ADRESY(L) = Me.ListBox_vylucit_z_adresy.Items(II).ToString Then
                     Me.ListBox_vylucit_z_adresy.SetSelected(II, True)
                 End If
 
