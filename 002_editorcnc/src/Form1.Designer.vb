@@ -86,7 +86,7 @@ Partial Public Class Form1
     Public ICO_VIEWPORT_MOUSE As Bitmap = New System.ComponentModel.ComponentResourceManager(GetType(Form1)).GetObject("ICO_VIEWPORT_MOUSE")
 
     Private CASOVAC_VIZUALIZACIE_INT As Integer
-    ' Poèet spustení metody na prekreslenie 3D grafiky
+    ' Počet spustení metody na prekreslenie 3D grafiky
     Private POCET_VYKRESLENI_EDITORA As Integer
     Private POCET_KRESLENI As Integer
 
