@@ -1004,7 +1004,7 @@ Partial Public Class Form1
         Catch ex As Exception
             MessageBox.Show("Chyba pri čítaní súboru: " & ex.Message)
         End Try
-        SetupCameraToFitPoints_HardcodedAndWorking(WorldPoint, Panel_3DVIEW.Width, Panel_3DVIEW.Height)
+        SetupCameraToFitPoints(WorldPoint, Panel_3DVIEW.Width, Panel_3DVIEW.Height)
         KRESLIC_3D()
         KRESLIC_EDITORA()
 

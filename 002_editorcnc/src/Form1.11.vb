@@ -173,7 +173,7 @@ Partial Public Class Form1
     ''' obalky, kamera zo smeru (1, -1, 1) v takej vzdialenosti aby sa obalka zmestila do mensej
     ''' strany panelu. Bez bodov sa pozera na nulu z pevnej vzdialenosti.
     ''' </summary>
-    Sub SetupCameraToFitPoints_HardcodedAndWorking(ByVal PTS() As Point3D, ByVal SIRKA As Integer, ByVal VYSKA As Integer)
+    Sub SetupCameraToFitPoints(ByVal PTS() As Point3D, ByVal SIRKA As Integer, ByVal VYSKA As Integer)
         Dim VSETKY As New List(Of Point3D)
         If PTS Is Nothing = False Then VSETKY.AddRange(PTS)
         VSETKY.AddRange(BODYDRAHY)

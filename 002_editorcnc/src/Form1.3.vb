@@ -101,7 +101,7 @@ Partial Public Class Form1
                 NASTAV_SCROOL(VIEWPORT_POS.Y)
                 KRESLIC_EDITORA()
                 OBNOV_GRAFIKU()
-                SetupCameraToFitPoints_HardcodedAndWorking(WorldPoint, Panel_3DVIEW.Width, Panel_3DVIEW.Height)
+                SetupCameraToFitPoints(WorldPoint, Panel_3DVIEW.Width, Panel_3DVIEW.Height)
                 MessageBox.Show("Súbor načítaný, počet znakov: " & fileContent.Length)
             Catch ex As Exception
                 MessageBox.Show("Chyba pri čítaní súboru: " & ex.Message)

@@ -58,7 +58,7 @@ Partial Public Class Form1
         Panel_CODE.Width = Panel_3DVIEW.Location.X - Panel_CODE.Location.X
         Panel_3DVIEW.Width = Me.Width - Panel_CODE.Width - 40
 
-        SetupCameraToFitPoints_HardcodedAndWorking(WorldPoint, Panel_3DVIEW.Width, Panel_3DVIEW.Height)
+        SetupCameraToFitPoints(WorldPoint, Panel_3DVIEW.Width, Panel_3DVIEW.Height)
 
         'program zacina s prazdnym dokumentom
         NOVY_SUBOR()
