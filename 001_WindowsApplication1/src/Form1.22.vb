@@ -159,13 +159,13 @@ Partial Public Class Form1
             bod_na_k1.Popis = "dotykovy_bod_na_k1"
             ' The tangent point lies on the ray from K1's centre to the fillet centre, at distance
             ' K1.Polomer. In the example it is ≈ (7.5, 6.6), exactly R = 10 from the fillet
-            ' centre. It must use the same angle as 112.
+            ' centre. It must use the same angle as k1_stred_zaoblenia above.
             bod_na_k1.X = K1.X + COS_ALFA_ZMENENY(uhol_k1_stred + gama, K1.Polomer)
             bod_na_k1.Y = K1.Y + SIN_ALFA_ZMENENY(uhol_k1_stred + gama, K1.Polomer)
             VYSLEDOK.VYLSEDOK_BOD_ZAOBLENIA_NA_K1 = bod_na_k1
 
             bod_na_k2.Popis = "dotykovy_bod_na_k2"
-            ' This uses the same angle as 118, so the point lies on the ray from K2's centre to
+            ' This uses the same angle as k2_stred_zaoblenia, so the point lies on the ray from K2's centre to
             ' the fillet centre, at distance K2.Polomer.
             bod_na_k2.X = K2.X + COS_ALFA_ZMENENY(uhol_k2_stred - alfa, K2.Polomer)
             bod_na_k2.Y = K2.Y + SIN_ALFA_ZMENENY(uhol_k2_stred - alfa, K2.Polomer)
@@ -205,7 +205,7 @@ Partial Public Class Form1
             End If
 
             Dim VYSLEDNA_KRUZNICA_EXISTUJE As Boolean
-            ' This tests the centre from the full-R triangle. The circle is replaced at 304 and
+            ' This tests the centre from the full-R triangle. The circle is replaced by R_MEDZI_USECKAMI below and
             ' the replacement is not tested again.
             If Double.IsNaN(VYSLEDOK.VYSLEDNA_KRUZNICA.X) Or
                 Double.IsInfinity(VYSLEDOK.VYSLEDNA_KRUZNICA.X) Or
@@ -289,7 +289,7 @@ Partial Public Class Form1
             Dim bod_na_k1_r As B
             Dim bod_na_k2_r As B
             bod_na_k1_r.Popis = "dotykovy_bod_na_k1"
-            ' This is the same formula as 139, but with the half-radius gama. It gives a point on
+            ' This is the same formula as bod_na_k1, but with the half-radius gama. It gives a point on
             ' K1 near the fillet that does not coincide with the full tangent point or with K1's
             ' end points. It is used in the BOD_MALY tests and as the separate point passed to
             ' OREZ_KRUZNICU.
@@ -307,7 +307,7 @@ Partial Public Class Form1
 
             'KOLMICA NA SPOJNICU STREDU K1 S BODOM DOTYKU NA OBLUKE K1
             Dim k1_stred_dotyk As USECKA
-            ' The end of this radius is read back from the table slot, so the assignment at 152
+            ' The end of this radius is read back from the table slot, so the assignment of bod_na_k1 to it
             ' must happen before this point.
             k1_stred_dotyk.Nazov = "PRIAMKA_OD_STREDU_K_PO_DOTYK"
             k1_stred_dotyk.X1 = K1.X
@@ -426,11 +426,11 @@ Partial Public Class Form1
                 End If
             End If
 
-            ' Only the first arc is kept. An empty array from OREZ_KRUZNICU leaves the flag at 354
+            ' Only the first arc is kept. An empty array from OREZ_KRUZNICU leaves the flag set
             ' True and throws IndexOutOfRangeException here.
             ZAOBLENIE_KRUH_KRUH_VYSLEDOK(0).VYSLEDNA_K1 = oblukyK1(0)
             ZAOBLENIE_KRUH_KRUH_VYSLEDOK(0).VYSLEDNA_K2 = oblukyK2(0)
-            ' This final circle replaces the one stored at 151. VYSLEDNA_KRUZNICA_ZMENSENA keeps
+            ' This final circle replaces the one stored from the full-R triangle. VYSLEDNA_KRUZNICA_ZMENSENA keeps
             ' the centre taken from the half-radius triangle.
             ZAOBLENIE_KRUH_KRUH_VYSLEDOK(0).VYSLEDNA_KRUZNICA = VYSLEDOK.VYSLEDNA_KRUZNICA
             ZAOBLENIE_KRUH_KRUH_VYSLEDOK(0).VYSLEDNA_KRUZNICA_ZMENSENA = VYSLEDOK.VYSLEDNA_KRUZNICA_ZMENSENA
@@ -523,7 +523,7 @@ Partial Public Class Form1
             Dim bod_na_k1 As B
             Dim bod_na_k2 As B
             bod_na_k1.Popis = "dotykovy_bod_na_k1"
-            ' This must use the same angle as 430, so that the tangent point lies on the ray to
+            ' This must use the same angle as k1_stred_zaoblenia, so that the tangent point lies on the ray to
             ' the fillet centre.
             bod_na_k1.X = K1.X + COS_ALFA_ZMENENY(uhol_k1_stred - gama, K1.Polomer)
             bod_na_k1.Y = K1.Y + SIN_ALFA_ZMENENY(uhol_k1_stred - gama, K1.Polomer)
@@ -594,7 +594,7 @@ Partial Public Class Form1
 
             Dim r_zmensene As Double
 
-            ' This is the half-radius pass, keeping the mirrored signs of 540 and 546.
+            ' This is the half-radius pass, keeping the mirrored signs of the full-R rays.
             r_zmensene = R / 2
             k1_zvacseny = K1.Polomer + r_zmensene
 
@@ -741,7 +741,7 @@ Partial Public Class Form1
 
             oblukyK2 = OREZ_KRUZNICU(K2, bodyNaOrezanie_k2, bod_na_k2_r_zmensene)
 
-            ' The cut-validity rule is the same as at 351.
+            ' The cut-validity rule is the same as in slot 0.
             If Not BOD_NA_OBLUKU_ARC(ZAOBLENIE_KRUH_KRUH_VYSLEDOK(1).BOD_ZAOBLNIA_NA_K1_ZMENSENY_R, K1) Or K1.rozstupovy_uhol = 360 Then
                 ZAOBLENIE_KRUH_KRUH_VYSLEDOK(1).VYSLEDNA_K1_LEGITIMITA_STRIHU = False
             Else
@@ -878,7 +878,7 @@ Partial Public Class Form1
                 VYSLEDOK.BOD_NA_OBLUKU2 = False
             End If
 
-            ' As in slot 0, this check runs on the full-R angles before 841 overwrites them.
+            ' As in slot 0, this check runs on the full-R angles before the half pass overwrites them.
             If alfa = 0 Or beta = 0 Or gama = 0 Then
                 VYSLEDOK.UHLY_V_TROJUHOLNIKU_LEGITIMNITA = False
                 ZAOBLENIE_KRUH_KRUH_VYSLEDOK(2).UHLY_V_TROJUHOLNIKU_LEGITIMNITA = False
@@ -1063,7 +1063,7 @@ Partial Public Class Form1
 
             oblukyK2 = OREZ_KRUZNICU(K2, bodyNaOrezanie_k2, bod_na_k2_r_zmensene)
 
-            ' The cut-validity rule is the same as at 351.
+            ' The cut-validity rule is the same as in slot 0.
             If Not BOD_NA_OBLUKU_ARC(ZAOBLENIE_KRUH_KRUH_VYSLEDOK(2).BOD_ZAOBLNIA_NA_K1_ZMENSENY_R, K1) Or K1.rozstupovy_uhol = 360 Then
                 ZAOBLENIE_KRUH_KRUH_VYSLEDOK(2).VYSLEDNA_K1_LEGITIMITA_STRIHU = False
             Else
@@ -1140,7 +1140,7 @@ Partial Public Class Form1
             k1_stred_zaoblenia.Nazov = "priamka_k1_po_stred_zaoblenia"
             k1_stred_zaoblenia.X1 = K1.X
             k1_stred_zaoblenia.Y1 = K1.Y ' stred kruznic
-            ' The signs are swapped compared with 740 and 746, which puts the fillet on the other
+            ' The signs are swapped compared with slot 2, which puts the fillet on the other
             ' side of the centre line.
             k1_stred_zaoblenia.X2 = K1.X + COS_ALFA_ZMENENY(uhol_k1_stred - gama, a)
             k1_stred_zaoblenia.Y2 = K1.Y + SIN_ALFA_ZMENENY(uhol_k1_stred - gama, a)
@@ -1168,7 +1168,7 @@ Partial Public Class Form1
             Dim bod_na_k1 As B
             Dim bod_na_k2 As B
             bod_na_k1.Popis = "dotykovy_bod_na_k1"
-            ' This must use the same angle as 1051, so the tangent point stays on the ray to the
+            ' This must use the same angle as k1_stred_zaoblenia, so the tangent point stays on the ray to the
             ' fillet centre.
             bod_na_k1.X = K1.X + COS_ALFA_ZMENENY(uhol_k1_stred - gama, K1.Polomer)
             bod_na_k1.Y = K1.Y + SIN_ALFA_ZMENENY(uhol_k1_stred - gama, K1.Polomer)
@@ -1200,7 +1200,7 @@ Partial Public Class Form1
                 VYSLEDOK.BOD_NA_OBLUKU2 = False
             End If
 
-            ' This check runs on the full-R angles; the half pass at 1153 overwrites them.
+            ' This check runs on the full-R angles; the half pass below overwrites them.
             If alfa = 0 Or beta = 0 Or gama = 0 Then
                 VYSLEDOK.UHLY_V_TROJUHOLNIKU_LEGITIMNITA = False
                 ZAOBLENIE_KRUH_KRUH_VYSLEDOK(3).UHLY_V_TROJUHOLNIKU_LEGITIMNITA = False
@@ -1384,7 +1384,7 @@ Partial Public Class Form1
 
             oblukyK2 = OREZ_KRUZNICU(K2, bodyNaOrezanie_k2, bod_na_k2_r_zmensene)
 
-            ' The cut-validity rule is the same as at 351.
+            ' The cut-validity rule is the same as in slot 0.
             If Not BOD_NA_OBLUKU_ARC(ZAOBLENIE_KRUH_KRUH_VYSLEDOK(3).BOD_ZAOBLNIA_NA_K1_ZMENSENY_R, K1) Or K1.rozstupovy_uhol = 360 Then
                 ZAOBLENIE_KRUH_KRUH_VYSLEDOK(3).VYSLEDNA_K1_LEGITIMITA_STRIHU = False
             Else
@@ -1518,7 +1518,7 @@ Partial Public Class Form1
                 VYSLEDOK.BOD_NA_OBLUKU2 = False
             End If
 
-            ' This check runs on the full-R angles, before the half pass at 1463.
+            ' This check runs on the full-R angles, before the half pass below.
             If alfa = 0 Or beta = 0 Or gama = 0 Then
                 VYSLEDOK.UHLY_V_TROJUHOLNIKU_LEGITIMNITA = False
                 ZAOBLENIE_KRUH_KRUH_VYSLEDOK(4).UHLY_V_TROJUHOLNIKU_LEGITIMNITA = False
@@ -1702,7 +1702,7 @@ Partial Public Class Form1
 
             oblukyK2 = OREZ_KRUZNICU(K2, bodyNaOrezanie_k2, bod_na_k2_r_zmensene)
 
-            ' The cut-validity rule is the same as at 351.
+            ' The cut-validity rule is the same as in slot 0.
             If Not BOD_NA_OBLUKU_ARC(ZAOBLENIE_KRUH_KRUH_VYSLEDOK(4).BOD_ZAOBLNIA_NA_K1_ZMENSENY_R, K1) Or K1.rozstupovy_uhol = 360 Then
                 ZAOBLENIE_KRUH_KRUH_VYSLEDOK(4).VYSLEDNA_K1_LEGITIMITA_STRIHU = False
             Else
@@ -1779,7 +1779,7 @@ Partial Public Class Form1
             k1_stred_zaoblenia.Nazov = "priamka_k1_po_stred_zaoblenia"
             k1_stred_zaoblenia.X1 = K1.X
             k1_stred_zaoblenia.Y1 = K1.Y ' stred kruznic
-            ' The signs are swapped compared with 1362 and 1368. 1698 and 1703 must use the same
+            ' The signs are swapped compared with slot 4. The tangent points below must use the same
             ' angles.
             k1_stred_zaoblenia.X2 = K1.X + COS_ALFA_ZMENENY(uhol_k1_stred - gama, a)
             k1_stred_zaoblenia.Y2 = K1.Y + SIN_ALFA_ZMENENY(uhol_k1_stred - gama, a)
@@ -1836,7 +1836,7 @@ Partial Public Class Form1
                 VYSLEDOK.BOD_NA_OBLUKU2 = False
             End If
 
-            ' This check runs on the full-R angles, before the half pass at 1773.
+            ' This check runs on the full-R angles, before the half pass below.
             If alfa = 0 Or beta = 0 Or gama = 0 Then
                 VYSLEDOK.UHLY_V_TROJUHOLNIKU_LEGITIMNITA = False
                 ZAOBLENIE_KRUH_KRUH_VYSLEDOK(5).UHLY_V_TROJUHOLNIKU_LEGITIMNITA = False
@@ -2019,7 +2019,7 @@ Partial Public Class Form1
 
             oblukyK2 = OREZ_KRUZNICU(K2, bodyNaOrezanie_k2, bod_na_k2_r_zmensene)
 
-            ' The cut-validity rule is the same as at 351.
+            ' The cut-validity rule is the same as in slot 0.
             If Not BOD_NA_OBLUKU_ARC(ZAOBLENIE_KRUH_KRUH_VYSLEDOK(5).BOD_ZAOBLNIA_NA_K1_ZMENSENY_R, K1) Or K1.rozstupovy_uhol = 360 Then
                 ZAOBLENIE_KRUH_KRUH_VYSLEDOK(5).VYSLEDNA_K1_LEGITIMITA_STRIHU = False
             Else
@@ -2153,7 +2153,7 @@ Partial Public Class Form1
                 VYSLEDOK.BOD_NA_OBLUKU2 = False
             End If
 
-            ' This check runs on the full-R angles, before the half pass at 2084.
+            ' This check runs on the full-R angles, before the half pass below.
             If alfa = 0 Or beta = 0 Or gama = 0 Then
                 VYSLEDOK.UHLY_V_TROJUHOLNIKU_LEGITIMNITA = False
                 ZAOBLENIE_KRUH_KRUH_VYSLEDOK(6).UHLY_V_TROJUHOLNIKU_LEGITIMNITA = False
@@ -2337,7 +2337,7 @@ Partial Public Class Form1
 
             oblukyK2 = OREZ_KRUZNICU(K2, bodyNaOrezanie_k2, bod_na_k2_r_zmensene)
 
-            ' The cut-validity rule is the same as at 351.
+            ' The cut-validity rule is the same as in slot 0.
             If Not BOD_NA_OBLUKU_ARC(ZAOBLENIE_KRUH_KRUH_VYSLEDOK(6).BOD_ZAOBLNIA_NA_K1_ZMENSENY_R, K1) Or K1.rozstupovy_uhol = 360 Then
                 ZAOBLENIE_KRUH_KRUH_VYSLEDOK(6).VYSLEDNA_K1_LEGITIMITA_STRIHU = False
             Else
@@ -2414,7 +2414,7 @@ Partial Public Class Form1
             k1_stred_zaoblenia.Nazov = "priamka_k1_po_stred_zaoblenia"
             k1_stred_zaoblenia.X1 = K1.X
             k1_stred_zaoblenia.Y1 = K1.Y ' stred kruznic
-            ' The signs are swapped compared with 1982 and 1988. 2319 and 2324 must use the same
+            ' The signs are swapped compared with slot 6. The tangent points below must use the same
             ' angles.
             k1_stred_zaoblenia.X2 = K1.X + COS_ALFA_ZMENENY(uhol_k1_stred - gama, a)
             k1_stred_zaoblenia.Y2 = K1.Y + SIN_ALFA_ZMENENY(uhol_k1_stred - gama, a)
@@ -2472,7 +2472,7 @@ Partial Public Class Form1
                 VYSLEDOK.BOD_NA_OBLUKU2 = False
             End If
 
-            ' This check runs on the full-R angles, before the half pass at 2395.
+            ' This check runs on the full-R angles, before the half pass below.
             If alfa = 0 Or beta = 0 Or gama = 0 Then
                 VYSLEDOK.UHLY_V_TROJUHOLNIKU_LEGITIMNITA = False
                 ZAOBLENIE_KRUH_KRUH_VYSLEDOK(7).UHLY_V_TROJUHOLNIKU_LEGITIMNITA = False
@@ -2655,7 +2655,7 @@ Partial Public Class Form1
 
             oblukyK2 = OREZ_KRUZNICU(K2, bodyNaOrezanie_k2, bod_na_k2_r_zmensene)
 
-            ' The cut-validity rule is the same as at 351.
+            ' The cut-validity rule is the same as in slot 0.
             If Not BOD_NA_OBLUKU_ARC(ZAOBLENIE_KRUH_KRUH_VYSLEDOK(7).BOD_ZAOBLNIA_NA_K1_ZMENSENY_R, K1) Or K1.rozstupovy_uhol = 360 Then
                 ZAOBLENIE_KRUH_KRUH_VYSLEDOK(7).VYSLEDNA_K1_LEGITIMITA_STRIHU = False
             Else
