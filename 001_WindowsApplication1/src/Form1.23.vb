@@ -31,30 +31,30 @@ Partial Public Class Form1
     ''' </summary>
     Function TROJUHOLNIK_STRANA_STRANA_STRANA(ByVal A As Double, ByVal B As Double, ByVal C As Double) As TROJUHOLNIK_SSS
         Dim ZAOKRUHLENIE_PRI_POROVNANI As Double = 0.0000001
-        Dim CITATEL1 As Double = (B ^ 2 + C ^ 2 - A ^ 2)
-        Dim CITATEL2 As Double = (2 * B * C)
+        Dim CITATEL_ALFA As Double = (B ^ 2 + C ^ 2 - A ^ 2)
+        Dim MENOVATEL_ALFA As Double = (2 * B * C)
         Dim VYSLEDOK As TROJUHOLNIK_SSS
-        VYSLEDOK.ALFA = Acos(CITATEL1 / CITATEL2) * (180 / PI)
+        VYSLEDOK.ALFA = Acos(CITATEL_ALFA / MENOVATEL_ALFA) * (180 / PI)
 
         ' Numerator and divisor equal within 1e-7 means a ratio of 1 and an angle of 0. The Acos
         ' result is replaced here, since rounding that pushes the ratio just past 1 would make it
         ' NaN.
-        If DVE_HODNOTY_ROVNOST(CITATEL1, CITATEL2, ZAOKRUHLENIE_PRI_POROVNANI) = True Then
+        If DVE_HODNOTY_ROVNOST(CITATEL_ALFA, MENOVATEL_ALFA, ZAOKRUHLENIE_PRI_POROVNANI) = True Then
             VYSLEDOK.ALFA = 0
         End If
 
-        Dim CITATEL3 As Double = (A ^ 2 + C ^ 2 - B ^ 2)
-        Dim CITATEL4 As Double = (2 * A * C)
-        VYSLEDOK.BETA = Acos(CITATEL3 / CITATEL4) * (180 / PI)
+        Dim CITATEL_BETA As Double = (A ^ 2 + C ^ 2 - B ^ 2)
+        Dim MENOVATEL_BETA As Double = (2 * A * C)
+        VYSLEDOK.BETA = Acos(CITATEL_BETA / MENOVATEL_BETA) * (180 / PI)
 
-        If DVE_HODNOTY_ROVNOST(CITATEL3, CITATEL4, ZAOKRUHLENIE_PRI_POROVNANI) = True Then
+        If DVE_HODNOTY_ROVNOST(CITATEL_BETA, MENOVATEL_BETA, ZAOKRUHLENIE_PRI_POROVNANI) = True Then
             VYSLEDOK.BETA = 0
         End If
 
-        Dim CITATEL5 As Double = (A ^ 2 + B ^ 2 - C ^ 2)
-        Dim CITATEL6 As Double = (2 * A * B)
-        VYSLEDOK.GAMA = Acos(CITATEL5 / CITATEL6) * (180 / PI)
-        If DVE_HODNOTY_ROVNOST(CITATEL5, CITATEL6, ZAOKRUHLENIE_PRI_POROVNANI) = True Then
+        Dim CITATEL_GAMA As Double = (A ^ 2 + B ^ 2 - C ^ 2)
+        Dim MENOVATEL_GAMA As Double = (2 * A * B)
+        VYSLEDOK.GAMA = Acos(CITATEL_GAMA / MENOVATEL_GAMA) * (180 / PI)
+        If DVE_HODNOTY_ROVNOST(CITATEL_GAMA, MENOVATEL_GAMA, ZAOKRUHLENIE_PRI_POROVNANI) = True Then
             VYSLEDOK.GAMA = 0
         End If
 
@@ -375,22 +375,22 @@ Partial Public Class Form1
         UHOL_PRIPADNO_VYSLEDKOVEHO_BODU_l2 = VYSLEDOK.uhol_od_stredu_zaoblenia_po_dotyk_na_l2 + (VYSLEDOK.vnutorny_uhol_priamok / 2)
 
 
-        Dim MENSI_BOD_HLADANIE As B
-        Dim PRINIE_BOD_HLADANIE As B
+        Dim BOD_HLADANIE_L1 As B
+        Dim BOD_HLADANIE_L2 As B
 
         Dim DLZKA_USECKY_zaoblenia_od_prieseciku_po_stred_zaoblenia As Double
         DLZKA_USECKY_zaoblenia_od_prieseciku_po_stred_zaoblenia = DLZKA_USECKY(VYSLEDOK.stred_obluku.X, VYSLEDOK.stred_obluku.Y, VYSLEDOK.priesecnik_priamok.X, VYSLEDOK.priesecnik_priamok.Y)
 
-        MENSI_BOD_HLADANIE.Popis = "pod_pre_porovnanie_l1_plus_pol_vnut"
-        MENSI_BOD_HLADANIE.X = VYSLEDOK.stred_obluku.X + (COS_ALFA_ZMENENY(UHOL_PRIPADNO_VYSLEDKOVEHO_BODU_l1, DLZKA_USECKY_zaoblenia_od_prieseciku_po_stred_zaoblenia))
-        MENSI_BOD_HLADANIE.Y = VYSLEDOK.stred_obluku.Y + (SIN_ALFA_ZMENENY(UHOL_PRIPADNO_VYSLEDKOVEHO_BODU_l1, DLZKA_USECKY_zaoblenia_od_prieseciku_po_stred_zaoblenia))
+        BOD_HLADANIE_L1.Popis = "pod_pre_porovnanie_l1_plus_pol_vnut"
+        BOD_HLADANIE_L1.X = VYSLEDOK.stred_obluku.X + (COS_ALFA_ZMENENY(UHOL_PRIPADNO_VYSLEDKOVEHO_BODU_l1, DLZKA_USECKY_zaoblenia_od_prieseciku_po_stred_zaoblenia))
+        BOD_HLADANIE_L1.Y = VYSLEDOK.stred_obluku.Y + (SIN_ALFA_ZMENENY(UHOL_PRIPADNO_VYSLEDKOVEHO_BODU_l1, DLZKA_USECKY_zaoblenia_od_prieseciku_po_stred_zaoblenia))
 
-        PRINIE_BOD_HLADANIE.Popis = "pod_pre_porovnanie_l2_plus_pol_vnut"
-        PRINIE_BOD_HLADANIE.X = VYSLEDOK.stred_obluku.X + (COS_ALFA_ZMENENY(UHOL_PRIPADNO_VYSLEDKOVEHO_BODU_l2, DLZKA_USECKY_zaoblenia_od_prieseciku_po_stred_zaoblenia))
-        PRINIE_BOD_HLADANIE.Y = VYSLEDOK.stred_obluku.Y + (SIN_ALFA_ZMENENY(UHOL_PRIPADNO_VYSLEDKOVEHO_BODU_l2, DLZKA_USECKY_zaoblenia_od_prieseciku_po_stred_zaoblenia))
+        BOD_HLADANIE_L2.Popis = "pod_pre_porovnanie_l2_plus_pol_vnut"
+        BOD_HLADANIE_L2.X = VYSLEDOK.stred_obluku.X + (COS_ALFA_ZMENENY(UHOL_PRIPADNO_VYSLEDKOVEHO_BODU_l2, DLZKA_USECKY_zaoblenia_od_prieseciku_po_stred_zaoblenia))
+        BOD_HLADANIE_L2.Y = VYSLEDOK.stred_obluku.Y + (SIN_ALFA_ZMENENY(UHOL_PRIPADNO_VYSLEDKOVEHO_BODU_l2, DLZKA_USECKY_zaoblenia_od_prieseciku_po_stred_zaoblenia))
 
-        VYSLEDOK.vysledok_pre_porovnanie_l1 = MENSI_BOD_HLADANIE
-        VYSLEDOK.vysledok_pre_porovnanie_l2 = PRINIE_BOD_HLADANIE
+        VYSLEDOK.vysledok_pre_porovnanie_l1 = BOD_HLADANIE_L1
+        VYSLEDOK.vysledok_pre_porovnanie_l2 = BOD_HLADANIE_L2
 
 
         Const ZAOKRUHLENIE_POROVNANIA_BODOV As Double = 0.000001
