@@ -774,9 +774,9 @@ Partial Public Class Form1
 
 
         'KONTROLA , CI POUZITA USECKA MA V X2Y2 BOD STREDU SPRAVNE OTACAJUCEJ SA KRUZNICE
-        Dim DLZKA_STREDU_X2_K As Double = DLZKA_USECKY(L.X2, L.Y2, PARAMETER_C_START_P(OBLUK_Z_VEKTORA).X, PARAMETER_C_START_P(OBLUK_Z_VEKTORA).Y)
-        Dim DLZKA_STREDU_Y2_K As Double = DLZKA_USECKY(L.X2, L.Y2, PARAMETER_C_END_P(OBLUK_Z_VEKTORA).X, PARAMETER_C_END_P(OBLUK_Z_VEKTORA).Y)
-        Dim ROVNAKE_DVA_BODY_AJ_VEKTOROM As Boolean = DVE_HODNOTY_ROVNOST(DLZKA_STREDU_X2_K, DLZKA_STREDU_Y2_K, 0.001)
+        Dim DLZKA_STREDU_OD_START_P As Double = DLZKA_USECKY(L.X2, L.Y2, PARAMETER_C_START_P(OBLUK_Z_VEKTORA).X, PARAMETER_C_START_P(OBLUK_Z_VEKTORA).Y)
+        Dim DLZKA_STREDU_OD_END_P As Double = DLZKA_USECKY(L.X2, L.Y2, PARAMETER_C_END_P(OBLUK_Z_VEKTORA).X, PARAMETER_C_END_P(OBLUK_Z_VEKTORA).Y)
+        Dim ROVNAKE_DVA_BODY_AJ_VEKTOROM As Boolean = DVE_HODNOTY_ROVNOST(DLZKA_STREDU_OD_START_P, DLZKA_STREDU_OD_END_P, 0.001)
 
         If Not ROVNAKE_DVA_BODY_AJ_VEKTOROM Then MsgBox("CHYBA !!! BOD X2 A Y2 PRIAMKY NIEJE STREDOM KRUZNICE")
 
@@ -832,7 +832,7 @@ Partial Public Class Form1
 
     Public Function HLADAJ_BOD(ByVal POLE() As B, ByVal HLADAJ_B As B) As Integer
 
-        Dim XZ As Integer = -1
+        Dim NAJDENY_INDEX As Integer = -1
         ' Counting starts at -1, so 0 means one match and anything above 0 means more. With
         ' matches at 2 and 5 the message is shown and 5, the last match, is returned. No match or
         ' an empty POLE returns -1.
@@ -842,14 +842,14 @@ Partial Public Class Form1
 
             If BODY_POROVNAJ_CI_SU_V_TOLERNACII(POLE(i), HLADAJ_B, 0.001) Then
                 POCET_ROVNAKYCH = POCET_ROVNAKYCH + 1
-                XZ = i
+                NAJDENY_INDEX = i
             End If
 
         Next
 
         If POCET_ROVNAKYCH > 0 Then MsgBox("CHYBA !!! - ZLY VYSLEDOK JE VIAC AKO 1 NAJDENY PRVOK !!!")
 
-        Return XZ
+        Return NAJDENY_INDEX
     End Function
 
 End Class
