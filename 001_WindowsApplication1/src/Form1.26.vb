@@ -322,9 +322,7 @@ Partial Public Class Form1
 
     Function DLZKA_OBLUKU(ByVal K As KRUH) As Double
         ' The angle is in degrees: radius 10 and 90 degrees give 10 * pi / 2 = 15.708.
-        Dim DLZKA As Double = ((PI * K.Polomer) / 180) * K.rozstupovy_uhol
-
-        Return DLZKA
+        Return ((PI * K.Polomer) / 180) * K.rozstupovy_uhol
     End Function
     Function SPOLOCNY_BOD(ByVal PRVOK_A_BOD1 As B, ByVal PRVOK_A_BOD2 As B, ByVal PRVOK_B_BOD1 As B, ByVal PRVOK_B_BOD2 As B) As SPOLOCNY_BOD_STRUKTURA
         Dim FUN As SPOLOCNY_BOD_STRUKTURA
