@@ -245,12 +245,10 @@ Partial Public Class Form1
     ''' b = c = 1 gives 1.
     ''' </summary>
     Function TROJUHOLNIK_STRANA_A(ByVal STRANA_B As Double, ByVal STRANA_C As Double, ByVal ALFA As Double) As Double
-        Dim STRANA_A As Double
         ' ALFA goes through STUPNE_NA_RADIANY because Math.Cos works in radians. At ALFA = 0 the
         ' result is |b - c|, and at 180 it is b + c. With equal sides near ALFA = 0, rounding can
         ' push the sum under zero, and Math.Sqrt then returns NaN rather than throwing.
-        STRANA_A = Math.Sqrt(Math.Pow(STRANA_B, 2) + Math.Pow(STRANA_C, 2) - (2 * STRANA_B * STRANA_C * Math.Cos(STUPNE_NA_RADIANY(ALFA))))
-        Return STRANA_A
+        Return Math.Sqrt(Math.Pow(STRANA_B, 2) + Math.Pow(STRANA_C, 2) - (2 * STRANA_B * STRANA_C * Math.Cos(STUPNE_NA_RADIANY(ALFA))))
     End Function
 
     ''' <summary>
@@ -258,10 +256,7 @@ Partial Public Class Form1
     ''' BETA must lie between STRANA_A and STRANA_C.
     ''' </summary>
     Function TROJUHOLNIK_STRANA_B(ByVal STRANA_A As Double, ByVal STRANA_C As Double, ByVal BETA As Double) As Double
-        Dim STRANA_B As Double
-        STRANA_B = Math.Sqrt(Math.Pow(STRANA_A, 2) + Math.Pow(STRANA_C, 2) - (2 * STRANA_A * STRANA_C * Math.Cos(STUPNE_NA_RADIANY(BETA))))
-
-        Return STRANA_B
+        Return Math.Sqrt(Math.Pow(STRANA_A, 2) + Math.Pow(STRANA_C, 2) - (2 * STRANA_A * STRANA_C * Math.Cos(STUPNE_NA_RADIANY(BETA))))
     End Function
 
     ''' <summary>
@@ -269,10 +264,7 @@ Partial Public Class Form1
     ''' between STRANA_A and STRANA_B.
     ''' </summary>
     Function TROJUHOLNIK_STRANA_C(ByVal STRANA_A As Double, ByVal STRANA_B As Double, ByVal GAMA As Double) As Double
-        Dim STRANA_C As Double
-        STRANA_C = Math.Sqrt(Math.Pow(STRANA_A, 2) + Math.Pow(STRANA_B, 2) - (2 * STRANA_A * STRANA_B * Math.Cos(STUPNE_NA_RADIANY(GAMA))))
-
-        Return STRANA_C
+        Return Math.Sqrt(Math.Pow(STRANA_A, 2) + Math.Pow(STRANA_B, 2) - (2 * STRANA_A * STRANA_B * Math.Cos(STUPNE_NA_RADIANY(GAMA))))
     End Function
 
 
