@@ -103,13 +103,13 @@ Partial Public Class Form1
     ''' <summary>
     ''' Decides which way arc K runs from START_P by probing points on both sides of the start angle
     ''' and checking which set lies on the arc's own split points. PROTISMER_HOD_RUC = True means
-    ''' the positive-angle side matched, AD = True means the negative-angle side matched; if neither
+    ''' the positive-angle side matched, V_SMERE_HOD_RUC = True means the negative-angle side matched; if neither
     ''' or both match, a message is shown and the flags are not trustworthy.
     ''' </summary>
     Public Function INTERPOLACIA_SMER_HOD_RUC(ByVal K As KRUH, ByVal START_P As B, ByVal END_P As B) As SMER_HOD_RUC
 
         Dim VYSTUP As New SMER_HOD_RUC
-        VYSTUP.AD = False
+        VYSTUP.V_SMERE_HOD_RUC = False
         VYSTUP.PROTISMER_HOD_RUC = False
 
         ' Coinciding start and end only raise a message; execution continues and the result below
@@ -200,15 +200,15 @@ Partial Public Class Form1
         If ZHODA_VPRAVO = POCET - 1 Then
             CHYBA_VSTUPU = CHYBA_VSTUPU + 1
             VYSTUP.PROTISMER_HOD_RUC = True
-            VYSTUP.AD = False
+            VYSTUP.V_SMERE_HOD_RUC = False
         End If
 
-        ' If both sides matched, this block runs last, so AD = True wins; the message below is
+        ' If both sides matched, this block runs last, so V_SMERE_HOD_RUC = True wins; the message below is
         ' still shown.
         If ZHODA_VLAVO = POCET - 1 Then
             CHYBA_VSTUPU = CHYBA_VSTUPU + 1
             VYSTUP.PROTISMER_HOD_RUC = False
-            VYSTUP.AD = True
+            VYSTUP.V_SMERE_HOD_RUC = True
         End If
 
         If CHYBA_VSTUPU = 0 Then
