@@ -15,7 +15,7 @@ Partial Public Class Form1
     Public VLASTNOSTI_INTERPOLACIE_OBLUKU_ROVNY_360_FORMULAR_ZOBRAZENY As Boolean
 
     ''' <summary>
-    ''' Circle used by OBNOV_INTERPOLACIE_360; it is read only while
+    ''' Circle used by OBNOV_INTERPOLACIU_360; it is read only while
     ''' VLASTNOSTI_INTERPOLACIE_OBLUKU_ROVNY_360_KRUZNICA_DEFINOVANA is True.
     ''' </summary>
     Public VLASTNOSTI_INTERPOLACIE_OBLUKU_ROVNY_360_KRUZNICA As KRUH
@@ -26,7 +26,7 @@ Partial Public Class Form1
     Public VLASTNOSTI_INTERPOLACIE_OBLUKU_ROVNY_360_KRUZNICA_DEFINOVANA As Boolean
 
     ''' <summary>
-    ''' The field from here on are overwritten together by OBNOV_INTERPOLACIE_360 and are left
+    ''' The fields from here on are overwritten together by OBNOV_INTERPOLACIU_360 and are left
     ''' unchanged while its three conditions are not all met.
     ''' </summary>
     Public PRIMAL_START_AND_END_P_360 As B
@@ -237,7 +237,7 @@ Partial Public Class Form1
         ' Show is non-modal, so the lines below run while the window is already open.
         Form_vlastnosti_interpolacie_rovnych_360.Show()
 
-        ' Cleared on every open, so OBNOV_INTERPOLACIE_360 does nothing until a circle is defined
+        ' Cleared on every open, so OBNOV_INTERPOLACIU_360 does nothing until a circle is defined
         ' again; the redraw after it therefore runs without the old circle.
         VLASTNOSTI_INTERPOLACIE_OBLUKU_ROVNY_360_KRUZNICA_DEFINOVANA = False
 
