@@ -98,12 +98,10 @@ Partial Public Class Form1
                         Dim L2_10 As USECKA
                         L2_10 = KOLMICA(NORMALA, True, False, False, False, False, False, PARAMETRE_NABEHU_VYBEHU.POLOMER, , 1)
 
-                        Dim uu As Double
                         Dim aktualny_uhol As Double
                         ' The angle is taken with L2_10's end passed first. L then starts at that
                         ' end, turned by UHOL from this angle.
-                        uu = uhol_vektora_v_rovine360(L2_10.X2, L2_10.Y2, L2_10.X1, L2_10.Y1)
-                        aktualny_uhol = uu
+                        aktualny_uhol = uhol_vektora_v_rovine360(L2_10.X2, L2_10.Y2, L2_10.X1, L2_10.Y1)
 
                         Dim L As USECKA
                         L.X1 = L2_10.X2
@@ -187,10 +185,8 @@ Partial Public Class Form1
                         Dim L2_10 As USECKA
                         L2_10 = KOLMICA(NORMALA, True, False, False, False, False, False, PARAMETRE_NABEHU_VYBEHU.POLOMER)
 
-                        Dim uu As Double
                         Dim aktualny_uhol As Double
-                        uu = uhol_vektora_v_rovine360(L2_10.X2, L2_10.Y2, L2_10.X1, L2_10.Y1)
-                        aktualny_uhol = uu
+                        aktualny_uhol = uhol_vektora_v_rovine360(L2_10.X2, L2_10.Y2, L2_10.X1, L2_10.Y1)
 
                         Dim L As USECKA
                         L.X1 = L2_10.X2
@@ -246,10 +242,8 @@ Partial Public Class Form1
                         Dim L2_10 As USECKA
                         L2_10 = KOLMICA(NORMALA, True, False, False, False, False, False, PARAMETRE_NABEHU_VYBEHU.POLOMER)
 
-                        Dim uu As Double
                         Dim aktualny_uhol As Double
-                        uu = uhol_vektora_v_rovine360(L2_10.X2, L2_10.Y2, L2_10.X1, L2_10.Y1)
-                        aktualny_uhol = uu
+                        aktualny_uhol = uhol_vektora_v_rovine360(L2_10.X2, L2_10.Y2, L2_10.X1, L2_10.Y1)
 
                         Dim L As USECKA
                         L.X1 = L2_10.X2
@@ -310,10 +304,8 @@ Partial Public Class Form1
                         Dim L2_10 As USECKA
                         L2_10 = KOLMICA(NORMALA, True, False, False, False, False, False, PARAMETRE_NABEHU_VYBEHU.POLOMER, , 1)
 
-                        Dim uu As Double
                         Dim aktualny_uhol As Double
-                        uu = uhol_vektora_v_rovine360(L2_10.X2, L2_10.Y2, L2_10.X1, L2_10.Y1)
-                        aktualny_uhol = uu
+                        aktualny_uhol = uhol_vektora_v_rovine360(L2_10.X2, L2_10.Y2, L2_10.X1, L2_10.Y1)
 
                         Dim L As USECKA
                         L.X1 = L2_10.X2
