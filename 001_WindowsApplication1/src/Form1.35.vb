@@ -338,33 +338,33 @@ Partial Public Class Form1
     ''' ComboBox_POSTUP must have a valid selection, since it indexes POSTUP.
     ''' </summary>
     Public Sub OBNOV_LISTBOX_POSTUP()
-        Dim BOD_VYBRANY As Integer = Form_POSTUP.ListBox_POSTUP.SelectedIndex
+        Dim INDEX_VYBRANY As Integer = Form_POSTUP.ListBox_POSTUP.SelectedIndex
 
-        Dim BOD_PUVODNY As Integer = Form_POSTUP.ListBox_POSTUP.Items.Count
+        Dim POCET_POVODNY As Integer = Form_POSTUP.ListBox_POSTUP.Items.Count
         Form_POSTUP.ListBox_POSTUP.Items.Clear()
         For I = 0 To POSTUP(Form_POSTUP.ComboBox_POSTUP.SelectedIndex).OPERACIE_FREZA.Length - 1
             Form_POSTUP.ListBox_POSTUP.Items.Add(POSTUP(Form_POSTUP.ComboBox_POSTUP.SelectedIndex).OPERACIE_FREZA(I).RETAZEC(0))
         Next
 
-        Dim BOD_PONOVENY As Integer = Form_POSTUP.ListBox_POSTUP.Items.Count
+        Dim POCET_OBNOVENY As Integer = Form_POSTUP.ListBox_POSTUP.Items.Count
 
         If Form_POSTUP.ListBox_POSTUP.Items.Count = 0 Then Exit Sub
         'zmeny zonozania
 
         'ak sa pridal uzol do stromu
-        If BOD_PUVODNY < BOD_PONOVENY Then Form_POSTUP.ListBox_POSTUP.SelectedIndex = Form_POSTUP.ListBox_POSTUP.Items.Count - 1 : Exit Sub
+        If POCET_POVODNY < POCET_OBNOVENY Then Form_POSTUP.ListBox_POSTUP.SelectedIndex = Form_POSTUP.ListBox_POSTUP.Items.Count - 1 : Exit Sub
 
         'ak sa vymazal uzol v strome
-        If BOD_PUVODNY > BOD_PONOVENY Then
+        If POCET_POVODNY > POCET_OBNOVENY Then
             ' If the removed item was the last one, the previous item is selected. Example: 5
             ' items with index 4 selected, one removed, the count becomes 4 and index 3 is
             ' selected.
-            If BOD_VYBRANY = Form_POSTUP.ListBox_POSTUP.Items.Count Then Form_POSTUP.ListBox_POSTUP.SelectedIndex = BOD_VYBRANY - 1 : Exit Sub
-            If BOD_VYBRANY < Form_POSTUP.ListBox_POSTUP.Items.Count Then Form_POSTUP.ListBox_POSTUP.SelectedIndex = BOD_VYBRANY
+            If INDEX_VYBRANY = Form_POSTUP.ListBox_POSTUP.Items.Count Then Form_POSTUP.ListBox_POSTUP.SelectedIndex = INDEX_VYBRANY - 1 : Exit Sub
+            If INDEX_VYBRANY < Form_POSTUP.ListBox_POSTUP.Items.Count Then Form_POSTUP.ListBox_POSTUP.SelectedIndex = INDEX_VYBRANY
         End If
 
         'body boli rovanke
-        If BOD_PUVODNY = BOD_PONOVENY Then Form_POSTUP.ListBox_POSTUP.SelectedIndex = BOD_VYBRANY
+        If POCET_POVODNY = POCET_OBNOVENY Then Form_POSTUP.ListBox_POSTUP.SelectedIndex = INDEX_VYBRANY
 
 
         ' With a single item left it is always selected, whatever the rules above chose.
