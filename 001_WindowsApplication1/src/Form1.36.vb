@@ -148,16 +148,16 @@ Partial Public Class Form1
         ' Every returned point carries this Popis, whatever Popis the input had.
         C.Popis = "TRANSFORMOVANY NASPAT"
 
-        Dim ALFA_km, BETA_o_toRad, DLZKA_b As Double
+        Dim UHOL_OSI, UHOL_BODU, DLZKA_b As Double
 
         ' The point is turned by the angle of the axis from POCIATOK towards SMER and then shifted
         ' by POCIATOK. This takes a point from zero-point coordinates back to drawing coordinates.
-        ALFA_km = uhol_vektora_v_rovine360(NUL_B.POCIATOK.X, NUL_B.POCIATOK.Y, NUL_B.SMER.X, NUL_B.SMER.Y)
-        BETA_o_toRad = uhol_vektora_v_rovine360(0, 0, P.X, P.Y)
+        UHOL_OSI = uhol_vektora_v_rovine360(NUL_B.POCIATOK.X, NUL_B.POCIATOK.Y, NUL_B.SMER.X, NUL_B.SMER.Y)
+        UHOL_BODU = uhol_vektora_v_rovine360(0, 0, P.X, P.Y)
         DLZKA_b = F_ABS(P.X, P.Y)
 
-        C.X = NUL_B.POCIATOK.X + COS_ALFA_ZMENENY(ALFA_km + BETA_o_toRad, DLZKA_b)
-        C.Y = NUL_B.POCIATOK.Y + SIN_ALFA_ZMENENY(ALFA_km + BETA_o_toRad, DLZKA_b)
+        C.X = NUL_B.POCIATOK.X + COS_ALFA_ZMENENY(UHOL_OSI + UHOL_BODU, DLZKA_b)
+        C.Y = NUL_B.POCIATOK.Y + SIN_ALFA_ZMENENY(UHOL_OSI + UHOL_BODU, DLZKA_b)
         ' A point at the origin has no angle (NaN); like TRANSFORMUJ_BOD_PODLA_NUL_BODU, it maps
         ' onto the origin.
         If Double.IsNaN(C.X) = True Or Double.IsInfinity(C.X) = True Then C.X = NUL_B.POCIATOK.X
@@ -222,9 +222,9 @@ Partial Public Class Form1
         C.USECKY_POLOTOVARU_TRANS = Nothing
 
 
-        Dim ALFA_km, Xmin, Ymin, Xmax, Ymax As Double
+        Dim UHOL_OSI, Xmin, Ymin, Xmax, Ymax As Double
 
-        ALFA_km = uhol_vektora_v_rovine360(NUL_B.POCIATOK.X, NUL_B.POCIATOK.Y, NUL_B.SMER.X, NUL_B.SMER.Y) + NATOCENIE
+        UHOL_OSI = uhol_vektora_v_rovine360(NUL_B.POCIATOK.X, NUL_B.POCIATOK.Y, NUL_B.SMER.X, NUL_B.SMER.Y) + NATOCENIE
 
         'zloženie bodov
         Dim XX(-1) As B
