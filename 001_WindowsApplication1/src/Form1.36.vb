@@ -87,7 +87,7 @@ Partial Public Class Form1
             Dim LOK1 As Point = New Point
             LOK1.X = Me.Location.X + 200
             LOK1.Y = Me.Location.Y + 150
-            Form_POLOTOVAR.Location = New Point(LOK1)
+            Form_POLOTOVAR.Location = LOK1
 
             FORMULAR_OPERACIA_POLOTOVAR = True
             FORMULAR_OPERACIA_POLOTOVAR_FORMULAR_ZOBRAZENY = True
