@@ -228,15 +228,15 @@ Partial Public Class Form1
     Public Function ROZDELIT_PRIAMKU_NA_PRIAMKY(ByVal L As USECKA, ByVal N As Integer) As USECKA()
         Dim TL() As USECKA = New USECKA() {}
         Dim D1 As Double
-        Dim D2 As Double
-        Dim PP As B
+        Dim UHOL As Double
+        Dim KONCOVY_BOD As B
 
 
         If N = 0 Or N = 1 Then MsgBox("Chyba vstupnych parametrov")
 
         D1 = DLZKA_USECKY(L.X1, L.Y1, L.X2, L.Y2) / N
-        D2 = uhol_vektora_v_rovine360(L.X1, L.Y1, L.X2, L.Y2)
-        PP.Popis = "POSLEDNY_KONCOVY_BOD"
+        UHOL = uhol_vektora_v_rovine360(L.X1, L.Y1, L.X2, L.Y2)
+        KONCOVY_BOD.Popis = "POSLEDNY_KONCOVY_BOD"
 
         For I As Integer = 1 To N
             ReDim Preserve TL(TL.Length - 1 + 1)
@@ -247,25 +247,25 @@ Partial Public Class Form1
 
                 TL(TL.Length - 1).X1 = L.X1
                 TL(TL.Length - 1).Y1 = L.Y1
-                TL(TL.Length - 1).X2 = L.X1 + COS_ALFA_ZMENENY(D2, D1)
-                TL(TL.Length - 1).Y2 = L.Y1 + SIN_ALFA_ZMENENY(D2, D1)
+                TL(TL.Length - 1).X2 = L.X1 + COS_ALFA_ZMENENY(UHOL, D1)
+                TL(TL.Length - 1).Y2 = L.Y1 + SIN_ALFA_ZMENENY(UHOL, D1)
 
-                PP.X = TL(TL.Length - 1).X2
-                PP.Y = TL(TL.Length - 1).Y2
+                KONCOVY_BOD.X = TL(TL.Length - 1).X2
+                KONCOVY_BOD.Y = TL(TL.Length - 1).Y2
             End If
 
-            ' Each segment starts at the previous end point PP, so rounding builds up along the
+            ' Each segment starts at the previous end point KONCOVY_BOD, so rounding builds up along the
             ' chain and the last end is not forced onto L.X2, L.Y2.
             If I > 1 Then
                 TL(TL.Length - 1).Nazov = "SEGMENT_" & I
 
-                TL(TL.Length - 1).X1 = PP.X
-                TL(TL.Length - 1).Y1 = PP.Y
-                TL(TL.Length - 1).X2 = PP.X + COS_ALFA_ZMENENY(D2, D1)
-                TL(TL.Length - 1).Y2 = PP.Y + SIN_ALFA_ZMENENY(D2, D1)
+                TL(TL.Length - 1).X1 = KONCOVY_BOD.X
+                TL(TL.Length - 1).Y1 = KONCOVY_BOD.Y
+                TL(TL.Length - 1).X2 = KONCOVY_BOD.X + COS_ALFA_ZMENENY(UHOL, D1)
+                TL(TL.Length - 1).Y2 = KONCOVY_BOD.Y + SIN_ALFA_ZMENENY(UHOL, D1)
 
-                PP.X = TL(TL.Length - 1).X2
-                PP.Y = TL(TL.Length - 1).Y2
+                KONCOVY_BOD.X = TL(TL.Length - 1).X2
+                KONCOVY_BOD.Y = TL(TL.Length - 1).Y2
             End If
 
         Next
@@ -283,7 +283,7 @@ Partial Public Class Form1
         Dim DX As Double
         Dim DY As Double
         Dim D1 As Double
-        Dim D2 As Double
+        Dim UHOL As Double
 
         If N < 2 Then MsgBox("Chyba! Min počet bodov na ktore jemožno reozdelit priamku je 2!")
 
@@ -294,7 +294,7 @@ Partial Public Class Form1
         End If
 
         If N > 2 Then
-            D2 = uhol_vektora_v_rovine360(L.X1, L.Y1, L.X2, L.Y2)
+            UHOL = uhol_vektora_v_rovine360(L.X1, L.Y1, L.X2, L.Y2)
             D1 = DLZKA_USECKY(L.X1, L.Y1, L.X2, L.Y2) / (N - 1)
 
             For I As Integer = 1 To N
@@ -309,8 +309,8 @@ Partial Public Class Form1
                     ReDim Preserve TBODY(TBODY.Length - 1 + 1)
                     ' Each interior point is placed from the point just before it. The last point
                     ' is copied from L itself, so built-up rounding never moves the end point.
-                    TBODY(TBODY.Length - 1).X = TBODY(TBODY.Length - 1 - 1).X + COS_ALFA_ZMENENY(D2, D1)
-                    TBODY(TBODY.Length - 1).Y = TBODY(TBODY.Length - 1 - 1).Y + SIN_ALFA_ZMENENY(D2, D1)
+                    TBODY(TBODY.Length - 1).X = TBODY(TBODY.Length - 1 - 1).X + COS_ALFA_ZMENENY(UHOL, D1)
+                    TBODY(TBODY.Length - 1).Y = TBODY(TBODY.Length - 1 - 1).Y + SIN_ALFA_ZMENENY(UHOL, D1)
                 End If
 
                 If I = N Then
