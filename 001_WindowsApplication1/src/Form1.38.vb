@@ -55,20 +55,20 @@ Partial Public Class Form1
             BODY(BODY.Length - 1) = PRIESECNIKY_KRUZNIC(i)
         Next
 
-        Dim MYSOU_NA_PRIAMKE() As B
-        ReDim MYSOU_NA_PRIAMKE(-1)
+        Dim PRIESECNIKY_PRIAMOK_A_KRUZNIC() As B
+        ReDim PRIESECNIKY_PRIAMOK_A_KRUZNIC(-1)
 
         For i = 0 To L.Length - 1
             For j = 0 To K.Length - 1
                 ' A line-arc hit counts only if it is reported valid and lies on the arc's swept
                 ' part.
                 If PRIESECNIK_MYS_KRUH_PRIAMKA(K(j), L(i)).p1_ok = True And PRIESECNIK_MYS_KRUH_PRIAMKA(K(j), L(i)).p1_je_na_obluku = True Then
-                    ReDim Preserve MYSOU_NA_PRIAMKE(MYSOU_NA_PRIAMKE.Length - 1 + 1)
-                    MYSOU_NA_PRIAMKE(MYSOU_NA_PRIAMKE.Length - 1) = PRIESECNIK_MYS_KRUH_PRIAMKA(K(j), L(i)).priesecnik_p1
+                    ReDim Preserve PRIESECNIKY_PRIAMOK_A_KRUZNIC(PRIESECNIKY_PRIAMOK_A_KRUZNIC.Length - 1 + 1)
+                    PRIESECNIKY_PRIAMOK_A_KRUZNIC(PRIESECNIKY_PRIAMOK_A_KRUZNIC.Length - 1) = PRIESECNIK_MYS_KRUH_PRIAMKA(K(j), L(i)).priesecnik_p1
                 End If
                 If PRIESECNIK_MYS_KRUH_PRIAMKA(K(j), L(i)).p2_ok = True And PRIESECNIK_MYS_KRUH_PRIAMKA(K(j), L(i)).p2_je_na_obluku = True Then
-                    ReDim Preserve MYSOU_NA_PRIAMKE(MYSOU_NA_PRIAMKE.Length - 1 + 1)
-                    MYSOU_NA_PRIAMKE(MYSOU_NA_PRIAMKE.Length - 1) = PRIESECNIK_MYS_KRUH_PRIAMKA(K(j), L(i)).priesecnik_p2
+                    ReDim Preserve PRIESECNIKY_PRIAMOK_A_KRUZNIC(PRIESECNIKY_PRIAMOK_A_KRUZNIC.Length - 1 + 1)
+                    PRIESECNIKY_PRIAMOK_A_KRUZNIC(PRIESECNIKY_PRIAMOK_A_KRUZNIC.Length - 1) = PRIESECNIK_MYS_KRUH_PRIAMKA(K(j), L(i)).priesecnik_p2
                 End If
             Next
         Next
@@ -94,21 +94,21 @@ Partial Public Class Form1
             ReDim POZICIA_PRIESECNIKOV_KTORE_MOZME_VYMAZAT(-1)
             ' One hit can match several ends, for example at a shared corner, so its index may be
             ' listed more than once.
-            For i = 0 To MYSOU_NA_PRIAMKE.Length - 1
+            For i = 0 To PRIESECNIKY_PRIAMOK_A_KRUZNIC.Length - 1
                 For h = 0 To ROHY.Length - 1
-                    If BODY_POROVNAJ_CI_SU_V_TOLERNACII(MYSOU_NA_PRIAMKE(i), ROHY(h), 0.001) = True Then
+                    If BODY_POROVNAJ_CI_SU_V_TOLERNACII(PRIESECNIKY_PRIAMOK_A_KRUZNIC(i), ROHY(h), 0.001) = True Then
                         ReDim Preserve POZICIA_PRIESECNIKOV_KTORE_MOZME_VYMAZAT(POZICIA_PRIESECNIKOV_KTORE_MOZME_VYMAZAT.Length - 1 + 1)
                         POZICIA_PRIESECNIKOV_KTORE_MOZME_VYMAZAT(POZICIA_PRIESECNIKOV_KTORE_MOZME_VYMAZAT.Length - 1) = i
                     End If
                 Next
             Next
-            MYSOU_NA_PRIAMKE = VYMAZ_BODY(MYSOU_NA_PRIAMKE, POZICIA_PRIESECNIKOV_KTORE_MOZME_VYMAZAT)
+            PRIESECNIKY_PRIAMOK_A_KRUZNIC = VYMAZ_BODY(PRIESECNIKY_PRIAMOK_A_KRUZNIC, POZICIA_PRIESECNIKOV_KTORE_MOZME_VYMAZAT)
 
         End If
 
-        For i = 0 To MYSOU_NA_PRIAMKE.Length - 1
+        For i = 0 To PRIESECNIKY_PRIAMOK_A_KRUZNIC.Length - 1
             ReDim Preserve BODY(BODY.Length - 1 + 1)
-            BODY(BODY.Length - 1) = MYSOU_NA_PRIAMKE(i)
+            BODY(BODY.Length - 1) = PRIESECNIKY_PRIAMOK_A_KRUZNIC(i)
         Next
         ' Merging runs last, so a point found by two of the searches appears only once.
         BODY = ODSTRAN_DUPLICITNE_BODY_K(BODY, 0.001)
