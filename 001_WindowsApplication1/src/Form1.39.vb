@@ -39,10 +39,10 @@ Partial Public Class Form1
         ' JE_PO_OBLUKU_DLHA_CESTA ends True only when the clockwise flag is set and the
         ' counter-clockwise flag is clear. Both set or both clear leave it False.
         ' INTERPOLACIA_SMER_HOD_RUC is called again for each flag read.
-        If INTERPOLACIA_SMER_HOD_RUC(X, START_P, END_P).PROZMERNE_HODIN_RUC_CLOCKWISE = True And INTERPOLACIA_SMER_HOD_RUC(X, START_P, END_P).PROTISMER_HOD_RUC = False Then
+        If INTERPOLACIA_SMER_HOD_RUC(X, START_P, END_P).V_SMERE_HOD_RUC = True And INTERPOLACIA_SMER_HOD_RUC(X, START_P, END_P).PROTISMER_HOD_RUC = False Then
             JE_PO_OBLUKU_DLHA_CESTA = True
         End If
-        If INTERPOLACIA_SMER_HOD_RUC(X, START_P, END_P).PROZMERNE_HODIN_RUC_CLOCKWISE = False And INTERPOLACIA_SMER_HOD_RUC(X, START_P, END_P).PROTISMER_HOD_RUC = True Then
+        If INTERPOLACIA_SMER_HOD_RUC(X, START_P, END_P).V_SMERE_HOD_RUC = False And INTERPOLACIA_SMER_HOD_RUC(X, START_P, END_P).PROTISMER_HOD_RUC = True Then
             JE_PO_OBLUKU_DLHA_CESTA = False
         End If
 
