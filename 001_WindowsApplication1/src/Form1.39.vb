@@ -47,17 +47,17 @@ Partial Public Class Form1
         End If
 
         Dim KOLMICA_Z_STREDU_KRUZNICE As USECKA
-        Dim CAS As Integer = 0
+        Dim TYP_KOLMICE As Integer = 0
 
-        ' CAS is 0 for the True case and 1 otherwise. It is the only KOLMICA argument that depends
+        ' TYP_KOLMICE is 0 for the True case and 1 otherwise. It is the only KOLMICA argument that depends
         ' on the arc's direction.
         If JE_PO_OBLUKU_DLHA_CESTA = True Then
-            CAS = 0
+            TYP_KOLMICE = 0
         End If
         If JE_PO_OBLUKU_DLHA_CESTA = False Then
-            CAS = 1
+            TYP_KOLMICE = 1
         End If
-        KOLMICA_Z_STREDU_KRUZNICE = KOLMICA(USECKA_X3STRED, False, True, False, False, False, False, 20, 0, CAS)
+        KOLMICA_Z_STREDU_KRUZNICE = KOLMICA(USECKA_X3STRED, False, True, False, False, False, False, 20, 0, TYP_KOLMICE)
 
         Dim ROTACIA_SIPKY As Double
         ' The heading uses the same angle units as the 120 offsets below.
