@@ -441,13 +441,11 @@ Partial Public Class Form1
     End Function
 
     Public Function EXTRAHUJ_RETAZCE_ODDELENE_SEPARATOROM(ByVal X As String, ByVal SEPARATOR As String) As String()
-        Dim VYSTUP() As String = {}
         ' A String passed here widens to a Char array, so each character of SEPARATOR splits on
         ' its own rather than the whole string. "a;b,c" with ";," gives "a", "b" and "c", and
         ' "a;;b" with ";" keeps an empty middle entry. An empty SEPARATOR makes Split break on
         ' white space.
-        VYSTUP = X.Split(SEPARATOR)
-        Return VYSTUP
+        Return X.Split(SEPARATOR)
     End Function
 
     ''' <summary>
