@@ -42,8 +42,8 @@ Partial Public Class Form1
         ' is not used for the result.
         Dim UHOL_L1 As Double = uhol_vektora_v_rovine360(L1.X1, L1.Y1, L1.X2, L1.Y2)
 
-        Dim PARAMETRICKY_TVAR_L1 As B = PARAMETER_L_X1Y1(L1)
-        Dim PARAMETRICKY_TVAY_L2 As B = PARAMETER_L_X1Y1(L2)
+        Dim ZACIATOK_L1 As B = PARAMETER_L_X1Y1(L1)
+        Dim ZACIATOK_L2 As B = PARAMETER_L_X1Y1(L2)
 
         Dim KOLMICA_L1 As USECKA = KOLMICA(L1, True, False, False, False, False, False, 20, 20, 2)
         Dim KOLMICA_L2 As USECKA = KOLMICA(L2, True, False, False, False, False, False, 20, 20, 2)
@@ -55,7 +55,7 @@ Partial Public Class Form1
         Dim DEFINITIVNA_PRIAMKA_L2 As USECKA = Nothing
 
         'PRIAMKY SÚ NAPROTI SEBE
-        If BODY_POROVNAJ_CI_SU_V_TOLERNACII(PARAMETRICKY_TVAR_L1, PRIESECNIK_KOLMICA_L2, 0.001) And BODY_POROVNAJ_CI_SU_V_TOLERNACII(PARAMETRICKY_TVAY_L2, PRIESECNIK_KOLMICA_L1, 0.001) Then
+        If BODY_POROVNAJ_CI_SU_V_TOLERNACII(ZACIATOK_L1, PRIESECNIK_KOLMICA_L2, 0.001) And BODY_POROVNAJ_CI_SU_V_TOLERNACII(ZACIATOK_L2, PRIESECNIK_KOLMICA_L1, 0.001) Then
             ' Reached only when each segment's start lies within 0.001 of the point where the
             ' other segment's KOLMICA meets it, so the starts face each other directly.
             Dim DLZKA_L1 As Double = DLZKA_USECKY(L1.X1, L1.Y1, L1.X2, L1.Y2)
