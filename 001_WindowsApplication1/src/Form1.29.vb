@@ -15,7 +15,7 @@ Partial Public Class Form1
     Public VLASTNOSTI_INTERPOLACIE_OBLUKU_ROVNY_360_FORMULAR_ZOBRAZENY As Boolean
 
     ''' <summary>
-    ''' Circle used by OBNOV_INTERPOLACIE_360; it is read only while
+    ''' Circle used by OBNOV_INTERPOLACIU_360; it is read only while
     ''' VLASTNOSTI_INTERPOLACIE_OBLUKU_ROVNY_360_KRUZNICA_DEFINOVANA is True.
     ''' </summary>
     Public VLASTNOSTI_INTERPOLACIE_OBLUKU_ROVNY_360_KRUZNICA As KRUH
@@ -26,7 +26,7 @@ Partial Public Class Form1
     Public VLASTNOSTI_INTERPOLACIE_OBLUKU_ROVNY_360_KRUZNICA_DEFINOVANA As Boolean
 
     ''' <summary>
-    ''' The field from here on are overwritten together by OBNOV_INTERPOLACIE_360 and are left
+    ''' The fields from here on are overwritten together by OBNOV_INTERPOLACIU_360 and are left
     ''' unchanged while its three conditions are not all met.
     ''' </summary>
     Public PRIMAL_START_AND_END_P_360 As B
@@ -103,13 +103,13 @@ Partial Public Class Form1
     ''' <summary>
     ''' Decides which way arc K runs from START_P by probing points on both sides of the start angle
     ''' and checking which set lies on the arc's own split points. PROTISMER_HOD_RUC = True means
-    ''' the positive-angle side matched, AD = True means the negative-angle side matched; if neither
+    ''' the positive-angle side matched, V_SMERE_HOD_RUC = True means the negative-angle side matched; if neither
     ''' or both match, a message is shown and the flags are not trustworthy.
     ''' </summary>
     Public Function INTERPOLACIA_SMER_HOD_RUC(ByVal K As KRUH, ByVal START_P As B, ByVal END_P As B) As SMER_HOD_RUC
 
         Dim VYSTUP As New SMER_HOD_RUC
-        VYSTUP.AD = False
+        VYSTUP.V_SMERE_HOD_RUC = False
         VYSTUP.PROTISMER_HOD_RUC = False
 
         ' Coinciding start and end only raise a message; execution continues and the result below
@@ -200,15 +200,15 @@ Partial Public Class Form1
         If ZHODA_VPRAVO = POCET - 1 Then
             CHYBA_VSTUPU = CHYBA_VSTUPU + 1
             VYSTUP.PROTISMER_HOD_RUC = True
-            VYSTUP.AD = False
+            VYSTUP.V_SMERE_HOD_RUC = False
         End If
 
-        ' If both sides matched, this block runs last, so AD = True wins; the message below is
+        ' If both sides matched, this block runs last, so V_SMERE_HOD_RUC = True wins; the message below is
         ' still shown.
         If ZHODA_VLAVO = POCET - 1 Then
             CHYBA_VSTUPU = CHYBA_VSTUPU + 1
             VYSTUP.PROTISMER_HOD_RUC = False
-            VYSTUP.AD = True
+            VYSTUP.V_SMERE_HOD_RUC = True
         End If
 
         If CHYBA_VSTUPU = 0 Then
@@ -237,7 +237,7 @@ Partial Public Class Form1
         ' Show is non-modal, so the lines below run while the window is already open.
         Form_vlastnosti_interpolacie_rovnych_360.Show()
 
-        ' Cleared on every open, so OBNOV_INTERPOLACIE_360 does nothing until a circle is defined
+        ' Cleared on every open, so OBNOV_INTERPOLACIU_360 does nothing until a circle is defined
         ' again; the redraw after it therefore runs without the old circle.
         VLASTNOSTI_INTERPOLACIE_OBLUKU_ROVNY_360_KRUZNICA_DEFINOVANA = False
 

@@ -98,12 +98,10 @@ Partial Public Class Form1
                         Dim L2_10 As USECKA
                         L2_10 = KOLMICA(NORMALA, True, False, False, False, False, False, PARAMETRE_NABEHU_VYBEHU.POLOMER, , 1)
 
-                        Dim uu As Double
                         Dim aktualny_uhol As Double
                         ' The angle is taken with L2_10's end passed first. L then starts at that
                         ' end, turned by UHOL from this angle.
-                        uu = uhol_vektora_v_rovine360(L2_10.X2, L2_10.Y2, L2_10.X1, L2_10.Y1)
-                        aktualny_uhol = uu
+                        aktualny_uhol = uhol_vektora_v_rovine360(L2_10.X2, L2_10.Y2, L2_10.X1, L2_10.Y1)
 
                         Dim L As USECKA
                         L.X1 = L2_10.X2
@@ -159,11 +157,11 @@ Partial Public Class Form1
                         ' is the opposite point on the arc.
                         VYSLEDOK.C.C_START_P = PARAMETER_L_X1Y1(VYSLEDOK.L_NABEH)
                         VYSLEDOK.C.C_END_P = OPACNY_BOD_VYBERU_K(VYSLEDOK.C.C_START_P, VYSLEDOK.C.C)
-                        ' G02 needs ad True and PROTISMER_HOD_RUC False, and G03 needs the
+                        ' G02 needs V_SMERE_HOD_RUC True and PROTISMER_HOD_RUC False, and G03 needs the
                         ' reverse. When both flags are equal neither line fires and
                         ' TYP_INTERPOLACIE stays unset.
-                        If INTERPOLACIA_SMER_HOD_RUC(VYSLEDOK.C.C, VYSLEDOK.C.C_START_P, VYSLEDOK.C.C_END_P).ad = True And INTERPOLACIA_SMER_HOD_RUC(VYSLEDOK.C.C, VYSLEDOK.C.C_START_P, VYSLEDOK.C.C_END_P).PROTISMER_HOD_RUC = False Then VYSLEDOK.C.TYP_INTERPOLACIE = "G02"
-                        If INTERPOLACIA_SMER_HOD_RUC(VYSLEDOK.C.C, VYSLEDOK.C.C_START_P, VYSLEDOK.C.C_END_P).ad = False And INTERPOLACIA_SMER_HOD_RUC(VYSLEDOK.C.C, VYSLEDOK.C.C_START_P, VYSLEDOK.C.C_END_P).PROTISMER_HOD_RUC = True Then VYSLEDOK.C.TYP_INTERPOLACIE = "G03"
+                        If INTERPOLACIA_SMER_HOD_RUC(VYSLEDOK.C.C, VYSLEDOK.C.C_START_P, VYSLEDOK.C.C_END_P).V_SMERE_HOD_RUC = True And INTERPOLACIA_SMER_HOD_RUC(VYSLEDOK.C.C, VYSLEDOK.C.C_START_P, VYSLEDOK.C.C_END_P).PROTISMER_HOD_RUC = False Then VYSLEDOK.C.TYP_INTERPOLACIE = "G02"
+                        If INTERPOLACIA_SMER_HOD_RUC(VYSLEDOK.C.C, VYSLEDOK.C.C_START_P, VYSLEDOK.C.C_END_P).V_SMERE_HOD_RUC = False And INTERPOLACIA_SMER_HOD_RUC(VYSLEDOK.C.C, VYSLEDOK.C.C_START_P, VYSLEDOK.C.C_END_P).PROTISMER_HOD_RUC = True Then VYSLEDOK.C.TYP_INTERPOLACIE = "G03"
 
 
                         VYSLEDOK.L_NABEH = PREVRAT_PRIAMKU(VYSLEDOK.L_NABEH)
@@ -187,10 +185,8 @@ Partial Public Class Form1
                         Dim L2_10 As USECKA
                         L2_10 = KOLMICA(NORMALA, True, False, False, False, False, False, PARAMETRE_NABEHU_VYBEHU.POLOMER)
 
-                        Dim uu As Double
                         Dim aktualny_uhol As Double
-                        uu = uhol_vektora_v_rovine360(L2_10.X2, L2_10.Y2, L2_10.X1, L2_10.Y1)
-                        aktualny_uhol = uu
+                        aktualny_uhol = uhol_vektora_v_rovine360(L2_10.X2, L2_10.Y2, L2_10.X1, L2_10.Y1)
 
                         Dim L As USECKA
                         L.X1 = L2_10.X2
@@ -231,8 +227,8 @@ Partial Public Class Form1
                         ' and the start is derived from it.
                         VYSLEDOK.C.C_END_P = PARAMETER_L_X1Y1(VYSLEDOK.L_NABEH)
                         VYSLEDOK.C.C_START_P = OPACNY_BOD_VYBERU_K(VYSLEDOK.C.C_END_P, VYSLEDOK.C.C)
-                        If INTERPOLACIA_SMER_HOD_RUC(VYSLEDOK.C.C, VYSLEDOK.C.C_START_P, VYSLEDOK.C.C_END_P).ad = True And INTERPOLACIA_SMER_HOD_RUC(VYSLEDOK.C.C, VYSLEDOK.C.C_START_P, VYSLEDOK.C.C_END_P).PROTISMER_HOD_RUC = False Then VYSLEDOK.C.TYP_INTERPOLACIE = "G02"
-                        If INTERPOLACIA_SMER_HOD_RUC(VYSLEDOK.C.C, VYSLEDOK.C.C_START_P, VYSLEDOK.C.C_END_P).ad = False And INTERPOLACIA_SMER_HOD_RUC(VYSLEDOK.C.C, VYSLEDOK.C.C_START_P, VYSLEDOK.C.C_END_P).PROTISMER_HOD_RUC = True Then VYSLEDOK.C.TYP_INTERPOLACIE = "G03"
+                        If INTERPOLACIA_SMER_HOD_RUC(VYSLEDOK.C.C, VYSLEDOK.C.C_START_P, VYSLEDOK.C.C_END_P).V_SMERE_HOD_RUC = True And INTERPOLACIA_SMER_HOD_RUC(VYSLEDOK.C.C, VYSLEDOK.C.C_START_P, VYSLEDOK.C.C_END_P).PROTISMER_HOD_RUC = False Then VYSLEDOK.C.TYP_INTERPOLACIE = "G02"
+                        If INTERPOLACIA_SMER_HOD_RUC(VYSLEDOK.C.C, VYSLEDOK.C.C_START_P, VYSLEDOK.C.C_END_P).V_SMERE_HOD_RUC = False And INTERPOLACIA_SMER_HOD_RUC(VYSLEDOK.C.C, VYSLEDOK.C.C_START_P, VYSLEDOK.C.C_END_P).PROTISMER_HOD_RUC = True Then VYSLEDOK.C.TYP_INTERPOLACIE = "G03"
 
                         ' An exit always cancels compensation with G40. Here the lead-in and
                         ' approach keep their direction.
@@ -246,10 +242,8 @@ Partial Public Class Form1
                         Dim L2_10 As USECKA
                         L2_10 = KOLMICA(NORMALA, True, False, False, False, False, False, PARAMETRE_NABEHU_VYBEHU.POLOMER)
 
-                        Dim uu As Double
                         Dim aktualny_uhol As Double
-                        uu = uhol_vektora_v_rovine360(L2_10.X2, L2_10.Y2, L2_10.X1, L2_10.Y1)
-                        aktualny_uhol = uu
+                        aktualny_uhol = uhol_vektora_v_rovine360(L2_10.X2, L2_10.Y2, L2_10.X1, L2_10.Y1)
 
                         Dim L As USECKA
                         L.X1 = L2_10.X2
@@ -289,8 +283,8 @@ Partial Public Class Form1
 
                         VYSLEDOK.C.C_START_P = PARAMETER_L_X1Y1(VYSLEDOK.L_NABEH)
                         VYSLEDOK.C.C_END_P = OPACNY_BOD_VYBERU_K(VYSLEDOK.C.C_START_P, VYSLEDOK.C.C)
-                        If INTERPOLACIA_SMER_HOD_RUC(VYSLEDOK.C.C, VYSLEDOK.C.C_START_P, VYSLEDOK.C.C_END_P).ad = True And INTERPOLACIA_SMER_HOD_RUC(VYSLEDOK.C.C, VYSLEDOK.C.C_START_P, VYSLEDOK.C.C_END_P).PROTISMER_HOD_RUC = False Then VYSLEDOK.C.TYP_INTERPOLACIE = "G02"
-                        If INTERPOLACIA_SMER_HOD_RUC(VYSLEDOK.C.C, VYSLEDOK.C.C_START_P, VYSLEDOK.C.C_END_P).ad = False And INTERPOLACIA_SMER_HOD_RUC(VYSLEDOK.C.C, VYSLEDOK.C.C_START_P, VYSLEDOK.C.C_END_P).PROTISMER_HOD_RUC = True Then VYSLEDOK.C.TYP_INTERPOLACIE = "G03"
+                        If INTERPOLACIA_SMER_HOD_RUC(VYSLEDOK.C.C, VYSLEDOK.C.C_START_P, VYSLEDOK.C.C_END_P).V_SMERE_HOD_RUC = True And INTERPOLACIA_SMER_HOD_RUC(VYSLEDOK.C.C, VYSLEDOK.C.C_START_P, VYSLEDOK.C.C_END_P).PROTISMER_HOD_RUC = False Then VYSLEDOK.C.TYP_INTERPOLACIE = "G02"
+                        If INTERPOLACIA_SMER_HOD_RUC(VYSLEDOK.C.C, VYSLEDOK.C.C_START_P, VYSLEDOK.C.C_END_P).V_SMERE_HOD_RUC = False And INTERPOLACIA_SMER_HOD_RUC(VYSLEDOK.C.C, VYSLEDOK.C.C_START_P, VYSLEDOK.C.C_END_P).PROTISMER_HOD_RUC = True Then VYSLEDOK.C.TYP_INTERPOLACIE = "G03"
 
 
                         VYSLEDOK.L_NABEH = PREVRAT_PRIAMKU(VYSLEDOK.L_NABEH)
@@ -310,10 +304,8 @@ Partial Public Class Form1
                         Dim L2_10 As USECKA
                         L2_10 = KOLMICA(NORMALA, True, False, False, False, False, False, PARAMETRE_NABEHU_VYBEHU.POLOMER, , 1)
 
-                        Dim uu As Double
                         Dim aktualny_uhol As Double
-                        uu = uhol_vektora_v_rovine360(L2_10.X2, L2_10.Y2, L2_10.X1, L2_10.Y1)
-                        aktualny_uhol = uu
+                        aktualny_uhol = uhol_vektora_v_rovine360(L2_10.X2, L2_10.Y2, L2_10.X1, L2_10.Y1)
 
                         Dim L As USECKA
                         L.X1 = L2_10.X2
@@ -352,8 +344,8 @@ Partial Public Class Form1
 
                         VYSLEDOK.C.C_END_P = PARAMETER_L_X1Y1(VYSLEDOK.L_NABEH)
                         VYSLEDOK.C.C_START_P = OPACNY_BOD_VYBERU_K(VYSLEDOK.C.C_END_P, VYSLEDOK.C.C)
-                        If INTERPOLACIA_SMER_HOD_RUC(VYSLEDOK.C.C, VYSLEDOK.C.C_START_P, VYSLEDOK.C.C_END_P).ad = True And INTERPOLACIA_SMER_HOD_RUC(VYSLEDOK.C.C, VYSLEDOK.C.C_START_P, VYSLEDOK.C.C_END_P).PROTISMER_HOD_RUC = False Then VYSLEDOK.C.TYP_INTERPOLACIE = "G02"
-                        If INTERPOLACIA_SMER_HOD_RUC(VYSLEDOK.C.C, VYSLEDOK.C.C_START_P, VYSLEDOK.C.C_END_P).ad = False And INTERPOLACIA_SMER_HOD_RUC(VYSLEDOK.C.C, VYSLEDOK.C.C_START_P, VYSLEDOK.C.C_END_P).PROTISMER_HOD_RUC = True Then VYSLEDOK.C.TYP_INTERPOLACIE = "G03"
+                        If INTERPOLACIA_SMER_HOD_RUC(VYSLEDOK.C.C, VYSLEDOK.C.C_START_P, VYSLEDOK.C.C_END_P).V_SMERE_HOD_RUC = True And INTERPOLACIA_SMER_HOD_RUC(VYSLEDOK.C.C, VYSLEDOK.C.C_START_P, VYSLEDOK.C.C_END_P).PROTISMER_HOD_RUC = False Then VYSLEDOK.C.TYP_INTERPOLACIE = "G02"
+                        If INTERPOLACIA_SMER_HOD_RUC(VYSLEDOK.C.C, VYSLEDOK.C.C_START_P, VYSLEDOK.C.C_END_P).V_SMERE_HOD_RUC = False And INTERPOLACIA_SMER_HOD_RUC(VYSLEDOK.C.C, VYSLEDOK.C.C_START_P, VYSLEDOK.C.C_END_P).PROTISMER_HOD_RUC = True Then VYSLEDOK.C.TYP_INTERPOLACIE = "G03"
 
                         VYSLEDOK.KOREKCIA = "G40"
                 End Select

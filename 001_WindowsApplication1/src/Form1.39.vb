@@ -39,25 +39,25 @@ Partial Public Class Form1
         ' JE_PO_OBLUKU_DLHA_CESTA ends True only when the clockwise flag is set and the
         ' counter-clockwise flag is clear. Both set or both clear leave it False.
         ' INTERPOLACIA_SMER_HOD_RUC is called again for each flag read.
-        If INTERPOLACIA_SMER_HOD_RUC(X, START_P, END_P).PROZMERNE_HODIN_RUC_CLOCKWISE = True And INTERPOLACIA_SMER_HOD_RUC(X, START_P, END_P).PROTISMER_HOD_RUC = False Then
+        If INTERPOLACIA_SMER_HOD_RUC(X, START_P, END_P).V_SMERE_HOD_RUC = True And INTERPOLACIA_SMER_HOD_RUC(X, START_P, END_P).PROTISMER_HOD_RUC = False Then
             JE_PO_OBLUKU_DLHA_CESTA = True
         End If
-        If INTERPOLACIA_SMER_HOD_RUC(X, START_P, END_P).PROZMERNE_HODIN_RUC_CLOCKWISE = False And INTERPOLACIA_SMER_HOD_RUC(X, START_P, END_P).PROTISMER_HOD_RUC = True Then
+        If INTERPOLACIA_SMER_HOD_RUC(X, START_P, END_P).V_SMERE_HOD_RUC = False And INTERPOLACIA_SMER_HOD_RUC(X, START_P, END_P).PROTISMER_HOD_RUC = True Then
             JE_PO_OBLUKU_DLHA_CESTA = False
         End If
 
         Dim KOLMICA_Z_STREDU_KRUZNICE As USECKA
-        Dim CAS As Integer = 0
+        Dim TYP_KOLMICE As Integer = 0
 
-        ' CAS is 0 for the True case and 1 otherwise. It is the only KOLMICA argument that depends
+        ' TYP_KOLMICE is 0 for the True case and 1 otherwise. It is the only KOLMICA argument that depends
         ' on the arc's direction.
         If JE_PO_OBLUKU_DLHA_CESTA = True Then
-            CAS = 0
+            TYP_KOLMICE = 0
         End If
         If JE_PO_OBLUKU_DLHA_CESTA = False Then
-            CAS = 1
+            TYP_KOLMICE = 1
         End If
-        KOLMICA_Z_STREDU_KRUZNICE = KOLMICA(USECKA_X3STRED, False, True, False, False, False, False, 20, 0, CAS)
+        KOLMICA_Z_STREDU_KRUZNICE = KOLMICA(USECKA_X3STRED, False, True, False, False, False, False, 20, 0, TYP_KOLMICE)
 
         Dim ROTACIA_SIPKY As Double
         ' The heading uses the same angle units as the 120 offsets below.
