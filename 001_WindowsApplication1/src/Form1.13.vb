@@ -115,11 +115,11 @@ Partial Public Class Form1
         Dim DLZKA As Double
         DLZKA = DLZKA_USECKY(K1.X, K1.Y, K2.X, K2.Y)
 
-        Dim PLNY As Double
-        Dim MEN As Double
+        Dim MENSI_POLOMER As Double
+        Dim VACSI_POLOMER As Double
         Dim U1 As Double
-        Dim __K1 As KRUH
-        Dim _K2 As KRUH
+        Dim MENSIA_KRUZNICA As KRUH
+        Dim VACSIA_KRUZNICA As KRUH
         ' External tangency: the centre distance equals the radius sum within 0.001. This
         ' gives one point, B1, at K1.Polomer from K1's centre along B1_UHOL_KU_B2.
         If DVE_HODNOTY_ROVNOST(DLZKA, K1.Polomer + K2.Polomer, 0.001) = True Then
@@ -149,31 +149,30 @@ Partial Public Class Form1
             B2.Uhol = 0
             B2.FARBA = Color.Black
         Else
-            ' PLNY holds the smaller radius and __K1 the smaller circle, while MEN and _K2
-            ' hold the larger. With equal radii K2 is taken as the smaller.
+            ' With equal radii K2 is taken as the smaller.
             If K1.Polomer < K2.Polomer Then
-                PLNY = K1.Polomer
-                MEN = K2.Polomer
-                __K1 = K1
-                _K2 = K2
+                MENSI_POLOMER = K1.Polomer
+                VACSI_POLOMER = K2.Polomer
+                MENSIA_KRUZNICA = K1
+                VACSIA_KRUZNICA = K2
             Else
-                PLNY = K2.Polomer
-                MEN = K1.Polomer
-                __K1 = K2
-                _K2 = K1
+                MENSI_POLOMER = K2.Polomer
+                VACSI_POLOMER = K1.Polomer
+                MENSIA_KRUZNICA = K2
+                VACSIA_KRUZNICA = K1
             End If
             ' Internal tangency: the smaller radius plus the centre distance equals the larger
             ' radius within 0.001, so the circles touch from inside at one point.
-            If DVE_HODNOTY_ROVNOST(PLNY + DLZKA, MEN, 0.001) = True Then
+            If DVE_HODNOTY_ROVNOST(MENSI_POLOMER + DLZKA, VACSI_POLOMER, 0.001) = True Then
                 'JEDEN BOD LEBO SU VEDLA SEBA---------------------------------------------------------
                 PRIESECNIK_KRUZNICE.EXISTUJE_PRIESECNIK = True
                 PRIESECNIK_KRUZNICE.EXISTUJE_IBA_JEDEN_PRIESECNIK = True
                 PRIESECNIK_KRUZNICE.EXISTUJU_DVA_PRIESECNIKY = False
-                U1 = uhol_vektora_v_rovine360(_K2.X, _K2.Y, __K1.X, __K1.Y)
+                U1 = uhol_vektora_v_rovine360(VACSIA_KRUZNICA.X, VACSIA_KRUZNICA.Y, MENSIA_KRUZNICA.X, MENSIA_KRUZNICA.Y)
                 ' The point is measured from the larger centre toward the smaller one, at
-                ' DLZKA + PLNY, which by the test above equals the larger radius.
-                B1.X = _K2.X + COS_ALFA_ZMENENY(U1, DLZKA + PLNY)
-                B1.Y = _K2.Y + SIN_ALFA_ZMENENY(U1, DLZKA + PLNY)
+                ' DLZKA + MENSI_POLOMER, which by the test above equals the larger radius.
+                B1.X = VACSIA_KRUZNICA.X + COS_ALFA_ZMENENY(U1, DLZKA + MENSI_POLOMER)
+                B1.Y = VACSIA_KRUZNICA.Y + SIN_ALFA_ZMENENY(U1, DLZKA + MENSI_POLOMER)
                 B1.Popis = "[" & K1.nazov & "];[" & K2.nazov & "]"
                 B1.X_Posun = 0
                 B1.Y_Posun = 0
@@ -189,7 +188,7 @@ Partial Public Class Form1
                 B2.Mierka = 1
                 B2.Uhol = 0
                 B2.FARBA = Color.Black
-            ElseIf DLZKA < K1.Polomer + K2.Polomer And DLZKA > MEN - PLNY Then
+            ElseIf DLZKA < K1.Polomer + K2.Polomer And DLZKA > VACSI_POLOMER - MENSI_POLOMER Then
                 PRIESECNIK_KRUZNICE.EXISTUJE_PRIESECNIK = True
                 PRIESECNIK_KRUZNICE.EXISTUJE_IBA_JEDEN_PRIESECNIK = False
                 PRIESECNIK_KRUZNICE.EXISTUJU_DVA_PRIESECNIKY = True

@@ -26,22 +26,22 @@ Partial Public Class Form1
         Dim X() As B
         ' X refers to the caller's array, not a copy.
         X = BOD
-1:      Dim iLoopC1 As Boolean = False
-        Dim iPosID1 As Integer = 0
+1:      Dim NASIEL_DUPLIKAT As Boolean = False
+        Dim INDEX_DUPLIKATU As Integer = 0
         For i = 0 To X.Length - 1
             For j = 0 To X.Length - 1
                 If i = j Then
                 Else
                     If BODY_POROVNAJ_CI_SU_V_TOLERNACII(X(i), X(j), PRESNOST_X_Y) = True Then
-                        iPosID1 = i
-                        iLoopC1 = True
+                        INDEX_DUPLIKATU = i
+                        NASIEL_DUPLIKAT = True
                         GoTo 2
                     End If
                 End If
             Next j
         Next i
-2:      If iLoopC1 = True Then
-            X = VYMAZ_BOD_NA_INDEXE(X, iPosID1)
+2:      If NASIEL_DUPLIKAT = True Then
+            X = VYMAZ_BOD_NA_INDEXE(X, INDEX_DUPLIKATU)
             GoTo 1
         End If
         Return X
@@ -164,22 +164,22 @@ Partial Public Class Form1
     ''' restarts.
     ''' </summary>
     Public Function ODSTRAN_DUPLICITNE_DOUBLE(ByVal X() As Double, ByVal PRESNOST As Double) As Double()
-1:      Dim iLoopC1 As Boolean = False
-        Dim iPosID1 As Integer = 0
+1:      Dim NASIEL_DUPLIKAT As Boolean = False
+        Dim INDEX_DUPLIKATU As Integer = 0
         For i = 0 To X.Length - 1
             For j = 0 To X.Length - 1
                 If i = j Then
                 Else
                     If DVE_HODNOTY_ROVNOST(X(i), X(j), PRESNOST) = True Then
-                        iPosID1 = i
-                        iLoopC1 = True
+                        INDEX_DUPLIKATU = i
+                        NASIEL_DUPLIKAT = True
                         GoTo 2
                     End If
                 End If
             Next j
         Next i
-2:      If iLoopC1 = True Then
-            X = VYMAZ_DOUBLE_NA_INDEXE(X, iPosID1)
+2:      If NASIEL_DUPLIKAT = True Then
+            X = VYMAZ_DOUBLE_NA_INDEXE(X, INDEX_DUPLIKATU)
             GoTo 1
         End If
         Return X

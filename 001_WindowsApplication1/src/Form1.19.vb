@@ -25,10 +25,10 @@ Partial Public Class Form1
     ''' </summary>
     Function ZRAZ_HRANU(ByVal L1 As USECKA, ByVal L2 As USECKA, ByVal DLZKA As Double, ByVal DLZKA2 As Double, ByVal UHOL As Double, ByVal TYP_HRANY As Integer) As VYSLEDOK_ZRAZENIA
         ' When no block below matches, only the names and PRIESECIK are filled in.
-        Dim Var_V As VYSLEDOK_ZRAZENIA
-        Var_V.L1.Nazov = "VYSL" : Var_V.L2.Nazov = "VYSL" : Var_V.ZRAZENIE.Nazov = "VYSL"
+        Dim VYSLEDOK As VYSLEDOK_ZRAZENIA
+        VYSLEDOK.L1.Nazov = "VYSL" : VYSLEDOK.L2.Nazov = "VYSL" : VYSLEDOK.ZRAZENIE.Nazov = "VYSL"
         Dim PRIESECIK As B = priesecnik(L1, L2)                                                 'Priesecik hran
-        Var_V.PRIESECIK = PRIESECIK
+        VYSLEDOK.PRIESECIK = PRIESECIK
 
         Dim L1_VEC As USECKA
         ' L1_VEC starts at the intersection and ends at whichever endpoint of L1 lies farther from
@@ -87,7 +87,7 @@ Partial Public Class Form1
 
             ' Each trimmed line runs from its kept far endpoint to the new chamfer point, so the
             ' chamfer point is X2 in every mode.
-            With Var_V.L1
+            With VYSLEDOK.L1
                 .Nazov = L1.Nazov
                 .X1 = L1_VEC.X2
                 .Y1 = L1_VEC.Y2
@@ -113,7 +113,7 @@ Partial Public Class Form1
             Dim POMOCNA_VELICINA As Double = Math.Sin(STUPNE_NA_RADIANY(UHOL)) * DLZKA
             Dim DLZKA2_VYPOCITANA As Double = POMOCNA_VELICINA / Math.Sin(STUPNE_NA_RADIANY(GAMMA))
 
-            With Var_V.L2
+            With VYSLEDOK.L2
                 .Nazov = L2.Nazov
                 .X1 = L2_VEC.X2
                 .Y1 = L2_VEC.Y2
@@ -126,12 +126,12 @@ Partial Public Class Form1
             End With
 
             ' The chamfer segment joins the two new line ends, starting at the L1 end.
-            With Var_V.ZRAZENIE
+            With VYSLEDOK.ZRAZENIE
                 .Nazov = "ZRAZENIE"
-                .X1 = Var_V.L1.X2
-                .Y1 = Var_V.L1.Y2
-                .X2 = Var_V.L2.X2
-                .Y2 = Var_V.L2.Y2
+                .X1 = VYSLEDOK.L1.X2
+                .Y1 = VYSLEDOK.L1.Y2
+                .X2 = VYSLEDOK.L2.X2
+                .Y2 = VYSLEDOK.L2.Y2
                 .FARBA = L1.FARBA
                 .Hrubka_Ciary = L1.Hrubka_Ciary
                 .KOTVA = L1.KOTVA
@@ -144,18 +144,18 @@ Partial Public Class Form1
             ' others. It is placed at the end where UHOL is measured and labeled with
             ' ZRAZENIE_HRANY_UDALOST.UHOL to two decimals.
             ZNACKA_BODU(0).BOD.Popis = "A"
-            ZNACKA_BODU(0).BOD.X = Var_V.ZRAZENIE.X1
-            ZNACKA_BODU(0).BOD.Y = Var_V.ZRAZENIE.Y1
+            ZNACKA_BODU(0).BOD.X = VYSLEDOK.ZRAZENIE.X1
+            ZNACKA_BODU(0).BOD.Y = VYSLEDOK.ZRAZENIE.Y1
             ZNACKA_BODU(0).KOMENTAR = FormatNumber(ZRAZENIE_HRANY_UDALOST.UHOL, 2) & "°"
             ZNACKA_BODU(0).RADIUS = 100
-            ZNACKA_BODU(0).UHOL = uhol_vektora_v_rovine360(Var_V.ZRAZENIE.X2, Var_V.ZRAZENIE.Y2, Var_V.ZRAZENIE.X1, Var_V.ZRAZENIE.Y1)
+            ZNACKA_BODU(0).UHOL = uhol_vektora_v_rovine360(VYSLEDOK.ZRAZENIE.X2, VYSLEDOK.ZRAZENIE.Y2, VYSLEDOK.ZRAZENIE.X1, VYSLEDOK.ZRAZENIE.Y1)
 
         End If
 
         '---------------------------------------------------------------------ZRAZENIE PO + DLZKA +UHOL---------------------------------------------------
 
         If TYP_HRANY = 3 Then
-            With Var_V.L2
+            With VYSLEDOK.L2
                 .Nazov = L2.Nazov
                 .X1 = L2_VEC.X2
                 .Y1 = L2_VEC.Y2
@@ -177,7 +177,7 @@ Partial Public Class Form1
             Dim POMOCNA_VELICINA As Double = Math.Sin(STUPNE_NA_RADIANY(UHOL)) * DLZKA
             Dim DLZKA2_VYPOCITANA As Double = POMOCNA_VELICINA / Math.Sin(STUPNE_NA_RADIANY(GAMMA))
 
-            With Var_V.L1
+            With VYSLEDOK.L1
                 .Nazov = L1.Nazov
                 .X1 = L1_VEC.X2
                 .Y1 = L1_VEC.Y2
@@ -189,12 +189,12 @@ Partial Public Class Form1
                 .Typ_Ciary = L1.Typ_Ciary
             End With
 
-            With Var_V.ZRAZENIE
+            With VYSLEDOK.ZRAZENIE
                 .Nazov = "ZRAZENIE"
-                .X1 = Var_V.L2.X2
-                .Y1 = Var_V.L2.Y2
-                .X2 = Var_V.L1.X2
-                .Y2 = Var_V.L1.Y2
+                .X1 = VYSLEDOK.L2.X2
+                .Y1 = VYSLEDOK.L2.Y2
+                .X2 = VYSLEDOK.L1.X2
+                .Y2 = VYSLEDOK.L1.Y2
                 .FARBA = L1.FARBA
                 .Hrubka_Ciary = L1.Hrubka_Ciary
                 .KOTVA = L1.KOTVA
@@ -204,11 +204,11 @@ Partial Public Class Form1
             'ZNACKA BODU//////////////
             ReDim Preserve ZNACKA_BODU(0 To 0)
             ZNACKA_BODU(0).BOD.Popis = "A"
-            ZNACKA_BODU(0).BOD.X = Var_V.ZRAZENIE.X1
-            ZNACKA_BODU(0).BOD.Y = Var_V.ZRAZENIE.Y1
+            ZNACKA_BODU(0).BOD.X = VYSLEDOK.ZRAZENIE.X1
+            ZNACKA_BODU(0).BOD.Y = VYSLEDOK.ZRAZENIE.Y1
             ZNACKA_BODU(0).KOMENTAR = FormatNumber(ZRAZENIE_HRANY_UDALOST.UHOL, 2) & "°"
             ZNACKA_BODU(0).RADIUS = 100
-            ZNACKA_BODU(0).UHOL = uhol_vektora_v_rovine360(Var_V.ZRAZENIE.X2, Var_V.ZRAZENIE.Y2, Var_V.ZRAZENIE.X1, Var_V.ZRAZENIE.Y1)
+            ZNACKA_BODU(0).UHOL = uhol_vektora_v_rovine360(VYSLEDOK.ZRAZENIE.X2, VYSLEDOK.ZRAZENIE.Y2, VYSLEDOK.ZRAZENIE.X1, VYSLEDOK.ZRAZENIE.Y1)
 
         End If
         '--------------------------------------------------------------------------------  ZRAZENIE   PRE   PPS ---------------------------
@@ -239,7 +239,7 @@ Partial Public Class Form1
 
             '-----------------------------------------------------------------------------------NOVE HRANY PRE PPS
 
-            With Var_V.L2
+            With VYSLEDOK.L2
                 .Nazov = L2.Nazov
                 .X1 = L2_VEC.X2
                 .Y1 = L2_VEC.Y2
@@ -255,7 +255,7 @@ Partial Public Class Form1
             ' side along L1. With the numbers above, sqrt(100 + 25 − 2·10·5·0.5) ≈ 8.66.
             Dim x As Double = Math.Sqrt(Math.Pow(DLZKA, 2) + Math.Pow(A_ZRAZ, 2) - (2 * DLZKA * A_ZRAZ * Math.Cos(STUPNE_NA_RADIANY(GAMMA))))
 
-            With Var_V.L1
+            With VYSLEDOK.L1
                 .Nazov = L1.Nazov
                 .X1 = L1_VEC.X2
                 .Y1 = L1_VEC.Y2
@@ -266,12 +266,12 @@ Partial Public Class Form1
                 .KOTVA = L1.KOTVA
                 .Typ_Ciary = L1.Typ_Ciary
             End With
-            With Var_V.ZRAZENIE
+            With VYSLEDOK.ZRAZENIE
                 .Nazov = "ZRAZENIE"
-                .X1 = Var_V.L1.X2
-                .Y1 = Var_V.L1.Y2
-                .X2 = Var_V.L2.X2
-                .Y2 = Var_V.L2.Y2
+                .X1 = VYSLEDOK.L1.X2
+                .Y1 = VYSLEDOK.L1.Y2
+                .X2 = VYSLEDOK.L2.X2
+                .Y2 = VYSLEDOK.L2.Y2
                 .FARBA = L1.FARBA
                 .Hrubka_Ciary = L1.Hrubka_Ciary
                 .KOTVA = L1.KOTVA
@@ -281,11 +281,11 @@ Partial Public Class Form1
             'ZNACKA BODU//////////////
             ReDim Preserve ZNACKA_BODU(0 To 0)
             ZNACKA_BODU(0).BOD.Popis = "A"
-            ZNACKA_BODU(0).BOD.X = Var_V.ZRAZENIE.X1
-            ZNACKA_BODU(0).BOD.Y = Var_V.ZRAZENIE.Y1
+            ZNACKA_BODU(0).BOD.X = VYSLEDOK.ZRAZENIE.X1
+            ZNACKA_BODU(0).BOD.Y = VYSLEDOK.ZRAZENIE.Y1
             ZNACKA_BODU(0).KOMENTAR = FormatNumber(ZRAZENIE_HRANY_UDALOST.UHOL, 2) & "°"
             ZNACKA_BODU(0).RADIUS = 100
-            ZNACKA_BODU(0).UHOL = uhol_vektora_v_rovine360(Var_V.ZRAZENIE.X2, Var_V.ZRAZENIE.Y2, Var_V.ZRAZENIE.X1, Var_V.ZRAZENIE.Y1)
+            ZNACKA_BODU(0).UHOL = uhol_vektora_v_rovine360(VYSLEDOK.ZRAZENIE.X2, VYSLEDOK.ZRAZENIE.Y2, VYSLEDOK.ZRAZENIE.X1, VYSLEDOK.ZRAZENIE.Y1)
 
         End If
         '-------------------------------------------------------------------------------VELKE   PPS-----------------------
@@ -311,7 +311,7 @@ Partial Public Class Form1
             A_ZRAZ = Math.Sin(STUPNE_NA_RADIANY(90)) * (ZRAZ_H / Math.Sin(STUPNE_NA_RADIANY(OMEGA2)))
 
 
-            With Var_V.L1
+            With VYSLEDOK.L1
                 .Nazov = L1.Nazov
                 .X1 = L1_VEC.X2
                 .Y1 = L1_VEC.Y2
@@ -324,7 +324,7 @@ Partial Public Class Form1
             End With
 
             Dim x As Double = Math.Sqrt(Math.Pow(DLZKA, 2) + Math.Pow(A_ZRAZ, 2) - (2 * DLZKA * A_ZRAZ * Math.Cos(STUPNE_NA_RADIANY(GAMMA))))
-            With Var_V.L2
+            With VYSLEDOK.L2
                 .Nazov = L2.Nazov
                 .X1 = L2_VEC.X2
                 .Y1 = L2_VEC.Y2
@@ -335,12 +335,12 @@ Partial Public Class Form1
                 .KOTVA = L2.KOTVA
                 .Typ_Ciary = L2.Typ_Ciary
             End With
-            With Var_V.ZRAZENIE
+            With VYSLEDOK.ZRAZENIE
                 .Nazov = "ZRAZENIE"
-                .X1 = Var_V.L1.X2
-                .Y1 = Var_V.L1.Y2
-                .X2 = Var_V.L2.X2
-                .Y2 = Var_V.L2.Y2
+                .X1 = VYSLEDOK.L1.X2
+                .Y1 = VYSLEDOK.L1.Y2
+                .X2 = VYSLEDOK.L2.X2
+                .Y2 = VYSLEDOK.L2.Y2
                 .FARBA = L1.FARBA
                 .Hrubka_Ciary = L1.Hrubka_Ciary
                 .KOTVA = L1.KOTVA
@@ -352,11 +352,11 @@ Partial Public Class Form1
             ZNACKA_BODU(0).BOD.Popis = "A"
             ' The marker sits on the L2 end of the chamfer, where UHOL is measured in this mode.
             ' Its angle runs from X1 toward X2, the reverse of the other modes.
-            ZNACKA_BODU(0).BOD.X = Var_V.ZRAZENIE.X2
-            ZNACKA_BODU(0).BOD.Y = Var_V.ZRAZENIE.Y2
+            ZNACKA_BODU(0).BOD.X = VYSLEDOK.ZRAZENIE.X2
+            ZNACKA_BODU(0).BOD.Y = VYSLEDOK.ZRAZENIE.Y2
             ZNACKA_BODU(0).KOMENTAR = FormatNumber(ZRAZENIE_HRANY_UDALOST.UHOL, 2) & "°"
             ZNACKA_BODU(0).RADIUS = 100
-            ZNACKA_BODU(0).UHOL = uhol_vektora_v_rovine360(Var_V.ZRAZENIE.X1, Var_V.ZRAZENIE.Y1, Var_V.ZRAZENIE.X2, Var_V.ZRAZENIE.Y2)
+            ZNACKA_BODU(0).UHOL = uhol_vektora_v_rovine360(VYSLEDOK.ZRAZENIE.X1, VYSLEDOK.ZRAZENIE.Y1, VYSLEDOK.ZRAZENIE.X2, VYSLEDOK.ZRAZENIE.Y2)
         End If
         '-----------------------------------------------------------------------   ZRAZENIE PRE    KOMOD  A  PRIMKA--------------------------------------------------------KOD
 
@@ -367,7 +367,7 @@ Partial Public Class Form1
             ' and the marker array is emptied.
             L1_K1 = DLZKA
             L2_K1 = DLZKA2
-            With Var_V.L1
+            With VYSLEDOK.L1
                 .Nazov = L1.Nazov
                 .X1 = L1_VEC.X2
                 .Y1 = L1_VEC.Y2
@@ -378,7 +378,7 @@ Partial Public Class Form1
                 .KOTVA = L1.KOTVA
                 .Typ_Ciary = L1.Typ_Ciary
             End With
-            With Var_V.L2
+            With VYSLEDOK.L2
                 .Nazov = L2.Nazov
                 .X1 = L2_VEC.X2
                 .Y1 = L2_VEC.Y2
@@ -390,12 +390,12 @@ Partial Public Class Form1
                 .Typ_Ciary = L2.Typ_Ciary
             End With
 
-            With Var_V.ZRAZENIE
+            With VYSLEDOK.ZRAZENIE
                 .Nazov = "ZRAZENIE"
-                .X1 = Var_V.L1.X2
-                .Y1 = Var_V.L1.Y2
-                .X2 = Var_V.L2.X2
-                .Y2 = Var_V.L2.Y2
+                .X1 = VYSLEDOK.L1.X2
+                .Y1 = VYSLEDOK.L1.Y2
+                .X2 = VYSLEDOK.L2.X2
+                .Y2 = VYSLEDOK.L2.Y2
                 .FARBA = L1.FARBA
                 .Hrubka_Ciary = L1.Hrubka_Ciary
                 .KOTVA = L1.KOTVA
@@ -437,7 +437,7 @@ Partial Public Class Form1
 
             ' L1_K2 is NaN when DLZKA is shorter than DLZKA2·sin θ, because the square root is
             ' then taken of a negative number.
-            With Var_V.L1
+            With VYSLEDOK.L1
                 .Nazov = L1.Nazov
                 .X1 = L1_VEC.X2
                 .Y1 = L1_VEC.Y2
@@ -449,7 +449,7 @@ Partial Public Class Form1
                 .Typ_Ciary = L1.Typ_Ciary
             End With
 
-            With Var_V.L2
+            With VYSLEDOK.L2
                 .Nazov = L2.Nazov
                 .X1 = L2_VEC.X2
                 .Y1 = L2_VEC.Y2
@@ -462,12 +462,12 @@ Partial Public Class Form1
             End With
 
             '------------------------------------------ZRAZE OD NOVY CH HODNOT
-            With Var_V.ZRAZENIE
+            With VYSLEDOK.ZRAZENIE
                 .Nazov = "ZRAZENIE"
-                .X1 = Var_V.L1.X2
-                .Y1 = Var_V.L1.Y2
-                .X2 = Var_V.L2.X2
-                .Y2 = Var_V.L2.Y2
+                .X1 = VYSLEDOK.L1.X2
+                .Y1 = VYSLEDOK.L1.Y2
+                .X2 = VYSLEDOK.L2.X2
+                .Y2 = VYSLEDOK.L2.Y2
                 .FARBA = L1.FARBA
                 .Hrubka_Ciary = L1.Hrubka_Ciary
                 .KOTVA = L1.KOTVA
@@ -503,7 +503,7 @@ Partial Public Class Form1
             '----------------------------------------------------------NOVE HRANY PRE PRIAMKU A KRUH
             L1_K2 = Math.Sqrt(Math.Pow(L1_K1, 2) - Math.Pow(POMOCNA_VELICINA1, 2)) - ZRAZ_H
 
-            With Var_V.L1
+            With VYSLEDOK.L1
                 .Nazov = L1.Nazov
                 .X1 = L1_VEC.X2
                 .Y1 = L1_VEC.Y2
@@ -514,7 +514,7 @@ Partial Public Class Form1
                 .KOTVA = L1.KOTVA
                 .Typ_Ciary = L1.Typ_Ciary
             End With
-            With Var_V.L2
+            With VYSLEDOK.L2
                 .Nazov = "VYSLEDOK_L2"
                 .X1 = L2_VEC.X2
                 .Y1 = L2_VEC.Y2
@@ -530,12 +530,12 @@ Partial Public Class Form1
             'ZRAZENIE
 
 
-            With Var_V.ZRAZENIE
+            With VYSLEDOK.ZRAZENIE
                 .Nazov = "ZRAZENIE"
-                .X1 = Var_V.L1.X2
-                .Y1 = Var_V.L1.Y2
-                .X2 = Var_V.L2.X2
-                .Y2 = Var_V.L2.Y2
+                .X1 = VYSLEDOK.L1.X2
+                .Y1 = VYSLEDOK.L1.Y2
+                .X2 = VYSLEDOK.L2.X2
+                .Y2 = VYSLEDOK.L2.Y2
                 .FARBA = L1.FARBA
                 .Hrubka_Ciary = L1.Hrubka_Ciary
                 .KOTVA = L1.KOTVA
@@ -547,7 +547,7 @@ Partial Public Class Form1
 
             ReDim Preserve ZNACKA_BODU(0 To -1)
         End If
-        Return Var_V
+        Return VYSLEDOK
 
     End Function
     ''' <summary>

@@ -99,15 +99,15 @@ Partial Public Class Form1
     Public Sub VLOZ_BOD_ABS_ALFA(ByVal ABS As Double, ByVal ALFA As Double, ByVal FARBA As Color, ByVal POPIS As String)
         Dim RANDOM_NUMBER As Integer
         Dim DLZKA_RETAZCA_OSEM_CISIEL_s As Integer = 8
-        Dim DLZKA_RETAZCA_OSEM_CISIEL As Integer = BOD.Length
+        Dim INDEX_NOVEHO_BODU As Integer = BOD.Length
         ' Grows BOD by one, and the new slot's index is the old Length. BOD must not be Nothing.
-        ReDim Preserve BOD(DLZKA_RETAZCA_OSEM_CISIEL)
-        BOD(DLZKA_RETAZCA_OSEM_CISIEL).X = OTOC_ABS_ALFA_VLOZ(ABS, ALFA).X_new
-        BOD(DLZKA_RETAZCA_OSEM_CISIEL).Y = OTOC_ABS_ALFA_VLOZ(ABS, ALFA).Y_new
-        BOD(DLZKA_RETAZCA_OSEM_CISIEL).Popis = POPIS
-        BOD(DLZKA_RETAZCA_OSEM_CISIEL).FARBA = FARBA
-        BOD(DLZKA_RETAZCA_OSEM_CISIEL).Mierka = 1
-        BOD(DLZKA_RETAZCA_OSEM_CISIEL).Uhol = 0
+        ReDim Preserve BOD(INDEX_NOVEHO_BODU)
+        BOD(INDEX_NOVEHO_BODU).X = OTOC_ABS_ALFA_VLOZ(ABS, ALFA).X_new
+        BOD(INDEX_NOVEHO_BODU).Y = OTOC_ABS_ALFA_VLOZ(ABS, ALFA).Y_new
+        BOD(INDEX_NOVEHO_BODU).Popis = POPIS
+        BOD(INDEX_NOVEHO_BODU).FARBA = FARBA
+        BOD(INDEX_NOVEHO_BODU).Mierka = 1
+        BOD(INDEX_NOVEHO_BODU).Uhol = 0
         Dim OSEM_CISIEL_TAHACE_string_cislo As Integer
         Dim ZOZNAM_CISIEL(DLZKA_RETAZCA_OSEM_CISIEL_s - 1) As Integer
         For OSEM_CISIEL_TAHACE_string_cislo = 0 To ZOZNAM_CISIEL.Length - 1
@@ -119,8 +119,8 @@ Partial Public Class Form1
             ' Integer.
             RANDOM_NUMBER = RANDOM_NUMBER & ZOZNAM_CISIEL(OSEM_CISIEL_TAHACE_string_cislo)
         Next OSEM_CISIEL_TAHACE_string_cislo
-        BOD(DLZKA_RETAZCA_OSEM_CISIEL).ID = RANDOM_NUMBER
-        BOD(DLZKA_RETAZCA_OSEM_CISIEL).KOTVA = False
+        BOD(INDEX_NOVEHO_BODU).ID = RANDOM_NUMBER
+        BOD(INDEX_NOVEHO_BODU).KOTVA = False
         ' A duplicate ID is only reported; the new point stays in BOD.
         Dim KONTROLA_VSETKYCH_ID_VYSTUP = KONTROLA_VSETKYCH_ID(BOD, PRIAMKA, KRUZNICA)
         If KONTROLA_VSETKYCH_ID_VYSTUP.JE_CHYBA = True Then
@@ -477,25 +477,25 @@ Partial Public Class Form1
         Form6.ShowDialog()
     End Sub
     Public Sub NACITAJ_PRIAMKY_PRE_EKVIISTANTU_DO_RoSIRENYCH_USECIEK()
-        Dim ZENB(-1) As USECKA_ROZSIRENA_O_NORMALU
+        Dim ROZSIRENE_USECKY(-1) As USECKA_ROZSIRENA_O_NORMALU
         ' Entry i mirrors PRIAMKA(i), so indexes in the list Form6 receives match PRIAMKA. Every
         ' line starts inactive with both normal directions enabled.
-        ReDim Preserve ZENB(PRIAMKA.Length - 1)
+        ReDim Preserve ROZSIRENE_USECKY(PRIAMKA.Length - 1)
         Dim i As Integer
         For i = 0 To PRIAMKA.Length - 1
-            ZENB(i).X1 = PRIAMKA(i).X1
-            ZENB(i).Y1 = PRIAMKA(i).Y1
-            ZENB(i).X2 = PRIAMKA(i).X2
-            ZENB(i).Y2 = PRIAMKA(i).Y2
-            ZENB(i).Nazov = PRIAMKA(i).Nazov
-            ZENB(i).FARBA = PRIAMKA(i).FARBA
-            ZENB(i).Hrubka_Ciary = PRIAMKA(i).Hrubka_Ciary
-            ZENB(i).Typ_Ciary = PRIAMKA(i).Typ_Ciary
-            ZENB(i).AKTIVNY = False
-            ZENB(i).NORMALA.SMER_A = True
-            ZENB(i).NORMALA.SMER_B = True
+            ROZSIRENE_USECKY(i).X1 = PRIAMKA(i).X1
+            ROZSIRENE_USECKY(i).Y1 = PRIAMKA(i).Y1
+            ROZSIRENE_USECKY(i).X2 = PRIAMKA(i).X2
+            ROZSIRENE_USECKY(i).Y2 = PRIAMKA(i).Y2
+            ROZSIRENE_USECKY(i).Nazov = PRIAMKA(i).Nazov
+            ROZSIRENE_USECKY(i).FARBA = PRIAMKA(i).FARBA
+            ROZSIRENE_USECKY(i).Hrubka_Ciary = PRIAMKA(i).Hrubka_Ciary
+            ROZSIRENE_USECKY(i).Typ_Ciary = PRIAMKA(i).Typ_Ciary
+            ROZSIRENE_USECKY(i).AKTIVNY = False
+            ROZSIRENE_USECKY(i).NORMALA.SMER_A = True
+            ROZSIRENE_USECKY(i).NORMALA.SMER_B = True
         Next i
-        Form6.ZAPIS_ROZSIRENE(ZENB)
+        Form6.ZAPIS_ROZSIRENE(ROZSIRENE_USECKY)
     End Sub
 
     Public Function uhol_vektora_v_rovine(ByVal x1 As Double, ByVal y1 As Double, ByVal x2 As Double, ByVal y2 As Double) As Double

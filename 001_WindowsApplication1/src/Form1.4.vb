@@ -144,7 +144,7 @@ Partial Public Class Form1
 
         ' Set when this release ends a rotation, so the line, mirror, array and fillet blocks
         ' below ignore the same click.
-        Dim paquad As Boolean = False
+        Dim ROTACIA_UKONCENA As Boolean = False
         If e.Button = Windows.Forms.MouseButtons.Right Then
             If ROTACIA_ROTOVANIE = True Then
                 ROTACIA_ROTOVANIE = False
@@ -157,7 +157,7 @@ Partial Public Class Form1
                 POHLAD(INDEX_POHLADU).Y_Posun = S.Y - ROTACIA_POSUNUTIE_Y
 
 
-                paquad = True
+                ROTACIA_UKONCENA = True
                 ' History is saved after the view offsets are written, so the snapshot holds the
                 ' rotated view.
                 Call PROCEDURA_VYTVOR_HYSTORIU("Rotation wievport")
@@ -175,9 +175,9 @@ Partial Public Class Form1
         End If
 
         ' Commits the pending line chain. It is skipped when this same release ended a rotation
-        ' (paquad) or a drag, and while mirroring is active.
+        ' (ROTACIA_UKONCENA) or a drag, and while mirroring is active.
         If e.Button = Windows.Forms.MouseButtons.Right And MYS.PRAVE_TLACITKO_STLAC = False And ROTACIA_ROTOVANIE = False And KRESLENIE_USECKY_NX = True _
-            And paquad = False _
+            And ROTACIA_UKONCENA = False _
             And MYS.POSUVAM_KRESLENIE_PRIAMKA = False And ZRKADLENIE_PRVKOV = False Then
 
             If KRESLENIE_USECKY_NX_POLE.Length = 1 Then
@@ -233,7 +233,7 @@ Partial Public Class Form1
         End If
 
         If e.Button = Windows.Forms.MouseButtons.Right And ZRKADLENIE_PRVKOV = True And MYS.PRAVE_TLACITKO_STLAC = False _
-        And ROTACIA_ROTOVANIE = False And KRESLENIE_USECKY_NX = False And paquad = False And KRESLENIE_BODU = False And KRESLENIE_KRUZNICE = False Then
+        And ROTACIA_ROTOVANIE = False And KRESLENIE_USECKY_NX = False And ROTACIA_UKONCENA = False And KRESLENIE_BODU = False And KRESLENIE_KRUZNICE = False Then
 
 
             ' A release that ends a mirror drag only clears the drag flag and commits nothing.
@@ -325,7 +325,7 @@ Partial Public Class Form1
 
         ' Runs after the mirror block, which can set ZRKADLENIE_PRVKOV to False. A mirror commit
         ' therefore also lets this block run in the same release.
-        If e.Button = Windows.Forms.MouseButtons.Right And ZRKADLENIE_PRVKOV = False And MYS.PRAVE_TLACITKO_STLAC = False And ROTACIA_ROTOVANIE = False And KRESLENIE_USECKY_NX = False And paquad = False And _
+        If e.Button = Windows.Forms.MouseButtons.Right And ZRKADLENIE_PRVKOV = False And MYS.PRAVE_TLACITKO_STLAC = False And ROTACIA_ROTOVANIE = False And KRESLENIE_USECKY_NX = False And ROTACIA_UKONCENA = False And _
         KRESLENIE_BODU = False And KRESLENIE_KRUZNICE = False Then
 
             If MYS.POSUVAM_LINEARNE_POLE = True Then
@@ -417,7 +417,7 @@ Partial Public Class Form1
 
 
         ' Same guard as the linear array block, so both blocks are evaluated on one release.
-        If e.Button = Windows.Forms.MouseButtons.Right And ZRKADLENIE_PRVKOV = False And MYS.PRAVE_TLACITKO_STLAC = False And ROTACIA_ROTOVANIE = False And KRESLENIE_USECKY_NX = False And paquad = False And _
+        If e.Button = Windows.Forms.MouseButtons.Right And ZRKADLENIE_PRVKOV = False And MYS.PRAVE_TLACITKO_STLAC = False And ROTACIA_ROTOVANIE = False And KRESLENIE_USECKY_NX = False And ROTACIA_UKONCENA = False And _
         KRESLENIE_BODU = False And KRESLENIE_KRUZNICE = False Then
 
 

@@ -33,19 +33,20 @@ Partial Public Class Form1
 
 #Region "PANEL KEYBOARD EVENTS"
     Private Sub Panel1_PreviewKeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.PreviewKeyDownEventArgs) Handles Panel1.PreviewKeyDown
-        ' Y_BOOL marks that X or Y was pressed. X_BOOL tells which one: True for X, False for Y.
+        ' X_ALEBO_Y_STLACENE marks that X or Y was pressed. X_BOOL tells which one: True for X, False
+        ' for Y.
         Dim X_BOOL As Boolean = False
-        Dim Y_BOOL As Boolean = False
+        Dim X_ALEBO_Y_STLACENE As Boolean = False
         If e.KeyCode = Keys.X Then
             X_BOOL = True
-            Y_BOOL = True
+            X_ALEBO_Y_STLACENE = True
         End If
         If e.KeyCode = Keys.Y Then
             X_BOOL = False
-            Y_BOOL = True
+            X_ALEBO_Y_STLACENE = True
         End If
 
-        If Y_BOOL = True Then
+        If X_ALEBO_Y_STLACENE = True Then
 
             If KRESLENIE_BODU = True Then
 
