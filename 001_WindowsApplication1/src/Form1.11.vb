@@ -72,8 +72,7 @@ Partial Public Class Form1
         Dim B As Integer = KRESLENIE_KRUZNICE_KONTROLNY_SUCET(1)
         Dim C As Integer = KRESLENIE_KRUZNICE_KONTROLNY_SUCET(2)
         Dim D As Integer = KRESLENIE_KRUZNICE_KONTROLNY_SUCET(3)
-        Dim s As Integer = A + B + C + D
-        Return s
+        Return A + B + C + D
     End Function
     ''' <summary>
     ''' Steps back only from one state: circle mode on, phase 0 done, phase 1 not, radius defined,

@@ -279,16 +279,12 @@ Partial Public Class Form1
         Dim CITATEL As Double = (DLZKA ^ 2 + K1_POLOMER ^ 2 - K2_POLOMER ^ 2)
         Dim DELITEL As Double
         DELITEL = (2 * DLZKA * K1_POLOMER)
-        Dim KONECNY As Double = Math.Acos((CITATEL) / DELITEL) * (180 / Math.PI)
-
-        Return KONECNY
+        Return Math.Acos((CITATEL) / DELITEL) * (180 / Math.PI)
     End Function
 
     Function VYSKA_TROJUHOLNIKA_2K(ByVal UHOL, ByVal X) As Double
         'SIN(UHOL*PI/180)=SV
-        Dim VYSLEDOK As Double = SIN_ALFA_ZMENENY(UHOL, X)
-
-        Return VYSLEDOK
+        Return SIN_ALFA_ZMENENY(UHOL, X)
     End Function
 
     ''' <summary>
@@ -299,8 +295,7 @@ Partial Public Class Form1
         If UHOL < 0 Then
             UHOL = UHOL * -1
         End If
-        Dim VYSLEDOK As Double = 90 - UHOL
-        Return VYSLEDOK
+        Return 90 - UHOL
     End Function
 
     ''' <summary>
@@ -310,8 +305,7 @@ Partial Public Class Form1
     Function K1_VZDIALENOST(ByVal UHOL As Double, ByVal POLOMER_KRUZNICE As Double)
 
         'SIN(UHOL*PI/180)=VYSKA/K1.POLOMER
-        Dim VZDIALENOST As Double = POLOMER_KRUZNICE * Math.Sin(UHOL / 180 * Math.PI)
-        Return VZDIALENOST
+        Return POLOMER_KRUZNICE * Math.Sin(UHOL / 180 * Math.PI)
     End Function
 
     '...... ...            POSTOPNE PUSTANIE USECIEK PROTI SEBE POMOCOU MYSI------------------------------

@@ -377,13 +377,9 @@ Partial Public Class Form1
         Dim p2 As Double
         p1 = ((a * a) - (b * b)) / (a * a + b * b)
         p2 = (2 * a * b) / (a * a + b * b)
-        Dim pom As Double
-        Dim pom1 As Double
-        pom = (p1 * (POINT.X - L.X1) + p2 * (POINT.Y - L.Y1)) + L.X1
-        pom1 = (p2 * (POINT.X - L.X1) - p1 * (POINT.Y - L.Y1)) + L.Y1
         ZRKADLOVY_BOD.POPIS = PREKLAD_ZRKADLENIE_ZRKADLOVY_BOD
-        ZRKADLOVY_BOD.X = pom
-        ZRKADLOVY_BOD.Y = pom1
+        ZRKADLOVY_BOD.X = (p1 * (POINT.X - L.X1) + p2 * (POINT.Y - L.Y1)) + L.X1
+        ZRKADLOVY_BOD.Y = (p2 * (POINT.X - L.X1) - p1 * (POINT.Y - L.Y1)) + L.Y1
         ZRKADLOVY_BOD.FARBA = POINT.FARBA
     End Function
     Public Function ZRKADLOVA_PRIAMKA(ByVal PRIAMKA_PRE_ZRKADLENIE As USECKA, ByVal OSA_L As USECKA) As USECKA

@@ -561,8 +561,7 @@ Partial Public Class Form1
         SSUCIN = P1.X * P2.X + P1.Y * P2.Y
         MODUL_VECTORA_1 = Math.Sqrt(Math.Pow(P1.X, 2) + Math.Pow(P1.Y, 2))
         MODUL_VECTORA_2 = Math.Sqrt(Math.Pow(P2.X, 2) + Math.Pow(P2.Y, 2))
-        Dim UHOL As Double = Math.Acos(SSUCIN / (MODUL_VECTORA_1 * MODUL_VECTORA_2)) * 57.29577951308232
-        Return UHOL
+        Return Math.Acos(SSUCIN / (MODUL_VECTORA_1 * MODUL_VECTORA_2)) * 57.29577951308232
     End Function
     ''' <summary>
     ''' Degrees to radians; 90 gives π/2 ≈ 1.5708.

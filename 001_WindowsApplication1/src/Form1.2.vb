@@ -236,13 +236,10 @@ Partial Public Class Form1
         Py = (((x1 * y2 - y1 * x2) * (y3 - y4)) - ((y1 - y2) * (x3 * y4 - y3 * x4)))
         Dlz = ((x1 - x2) * (y3 - y4)) - ((y1 - y2) * (x3 - x4))
         Dim BODIK As B
-        Dim PX_out, PY_out As Double
         ' Parallel or coincident lines make Dlz zero. Double division then gives Infinity or NaN,
         ' not an exception.
-        PX_out = Px / Dlz
-        PY_out = Py / Dlz
-        BODIK.X = PX_out
-        BODIK.Y = PY_out
+        BODIK.X = Px / Dlz
+        BODIK.Y = Py / Dlz
         BODIK.X_Posun = 0
         BODIK.Y_Posun = 0
         BODIK.Uhol = 0
@@ -333,11 +330,8 @@ Partial Public Class Form1
         Py = (((L1.X1 * L1.Y2 - L1.Y1 * L1.X2) * (L2.Y1 - L2.Y2)) - ((L1.Y1 - L1.Y2) * ((L2.X1) * (L2.Y2) - (L2.Y1) * (L2.X2))))
         Dlz = ((L1.X1 - L1.X2) * (L2.Y1 - L2.Y2)) - ((L1.Y1 - L1.Y2) * (L2.X1 - L2.X2))
         Dim BODIK As B
-        Dim PX_out, PY_out As Double
-        PX_out = Px / Dlz
-        PY_out = Py / Dlz
-        BODIK.X = PX_out
-        BODIK.Y = PY_out
+        BODIK.X = Px / Dlz
+        BODIK.Y = Py / Dlz
         BODIK.Popis = "Priesecnik"
         BODIK.Uhol = 0
         BODIK.FARBA = Color.White
@@ -451,8 +445,7 @@ Partial Public Class Form1
 
     End Sub
     Public Function nacitaj_premennu_farba_kruh_do_bodu() As Color
-        Dim X As Color = farba_kruznice_pre_vlozenie
-        Return X
+        Return farba_kruznice_pre_vlozenie
     End Function
 
     Public Sub VLOZ_KRUZNICU_X_Y(ByVal X() As KRUH)

@@ -147,9 +147,7 @@ Partial Public Class Form1
 
 
     Public Sub NACITAJ_PRIAMKY()
-        Dim L As USECKA()
-        L = PRIAMKA
-        Form_vloz_usecky.ZAPIS(L)
+        Form_vloz_usecky.ZAPIS(PRIAMKA)
 
     End Sub
     Public RMPVU() As ZAOBLENY_ROH

@@ -465,14 +465,8 @@ Partial Public Class Form1
 
         Dim O As B
 
-        Dim X1 As Double = L.X1
-        Dim X2 As Double = L.X2
-        Dim Y1 As Double = L.Y1
-        Dim Y2 As Double = L.Y2
-
-
-        O.X = (X1 + X2) / 2
-        O.Y = (Y1 + Y2) / 2
+        O.X = (L.X1 + L.X2) / 2
+        O.Y = (L.Y1 + L.Y2) / 2
         O.Mierka = 1.0
         O.Popis = "xxx"
         O.FARBA = Color.Red

@@ -222,8 +222,7 @@ Partial Public Class Form1
                 ' All objects of one profile are joined into a single "[@PROFIL]" record. For each
                 ' object the order is type, geometry, right normal, left normal, start point, end
                 ' point, then the two used flags.
-                Dim TEXT_PROFIL As String = TXT_PROFIL & N_TYPOV_L(a) & CaraPreNormalu & P_NORMALY_R(a) & P_NORMALY_L(a) & P_START_POINT(a) & P_END_POINT(a) & P_ST_P_USED(a) & P_EN_P_USED(a)
-                TXT_PROFIL = TEXT_PROFIL
+                TXT_PROFIL = TXT_PROFIL & N_TYPOV_L(a) & CaraPreNormalu & P_NORMALY_R(a) & P_NORMALY_L(a) & P_START_POINT(a) & P_END_POINT(a) & P_ST_P_USED(a) & P_EN_P_USED(a)
 
             Next
 
