@@ -8,18 +8,18 @@ Partial Public Class Form1
 
     ''' <summary>
     ''' Returns a value from the smaller bound up to but not including the larger, whatever the
-    ''' argument order; start_diff holds the larger bound. A=5, B=2 gives 2 + r*3 with r in [0,1).
+    ''' argument order. A=5, B=2 gives 2 + r*3 with r in [0,1).
     ''' </summary>
     Function GENERUJ_NAHODNE_CISLO_DOUBLE_V_ROZSAHU(ByVal A As Double, ByVal B As Double) As Double
-        Dim start_diff As Double = 0.0
-        Dim end_diff As Double = 0.0
+        Dim HORNA_HRANICA As Double = 0.0
+        Dim DOLNA_HRANICA As Double = 0.0
 
         If A < B Then
-            start_diff = B
-            end_diff = A
+            HORNA_HRANICA = B
+            DOLNA_HRANICA = A
         Else
-            start_diff = A
-            end_diff = B
+            HORNA_HRANICA = A
+            DOLNA_HRANICA = B
         End If
 
         ' Bounds closer than 0.001 return A unchanged.
@@ -29,7 +29,7 @@ Partial Public Class Form1
         End If
 
 
-        Return (NAHODNE_CISLO.NextDouble() * (start_diff - end_diff)) + end_diff
+        Return (NAHODNE_CISLO.NextDouble() * (HORNA_HRANICA - DOLNA_HRANICA)) + DOLNA_HRANICA
 
     End Function
 
