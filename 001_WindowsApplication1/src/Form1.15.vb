@@ -446,54 +446,53 @@ Partial Public Class Form1
                         UHLY(i) = uhol_vektora_v_rovine360(C.X, C.Y, B(i).X, B(i).Y)
                     Next
                     '' idem prehladat body ktore su mensie ako g(x) a zobrat najvacsi a ktore su vacsie ako g(x) a zobrat najmensi
-                    Dim MENSIE() As Double = {}
                     Dim VACSIE() As Double = {}
-                    ' In this loop MENSIE collects angles above the click and VACSIE collects
-                    ' angles below it. The arc formulas that follow depend on that assignment, not
-                    ' on the names. An angle equal to the click goes to neither list.
+                    Dim MENSIE() As Double = {}
+                    ' VACSIE collects angles above the click and MENSIE angles below it. An angle
+                    ' equal to the click goes to neither list.
                     For i = 0 To UHLY.Length - 1
                         '' najst vacsi 
                         If UHLY(i) > UHOL_VSTUPNEHO_BODU360 Then
-                            ReDim Preserve MENSIE(MENSIE.Length)
-                            MENSIE(MENSIE.Length - 1) = UHLY(i)
+                            ReDim Preserve VACSIE(VACSIE.Length)
+                            VACSIE(VACSIE.Length - 1) = UHLY(i)
                         End If
 
 
                         If UHLY(i) < UHOL_VSTUPNEHO_BODU360 Then
-                            ReDim Preserve VACSIE(VACSIE.Length)
+                            ReDim Preserve MENSIE(MENSIE.Length)
 
-                            VACSIE(VACSIE.Length - 1) = UHLY(i)
+                            MENSIE(MENSIE.Length - 1) = UHLY(i)
 
                         End If
                     Next
 
 
-                    '' sprint MENSIE
+                    '' sprint VACSIE
                     Dim MENSIE_STR As String = ""
-                    For i = 0 To MENSIE.Length - 1
-                        MENSIE_STR = MENSIE_STR & MENSIE(i) & Environment.NewLine
+                    For i = 0 To VACSIE.Length - 1
+                        MENSIE_STR = MENSIE_STR & VACSIE(i) & Environment.NewLine
 
                     Next
 
                     MENSIE_STR = MENSIE_STR & Environment.NewLine & " ------------- " & Environment.NewLine
-                    '' sprint VACSIE
-                    For i = 0 To VACSIE.Length - 1
-                        MENSIE_STR = MENSIE_STR & VACSIE(i) & Environment.NewLine
+                    '' sprint MENSIE
+                    For i = 0 To MENSIE.Length - 1
+                        MENSIE_STR = MENSIE_STR & MENSIE(i) & Environment.NewLine
 
                     Next
 
 
                     '' zotriedin
 
-                    Array.Sort(MENSIE)
-                    ' After sorting, VACSIE ends with the nearest angle below the click and MENSIE
+                    Array.Sort(VACSIE)
+                    ' After sorting, MENSIE ends with the nearest angle below the click and VACSIE
                     ' starts with the nearest angle above it. Three layouts are handled: one above
                     ' with two or more below, one below with two or more above, or two or more on
                     ' each side. Exactly one on each side, or an empty side, matches none and
                     ' falls through to the next test.
-                    Array.Sort(VACSIE)
+                    Array.Sort(MENSIE)
                     '' ked g dosiahne VY<HV4 VOL < 360  prkryva p2  alebo ked dosiahne najvacsi MEN jeho najmensi alebo 
-                    If MENSIE.Length - 1 = 0 And VACSIE.Length - 1 > 0 Then
+                    If VACSIE.Length - 1 = 0 And MENSIE.Length - 1 > 0 Then
                         ReDim Preserve STRIHANIE_VYSEC_KRUH(0)
 
                         STRIHANIE_VYSEC_KRUH(0).X = C.X
@@ -503,44 +502,8 @@ Partial Public Class Form1
                         ' piece spans 80 to 120, giving START_UHOL 280 and sweep 40. The kept arc
                         ' spans the below-click angles 60 to 80, giving START_UHOL 300 and sweep
                         ' 20. Nothing is kept above the click, because only one angle lies there.
-                        STRIHANIE_VYSEC_KRUH(0).START_UHOL = 360 - VACSIE(VACSIE.Length - 1)
-                        STRIHANIE_VYSEC_KRUH(0).rozstupovy_uhol = MENSIE(0) - VACSIE(VACSIE.Length - 1)
-                        STRIHANIE_VYSEC_KRUH(0).nazov = "RIESENIE=:1 VACSIE AKO 2 (NEZAVRETA K) ST_U=: " & STRIHANIE_VYSEC_KRUH(0).START_UHOL & " RO_U=: " & STRIHANIE_VYSEC_KRUH(0).rozstupovy_uhol
-
-
-                        STRIHANIE_VYSEC_KRUH(0).farba_ciary = C.farba_ciary
-                        STRIHANIE_VYSEC_KRUH(0).typ_ciary = C.typ_ciary
-                        STRIHANIE_VYSEC_KRUH(0).hrubka_ciary = C.hrubka_ciary
-
-                        ReDim Preserve STRIHANIE_VYSEC_VYSLEDOK_STRIHANIA_KRUZNICA(0)
-
-                        STRIHANIE_VYSEC_VYSLEDOK_STRIHANIA_KRUZNICA(0).X = C.X
-                        STRIHANIE_VYSEC_VYSLEDOK_STRIHANIA_KRUZNICA(0).Y = C.Y
-                        STRIHANIE_VYSEC_VYSLEDOK_STRIHANIA_KRUZNICA(0).Polomer = C.Polomer
-                        STRIHANIE_VYSEC_VYSLEDOK_STRIHANIA_KRUZNICA(0).START_UHOL = 360 - VACSIE(0)
-                        STRIHANIE_VYSEC_VYSLEDOK_STRIHANIA_KRUZNICA(0).rozstupovy_uhol = VACSIE(VACSIE.Length - 1) - VACSIE(0)
-                        STRIHANIE_VYSEC_VYSLEDOK_STRIHANIA_KRUZNICA(0).nazov = "VYSLEDOK STRIHANIA RIES 3 VACSIA AKO 2  ST=: " & STRIHANIE_VYSEC_VYSLEDOK_STRIHANIA_KRUZNICA(0).START_UHOL & " RU=: " & STRIHANIE_VYSEC_VYSLEDOK_STRIHANIA_KRUZNICA(0).rozstupovy_uhol
-
-
-                        STRIHANIE_VYSEC_VYSLEDOK_STRIHANIA_KRUZNICA(0).farba_ciary = C.farba_ciary
-                        STRIHANIE_VYSEC_VYSLEDOK_STRIHANIA_KRUZNICA(0).typ_ciary = C.typ_ciary
-                        STRIHANIE_VYSEC_VYSLEDOK_STRIHANIA_KRUZNICA(0).hrubka_ciary = C.hrubka_ciary
-
-                        ' Returning here skips the label, which would clear the arcs just written.
-                        ' VYSLEDNE_BODY is still empty.
-                        Return VYSLEDNE_BODY
-
-                    ElseIf VACSIE.Length - 1 = 0 And MENSIE.Length - 1 > 0 Then
-                        ' One angle below the click and several above: the piece spans from that
-                        ' angle to the nearest angle above. The kept arc covers the above-click
-                        ' angles, from the nearest to the farthest.
-                        ReDim Preserve STRIHANIE_VYSEC_KRUH(0)
-
-                        STRIHANIE_VYSEC_KRUH(0).X = C.X
-                        STRIHANIE_VYSEC_KRUH(0).Y = C.Y
-                        STRIHANIE_VYSEC_KRUH(0).Polomer = C.Polomer
-                        STRIHANIE_VYSEC_KRUH(0).START_UHOL = 360 - VACSIE(0)
-                        STRIHANIE_VYSEC_KRUH(0).rozstupovy_uhol = MENSIE(0) - VACSIE(0)
+                        STRIHANIE_VYSEC_KRUH(0).START_UHOL = 360 - MENSIE(MENSIE.Length - 1)
+                        STRIHANIE_VYSEC_KRUH(0).rozstupovy_uhol = VACSIE(0) - MENSIE(MENSIE.Length - 1)
                         STRIHANIE_VYSEC_KRUH(0).nazov = "RIESENIE=:1 VACSIE AKO 2 (NEZAVRETA K) ST_U=: " & STRIHANIE_VYSEC_KRUH(0).START_UHOL & " RO_U=: " & STRIHANIE_VYSEC_KRUH(0).rozstupovy_uhol
 
 
@@ -562,9 +525,45 @@ Partial Public Class Form1
                         STRIHANIE_VYSEC_VYSLEDOK_STRIHANIA_KRUZNICA(0).typ_ciary = C.typ_ciary
                         STRIHANIE_VYSEC_VYSLEDOK_STRIHANIA_KRUZNICA(0).hrubka_ciary = C.hrubka_ciary
 
+                        ' Returning here skips the label, which would clear the arcs just written.
+                        ' VYSLEDNE_BODY is still empty.
                         Return VYSLEDNE_BODY
 
-                    ElseIf VACSIE.Length - 1 > 0 And MENSIE.Length - 1 > 0 Then
+                    ElseIf MENSIE.Length - 1 = 0 And VACSIE.Length - 1 > 0 Then
+                        ' One angle below the click and several above: the piece spans from that
+                        ' angle to the nearest angle above. The kept arc covers the above-click
+                        ' angles, from the nearest to the farthest.
+                        ReDim Preserve STRIHANIE_VYSEC_KRUH(0)
+
+                        STRIHANIE_VYSEC_KRUH(0).X = C.X
+                        STRIHANIE_VYSEC_KRUH(0).Y = C.Y
+                        STRIHANIE_VYSEC_KRUH(0).Polomer = C.Polomer
+                        STRIHANIE_VYSEC_KRUH(0).START_UHOL = 360 - MENSIE(0)
+                        STRIHANIE_VYSEC_KRUH(0).rozstupovy_uhol = VACSIE(0) - MENSIE(0)
+                        STRIHANIE_VYSEC_KRUH(0).nazov = "RIESENIE=:1 VACSIE AKO 2 (NEZAVRETA K) ST_U=: " & STRIHANIE_VYSEC_KRUH(0).START_UHOL & " RO_U=: " & STRIHANIE_VYSEC_KRUH(0).rozstupovy_uhol
+
+
+                        STRIHANIE_VYSEC_KRUH(0).farba_ciary = C.farba_ciary
+                        STRIHANIE_VYSEC_KRUH(0).typ_ciary = C.typ_ciary
+                        STRIHANIE_VYSEC_KRUH(0).hrubka_ciary = C.hrubka_ciary
+
+                        ReDim Preserve STRIHANIE_VYSEC_VYSLEDOK_STRIHANIA_KRUZNICA(0)
+
+                        STRIHANIE_VYSEC_VYSLEDOK_STRIHANIA_KRUZNICA(0).X = C.X
+                        STRIHANIE_VYSEC_VYSLEDOK_STRIHANIA_KRUZNICA(0).Y = C.Y
+                        STRIHANIE_VYSEC_VYSLEDOK_STRIHANIA_KRUZNICA(0).Polomer = C.Polomer
+                        STRIHANIE_VYSEC_VYSLEDOK_STRIHANIA_KRUZNICA(0).START_UHOL = 360 - VACSIE(0)
+                        STRIHANIE_VYSEC_VYSLEDOK_STRIHANIA_KRUZNICA(0).rozstupovy_uhol = VACSIE(VACSIE.Length - 1) - VACSIE(0)
+                        STRIHANIE_VYSEC_VYSLEDOK_STRIHANIA_KRUZNICA(0).nazov = "VYSLEDOK STRIHANIA RIES 3 VACSIA AKO 2  ST=: " & STRIHANIE_VYSEC_VYSLEDOK_STRIHANIA_KRUZNICA(0).START_UHOL & " RU=: " & STRIHANIE_VYSEC_VYSLEDOK_STRIHANIA_KRUZNICA(0).rozstupovy_uhol
+
+
+                        STRIHANIE_VYSEC_VYSLEDOK_STRIHANIA_KRUZNICA(0).farba_ciary = C.farba_ciary
+                        STRIHANIE_VYSEC_VYSLEDOK_STRIHANIA_KRUZNICA(0).typ_ciary = C.typ_ciary
+                        STRIHANIE_VYSEC_VYSLEDOK_STRIHANIA_KRUZNICA(0).hrubka_ciary = C.hrubka_ciary
+
+                        Return VYSLEDNE_BODY
+
+                    ElseIf MENSIE.Length - 1 > 0 And VACSIE.Length - 1 > 0 Then
                         ' Angles on both sides: the piece spans the nearest pair around the click,
                         ' and one arc is kept on each side.
                         ReDim Preserve STRIHANIE_VYSEC_KRUH(0)
@@ -572,8 +571,8 @@ Partial Public Class Form1
                         STRIHANIE_VYSEC_KRUH(0).X = C.X
                         STRIHANIE_VYSEC_KRUH(0).Y = C.Y
                         STRIHANIE_VYSEC_KRUH(0).Polomer = C.Polomer
-                        STRIHANIE_VYSEC_KRUH(0).START_UHOL = 360 - VACSIE(VACSIE.Length - 1)
-                        STRIHANIE_VYSEC_KRUH(0).rozstupovy_uhol = MENSIE(0) - VACSIE(VACSIE.Length - 1)
+                        STRIHANIE_VYSEC_KRUH(0).START_UHOL = 360 - MENSIE(MENSIE.Length - 1)
+                        STRIHANIE_VYSEC_KRUH(0).rozstupovy_uhol = VACSIE(0) - MENSIE(MENSIE.Length - 1)
                         STRIHANIE_VYSEC_KRUH(0).nazov = "RIESENIE=:1 VACSIE AKO 2 (NEZAVRETA K) ST_U=: " & STRIHANIE_VYSEC_KRUH(0).START_UHOL & " RO_U=: " & STRIHANIE_VYSEC_KRUH(0).rozstupovy_uhol
 
 
@@ -588,8 +587,8 @@ Partial Public Class Form1
                         STRIHANIE_VYSEC_VYSLEDOK_STRIHANIA_KRUZNICA(0).X = C.X
                         STRIHANIE_VYSEC_VYSLEDOK_STRIHANIA_KRUZNICA(0).Y = C.Y
                         STRIHANIE_VYSEC_VYSLEDOK_STRIHANIA_KRUZNICA(0).Polomer = C.Polomer
-                        STRIHANIE_VYSEC_VYSLEDOK_STRIHANIA_KRUZNICA(0).START_UHOL = 360 - VACSIE(0)
-                        STRIHANIE_VYSEC_VYSLEDOK_STRIHANIA_KRUZNICA(0).rozstupovy_uhol = VACSIE(VACSIE.Length - 1) - VACSIE(0)
+                        STRIHANIE_VYSEC_VYSLEDOK_STRIHANIA_KRUZNICA(0).START_UHOL = 360 - MENSIE(0)
+                        STRIHANIE_VYSEC_VYSLEDOK_STRIHANIA_KRUZNICA(0).rozstupovy_uhol = MENSIE(MENSIE.Length - 1) - MENSIE(0)
                         STRIHANIE_VYSEC_VYSLEDOK_STRIHANIA_KRUZNICA(0).nazov = "VYSLEDOK STRIHANIA RIES 3 VACSIA AKO 2  ST=: " & STRIHANIE_VYSEC_VYSLEDOK_STRIHANIA_KRUZNICA(0).START_UHOL & " RU=: " & STRIHANIE_VYSEC_VYSLEDOK_STRIHANIA_KRUZNICA(0).rozstupovy_uhol
 
 
@@ -600,8 +599,8 @@ Partial Public Class Form1
                         STRIHANIE_VYSEC_VYSLEDOK_STRIHANIA_KRUZNICA(1).X = C.X
                         STRIHANIE_VYSEC_VYSLEDOK_STRIHANIA_KRUZNICA(1).Y = C.Y
                         STRIHANIE_VYSEC_VYSLEDOK_STRIHANIA_KRUZNICA(1).Polomer = C.Polomer
-                        STRIHANIE_VYSEC_VYSLEDOK_STRIHANIA_KRUZNICA(1).START_UHOL = 360 - MENSIE(0)
-                        STRIHANIE_VYSEC_VYSLEDOK_STRIHANIA_KRUZNICA(1).rozstupovy_uhol = MENSIE(MENSIE.Length - 1) - MENSIE(0)
+                        STRIHANIE_VYSEC_VYSLEDOK_STRIHANIA_KRUZNICA(1).START_UHOL = 360 - VACSIE(0)
+                        STRIHANIE_VYSEC_VYSLEDOK_STRIHANIA_KRUZNICA(1).rozstupovy_uhol = VACSIE(VACSIE.Length - 1) - VACSIE(0)
                         STRIHANIE_VYSEC_VYSLEDOK_STRIHANIA_KRUZNICA(1).nazov = "VYSLEDOK STRIHANIA RIES 3 VACSIA AKO 2  ST=: " & STRIHANIE_VYSEC_VYSLEDOK_STRIHANIA_KRUZNICA(1).START_UHOL & " RU=: " & STRIHANIE_VYSEC_VYSLEDOK_STRIHANIA_KRUZNICA(1).rozstupovy_uhol
 
 
@@ -632,83 +631,53 @@ Partial Public Class Form1
                         UHLY(i) = uhol_vektora_v_rovine360(C.X, C.Y, B(i).X, B(i).Y)
                     Next
                     '' idem prehladat body ktore su mensie ako g(x) a zobrat najvacsi a ktore su vacsie ako g(x) a zobrat najmensi
-                    Dim MENSIE() As Double = {}
                     Dim VACSIE() As Double = {}
+                    Dim MENSIE() As Double = {}
                     For i = 0 To UHLY.Length - 1
                         '' najst vacsi 
                         If UHLY(i) > UHOL_VSTUPNEHO_BODU360 Then
-                            ReDim Preserve MENSIE(MENSIE.Length)
-                            MENSIE(MENSIE.Length - 1) = UHLY(i)
+                            ReDim Preserve VACSIE(VACSIE.Length)
+                            VACSIE(VACSIE.Length - 1) = UHLY(i)
                         End If
 
 
                         If UHLY(i) < UHOL_VSTUPNEHO_BODU360 Then
-                            ReDim Preserve VACSIE(VACSIE.Length)
+                            ReDim Preserve MENSIE(MENSIE.Length)
 
-                            VACSIE(VACSIE.Length - 1) = UHLY(i)
+                            MENSIE(MENSIE.Length - 1) = UHLY(i)
 
                         End If
                     Next
 
 
-                    '' sprint MENSIE
+                    '' sprint VACSIE
                     Dim MENSIE_STR As String = ""
-                    For i = 0 To MENSIE.Length - 1
-                        MENSIE_STR = MENSIE_STR & MENSIE(i) & Environment.NewLine
+                    For i = 0 To VACSIE.Length - 1
+                        MENSIE_STR = MENSIE_STR & VACSIE(i) & Environment.NewLine
 
                     Next
 
                     MENSIE_STR = MENSIE_STR & Environment.NewLine & " ------------- " & Environment.NewLine
-                    '' sprint VACSIE
-                    For i = 0 To VACSIE.Length - 1
-                        MENSIE_STR = MENSIE_STR & VACSIE(i) & Environment.NewLine
+                    '' sprint MENSIE
+                    For i = 0 To MENSIE.Length - 1
+                        MENSIE_STR = MENSIE_STR & MENSIE(i) & Environment.NewLine
 
                     Next
 
 
                     '' zotriedin
 
-                    Array.Sort(MENSIE)
                     Array.Sort(VACSIE)
+                    Array.Sort(MENSIE)
                     '' ked g dosiahne VY<HV4 VOL < 360  prkryva p2  alebo ked dosiahne najvacsi MEN jeho najmensi alebo 
-                    If MENSIE.Length - 1 = 0 And VACSIE.Length - 1 > 0 Then
+                    If VACSIE.Length - 1 = 0 And MENSIE.Length - 1 > 0 Then
                         ReDim Preserve STRIHANIE_VYSEC_KRUH(0)
 
                         STRIHANIE_VYSEC_KRUH(0).X = C.X
                         STRIHANIE_VYSEC_KRUH(0).Y = C.Y
                         STRIHANIE_VYSEC_KRUH(0).Polomer = C.Polomer
-                        STRIHANIE_VYSEC_KRUH(0).START_UHOL = 360 - VACSIE(VACSIE.Length - 1)
-                        STRIHANIE_VYSEC_KRUH(0).rozstupovy_uhol = MENSIE(0) - VACSIE(VACSIE.Length - 1)
-                        STRIHANIE_VYSEC_KRUH(0).nazov = "RIESENIE=:1 VACSIE AKO 2 (NEZAVRETA K) ST_U=: " & STRIHANIE_VYSEC_KRUH(0).START_UHOL & " RO_U=: " & STRIHANIE_VYSEC_KRUH(0).rozstupovy_uhol
-
-
-                        STRIHANIE_VYSEC_KRUH(0).farba_ciary = C.farba_ciary
-                        STRIHANIE_VYSEC_KRUH(0).typ_ciary = C.typ_ciary
-                        STRIHANIE_VYSEC_KRUH(0).hrubka_ciary = C.hrubka_ciary
-
-                        ReDim Preserve STRIHANIE_VYSEC_VYSLEDOK_STRIHANIA_KRUZNICA(0)
-
-                        STRIHANIE_VYSEC_VYSLEDOK_STRIHANIA_KRUZNICA(0).X = C.X
-                        STRIHANIE_VYSEC_VYSLEDOK_STRIHANIA_KRUZNICA(0).Y = C.Y
-                        STRIHANIE_VYSEC_VYSLEDOK_STRIHANIA_KRUZNICA(0).Polomer = C.Polomer
-                        STRIHANIE_VYSEC_VYSLEDOK_STRIHANIA_KRUZNICA(0).START_UHOL = 360 - VACSIE(0)
-                        STRIHANIE_VYSEC_VYSLEDOK_STRIHANIA_KRUZNICA(0).rozstupovy_uhol = VACSIE(VACSIE.Length - 1) - VACSIE(0)
-                        STRIHANIE_VYSEC_VYSLEDOK_STRIHANIA_KRUZNICA(0).nazov = "VYSLEDOK STRIHANIA RIES 3 VACSIA AKO 2  ST=: " & STRIHANIE_VYSEC_VYSLEDOK_STRIHANIA_KRUZNICA(0).START_UHOL & " RU=: " & STRIHANIE_VYSEC_VYSLEDOK_STRIHANIA_KRUZNICA(0).rozstupovy_uhol
-
-
-                        STRIHANIE_VYSEC_VYSLEDOK_STRIHANIA_KRUZNICA(0).farba_ciary = C.farba_ciary
-                        STRIHANIE_VYSEC_VYSLEDOK_STRIHANIA_KRUZNICA(0).typ_ciary = C.typ_ciary
-                        STRIHANIE_VYSEC_VYSLEDOK_STRIHANIA_KRUZNICA(0).hrubka_ciary = C.hrubka_ciary
-                        Return VYSLEDNE_BODY
-
-                    ElseIf VACSIE.Length - 1 = 0 And MENSIE.Length - 1 > 0 Then
-                        ReDim Preserve STRIHANIE_VYSEC_KRUH(0)
-
-                        STRIHANIE_VYSEC_KRUH(0).X = C.X
-                        STRIHANIE_VYSEC_KRUH(0).Y = C.Y
-                        STRIHANIE_VYSEC_KRUH(0).Polomer = C.Polomer
-                        STRIHANIE_VYSEC_KRUH(0).START_UHOL = 360 - VACSIE(0)
-                        STRIHANIE_VYSEC_KRUH(0).rozstupovy_uhol = MENSIE(0) - VACSIE(0)
+                        STRIHANIE_VYSEC_KRUH(0).START_UHOL = 360 - MENSIE(MENSIE.Length - 1)
+                        STRIHANIE_VYSEC_KRUH(0).rozstupovy_uhol = VACSIE(0) - MENSIE(MENSIE.Length - 1)
                         STRIHANIE_VYSEC_KRUH(0).nazov = "RIESENIE=:1 VACSIE AKO 2 (NEZAVRETA K) ST_U=: " & STRIHANIE_VYSEC_KRUH(0).START_UHOL & " RO_U=: " & STRIHANIE_VYSEC_KRUH(0).rozstupovy_uhol
 
 
@@ -731,14 +700,44 @@ Partial Public Class Form1
                         STRIHANIE_VYSEC_VYSLEDOK_STRIHANIA_KRUZNICA(0).hrubka_ciary = C.hrubka_ciary
                         Return VYSLEDNE_BODY
 
-                    ElseIf VACSIE.Length - 1 > 0 And MENSIE.Length - 1 > 0 Then
+                    ElseIf MENSIE.Length - 1 = 0 And VACSIE.Length - 1 > 0 Then
                         ReDim Preserve STRIHANIE_VYSEC_KRUH(0)
 
                         STRIHANIE_VYSEC_KRUH(0).X = C.X
                         STRIHANIE_VYSEC_KRUH(0).Y = C.Y
                         STRIHANIE_VYSEC_KRUH(0).Polomer = C.Polomer
-                        STRIHANIE_VYSEC_KRUH(0).START_UHOL = 360 - VACSIE(VACSIE.Length - 1)
-                        STRIHANIE_VYSEC_KRUH(0).rozstupovy_uhol = MENSIE(0) - VACSIE(VACSIE.Length - 1)
+                        STRIHANIE_VYSEC_KRUH(0).START_UHOL = 360 - MENSIE(0)
+                        STRIHANIE_VYSEC_KRUH(0).rozstupovy_uhol = VACSIE(0) - MENSIE(0)
+                        STRIHANIE_VYSEC_KRUH(0).nazov = "RIESENIE=:1 VACSIE AKO 2 (NEZAVRETA K) ST_U=: " & STRIHANIE_VYSEC_KRUH(0).START_UHOL & " RO_U=: " & STRIHANIE_VYSEC_KRUH(0).rozstupovy_uhol
+
+
+                        STRIHANIE_VYSEC_KRUH(0).farba_ciary = C.farba_ciary
+                        STRIHANIE_VYSEC_KRUH(0).typ_ciary = C.typ_ciary
+                        STRIHANIE_VYSEC_KRUH(0).hrubka_ciary = C.hrubka_ciary
+
+                        ReDim Preserve STRIHANIE_VYSEC_VYSLEDOK_STRIHANIA_KRUZNICA(0)
+
+                        STRIHANIE_VYSEC_VYSLEDOK_STRIHANIA_KRUZNICA(0).X = C.X
+                        STRIHANIE_VYSEC_VYSLEDOK_STRIHANIA_KRUZNICA(0).Y = C.Y
+                        STRIHANIE_VYSEC_VYSLEDOK_STRIHANIA_KRUZNICA(0).Polomer = C.Polomer
+                        STRIHANIE_VYSEC_VYSLEDOK_STRIHANIA_KRUZNICA(0).START_UHOL = 360 - VACSIE(0)
+                        STRIHANIE_VYSEC_VYSLEDOK_STRIHANIA_KRUZNICA(0).rozstupovy_uhol = VACSIE(VACSIE.Length - 1) - VACSIE(0)
+                        STRIHANIE_VYSEC_VYSLEDOK_STRIHANIA_KRUZNICA(0).nazov = "VYSLEDOK STRIHANIA RIES 3 VACSIA AKO 2  ST=: " & STRIHANIE_VYSEC_VYSLEDOK_STRIHANIA_KRUZNICA(0).START_UHOL & " RU=: " & STRIHANIE_VYSEC_VYSLEDOK_STRIHANIA_KRUZNICA(0).rozstupovy_uhol
+
+
+                        STRIHANIE_VYSEC_VYSLEDOK_STRIHANIA_KRUZNICA(0).farba_ciary = C.farba_ciary
+                        STRIHANIE_VYSEC_VYSLEDOK_STRIHANIA_KRUZNICA(0).typ_ciary = C.typ_ciary
+                        STRIHANIE_VYSEC_VYSLEDOK_STRIHANIA_KRUZNICA(0).hrubka_ciary = C.hrubka_ciary
+                        Return VYSLEDNE_BODY
+
+                    ElseIf MENSIE.Length - 1 > 0 And VACSIE.Length - 1 > 0 Then
+                        ReDim Preserve STRIHANIE_VYSEC_KRUH(0)
+
+                        STRIHANIE_VYSEC_KRUH(0).X = C.X
+                        STRIHANIE_VYSEC_KRUH(0).Y = C.Y
+                        STRIHANIE_VYSEC_KRUH(0).Polomer = C.Polomer
+                        STRIHANIE_VYSEC_KRUH(0).START_UHOL = 360 - MENSIE(MENSIE.Length - 1)
+                        STRIHANIE_VYSEC_KRUH(0).rozstupovy_uhol = VACSIE(0) - MENSIE(MENSIE.Length - 1)
 
 
                         STRIHANIE_VYSEC_KRUH(0).nazov = "RIESENIE=:1 VACSIE AKO 2 (NEZAVRETA K) ST_U=: " & STRIHANIE_VYSEC_KRUH(0).START_UHOL & " RO_U=: " & STRIHANIE_VYSEC_KRUH(0).rozstupovy_uhol
@@ -753,8 +752,8 @@ Partial Public Class Form1
                         STRIHANIE_VYSEC_VYSLEDOK_STRIHANIA_KRUZNICA(0).X = C.X
                         STRIHANIE_VYSEC_VYSLEDOK_STRIHANIA_KRUZNICA(0).Y = C.Y
                         STRIHANIE_VYSEC_VYSLEDOK_STRIHANIA_KRUZNICA(0).Polomer = C.Polomer
-                        STRIHANIE_VYSEC_VYSLEDOK_STRIHANIA_KRUZNICA(0).START_UHOL = 360 - VACSIE(0)
-                        STRIHANIE_VYSEC_VYSLEDOK_STRIHANIA_KRUZNICA(0).rozstupovy_uhol = VACSIE(VACSIE.Length - 1) - VACSIE(0)
+                        STRIHANIE_VYSEC_VYSLEDOK_STRIHANIA_KRUZNICA(0).START_UHOL = 360 - MENSIE(0)
+                        STRIHANIE_VYSEC_VYSLEDOK_STRIHANIA_KRUZNICA(0).rozstupovy_uhol = MENSIE(MENSIE.Length - 1) - MENSIE(0)
                         STRIHANIE_VYSEC_VYSLEDOK_STRIHANIA_KRUZNICA(0).nazov = "VYSLEDOK STRIHANIA RIES 3 VACSIA AKO 2  ST=: " & STRIHANIE_VYSEC_VYSLEDOK_STRIHANIA_KRUZNICA(0).START_UHOL & " RU=: " & STRIHANIE_VYSEC_VYSLEDOK_STRIHANIA_KRUZNICA(0).rozstupovy_uhol
 
 
@@ -765,8 +764,8 @@ Partial Public Class Form1
                         STRIHANIE_VYSEC_VYSLEDOK_STRIHANIA_KRUZNICA(1).X = C.X
                         STRIHANIE_VYSEC_VYSLEDOK_STRIHANIA_KRUZNICA(1).Y = C.Y
                         STRIHANIE_VYSEC_VYSLEDOK_STRIHANIA_KRUZNICA(1).Polomer = C.Polomer
-                        STRIHANIE_VYSEC_VYSLEDOK_STRIHANIA_KRUZNICA(1).START_UHOL = 360 - MENSIE(0)
-                        STRIHANIE_VYSEC_VYSLEDOK_STRIHANIA_KRUZNICA(1).rozstupovy_uhol = MENSIE(MENSIE.Length - 1) - MENSIE(0)
+                        STRIHANIE_VYSEC_VYSLEDOK_STRIHANIA_KRUZNICA(1).START_UHOL = 360 - VACSIE(0)
+                        STRIHANIE_VYSEC_VYSLEDOK_STRIHANIA_KRUZNICA(1).rozstupovy_uhol = VACSIE(VACSIE.Length - 1) - VACSIE(0)
                         STRIHANIE_VYSEC_VYSLEDOK_STRIHANIA_KRUZNICA(1).nazov = "VYSLEDOK STRIHANIA RIES 3 VACSIA AKO 2  ST=: " & STRIHANIE_VYSEC_VYSLEDOK_STRIHANIA_KRUZNICA(1).START_UHOL & " RU=: " & STRIHANIE_VYSEC_VYSLEDOK_STRIHANIA_KRUZNICA(1).rozstupovy_uhol
 
 
@@ -1222,79 +1221,47 @@ Partial Public Class Form1
                     Next
 
                     '' andom najdem body ktory su mensi ako u1 a vacsi ako u2 a zislim ktory z dsposibov ostrihania to je
-                    Dim UHLY_MENSIE() As Double = {}
                     Dim UHLY_VACSIE() As Double = {}
+                    Dim UHLY_MENSIE() As Double = {}
 
                     For i = 0 To UHOL_BODOV.Length - 1
-                        ' As in case 7, UHLY_MENSIE collects angles above the click and
-                        ' UHLY_VACSIE angles below it. The arc formulas below rely on that
-                        ' assignment.
+                        ' As in case 7, UHLY_VACSIE collects angles above the click and
+                        ' UHLY_MENSIE angles below it.
                         If UHOL_BODOV(i) > UHOL_VSTUPNEHO_BODU360 Then
-                            ReDim Preserve UHLY_MENSIE(UHLY_MENSIE.Length)
-                            UHLY_MENSIE(UHLY_MENSIE.Length - 1) = UHOL_BODOV(i)
-                        End If
-                        If UHOL_BODOV(i) < UHOL_VSTUPNEHO_BODU360 Then
                             ReDim Preserve UHLY_VACSIE(UHLY_VACSIE.Length)
                             UHLY_VACSIE(UHLY_VACSIE.Length - 1) = UHOL_BODOV(i)
+                        End If
+                        If UHOL_BODOV(i) < UHOL_VSTUPNEHO_BODU360 Then
+                            ReDim Preserve UHLY_MENSIE(UHLY_MENSIE.Length)
+                            UHLY_MENSIE(UHLY_MENSIE.Length - 1) = UHOL_BODOV(i)
                         End If
                     Next
                     '' zistime kere su vacsie
                     Dim MENSIE_STR As String = ""
-                    For i = 0 To UHLY_MENSIE.Length - 1
-                        MENSIE_STR = MENSIE_STR & UHLY_MENSIE(i) & Environment.NewLine
-
-                    Next
-
-                    MENSIE_STR = MENSIE_STR & Environment.NewLine & " ------------- " & Environment.NewLine
                     For i = 0 To UHLY_VACSIE.Length - 1
                         MENSIE_STR = MENSIE_STR & UHLY_VACSIE(i) & Environment.NewLine
 
                     Next
+
+                    MENSIE_STR = MENSIE_STR & Environment.NewLine & " ------------- " & Environment.NewLine
+                    For i = 0 To UHLY_MENSIE.Length - 1
+                        MENSIE_STR = MENSIE_STR & UHLY_MENSIE(i) & Environment.NewLine
+
+                    Next
                     '' pozn√°mka ak je len jeden uhol vacsi alebo menši tak to treba nejakým spogsobom pregnirovat teda co mensi alebo vacsi pokial aspoň jeden
                     '' zotriedim ich 
-                    Array.Sort(UHLY_MENSIE)
-                    ' The same three layouts as case 7 are handled, with the same arc formulas.
                     Array.Sort(UHLY_VACSIE)
-                    If UHLY_MENSIE.Length - 1 = 0 And UHLY_VACSIE.Length - 1 > 0 Then
+                    ' The same three layouts as case 7 are handled, with the same arc formulas.
+                    Array.Sort(UHLY_MENSIE)
+                    If UHLY_VACSIE.Length - 1 = 0 And UHLY_MENSIE.Length - 1 > 0 Then
 
                         ReDim Preserve STRIHANIE_VYSEC_KRUH(0)
 
                         STRIHANIE_VYSEC_KRUH(0).X = C.X
                         STRIHANIE_VYSEC_KRUH(0).Y = C.Y
                         STRIHANIE_VYSEC_KRUH(0).Polomer = C.Polomer
-                        STRIHANIE_VYSEC_KRUH(0).START_UHOL = 360 - UHLY_VACSIE(UHLY_VACSIE.Length - 1)
-                        STRIHANIE_VYSEC_KRUH(0).rozstupovy_uhol = UHLY_MENSIE(0) - UHLY_VACSIE(UHLY_VACSIE.Length - 1)
-                        STRIHANIE_VYSEC_KRUH(0).nazov = "RIESENIE=:1 VACSIE AKO 2 (NEZAVRETA K) ST_U=: " & STRIHANIE_VYSEC_KRUH(0).START_UHOL & " RO_U=: " & STRIHANIE_VYSEC_KRUH(0).rozstupovy_uhol
-
-
-                        STRIHANIE_VYSEC_KRUH(0).farba_ciary = C.farba_ciary
-                        STRIHANIE_VYSEC_KRUH(0).typ_ciary = C.typ_ciary
-                        STRIHANIE_VYSEC_KRUH(0).hrubka_ciary = C.hrubka_ciary
-
-                        ReDim Preserve STRIHANIE_VYSEC_VYSLEDOK_STRIHANIA_KRUZNICA(0)
-
-                        STRIHANIE_VYSEC_VYSLEDOK_STRIHANIA_KRUZNICA(0).X = C.X
-                        STRIHANIE_VYSEC_VYSLEDOK_STRIHANIA_KRUZNICA(0).Y = C.Y
-                        STRIHANIE_VYSEC_VYSLEDOK_STRIHANIA_KRUZNICA(0).Polomer = C.Polomer
-                        STRIHANIE_VYSEC_VYSLEDOK_STRIHANIA_KRUZNICA(0).START_UHOL = 360 - UHLY_VACSIE(0)
-                        STRIHANIE_VYSEC_VYSLEDOK_STRIHANIA_KRUZNICA(0).rozstupovy_uhol = UHLY_VACSIE(UHLY_VACSIE.Length - 1) - UHLY_VACSIE(0)
-                        STRIHANIE_VYSEC_VYSLEDOK_STRIHANIA_KRUZNICA(0).nazov = "VYSLEDOK STRIHANIA RIES 3 VACSIA AKO 2  ST=: " & STRIHANIE_VYSEC_VYSLEDOK_STRIHANIA_KRUZNICA(0).START_UHOL & " RU=: " & STRIHANIE_VYSEC_VYSLEDOK_STRIHANIA_KRUZNICA(0).rozstupovy_uhol
-
-
-                        STRIHANIE_VYSEC_VYSLEDOK_STRIHANIA_KRUZNICA(0).farba_ciary = C.farba_ciary
-                        STRIHANIE_VYSEC_VYSLEDOK_STRIHANIA_KRUZNICA(0).typ_ciary = C.typ_ciary
-                        STRIHANIE_VYSEC_VYSLEDOK_STRIHANIA_KRUZNICA(0).hrubka_ciary = C.hrubka_ciary
-
-                        Return VYSLEDNE_BODY
-
-                    ElseIf UHLY_VACSIE.Length - 1 = 0 And UHLY_MENSIE.Length - 1 > 0 Then
-                        ReDim Preserve STRIHANIE_VYSEC_KRUH(0)
-
-                        STRIHANIE_VYSEC_KRUH(0).X = C.X
-                        STRIHANIE_VYSEC_KRUH(0).Y = C.Y
-                        STRIHANIE_VYSEC_KRUH(0).Polomer = C.Polomer
-                        STRIHANIE_VYSEC_KRUH(0).START_UHOL = 360 - UHLY_VACSIE(0)
-                        STRIHANIE_VYSEC_KRUH(0).rozstupovy_uhol = UHLY_MENSIE(0) - UHLY_VACSIE(0)
+                        STRIHANIE_VYSEC_KRUH(0).START_UHOL = 360 - UHLY_MENSIE(UHLY_MENSIE.Length - 1)
+                        STRIHANIE_VYSEC_KRUH(0).rozstupovy_uhol = UHLY_VACSIE(0) - UHLY_MENSIE(UHLY_MENSIE.Length - 1)
                         STRIHANIE_VYSEC_KRUH(0).nazov = "RIESENIE=:1 VACSIE AKO 2 (NEZAVRETA K) ST_U=: " & STRIHANIE_VYSEC_KRUH(0).START_UHOL & " RO_U=: " & STRIHANIE_VYSEC_KRUH(0).rozstupovy_uhol
 
 
@@ -1318,14 +1285,14 @@ Partial Public Class Form1
 
                         Return VYSLEDNE_BODY
 
-                    ElseIf UHLY_VACSIE.Length - 1 > 0 And UHLY_MENSIE.Length - 1 > 0 Then
+                    ElseIf UHLY_MENSIE.Length - 1 = 0 And UHLY_VACSIE.Length - 1 > 0 Then
                         ReDim Preserve STRIHANIE_VYSEC_KRUH(0)
 
                         STRIHANIE_VYSEC_KRUH(0).X = C.X
                         STRIHANIE_VYSEC_KRUH(0).Y = C.Y
                         STRIHANIE_VYSEC_KRUH(0).Polomer = C.Polomer
-                        STRIHANIE_VYSEC_KRUH(0).START_UHOL = 360 - UHLY_VACSIE(UHLY_VACSIE.Length - 1)
-                        STRIHANIE_VYSEC_KRUH(0).rozstupovy_uhol = UHLY_MENSIE(0) - UHLY_VACSIE(UHLY_VACSIE.Length - 1)
+                        STRIHANIE_VYSEC_KRUH(0).START_UHOL = 360 - UHLY_MENSIE(0)
+                        STRIHANIE_VYSEC_KRUH(0).rozstupovy_uhol = UHLY_VACSIE(0) - UHLY_MENSIE(0)
                         STRIHANIE_VYSEC_KRUH(0).nazov = "RIESENIE=:1 VACSIE AKO 2 (NEZAVRETA K) ST_U=: " & STRIHANIE_VYSEC_KRUH(0).START_UHOL & " RO_U=: " & STRIHANIE_VYSEC_KRUH(0).rozstupovy_uhol
 
 
@@ -1333,7 +1300,7 @@ Partial Public Class Form1
                         STRIHANIE_VYSEC_KRUH(0).typ_ciary = C.typ_ciary
                         STRIHANIE_VYSEC_KRUH(0).hrubka_ciary = C.hrubka_ciary
 
-                        ReDim Preserve STRIHANIE_VYSEC_VYSLEDOK_STRIHANIA_KRUZNICA(1)
+                        ReDim Preserve STRIHANIE_VYSEC_VYSLEDOK_STRIHANIA_KRUZNICA(0)
 
                         STRIHANIE_VYSEC_VYSLEDOK_STRIHANIA_KRUZNICA(0).X = C.X
                         STRIHANIE_VYSEC_VYSLEDOK_STRIHANIA_KRUZNICA(0).Y = C.Y
@@ -1347,11 +1314,42 @@ Partial Public Class Form1
                         STRIHANIE_VYSEC_VYSLEDOK_STRIHANIA_KRUZNICA(0).typ_ciary = C.typ_ciary
                         STRIHANIE_VYSEC_VYSLEDOK_STRIHANIA_KRUZNICA(0).hrubka_ciary = C.hrubka_ciary
 
+                        Return VYSLEDNE_BODY
+
+                    ElseIf UHLY_MENSIE.Length - 1 > 0 And UHLY_VACSIE.Length - 1 > 0 Then
+                        ReDim Preserve STRIHANIE_VYSEC_KRUH(0)
+
+                        STRIHANIE_VYSEC_KRUH(0).X = C.X
+                        STRIHANIE_VYSEC_KRUH(0).Y = C.Y
+                        STRIHANIE_VYSEC_KRUH(0).Polomer = C.Polomer
+                        STRIHANIE_VYSEC_KRUH(0).START_UHOL = 360 - UHLY_MENSIE(UHLY_MENSIE.Length - 1)
+                        STRIHANIE_VYSEC_KRUH(0).rozstupovy_uhol = UHLY_VACSIE(0) - UHLY_MENSIE(UHLY_MENSIE.Length - 1)
+                        STRIHANIE_VYSEC_KRUH(0).nazov = "RIESENIE=:1 VACSIE AKO 2 (NEZAVRETA K) ST_U=: " & STRIHANIE_VYSEC_KRUH(0).START_UHOL & " RO_U=: " & STRIHANIE_VYSEC_KRUH(0).rozstupovy_uhol
+
+
+                        STRIHANIE_VYSEC_KRUH(0).farba_ciary = C.farba_ciary
+                        STRIHANIE_VYSEC_KRUH(0).typ_ciary = C.typ_ciary
+                        STRIHANIE_VYSEC_KRUH(0).hrubka_ciary = C.hrubka_ciary
+
+                        ReDim Preserve STRIHANIE_VYSEC_VYSLEDOK_STRIHANIA_KRUZNICA(1)
+
+                        STRIHANIE_VYSEC_VYSLEDOK_STRIHANIA_KRUZNICA(0).X = C.X
+                        STRIHANIE_VYSEC_VYSLEDOK_STRIHANIA_KRUZNICA(0).Y = C.Y
+                        STRIHANIE_VYSEC_VYSLEDOK_STRIHANIA_KRUZNICA(0).Polomer = C.Polomer
+                        STRIHANIE_VYSEC_VYSLEDOK_STRIHANIA_KRUZNICA(0).START_UHOL = 360 - UHLY_MENSIE(0)
+                        STRIHANIE_VYSEC_VYSLEDOK_STRIHANIA_KRUZNICA(0).rozstupovy_uhol = UHLY_MENSIE(UHLY_MENSIE.Length - 1) - UHLY_MENSIE(0)
+                        STRIHANIE_VYSEC_VYSLEDOK_STRIHANIA_KRUZNICA(0).nazov = "VYSLEDOK STRIHANIA RIES 3 VACSIA AKO 2  ST=: " & STRIHANIE_VYSEC_VYSLEDOK_STRIHANIA_KRUZNICA(0).START_UHOL & " RU=: " & STRIHANIE_VYSEC_VYSLEDOK_STRIHANIA_KRUZNICA(0).rozstupovy_uhol
+
+
+                        STRIHANIE_VYSEC_VYSLEDOK_STRIHANIA_KRUZNICA(0).farba_ciary = C.farba_ciary
+                        STRIHANIE_VYSEC_VYSLEDOK_STRIHANIA_KRUZNICA(0).typ_ciary = C.typ_ciary
+                        STRIHANIE_VYSEC_VYSLEDOK_STRIHANIA_KRUZNICA(0).hrubka_ciary = C.hrubka_ciary
+
                         STRIHANIE_VYSEC_VYSLEDOK_STRIHANIA_KRUZNICA(1).X = C.X
                         STRIHANIE_VYSEC_VYSLEDOK_STRIHANIA_KRUZNICA(1).Y = C.Y
                         STRIHANIE_VYSEC_VYSLEDOK_STRIHANIA_KRUZNICA(1).Polomer = C.Polomer
-                        STRIHANIE_VYSEC_VYSLEDOK_STRIHANIA_KRUZNICA(1).START_UHOL = 360 - UHLY_MENSIE(0)
-                        STRIHANIE_VYSEC_VYSLEDOK_STRIHANIA_KRUZNICA(1).rozstupovy_uhol = UHLY_MENSIE(UHLY_MENSIE.Length - 1) - UHLY_MENSIE(0)
+                        STRIHANIE_VYSEC_VYSLEDOK_STRIHANIA_KRUZNICA(1).START_UHOL = 360 - UHLY_VACSIE(0)
+                        STRIHANIE_VYSEC_VYSLEDOK_STRIHANIA_KRUZNICA(1).rozstupovy_uhol = UHLY_VACSIE(UHLY_VACSIE.Length - 1) - UHLY_VACSIE(0)
                         STRIHANIE_VYSEC_VYSLEDOK_STRIHANIA_KRUZNICA(1).nazov = "VYSLEDOK STRIHANIA RIES 3 VACSIA AKO 2  ST=: " & STRIHANIE_VYSEC_VYSLEDOK_STRIHANIA_KRUZNICA(1).START_UHOL & " RU=: " & STRIHANIE_VYSEC_VYSLEDOK_STRIHANIA_KRUZNICA(1).rozstupovy_uhol
 
 
