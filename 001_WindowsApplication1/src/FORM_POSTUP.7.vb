@@ -106,7 +106,7 @@ Partial Public Class Form_POSTUP
 
     End Sub
 
-    Private Sub Button3_Click_2(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button_up_arrow.Click
+    Private Sub Button_up_arrow_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button_up_arrow.Click
 
         ' When this returns True, the order is left unchanged and the list is not refreshed.
         If PROCEDURA_NEAKTIVUJ_PANEL_AK_JE_OTVORENA_OPERACIA() = True Then
@@ -146,7 +146,7 @@ Partial Public Class Form_POSTUP
 EXIT_PODINIENKA:
     End Sub
 
-    Private Sub Button4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button_down_arrow.Click
+    Private Sub Button_down_arrow_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button_down_arrow.Click
         ' When this returns True, the order is left unchanged and the list is not refreshed.
         If PROCEDURA_NEAKTIVUJ_PANEL_AK_JE_OTVORENA_OPERACIA() = True Then
 

@@ -145,7 +145,7 @@ Partial Public Class Form_POSTUP
     ''' Closing and raising the main form happen only when no operation is open. Close comes first,
     ''' so the main form ends up in front.
     ''' </summary>
-    Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button_ok.Click
+    Private Sub Button_ok_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button_ok.Click
         Dim aktivna_operacia As Boolean
         aktivna_operacia = PROCEDURA_NEAKTIVUJ_PANEL_AK_JE_OTVORENA_OPERACIA()
         If aktivna_operacia = True Then Exit Sub

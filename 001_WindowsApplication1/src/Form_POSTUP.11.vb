@@ -28,18 +28,18 @@ Partial Public Class Form_POSTUP
     End Sub
 
 
-    Private Sub ListBox1_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles ListBox_POSTUP.SelectedIndexChanged
+    Private Sub ListBox_POSTUP_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles ListBox_POSTUP.SelectedIndexChanged
 
         ' This is a one-shot flag. When set, the next selection change is undone by restoring
         ' POSLEDNY_SELEKTOVANY_INDEX_LISTBOX_POSTUP, and the flag is cleared so later changes go
         ' through.
-        If IGNORUJ_VYBER_LSITBOX = True Then
-            IGNORUJ_VYBER_LSITBOX = False
+        If IGNORUJ_VYBER_LISTBOX = True Then
+            IGNORUJ_VYBER_LISTBOX = False
             ' The handler is detached while SelectedIndex is put back, so restoring the old
             ' selection does not raise this handler again. It is reattached right after.
-            RemoveHandler ListBox_POSTUP.SelectedIndexChanged, AddressOf ListBox1_SelectedIndexChanged
+            RemoveHandler ListBox_POSTUP.SelectedIndexChanged, AddressOf ListBox_POSTUP_SelectedIndexChanged
             ListBox_POSTUP.SelectedIndex = POSLEDNY_SELEKTOVANY_INDEX_LISTBOX_POSTUP
-            AddHandler ListBox_POSTUP.SelectedIndexChanged, AddressOf ListBox1_SelectedIndexChanged
+            AddHandler ListBox_POSTUP.SelectedIndexChanged, AddressOf ListBox_POSTUP_SelectedIndexChanged
             Exit Sub
         End If
 
@@ -156,7 +156,7 @@ Partial Public Class Form_POSTUP
 
     End Function
 
-    Private Sub ListBox1_DockChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles ListBox_POSTUP.DockChanged
+    Private Sub ListBox_POSTUP_DockChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles ListBox_POSTUP.DockChanged
 
     End Sub
 

@@ -126,12 +126,12 @@ Partial Public Class Form_POSTUP
     ''' </summary>
     Private Sub ListBox_POSTUP_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles ListBox_POSTUP.MouseDown
         If PROCEDURA_NEAKTIVUJ_PANEL_AK_JE_OTVORENA_OPERACIA() = True Then
-            IGNORUJ_VYBER_LSITBOX = True
+            IGNORUJ_VYBER_LISTBOX = True
             Exit Sub
         End If
         If PROCEDURA_NEAKTIVUJ_PANEL_AK_JE_OTVORENA_OPERACIA() = False Then
             POSLEDNY_SELEKTOVANY_INDEX_LISTBOX_POSTUP = ListBox_POSTUP.SelectedIndex
-            IGNORUJ_VYBER_LSITBOX = False
+            IGNORUJ_VYBER_LISTBOX = False
         End If
 
     End Sub

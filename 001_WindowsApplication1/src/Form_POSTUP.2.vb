@@ -9,7 +9,7 @@ Partial Public Class Form_POSTUP
     ''' set from code, including -1 when the selection is cleared. The zero point name is shown
     ''' first, then the step list is redrawn for the newly selected procedure.
     ''' </summary>
-    Private Sub ComboBox1_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBox_POSTUP.SelectedIndexChanged
+    Private Sub ComboBox_POSTUP_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBox_POSTUP.SelectedIndexChanged
 
         If ComboBox_POSTUP.SelectedIndex < 0 Then Exit Sub
 

@@ -5,7 +5,7 @@ Partial Public Class Form_POSTUP
 
     Private Shared ReadOnly POPIS_FONT As New Font("Courier New", 10)
 
-    Private Sub ListBox1_DrawItem(ByVal sender As Object, ByVal e As System.Windows.Forms.DrawItemEventArgs) Handles ListBox_POSTUP.DrawItem
+    Private Sub ListBox_POSTUP_DrawItem(ByVal sender As Object, ByVal e As System.Windows.Forms.DrawItemEventArgs) Handles ListBox_POSTUP.DrawItem
         ' DrawItem can arrive with Index = -1, for example while the list is empty. Leaving here
         ' keeps OPERACIE_FREZA from being indexed with -1.
         If (e.Index = -1) Then Exit Sub

@@ -3,7 +3,7 @@ Partial Public Class Form_POSTUP
     Inherits System.Windows.Forms.Form
 
     Private TYP_OPERACIE As Form1.FREZOVACIE_OPERACIE
-    Private IGNORUJ_VYBER_LSITBOX As Boolean = False
+    Private IGNORUJ_VYBER_LISTBOX As Boolean = False
     ''' <summary>
     ''' Starts at -1, the value ListBox.SelectedIndex reports when no item is selected.
     ''' </summary>

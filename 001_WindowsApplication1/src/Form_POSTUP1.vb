@@ -71,7 +71,7 @@ Partial Public Class Form_POSTUP
 
     End Sub
 
-    Private Sub Button6_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button_novy_postup.Click
+    Private Sub Button_novy_postup_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button_novy_postup.Click
         ' When this returns True the click is ignored and nothing below runs. Every panel handler
         ' on this form starts with the same check.
         If PROCEDURA_NEAKTIVUJ_PANEL_AK_JE_OTVORENA_OPERACIA() = True Then Exit Sub
