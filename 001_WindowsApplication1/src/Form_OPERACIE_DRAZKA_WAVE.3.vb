@@ -186,7 +186,7 @@ Partial Public Class Form_OPERACIE_DRAZKA_WAVE
 
     End Sub
 
-    Private Sub NumericUpDown_nabeh_do_dalsieho_zaberu_KeyPress(sender As System.Object, e As System.Windows.Forms.KeyPressEventArgs) Handles NumericUpDown_nabeh_do_zaberu.KeyPress
+    Private Sub NumericUpDown_nabeh_do_zaberu_KeyPress(sender As System.Object, e As System.Windows.Forms.KeyPressEventArgs) Handles NumericUpDown_nabeh_do_zaberu.KeyPress
         e = Form1.OSETRENIE_KLAVESOVEHO_VSTUPU_KEYPRESS_NUMERIC_UPDOWN(e)
 
     End Sub
@@ -196,7 +196,7 @@ Partial Public Class Form_OPERACIE_DRAZKA_WAVE
 
     End Sub
 
-    Private Sub NumericUpDown1_KeyPress(sender As System.Object, e As System.Windows.Forms.KeyPressEventArgs) Handles NumericUpDown_vybeh_zo_zaberu.KeyPress
+    Private Sub NumericUpDown_vybeh_zo_zaberu_KeyPress(sender As System.Object, e As System.Windows.Forms.KeyPressEventArgs) Handles NumericUpDown_vybeh_zo_zaberu.KeyPress
         e = Form1.OSETRENIE_KLAVESOVEHO_VSTUPU_KEYPRESS_NUMERIC_UPDOWN(e)
 
     End Sub

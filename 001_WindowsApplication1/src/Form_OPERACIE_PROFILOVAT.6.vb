@@ -4,7 +4,7 @@ Imports System.Math
 Partial Public Class Form_OPERACIE_PROFILOVAT
     Inherits System.Windows.Forms.Form
 
-    Private Sub ComboBox1_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBox_typ_nabehu.SelectedIndexChanged
+    Private Sub ComboBox_typ_nabehu_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBox_typ_nabehu.SelectedIndexChanged
         If CheckBox_s_korekciou.Checked = True And ComboBox_typ_nabehu.SelectedIndex = 0 Then 'BEZ KOREKCIE JE MOZNY LEN NABEH KUZELOVOU ZONOU
             MsgBox(Form1.PREKLAD_OPERACIA_PROFILOVAT_MSG_PRI_REZIME_BEZ_KOREKCIE_NIEJE_MOZNA_VOLBA_BEZ_NABEHU)
             ' This assignment raises SelectedIndexChanged again, so the handler re-runs with index

@@ -5,7 +5,7 @@ Partial Public Class Form_OPERACIE_RIADKOVAT_HRANU
         Me.Close()
     End Sub
 
-    Private Sub Form_OPERACIE_FREZOVAT_HRANU_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
+    Private Sub Form_OPERACIE_RIADKOVAT_HRANU_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         '' ak uzivatel stiskne ESC tak zavri formular
         If e.KeyCode = Keys.Escape Then
             Me.Close()
@@ -18,7 +18,7 @@ Partial Public Class Form_OPERACIE_RIADKOVAT_HRANU
     ''' whichever way the form closes (cancel button, Esc or the window frame), the next opening
     ''' starts empty.
     ''' </summary>
-    Private Sub Form_OPERACIE_FREZOVAT_HRANU_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+    Private Sub Form_OPERACIE_RIADKOVAT_HRANU_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
 
         Form1.FORMULAR_OPERACIA_RIADKOVAT_HRANU = False 'nastaví že formular je zrušený
 
@@ -94,7 +94,7 @@ Partial Public Class Form_OPERACIE_RIADKOVAT_HRANU
     End Sub
 
 
-    Private Sub NumericUpDown1_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NumericUpDown_drsnost.ValueChanged
+    Private Sub NumericUpDown_drsnost_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NumericUpDown_drsnost.ValueChanged
         OBNOV_INSTRUKCIU_RIADKOVAT_HRANU()
     End Sub
 
@@ -184,7 +184,7 @@ Partial Public Class Form_OPERACIE_RIADKOVAT_HRANU
     Private Sub NumericUpDown_prejazd_cez_uzatvorenie_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles NumericUpDown_prejazd_cez_uzatvorenie.KeyPress
         e = Form1.OSETRENIE_KLAVESOVEHO_VSTUPU_KEYPRESS_NUMERIC_UPDOWN(e)
     End Sub
-    Private Sub NumericUpDown_kratky_prejazd_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles NumericUpDown_nabeh.KeyPress
+    Private Sub NumericUpDown_nabeh_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles NumericUpDown_nabeh.KeyPress
         e = Form1.OSETRENIE_KLAVESOVEHO_VSTUPU_KEYPRESS_NUMERIC_UPDOWN(e)
     End Sub
 

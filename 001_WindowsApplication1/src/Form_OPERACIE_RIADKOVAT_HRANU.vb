@@ -206,7 +206,7 @@ Partial Public Class Form_OPERACIE_RIADKOVAT_HRANU
 
     End Sub
 
-    Private Sub Form_OPERACIE_FREZOVAT_HRANU_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub Form_OPERACIE_RIADKOVAT_HRANU_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         ' KeyPreview lets the form see key events before the focused control does.
         Me.KeyPreview = True
     End Sub

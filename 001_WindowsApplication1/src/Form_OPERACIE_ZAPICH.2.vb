@@ -236,7 +236,7 @@ Partial Public Class Form_OPERACIE_ZAPICH
         Call AKTUALIZUJ_VYSKU()
     End Sub
 
-    Private Sub NumericUpDown_start_hlbka_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NumericUpDown_odmeriavacia_z.ValueChanged
+    Private Sub NumericUpDown_odmeriavacia_z_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NumericUpDown_odmeriavacia_z.ValueChanged
         Call AKTUALIZUJ_VYSKU()
     End Sub
 

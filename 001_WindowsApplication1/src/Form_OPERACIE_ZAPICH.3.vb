@@ -368,7 +368,7 @@ Partial Public Class Form_OPERACIE_ZAPICH
         AKTUALIZUJ_VYSKU()
     End Sub
 
-    Private Sub NumericUpDown_vzdialenost_od_start_z_ValueChanged(sender As System.Object, e As System.EventArgs) Handles NumericUpDown_vzdialenost_od_odmeriavaciej.ValueChanged
+    Private Sub NumericUpDown_vzdialenost_od_odmeriavaciej_ValueChanged(sender As System.Object, e As System.EventArgs) Handles NumericUpDown_vzdialenost_od_odmeriavaciej.ValueChanged
         AKTUALIZUJ_VYSKU()
     End Sub
 

@@ -120,7 +120,7 @@ Partial Public Class Form_OPERACIE_ZAPICH
         e = Form1.OSETRENIE_KLAVESOVEHO_VSTUPU_KEYPRESS_NUMERIC_UPDOWN(e)
     End Sub
 
-    Private Sub NumericUpDown_vzdialenost_od_start_z_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles NumericUpDown_vzdialenost_od_odmeriavaciej.KeyPress
+    Private Sub NumericUpDown_vzdialenost_od_odmeriavaciej_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles NumericUpDown_vzdialenost_od_odmeriavaciej.KeyPress
         e = Form1.OSETRENIE_KLAVESOVEHO_VSTUPU_KEYPRESS_NUMERIC_UPDOWN(e)
     End Sub
 

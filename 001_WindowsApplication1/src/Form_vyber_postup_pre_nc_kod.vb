@@ -179,7 +179,7 @@ Partial Public Class Form_vyber_postup_pre_nc_kod
     ''' and unchecked. Both radio buttons sit in GroupBox_vystup, so this handler runs on every
     ''' switch, in either direction.
     ''' </summary>
-    Private Sub RadioButton1_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RadioButton_HEIDENHAIN.CheckedChanged
+    Private Sub RadioButton_HEIDENHAIN_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RadioButton_HEIDENHAIN.CheckedChanged
         If RadioButton_HEIDENHAIN.Checked = True Then
             CheckBox_otvorit_simulator.Enabled = True
             CheckBox_otvorit_simulator.Checked = False
@@ -197,11 +197,11 @@ Partial Public Class Form_vyber_postup_pre_nc_kod
     ''' This only enables the simulator box. Clearing it is left to the HEIDENHAIN handler, which
     ''' also runs when FANUC becomes checked.
     ''' </summary>
-    Private Sub RadioButton2_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RadioButton_FANUC.CheckedChanged
+    Private Sub RadioButton_FANUC_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RadioButton_FANUC.CheckedChanged
         If RadioButton_FANUC.Checked = True Then CheckBox_otvorit_simulator.Enabled = True
     End Sub
 
-    Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button_ZRUSIT.Click
+    Private Sub Button_ZRUSIT_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button_ZRUSIT.Click
         ' No DialogResult is set here, so a caller using ShowDialog gets Cancel.
         Close()
 
