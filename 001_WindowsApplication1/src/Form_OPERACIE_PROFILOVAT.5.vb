@@ -34,7 +34,7 @@ Partial Public Class Form_OPERACIE_PROFILOVAT
         ' This refers to the shared contour array itself, as picked in the list, in list order.
         Dim SURADNICE() As UNIVERZALNY_PROFIL_STR = Form1.FORMULAR_OPERACIA_PROFILOVAT_LISTBOX_ITEMS_ADDED
         ' NumericUpDown values are Decimal and are stored here as Double.
-        Dim PRIEMER_NASTROJA As Double = System.Convert.ToDecimal(Me.NumericUpDown_priemer_nastroja.Value)
+        Dim PRIEMER_NASTROJA As Double = Me.NumericUpDown_priemer_nastroja.Value
         Dim PRED_A As Double
         Dim ZA_B As Double
         Dim BEZPECNY_PREJAZD_NASTROJA As Double
@@ -126,11 +126,11 @@ Partial Public Class Form_OPERACIE_PROFILOVAT
         ' holds for the two lead type indices above.
         Dim NABEH_VYBEH_BOD As Integer = ComboBox_zaciatok_nabehu.SelectedIndex
 
-        PRED_A = System.Convert.ToDecimal(Me.NumericUpDown_predlz_zaciatok.Value)
-        ZA_B = System.Convert.ToDecimal(Me.NumericUpDown_predlz_koniec.Value)
-        BEZPECNY_PREJAZD_NASTROJA = System.Convert.ToDecimal(Me.NumericUpDown_prejazd_cez_uzatvorenie.Value)
-        MINI_R_VO_VNUTRY_ROHU = System.Convert.ToDecimal(Me.NumericUpDown_minimany_r_vo_vnutry_rohu.Value)
-        PRIDAVOK_NA_STRANU_AB = System.Convert.ToDecimal(Me.NumericUpDown_pridavok_XY.Value)
+        PRED_A = Me.NumericUpDown_predlz_zaciatok.Value
+        ZA_B = Me.NumericUpDown_predlz_koniec.Value
+        BEZPECNY_PREJAZD_NASTROJA = Me.NumericUpDown_prejazd_cez_uzatvorenie.Value
+        MINI_R_VO_VNUTRY_ROHU = Me.NumericUpDown_minimany_r_vo_vnutry_rohu.Value
+        PRIDAVOK_NA_STRANU_AB = Me.NumericUpDown_pridavok_XY.Value
 
         ' The argument order must match the parameter list of PROFILOVANIE_Z_PROFILU. Most
         ' arguments are Boolean or Double, so swapping two of the same type would still compile

@@ -35,7 +35,7 @@ Partial Public Class Form_OPERACIE_RIADKOVAT_ZAOBLENIE
         PRIDAVOK_XY = CType(Me.NumericUpDown_pridavok_XY.Value, Double)
         ' SelectedIndex is passed through unchanged, so -1 reaches the calculation when nothing is
         ' chosen.
-        POUZIT_ZACIATOK_NABEHU = CType(Me.ComboBox_zaciatok_nabehu.SelectedIndex, Integer)
+        POUZIT_ZACIATOK_NABEHU = Me.ComboBox_zaciatok_nabehu.SelectedIndex
         PREDLZENIE_ZACIATOK_PROFILU = CType(Me.NumericUpDown_predlz_zaciatok.Value, Double)
         PREDLZENIE_KONIEC_PROFILU = CType(Me.NumericUpDown_predlz_koniec.Value, Double)
 
@@ -112,7 +112,7 @@ Partial Public Class Form_OPERACIE_RIADKOVAT_ZAOBLENIE
             RADIUS_ZAOBLENIA_SO_ZNAMENKOM = Me.CheckBox_strma_stena_na_zaciatku.Checked
             fr_ek = Me.CheckBox_rovinna_oblast_na_spodu.Checked
             PRIDAVOK_XY = CType(Me.NumericUpDown_pridavok_XY.Value, Double)
-            POUZIT_ZACIATOK_NABEHU = CType(Me.ComboBox_zaciatok_nabehu.SelectedIndex, Integer)
+            POUZIT_ZACIATOK_NABEHU = Me.ComboBox_zaciatok_nabehu.SelectedIndex
             PREDLZENIE_ZACIATOK_PROFILU = CType(Me.NumericUpDown_predlz_zaciatok.Value, Double)
             PREDLZENIE_KONIEC_PROFILU = CType(Me.NumericUpDown_predlz_koniec.Value, Double)
             NABEH = CType(Me.NumericUpDown_nabeh.Value, Double)
