@@ -8,7 +8,6 @@ Partial Public Class Form_OPERACIE_ZAPICH
     ''' calls.
     ''' </summary>
     Function ULOZ_INSTRUKCIU_ZAPICH_POSTUP() As Form1.UNIVERZALNY_PROFIL_STR()
-        Dim PROFIL_POLE_ZOBRAZENIE(-1) As Form1.UNIVERZALNY_PROFIL_STR
         ' This is the same shared array that the delete button replaces, so it always reflects the
         ' latest deletions.
         Dim HLP_PROF1() As Form1.UNIVERZALNY_PROFIL_STR = Form1.FORMULAR_OPERACIA_ZAPICH_LISTBOX_ITEMS_ADDED
@@ -93,8 +92,7 @@ Partial Public Class Form_OPERACIE_ZAPICH
         ' The arguments are matched by position only. Several neighbouring parameters are Doubles
         ' or Booleans, so swapping two of them still compiles but silently changes the toolpath.
         ' Keep this order in step with the parameter list of PROFILOVANIE_Z_PROFILU.
-        PROFIL_POLE_ZOBRAZENIE = Form1.PROFILOVANIE_Z_PROFILU(HLP_PROF1, NAST_DM, NAST_limitPRED_XA, NAST_limitPO_XE, NAST_prejazd_cez_uzatvorenie, NAST_ULOZENE_SUSLEDNE_PLUNGING, NAST_SKOSENEGO_NABEHU_KOREKCIA, NAST_STRANA, NAST_NABEH_SKOSENY, NAST_VYBEH_SKOSENY, MINIMALNY_POLOMER_OBLUKU_V_ROHU, PRIDAVOK_XY, NAST_NABEH_LEN_PRI_PRVOM_ZAUJACI, VYKA_AKTUALNA, NAST_NABEH, ROVANKY_NABEH_VYBEH, START_X_OFSET_TYP)
-        Return PROFIL_POLE_ZOBRAZENIE
+        Return Form1.PROFILOVANIE_Z_PROFILU(HLP_PROF1, NAST_DM, NAST_limitPRED_XA, NAST_limitPO_XE, NAST_prejazd_cez_uzatvorenie, NAST_ULOZENE_SUSLEDNE_PLUNGING, NAST_SKOSENEGO_NABEHU_KOREKCIA, NAST_STRANA, NAST_NABEH_SKOSENY, NAST_VYBEH_SKOSENY, MINIMALNY_POLOMER_OBLUKU_V_ROHU, PRIDAVOK_XY, NAST_NABEH_LEN_PRI_PRVOM_ZAUJACI, VYKA_AKTUALNA, NAST_NABEH, ROVANKY_NABEH_VYBEH, START_X_OFSET_TYP)
     End Function
 
 

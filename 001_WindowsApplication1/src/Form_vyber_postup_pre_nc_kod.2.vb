@@ -150,12 +150,9 @@ Partial Public Class Form_vyber_postup_pre_nc_kod
     End Function
 
     Function CELE_CISLO(ByVal X As Double) As String
-        Dim S As String
-        S = ""
         ' The format {0:0} rounds to a whole number, sends midpoint values away from zero and adds
         ' no group separators. For example, 2.5 gives "3" and 1234.4 gives "1234".
-        S = String.Format("{0:0}", X)
-        CELE_CISLO = S
+        CELE_CISLO = String.Format("{0:0}", X)
     End Function
 
     ''' <summary>

@@ -31,7 +31,6 @@ Partial Public Class Form_vyber_postup_pre_nc_kod
         If SMER = False Then G_N_circular_interpolation = Form_NASTAVENIA.TextBox_H_kruhova_interpolacie_protismer_hr.Text
 
 
-        Dim temp0 As String = ""
         Dim circular_interpolation As String = ""
         Dim movement_by_circular As String = ""
         If S_KOREKCIOU = True Then
@@ -39,7 +38,7 @@ Partial Public Class Form_vyber_postup_pre_nc_kod
             ' The second block number is computed, not passed in. For example, RIADOK "12" gives
             ' blocks 12 and 13.
             movement_by_circular = CDbl(RIADOK) + 1 & " " & Form_NASTAVENIA.TextBox_H_pohyb_po_obluku.Text & " " & KOREKCE & " X" & Form1.CISLO(END_P.X) & " Y" & Form1.CISLO(END_P.Y) & " Z" & Form1.CISLO(UROVEN_Z) & " " & G_N_circular_interpolation & " " & Form_NASTAVENIA.TextBox_H_posuv.Text & Form1.CISLO(POSUV) & Environment.NewLine
-            temp0 = circular_interpolation + movement_by_circular
+            riadok_kruhovej_interpolacie = circular_interpolation + movement_by_circular
         End If
 
 
@@ -49,17 +48,15 @@ Partial Public Class Form_vyber_postup_pre_nc_kod
             If ZRUSENIE_KOREKCIE = True Then
                 circular_interpolation = RIADOK & " " & Form_NASTAVENIA.TextBox_H_stred_obluka.Text & " X" & Form1.CISLO(STRED.X) & " Y" & Form1.CISLO(STRED.Y) & Environment.NewLine
                 movement_by_circular = CDbl(RIADOK) + 1 & " " & Form_NASTAVENIA.TextBox_H_pohyb_po_obluku.Text & " " & Form_NASTAVENIA.TextBox_H_zrusenie_korekcie_polomeru.Text & " X" & Form1.CISLO(END_P.X) & " Y" & Form1.CISLO(END_P.Y) & " Z" & Form1.CISLO(UROVEN_Z) & " " & G_N_circular_interpolation & " " & Form_NASTAVENIA.TextBox_H_posuv.Text & Form1.CISLO(POSUV) & Environment.NewLine
-                temp0 = circular_interpolation + movement_by_circular
+                riadok_kruhovej_interpolacie = circular_interpolation + movement_by_circular
             End If
             If ZRUSENIE_KOREKCIE = False Then
                 circular_interpolation = RIADOK & " " & Form_NASTAVENIA.TextBox_H_stred_obluka.Text & " X" & Form1.CISLO(STRED.X) & " Y" & Form1.CISLO(STRED.Y) & Environment.NewLine
                 movement_by_circular = CDbl(RIADOK) + 1 & " " & Form_NASTAVENIA.TextBox_H_pohyb_po_obluku.Text & " X" & Form1.CISLO(END_P.X) & " Y" & Form1.CISLO(END_P.Y) & " Z" & Form1.CISLO(UROVEN_Z) & " " & G_N_circular_interpolation & " " & Form_NASTAVENIA.TextBox_H_posuv.Text & Form1.CISLO(POSUV) & Environment.NewLine
-                temp0 = circular_interpolation + movement_by_circular
+                riadok_kruhovej_interpolacie = circular_interpolation + movement_by_circular
             End If
         End If
 
-
-        riadok_kruhovej_interpolacie += temp0
 
         Return riadok_kruhovej_interpolacie
 
@@ -252,7 +249,6 @@ Partial Public Class Form_vyber_postup_pre_nc_kod
 
 
     Function DRAHA_NABEHU_VYBEH_NA_PRIAMO_FANUC(ByVal RIADOK As Integer, ByVal L As Form1.USECKA, ByVal S_KOREKCIOU As Boolean, ByVal G41_G42 As Boolean, ByVal NUL_B As Form1.POCIATOK_FREZOVANIA, ByVal POSUV As Double, ByVal NABEH_VYBEH As Boolean, ByVal REGISTER_D As Integer, ByVal Z_SUR As Double) As String
-        Dim TEMP_TEXT As String = ""
         Dim BOD_POHYBU As New Form1.B
         ' Only the end point of L is written. The move starts from wherever the previous block
         ' left the tool.
@@ -281,11 +277,9 @@ Partial Public Class Form_vyber_postup_pre_nc_kod
 
 
         ' Block order here is number, instruction, then coordinates.
-        TEMP_TEXT = CISLO_RIADKU(RIADOK) & " " & PRIDAVANIE_INSTRUKCIE & " " & BOD_POHYBU_TEXT & Environment.NewLine
-        Return TEMP_TEXT
+        Return CISLO_RIADKU(RIADOK) & " " & PRIDAVANIE_INSTRUKCIE & " " & BOD_POHYBU_TEXT & Environment.NewLine
     End Function
     Function DRAHA_NABEHU_VYBEH_NA_PRIAMO_HEIDENHAIN(ByVal RIADOK As Integer, ByVal L As Form1.USECKA, ByVal S_KOREKCIOU As Boolean, ByVal G41_G42 As Boolean, ByVal NUL_B As Form1.POCIATOK_FREZOVANIA, ByVal POSUV As Double, ByVal NABEH_VYBEH As Boolean, ByVal REGISTER_D As Integer, ByVal Z_SUR As Double) As String
-        Dim TEMP_TEXT As String = ""
         Dim BOD_POHYBU As New Form1.B
         BOD_POHYBU = Form1.TRANSFORMUJ_BOD_PODLA_NUL_BODU(Form1.PARAMETER_L_X2Y2(L), NUL_B)
         Dim BOD_POHYBU_TEXT As String = "X" & Form1.CISLO(BOD_POHYBU.X) & " Y" & Form1.CISLO(BOD_POHYBU.Y) & " Z" & Form1.CISLO(Z_SUR)
@@ -307,8 +301,7 @@ Partial Public Class Form_vyber_postup_pre_nc_kod
         End If
         ' The block number is written as the raw integer, not through CISLO_RIADKU as in the FANUC
         ' version.
-        TEMP_TEXT = RIADOK & " " & PRIDAVANIE_INSTRUKCIE & " " & BOD_POHYBU_TEXT & " " & Form_NASTAVENIA.TextBox_H_posuv.Text & Form1.CISLO(POSUV) & Environment.NewLine
-        Return TEMP_TEXT
+        Return RIADOK & " " & PRIDAVANIE_INSTRUKCIE & " " & BOD_POHYBU_TEXT & " " & Form_NASTAVENIA.TextBox_H_posuv.Text & Form1.CISLO(POSUV) & Environment.NewLine
     End Function
 
     Private Sub Form_vyber_postup_pre_nc_kod_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
