@@ -31,12 +31,12 @@ Partial Public Class Form_OPERACIE_PROFILOVAT
     ''' </summary>
     Public Function ULOZ_INSTRUKCIU_PROFILOVANIE_POSTUP() As UNIVERZALNY_PROFIL_STR()
         ' This refers to the shared contour array itself, as picked in the list, in list order.
-        Dim SURADNICE() As UNIVERZALNY_PROFIL_STR = Form1.FORMULAR_OPERACIA_PROFILOVAT_LISTBOX_ITEMS_ADDED
+        Dim PROFIL() As UNIVERZALNY_PROFIL_STR = Form1.FORMULAR_OPERACIA_PROFILOVAT_LISTBOX_ITEMS_ADDED
         ' NumericUpDown values are Decimal and are stored here as Double.
         Dim PRIEMER_NASTROJA As Double = Me.NumericUpDown_priemer_nastroja.Value
-        Dim PRED_A As Double
-        Dim ZA_B As Double
-        Dim BEZPECNY_PREJAZD_NASTROJA As Double
+        Dim PREDLZENIE_ZACIATOK As Double
+        Dim PREDLZENIE_KONIEC As Double
+        Dim PREJAZD_CEZ_UZATVORENIE As Double
         Dim MINI_R_VO_VNUTRY_ROHU As Double
         Dim PRIDAVOK_NA_STRANU_AB As Double
         ' Climb cutting stays off unless its box is ticked.
@@ -66,15 +66,15 @@ Partial Public Class Form_OPERACIE_PROFILOVAT
         Else
             PROFILOVANIE_STRANA_B_AKTIVNA = False
         End If
-        Dim PROFILOVANIE_JE_OBIDVOMA_STRANAMI As Boolean
-        PROFILOVANIE_JE_OBIDVOMA_STRANAMI = False
+        Dim STRANA_A As Boolean
+        STRANA_A = False
         ' After these two checks the flag is True only when side A is checked and side B is not.
         ' In every other case it keeps the False set just above.
         If PROFILOVANIE_STRANA_A_AKTIVNA = True And PROFILOVANIE_STRANA_B_AKTIVNA = False Then
-            PROFILOVANIE_JE_OBIDVOMA_STRANAMI = True
+            STRANA_A = True
         End If
         If PROFILOVANIE_STRANA_A_AKTIVNA = False And PROFILOVANIE_STRANA_B_AKTIVNA = True Then
-            PROFILOVANIE_JE_OBIDVOMA_STRANAMI = False
+            STRANA_A = False
         End If
         Dim PROFILOVAT_PO_SPIRALE As Boolean
         If CheckBox_po_spirale.Checked = True Then
@@ -100,8 +100,8 @@ Partial Public Class Form_OPERACIE_PROFILOVAT
         End With
         ' The heights and depths are grouped the same way: rapid move, Z for engaging, start
         ' depth, target depth and step per pass.
-        Dim NASTROJE As New VYSKY_HLBKY
-        With NASTROJE
+        Dim VYSKY As New VYSKY_HLBKY
+        With VYSKY
             .PREJAZD = Me.NumericUpDown_prejazd.Value
             .Z_DO_ZABERU = Me.NumericUpDown_nabeh_Z_do_zaberu.Value
             .START_Z = Me.NumericUpDown_start_hlbka.Value
@@ -115,26 +115,26 @@ Partial Public Class Form_OPERACIE_PROFILOVAT
             .TYP_NABEH = ComboBox_typ_nabehu.SelectedIndex
             .TYP_VYBEH = ComboBox_typ_vybehu.SelectedIndex
         End With
-        Dim NABEH_VYBEH_AKTIVNY As Boolean
+        Dim ROVNAKY_NABEH_VYBEH As Boolean
         If CheckBox_rovnaky_nabeh_vybeh.Checked = True Then
-            NABEH_VYBEH_AKTIVNY = True
+            ROVNAKY_NABEH_VYBEH = True
         Else
-            NABEH_VYBEH_AKTIVNY = False
+            ROVNAKY_NABEH_VYBEH = False
         End If
         ' SelectedIndex is -1 when no entry is chosen, and that -1 is passed on as it is. The same
         ' holds for the two lead type indices above.
-        Dim NABEH_VYBEH_BOD As Integer = ComboBox_zaciatok_nabehu.SelectedIndex
+        Dim ZACIATOK_NABEHU_INDEX As Integer = ComboBox_zaciatok_nabehu.SelectedIndex
 
-        PRED_A = Me.NumericUpDown_predlz_zaciatok.Value
-        ZA_B = Me.NumericUpDown_predlz_koniec.Value
-        BEZPECNY_PREJAZD_NASTROJA = Me.NumericUpDown_prejazd_cez_uzatvorenie.Value
+        PREDLZENIE_ZACIATOK = Me.NumericUpDown_predlz_zaciatok.Value
+        PREDLZENIE_KONIEC = Me.NumericUpDown_predlz_koniec.Value
+        PREJAZD_CEZ_UZATVORENIE = Me.NumericUpDown_prejazd_cez_uzatvorenie.Value
         MINI_R_VO_VNUTRY_ROHU = Me.NumericUpDown_minimany_r_vo_vnutry_rohu.Value
         PRIDAVOK_NA_STRANU_AB = Me.NumericUpDown_pridavok_XY.Value
 
         ' The argument order must match the parameter list of PROFILOVANIE_Z_PROFILU. Most
         ' arguments are Boolean or Double, so swapping two of the same type would still compile
         ' and silently change the result.
-        Return Form1.PROFILOVANIE_Z_PROFILU(SURADNICE, PRIEMER_NASTROJA, PRED_A, ZA_B, BEZPECNY_PREJAZD_NASTROJA, SUSLEDNE_PROFILOVANIE, UVAZOVAT_KOREKCIU_PRE_PLOCHY, PROFILOVANIE_JE_OBIDVOMA_STRANAMI, NABEH, VYBEH, MINI_R_VO_VNUTRY_ROHU, PRIDAVOK_NA_STRANU_AB, PROFILOVAT_PO_SPIRALE, NASTROJE, TYPY_NABEHU_VYBEHU, NABEH_VYBEH_AKTIVNY, NABEH_VYBEH_BOD)
+        Return Form1.PROFILOVANIE_Z_PROFILU(PROFIL, PRIEMER_NASTROJA, PREDLZENIE_ZACIATOK, PREDLZENIE_KONIEC, PREJAZD_CEZ_UZATVORENIE, SUSLEDNE_PROFILOVANIE, UVAZOVAT_KOREKCIU_PRE_PLOCHY, STRANA_A, NABEH, VYBEH, MINI_R_VO_VNUTRY_ROHU, PRIDAVOK_NA_STRANU_AB, PROFILOVAT_PO_SPIRALE, VYSKY, TYPY_NABEHU_VYBEHU, ROVNAKY_NABEH_VYBEH, ZACIATOK_NABEHU_INDEX)
     End Function
 
     ''' <summary>

@@ -22,13 +22,13 @@ Partial Public Class Form_OPERACIE_RIADKOVAT_HRANU
             End If
 
 
-            Dim FREZA As Form1.VYSKY_HLBKY
+            Dim VYSKY As Form1.VYSKY_HLBKY
 
 
-            FREZA.PREJAZD = NumericUpDown_prejazd.Value
-            FREZA.START_Z = NumericUpDown_start_hlbka.Value
-            FREZA.CIELOVA_Z = NumericUpDown_cielova_hlbka.Value
-            FREZA.UBYTOK_NA_ZABER = NumericUpDown_ubytok_na_zaber.Value
+            VYSKY.PREJAZD = NumericUpDown_prejazd.Value
+            VYSKY.START_Z = NumericUpDown_start_hlbka.Value
+            VYSKY.CIELOVA_Z = NumericUpDown_cielova_hlbka.Value
+            VYSKY.UBYTOK_NA_ZABER = NumericUpDown_ubytok_na_zaber.Value
             ' SelectedIndex is used directly as the index into POSTUP, so a plan must be selected
             ' in Form_POSTUP.
             Dim AKTUALNI_POSTUP As Integer = Form_POSTUP.ComboBox_POSTUP.SelectedIndex
@@ -205,87 +205,87 @@ Partial Public Class Form_OPERACIE_RIADKOVAT_HRANU
             End If
 
 
-            Dim data As Integer
-            Dim index2 As Integer
+            Dim AKTUALNI_POSTUP As Integer
+            Dim INDEX_OPERACIE As Integer
 
-            data = Form_POSTUP.ComboBox_POSTUP.SelectedIndex 'INDEX POSTUP OBSAHUJUCI OPERACIU KTORA SA UPRAVUJE
-            index2 = Form1.FORMULAR_OPERACIA_RIADKOVAT_HRANU_UPRAVA_INDEX 'INDEX SPECIFICKEJ OPERACIE KTORA SA UPRAVUJE
+            AKTUALNI_POSTUP = Form_POSTUP.ComboBox_POSTUP.SelectedIndex 'INDEX POSTUP OBSAHUJUCI OPERACIU KTORA SA UPRAVUJE
+            INDEX_OPERACIE = Form1.FORMULAR_OPERACIA_RIADKOVAT_HRANU_UPRAVA_INDEX 'INDEX SPECIFICKEJ OPERACIE KTORA SA UPRAVUJE
 
-            Dim FREZA As Form1.VYSKY_HLBKY
+            Dim VYSKY As Form1.VYSKY_HLBKY
 
 
-            FREZA.PREJAZD = NumericUpDown_prejazd.Value
-            FREZA.START_Z = NumericUpDown_start_hlbka.Value
-            FREZA.CIELOVA_Z = NumericUpDown_cielova_hlbka.Value
-            FREZA.Z_DO_ZABERU = 0.0R
-            FREZA.UBYTOK_NA_ZABER = NumericUpDown_ubytok_na_zaber.Value
+            VYSKY.PREJAZD = NumericUpDown_prejazd.Value
+            VYSKY.START_Z = NumericUpDown_start_hlbka.Value
+            VYSKY.CIELOVA_Z = NumericUpDown_cielova_hlbka.Value
+            VYSKY.Z_DO_ZABERU = 0.0R
+            VYSKY.UBYTOK_NA_ZABER = NumericUpDown_ubytok_na_zaber.Value
             ' The operation code is rewritten with the same value the add branch uses, 24.
-            Form1.POSTUP(data).OPERACIE_FREZA(index2).OPERACIA = 24
+            Form1.POSTUP(AKTUALNI_POSTUP).OPERACIE_FREZA(INDEX_OPERACIE).OPERACIA = 24
 
             ' Any points the edited operation held are dropped, matching a newly added one.
-            ReDim Preserve Form1.POSTUP(data).OPERACIE_FREZA(index2).BODY(-1)
+            ReDim Preserve Form1.POSTUP(AKTUALNI_POSTUP).OPERACIE_FREZA(INDEX_OPERACIE).BODY(-1)
 
 
             ' The update branch writes into the existing arrays without resizing them. It relies
             ' on the operation already holding 16 PLAVAJUCE_CISLO, 3 PREPINAC and 3 CELE_CISLO
             ' slots, as the add branch creates them; a shorter array throws an index error here.
-            Form1.POSTUP(data).OPERACIE_FREZA(index2).PLAVAJUCE_CISLO(0) = NumericUpDown_prejazd.Value
-            Form1.POSTUP(data).OPERACIE_FREZA(index2).PLAVAJUCE_CISLO(1) = NumericUpDown_start_hlbka.Value
-            Form1.POSTUP(data).OPERACIE_FREZA(index2).PLAVAJUCE_CISLO(2) = NumericUpDown_ubytok_na_zaber.Value
-            Form1.POSTUP(data).OPERACIE_FREZA(index2).PLAVAJUCE_CISLO(3) = NumericUpDown_priemer_nastroja.Value
-            Form1.POSTUP(data).OPERACIE_FREZA(index2).PLAVAJUCE_CISLO(4) = NumericUpDown_radius_nastroja.Value
-            Form1.POSTUP(data).OPERACIE_FREZA(index2).PLAVAJUCE_CISLO(5) = NumericUpDown_drsnost.Value
-            Form1.POSTUP(data).OPERACIE_FREZA(index2).PLAVAJUCE_CISLO(6) = NumericUpDown_posuv.Value
-            Form1.POSTUP(data).OPERACIE_FREZA(index2).PLAVAJUCE_CISLO(7) = NumericUpDown_prisuv.Value
-            Form1.POSTUP(data).OPERACIE_FREZA(index2).PLAVAJUCE_CISLO(8) = NumericUpDown_predlz_zaciatok.Value
-            Form1.POSTUP(data).OPERACIE_FREZA(index2).PLAVAJUCE_CISLO(9) = NumericUpDown_predlz_koniec.Value
-            Form1.POSTUP(data).OPERACIE_FREZA(index2).PLAVAJUCE_CISLO(10) = NumericUpDown_prejazd_cez_uzatvorenie.Value
-            Form1.POSTUP(data).OPERACIE_FREZA(index2).PLAVAJUCE_CISLO(11) = NumericUpDown_nabeh.Value
-            Form1.POSTUP(data).OPERACIE_FREZA(index2).PLAVAJUCE_CISLO(12) = NumericUpDown_pridavok_XY.Value
-            Form1.POSTUP(data).OPERACIE_FREZA(index2).PLAVAJUCE_CISLO(13) = NumericUpDown_uhol_hrany.Value
-            Form1.POSTUP(data).OPERACIE_FREZA(index2).PLAVAJUCE_CISLO(14) = NumericUpDown_dlzka_hrany.Value
-            Form1.POSTUP(data).OPERACIE_FREZA(index2).PLAVAJUCE_CISLO(15) = NumericUpDown_najazd_na_bezpecne_Z.Value
+            Form1.POSTUP(AKTUALNI_POSTUP).OPERACIE_FREZA(INDEX_OPERACIE).PLAVAJUCE_CISLO(0) = NumericUpDown_prejazd.Value
+            Form1.POSTUP(AKTUALNI_POSTUP).OPERACIE_FREZA(INDEX_OPERACIE).PLAVAJUCE_CISLO(1) = NumericUpDown_start_hlbka.Value
+            Form1.POSTUP(AKTUALNI_POSTUP).OPERACIE_FREZA(INDEX_OPERACIE).PLAVAJUCE_CISLO(2) = NumericUpDown_ubytok_na_zaber.Value
+            Form1.POSTUP(AKTUALNI_POSTUP).OPERACIE_FREZA(INDEX_OPERACIE).PLAVAJUCE_CISLO(3) = NumericUpDown_priemer_nastroja.Value
+            Form1.POSTUP(AKTUALNI_POSTUP).OPERACIE_FREZA(INDEX_OPERACIE).PLAVAJUCE_CISLO(4) = NumericUpDown_radius_nastroja.Value
+            Form1.POSTUP(AKTUALNI_POSTUP).OPERACIE_FREZA(INDEX_OPERACIE).PLAVAJUCE_CISLO(5) = NumericUpDown_drsnost.Value
+            Form1.POSTUP(AKTUALNI_POSTUP).OPERACIE_FREZA(INDEX_OPERACIE).PLAVAJUCE_CISLO(6) = NumericUpDown_posuv.Value
+            Form1.POSTUP(AKTUALNI_POSTUP).OPERACIE_FREZA(INDEX_OPERACIE).PLAVAJUCE_CISLO(7) = NumericUpDown_prisuv.Value
+            Form1.POSTUP(AKTUALNI_POSTUP).OPERACIE_FREZA(INDEX_OPERACIE).PLAVAJUCE_CISLO(8) = NumericUpDown_predlz_zaciatok.Value
+            Form1.POSTUP(AKTUALNI_POSTUP).OPERACIE_FREZA(INDEX_OPERACIE).PLAVAJUCE_CISLO(9) = NumericUpDown_predlz_koniec.Value
+            Form1.POSTUP(AKTUALNI_POSTUP).OPERACIE_FREZA(INDEX_OPERACIE).PLAVAJUCE_CISLO(10) = NumericUpDown_prejazd_cez_uzatvorenie.Value
+            Form1.POSTUP(AKTUALNI_POSTUP).OPERACIE_FREZA(INDEX_OPERACIE).PLAVAJUCE_CISLO(11) = NumericUpDown_nabeh.Value
+            Form1.POSTUP(AKTUALNI_POSTUP).OPERACIE_FREZA(INDEX_OPERACIE).PLAVAJUCE_CISLO(12) = NumericUpDown_pridavok_XY.Value
+            Form1.POSTUP(AKTUALNI_POSTUP).OPERACIE_FREZA(INDEX_OPERACIE).PLAVAJUCE_CISLO(13) = NumericUpDown_uhol_hrany.Value
+            Form1.POSTUP(AKTUALNI_POSTUP).OPERACIE_FREZA(INDEX_OPERACIE).PLAVAJUCE_CISLO(14) = NumericUpDown_dlzka_hrany.Value
+            Form1.POSTUP(AKTUALNI_POSTUP).OPERACIE_FREZA(INDEX_OPERACIE).PLAVAJUCE_CISLO(15) = NumericUpDown_najazd_na_bezpecne_Z.Value
 
             If CheckBox_strma_stena_na_zaciatku.Checked = True Then
-                Form1.POSTUP(data).OPERACIE_FREZA(index2).PREPINAC(0) = True
+                Form1.POSTUP(AKTUALNI_POSTUP).OPERACIE_FREZA(INDEX_OPERACIE).PREPINAC(0) = True
             End If
             If CheckBox_strma_stena_na_zaciatku.Checked = False Then
-                Form1.POSTUP(data).OPERACIE_FREZA(index2).PREPINAC(0) = False
+                Form1.POSTUP(AKTUALNI_POSTUP).OPERACIE_FREZA(INDEX_OPERACIE).PREPINAC(0) = False
             End If
             If CheckBox_rovinna_oblast_na_spodu.Checked = True Then
-                Form1.POSTUP(data).OPERACIE_FREZA(index2).PREPINAC(1) = True
+                Form1.POSTUP(AKTUALNI_POSTUP).OPERACIE_FREZA(INDEX_OPERACIE).PREPINAC(1) = True
             End If
             If CheckBox_rovinna_oblast_na_spodu.Checked = False Then
-                Form1.POSTUP(data).OPERACIE_FREZA(index2).PREPINAC(1) = False
+                Form1.POSTUP(AKTUALNI_POSTUP).OPERACIE_FREZA(INDEX_OPERACIE).PREPINAC(1) = False
             End If
             If RadioButton_strana_A.Checked = True Then
-                Form1.POSTUP(data).OPERACIE_FREZA(index2).PREPINAC(2) = True
+                Form1.POSTUP(AKTUALNI_POSTUP).OPERACIE_FREZA(INDEX_OPERACIE).PREPINAC(2) = True
             End If
             If RadioButton_strana_A.Checked = False Then
-                Form1.POSTUP(data).OPERACIE_FREZA(index2).PREPINAC(2) = False
+                Form1.POSTUP(AKTUALNI_POSTUP).OPERACIE_FREZA(INDEX_OPERACIE).PREPINAC(2) = False
             End If
-            Form1.POSTUP(data).OPERACIE_FREZA(index2).RETAZEC(0) = TextBox_nazov_operacie.Text
+            Form1.POSTUP(AKTUALNI_POSTUP).OPERACIE_FREZA(INDEX_OPERACIE).RETAZEC(0) = TextBox_nazov_operacie.Text
             If Form1.FORMULAR_OPERACIA_RIADKOVAT_HRANU_LISTBOX_ITEMS_ADDED.Length - 1 > -1 Then
                 ' Clearing before refilling replaces the old profile names instead of appending to
                 ' them.
-                ReDim Preserve Form1.POSTUP(data).OPERACIE_FREZA(index2).TVORIACE_PROFILY(-1)
+                ReDim Preserve Form1.POSTUP(AKTUALNI_POSTUP).OPERACIE_FREZA(INDEX_OPERACIE).TVORIACE_PROFILY(-1)
 
                 For i = 0 To Form1.FORMULAR_OPERACIA_RIADKOVAT_HRANU_LISTBOX_ITEMS_ADDED.Length - 1
-                    ReDim Preserve Form1.POSTUP(data).OPERACIE_FREZA(index2).TVORIACE_PROFILY(Form1.POSTUP(data).OPERACIE_FREZA(index2).TVORIACE_PROFILY.Length - 1 + 1)
-                    Form1.POSTUP(data).OPERACIE_FREZA(index2).TVORIACE_PROFILY(Form1.POSTUP(data).OPERACIE_FREZA(index2).TVORIACE_PROFILY.Length - 1) = Form1.FORMULAR_OPERACIA_RIADKOVAT_HRANU_LISTBOX_ITEMS_ADDED(i).NAZOV
+                    ReDim Preserve Form1.POSTUP(AKTUALNI_POSTUP).OPERACIE_FREZA(INDEX_OPERACIE).TVORIACE_PROFILY(Form1.POSTUP(AKTUALNI_POSTUP).OPERACIE_FREZA(INDEX_OPERACIE).TVORIACE_PROFILY.Length - 1 + 1)
+                    Form1.POSTUP(AKTUALNI_POSTUP).OPERACIE_FREZA(INDEX_OPERACIE).TVORIACE_PROFILY(Form1.POSTUP(AKTUALNI_POSTUP).OPERACIE_FREZA(INDEX_OPERACIE).TVORIACE_PROFILY.Length - 1) = Form1.FORMULAR_OPERACIA_RIADKOVAT_HRANU_LISTBOX_ITEMS_ADDED(i).NAZOV
                 Next
             Else
-                ReDim Preserve Form1.POSTUP(data).OPERACIE_FREZA(index2).TVORIACE_PROFILY(-1)
+                ReDim Preserve Form1.POSTUP(AKTUALNI_POSTUP).OPERACIE_FREZA(INDEX_OPERACIE).TVORIACE_PROFILY(-1)
             End If
 
-            Form1.POSTUP(data).OPERACIE_FREZA(index2).CELE_CISLO(0) = NumericUpDown_otacky.Value
-            Form1.POSTUP(data).OPERACIE_FREZA(index2).CELE_CISLO(1) = ComboBox_zaciatok_nabehu.SelectedIndex
+            Form1.POSTUP(AKTUALNI_POSTUP).OPERACIE_FREZA(INDEX_OPERACIE).CELE_CISLO(0) = NumericUpDown_otacky.Value
+            Form1.POSTUP(AKTUALNI_POSTUP).OPERACIE_FREZA(INDEX_OPERACIE).CELE_CISLO(1) = ComboBox_zaciatok_nabehu.SelectedIndex
             If ComboBox_strategia.SelectedIndex = -1 Then MsgBox("CHYBA VEBRU STRATEGIA")
             ' Same 1-based mapping as the add branch, written as one expression.
-            Form1.POSTUP(data).OPERACIE_FREZA(index2).CELE_CISLO(2) = ComboBox_strategia.SelectedIndex + 1
+            Form1.POSTUP(AKTUALNI_POSTUP).OPERACIE_FREZA(INDEX_OPERACIE).CELE_CISLO(2) = ComboBox_strategia.SelectedIndex + 1
 
 
-            Form1.POSTUP(data).OPERACIE_FREZA(index2).PROFILY = ULOZ_INSTRUKCIU_RIADKOVAT_HRANU_POSTUP()
+            Form1.POSTUP(AKTUALNI_POSTUP).OPERACIE_FREZA(INDEX_OPERACIE).PROFILY = ULOZ_INSTRUKCIU_RIADKOVAT_HRANU_POSTUP()
 
             ' Emptied here as in the add branch, once the stored operation no longer needs it.
             ReDim Preserve Form1.FORMULAR_OPERACIA_RIADKOVAT_HRANU_LISTBOX_ITEMS_ADDED(-1)

@@ -253,20 +253,20 @@ Partial Public Class Form_OPERACIE_RIADKOVAT_HRANU
             Dim xo As Integer
             Dim yo As Integer
 
-            Dim HODNOTA_STRMOSTI_12_99_ As Double = 0
+            Dim UHOL_HRANY As Double = 0
 
-            HODNOTA_STRMOSTI_12_99_ = NumericUpDown_uhol_hrany.Value
+            UHOL_HRANY = NumericUpDown_uhol_hrany.Value
 
             Dim H As Double = NumericUpDown_dlzka_hrany.Value
-            Dim A As Double = HODNOTA_STRMOSTI_12_99_ * Math.PI / 180
+            Dim A As Double = UHOL_HRANY * Math.PI / 180
 
-            Dim RealnyXXXXX1111 As Double = 0  '' predvyhodnocovacia premena napr (A -> pretoze nachádzam strany alebo uhly v trojuholniku) vypočitavam LS
-            Dim RealnyZZZZZZ222 As Double = 0  '' predvyhodnocovacia premena napr (b -> pretoze nachádzam strany alebo uhly v trojuholniku) vypočitavam LS
+            Dim REALNY_X As Double = 0  '' predvyhodnocovacia premena napr (A -> pretoze nachádzam strany alebo uhly v trojuholniku) vypočitavam LS
+            Dim REALNY_Z As Double = 0  '' predvyhodnocovacia premena napr (b -> pretoze nachádzam strany alebo uhly v trojuholniku) vypočitavam LS
 
-            RealnyXXXXX1111 = H
+            REALNY_X = H
             ' Edge height = tan(angle) * length. Example: 30° and L = 20 give 11.547, and 45°
             ' gives 20.
-            RealnyZZZZZZ222 = Math.Tan(A) * RealnyXXXXX1111
+            REALNY_Z = Math.Tan(A) * REALNY_X
 
             '' vypoctam si meritko
             Dim BORDER = 20
@@ -283,19 +283,19 @@ Partial Public Class Form_OPERACIE_RIADKOVAT_HRANU
             ' Pixels per unit along each axis. The smaller one is used so both fit. Example:
             ' client area 240x180 gives 200x140, and with L = 20 and height 20 that is 10 and 7,
             ' so the scale is 7.
-            PANEL_SIRKA = CELK_SIRKA / RealnyXXXXX1111
+            PANEL_SIRKA = CELK_SIRKA / REALNY_X
             ' With an angle of 0 the height is 0, and Double division gives positive infinity
             ' instead of throwing, so Min falls back to the width ratio.
-            PANEL_VYSKA = CELK_VYSKA / RealnyZZZZZZ222
+            PANEL_VYSKA = CELK_VYSKA / REALNY_Z
 
             Dim MERITKO_NAHLADU As Double = Math.Min(PANEL_SIRKA, PANEL_VYSKA)
             ' A zero length makes both ratios infinite, so a scale of zero is used then.
-            If RealnyXXXXX1111 = 0 Then MERITKO_NAHLADU = 0
+            If REALNY_X = 0 Then MERITKO_NAHLADU = 0
 
             ' Assigning to Integer rounds to the nearest whole pixel, with halves going to the
             ' even value.
-            xo = RealnyXXXXX1111 * MERITKO_NAHLADU
-            yo = RealnyZZZZZZ222 * MERITKO_NAHLADU
+            xo = REALNY_X * MERITKO_NAHLADU
+            yo = REALNY_Z * MERITKO_NAHLADU
 
             ' Screen Y grows downward, so heights are subtracted from this lower-left origin.
             Dim StartPoint As New Point(BORDER, Panel_nahlad.Height - BORDER)

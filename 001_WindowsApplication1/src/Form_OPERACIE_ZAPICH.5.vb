@@ -10,29 +10,29 @@ Partial Public Class Form_OPERACIE_ZAPICH
     Function ULOZ_INSTRUKCIU_ZAPICH_POSTUP() As Form1.UNIVERZALNY_PROFIL_STR()
         ' This is the same shared array that the delete button replaces, so it always reflects the
         ' latest deletions.
-        Dim HLP_PROF1() As Form1.UNIVERZALNY_PROFIL_STR = Form1.FORMULAR_OPERACIA_ZAPICH_LISTBOX_ITEMS_ADDED
+        Dim ZOZNAM_PROFILOV() As Form1.UNIVERZALNY_PROFIL_STR = Form1.FORMULAR_OPERACIA_ZAPICH_LISTBOX_ITEMS_ADDED
 
         ' NumericUpDown.Value is a Decimal, so each value is converted to Double here. The range
         ' of each value is limited only by the control's own Minimum and Maximum.
-        Dim NAST_DM As Double = CDbl(Me.NumericUpDown_priemer_nastroja.Value)
-        Dim NAST_limitPRED_XA As Double = CDbl(Me.NumericUpDown_predlz_zaciatok.Value)
-        Dim NAST_limitPO_XE As Double = CDbl(Me.NumericUpDown_predlz_koniec.Value)
-        Dim NAST_prejazd_cez_uzatvorenie As Double = CDbl(Me.NumericUpDown_prejazd_cez_uzatvorenie.Value)
+        Dim PRIEMER_NASTROJA As Double = CDbl(Me.NumericUpDown_priemer_nastroja.Value)
+        Dim PREDLZ_ZACIATOK As Double = CDbl(Me.NumericUpDown_predlz_zaciatok.Value)
+        Dim PREDLZ_KONIEC As Double = CDbl(Me.NumericUpDown_predlz_koniec.Value)
+        Dim PREJAZD_CEZ_UZATVORENIE As Double = CDbl(Me.NumericUpDown_prejazd_cez_uzatvorenie.Value)
         Dim MINIMALNY_POLOMER_OBLUKU_V_ROHU As Double = CDbl(Me.NumericUpDown_minimany_r_vo_vnutry_rohu.Value)
         Dim PRIDAVOK_XY As Double = CDbl(Me.NumericUpDown_pridavok_XY.Value)
         
-        Dim NAST_ULOZENE_SUSLEDNE_PLUNGING As Boolean = False
+        Dim SUSLEDNE_NAVIAC As Boolean = False
         If Me.CheckBox_susledne.Checked = True Then
-            NAST_ULOZENE_SUSLEDNE_PLUNGING = True
+            SUSLEDNE_NAVIAC = True
         Else
-            NAST_ULOZENE_SUSLEDNE_PLUNGING = False
+            SUSLEDNE_NAVIAC = False
         End If
 
-        Dim NAST_SKOSENEGO_NABEHU_KOREKCIA As Boolean = False
+        Dim S_KOREKCIOU As Boolean = False
         If Me.CheckBox_s_korekciou.Checked = True Then
-            NAST_SKOSENEGO_NABEHU_KOREKCIA = True
+            S_KOREKCIOU = True
         Else
-            NAST_SKOSENEGO_NABEHU_KOREKCIA = False
+            S_KOREKCIOU = False
         End If
 
         Dim STRANA_A As Boolean = False
@@ -58,41 +58,41 @@ Partial Public Class Form_OPERACIE_ZAPICH
         ' This dialog always passes False here, because no control on the form sets this value.
         Dim NAST_NABEH_LEN_PRI_PRVOM_ZAUJACI As Boolean = False
 
-        Dim NAST_NABEH_SKOSENY As Form1.NABEH
-        NAST_NABEH_SKOSENY.UHOL_NABEH = CDbl(Me.NumericUpDown_uhol_nabehu.Value)
-        NAST_NABEH_SKOSENY.POLOMER_OBLUKU_NABEH = CDbl(Me.NumericUpDown_nabeh_R.Value)
-        NAST_NABEH_SKOSENY.DLZKA_NABEH = CDbl(Me.NumericUpDown_dlzka_nabehu.Value)
-        NAST_NABEH_SKOSENY.KOLME_PRIBLIZENIE_NABEH = CDbl(Me.NumericUpDown_kolme_priblizenie_nabeh.Value)
+        Dim NABEH_PARAMETRE As Form1.NABEH
+        NABEH_PARAMETRE.UHOL_NABEH = CDbl(Me.NumericUpDown_uhol_nabehu.Value)
+        NABEH_PARAMETRE.POLOMER_OBLUKU_NABEH = CDbl(Me.NumericUpDown_nabeh_R.Value)
+        NABEH_PARAMETRE.DLZKA_NABEH = CDbl(Me.NumericUpDown_dlzka_nabehu.Value)
+        NABEH_PARAMETRE.KOLME_PRIBLIZENIE_NABEH = CDbl(Me.NumericUpDown_kolme_priblizenie_nabeh.Value)
 
-        Dim NAST_VYBEH_SKOSENY As Form1.VYBEH
-        NAST_VYBEH_SKOSENY.UHOL_VYBEH = CDbl(Me.NumericUpDown_uhol_vybehu.Value)
-        NAST_VYBEH_SKOSENY.POLOMER_OBLUKU_VYBEH = CDbl(Me.NumericUpDown_vybeh_R.Value)
-        NAST_VYBEH_SKOSENY.DLZKA_VYBEH = CDbl(Me.NumericUpDown_dlzka_vybehu.Value)
-        NAST_VYBEH_SKOSENY.KOLME_PRIBLIZENIE_VYBEH = CDbl(Me.NumericUpDown_kolme_priblizenie_vybeh.Value)
+        Dim VYBEH_PARAMETRE As Form1.VYBEH
+        VYBEH_PARAMETRE.UHOL_VYBEH = CDbl(Me.NumericUpDown_uhol_vybehu.Value)
+        VYBEH_PARAMETRE.POLOMER_OBLUKU_VYBEH = CDbl(Me.NumericUpDown_vybeh_R.Value)
+        VYBEH_PARAMETRE.DLZKA_VYBEH = CDbl(Me.NumericUpDown_dlzka_vybehu.Value)
+        VYBEH_PARAMETRE.KOLME_PRIBLIZENIE_VYBEH = CDbl(Me.NumericUpDown_kolme_priblizenie_vybeh.Value)
 
         ' Start Z, target depth and the step per pass are passed together in one group, so the
         ' profile routine gets all of the depth settings in a single argument.
-        Dim VYKA_AKTUALNA As Form1.VYSKY_HLBKY
-        VYKA_AKTUALNA.PREJAZD = CDbl(Me.NumericUpDown_prejazd.Value)
-        VYKA_AKTUALNA.Z_DO_ZABERU = CDbl(Me.NumericUpDown_nabeh_Z_do_zaberu.Value)
-        VYKA_AKTUALNA.START_Z = CDbl(Me.NumericUpDown_start_z.Value)
-        VYKA_AKTUALNA.CIELOVA_Z = CDbl(Me.NumericUpDown_cielova_hlbka.Value)
-        VYKA_AKTUALNA.UBYTOK_NA_ZABER = CDbl(Me.NumericUpDown_ubytok_na_zaber.Value)
+        Dim VYSKY_HLBKY As Form1.VYSKY_HLBKY
+        VYSKY_HLBKY.PREJAZD = CDbl(Me.NumericUpDown_prejazd.Value)
+        VYSKY_HLBKY.Z_DO_ZABERU = CDbl(Me.NumericUpDown_nabeh_Z_do_zaberu.Value)
+        VYSKY_HLBKY.START_Z = CDbl(Me.NumericUpDown_start_z.Value)
+        VYSKY_HLBKY.CIELOVA_Z = CDbl(Me.NumericUpDown_cielova_hlbka.Value)
+        VYSKY_HLBKY.UBYTOK_NA_ZABER = CDbl(Me.NumericUpDown_ubytok_na_zaber.Value)
 
-        Dim NAST_NABEH As Form1.NABEH_VYBEH_TYP
+        Dim NABEH_VYBEH_TYP As Form1.NABEH_VYBEH_TYP
         ' SelectedIndex is -1 if no item is chosen, and -1 is passed on unchanged. The meaning of
         ' each index comes from the order of the items in each combo.
-        NAST_NABEH.TYP_NABEH = Me.ComboBox_typ_nabehu.SelectedIndex
-        NAST_NABEH.TYP_VYBEH = Me.ComboBox_typ_vybehu.SelectedIndex
+        NABEH_VYBEH_TYP.TYP_NABEH = Me.ComboBox_typ_nabehu.SelectedIndex
+        NABEH_VYBEH_TYP.TYP_VYBEH = Me.ComboBox_typ_vybehu.SelectedIndex
 
-        Dim ROVANKY_NABEH_VYBEH As Boolean = Me.CheckBox_rovnaky_nabeh_vybeh.Checked
+        Dim ROVNAKY_NABEH_VYBEH As Boolean = Me.CheckBox_rovnaky_nabeh_vybeh.Checked
         ' As above, this becomes -1 when nothing is selected in the combo.
-        Dim START_X_OFSET_TYP As Integer = Me.ComboBox_zaciatok_nabehu.SelectedIndex
+        Dim ZACIATOK_NABEHU As Integer = Me.ComboBox_zaciatok_nabehu.SelectedIndex
 
         ' The arguments are matched by position only. Several neighbouring parameters are Doubles
         ' or Booleans, so swapping two of them still compiles but silently changes the toolpath.
         ' Keep this order in step with the parameter list of PROFILOVANIE_Z_PROFILU.
-        Return Form1.PROFILOVANIE_Z_PROFILU(HLP_PROF1, NAST_DM, NAST_limitPRED_XA, NAST_limitPO_XE, NAST_prejazd_cez_uzatvorenie, NAST_ULOZENE_SUSLEDNE_PLUNGING, NAST_SKOSENEGO_NABEHU_KOREKCIA, NAST_STRANA, NAST_NABEH_SKOSENY, NAST_VYBEH_SKOSENY, MINIMALNY_POLOMER_OBLUKU_V_ROHU, PRIDAVOK_XY, NAST_NABEH_LEN_PRI_PRVOM_ZAUJACI, VYKA_AKTUALNA, NAST_NABEH, ROVANKY_NABEH_VYBEH, START_X_OFSET_TYP)
+        Return Form1.PROFILOVANIE_Z_PROFILU(ZOZNAM_PROFILOV, PRIEMER_NASTROJA, PREDLZ_ZACIATOK, PREDLZ_KONIEC, PREJAZD_CEZ_UZATVORENIE, SUSLEDNE_NAVIAC, S_KOREKCIOU, NAST_STRANA, NABEH_PARAMETRE, VYBEH_PARAMETRE, MINIMALNY_POLOMER_OBLUKU_V_ROHU, PRIDAVOK_XY, NAST_NABEH_LEN_PRI_PRVOM_ZAUJACI, VYSKY_HLBKY, NABEH_VYBEH_TYP, ROVNAKY_NABEH_VYBEH, ZACIATOK_NABEHU)
     End Function
 
 

@@ -162,7 +162,7 @@ Partial Public Class Form_vyber_postup_pre_nc_kod
             If O.CHLADENIE.VNUTORNE = True Then NC += NC_RIADOK(RIADOK, True, Form_NASTAVENIA.TextBox_fanuc_vnutorne_chladenie_zapnut.Text)
         Else
             ' nazov operacie z NAJDI_..._H, chyba uz ma bodkociarku
-            Dim OPERACIA As String = NAJDI_NAJBLIZSII_NAJBLIZSI_NAZOV_OPERACIE_H(P, J)
+            Dim OPERACIA As String = NAJDI_NAJBLIZSI_NAZOV_OPERACIE_H(P, J)
             If OPERACIA.StartsWith(Form_NASTAVENIA.TextBox_H_komentar.Text) = False Then OPERACIA = KOMENTAR(OPERACIA, False)
             Dim SMER As String = Form_NASTAVENIA.TextBox_H_roztocenie_vretena_vpravo.Text
             If O.PREPINAC(0) = False Then SMER = Form_NASTAVENIA.TextBox_H_roztocenie_vretena_vlavo.Text
