@@ -206,7 +206,7 @@ Partial Public Class Form_OPERACIE_RIADKOVAT_HRANU
 
     End Sub
 
-    Private Sub Form_OPERACIE_FREZOVAT_HRANU_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub Form_OPERACIE_RIADKOVAT_HRANU_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         ' KeyPreview lets the form see key events before the focused control does.
         Me.KeyPreview = True
     End Sub
@@ -216,9 +216,6 @@ Partial Public Class Form_OPERACIE_RIADKOVAT_HRANU
     ''' filled-fields check and does not touch the slider, list or preview.
     ''' </summary>
     Public Function ULOZ_INSTRUKCIU_RIADKOVAT_HRANU_POSTUP() As Form1.UNIVERZALNY_PROFIL_STR()
-
-
-        Dim INSTRUKCIA(-1) As Form1.UNIVERZALNY_PROFIL_STR
 
 
         Dim PROFILY(-1) As Form1.UNIVERZALNY_PROFIL_STR
@@ -286,12 +283,9 @@ Partial Public Class Form_OPERACIE_RIADKOVAT_HRANU
         VYSKY_HLBKY.CIELOVA_Z = 0
         VYSKY_HLBKY.Z_DO_ZABERU = 0
 
-        INSTRUKCIA = Form1.OPERACIA_RIADKOVAT_HRANU(PROFILY, ZVARIT_DO_PREDU, STRATEGIA, PRIEMER_NASTROJA, RADIUS_FREZY, VYSOKA_HRANA, UHOL_HRANY, _
+        Return Form1.OPERACIA_RIADKOVAT_HRANU(PROFILY, ZVARIT_DO_PREDU, STRATEGIA, PRIEMER_NASTROJA, RADIUS_FREZY, VYSOKA_HRANA, UHOL_HRANY, _
                                                     STRMA_STENA_NA_ZACIATKU, ROVINNA_OBLAST_NA_SPODU, VYSKY_HLBKY, PRIDAVOK_XY, PREJAZD_CEZ_UZATVORENIE, ZACIATOK_NABEHU, _
                                                     PREDLZENIE_START, PREDLZENIE_KONIEC, DLZKA_NABEHU, NAJAZD_NA_BEZPECNE_Z, POSUV, PRISUV)
-
-
-        ULOZ_INSTRUKCIU_RIADKOVAT_HRANU_POSTUP = INSTRUKCIA
     End Function
 
 End Class
