@@ -296,50 +296,50 @@ Partial Public Class Form1
 
                 'START_P a END_P NÁSLEDUJÚCICH DVOCH PROFILOV
 
-                Dim aas As B = Nothing
-                Dim aas_R As B = Nothing
+                Dim OPACNY_BOD_L As B = Nothing
+                Dim OPACNY_BOD_R As B = Nothing
                 If BODY_POROVNAJ_CI_SU_V_TOLERNACII(COMMON_POINT, P_L_X1Y1, 0.001) = True Then
-                    aas = P_L_X2Y2
+                    OPACNY_BOD_L = P_L_X2Y2
                 End If
                 If BODY_POROVNAJ_CI_SU_V_TOLERNACII(COMMON_POINT, P_L_X2Y2, 0.001) = True Then
-                    aas = P_L_X1Y1
+                    OPACNY_BOD_L = P_L_X1Y1
                 End If
 
                 If BODY_POROVNAJ_CI_SU_V_TOLERNACII(COMMON_POINT, P_R_X1Y1, 0.001) = True Then
-                    aas_R = P_R_X2Y2
+                    OPACNY_BOD_R = P_R_X2Y2
                 End If
                 If BODY_POROVNAJ_CI_SU_V_TOLERNACII(COMMON_POINT, P_R_X2Y2, 0.001) = True Then
-                    aas_R = P_R_X1Y1
+                    OPACNY_BOD_R = P_R_X1Y1
                 End If
 
 
                 If UP.POLE_OBJEKTOV(i).JE_L Then
-                    UP.POLE_OBJEKTOV(i).START_P = aas
+                    UP.POLE_OBJEKTOV(i).START_P = OPACNY_BOD_L
                     UP.POLE_OBJEKTOV(i).END_P = COMMON_POINT
                 End If
                 If UP.POLE_OBJEKTOV(i).JE_K Then
-                    UP.POLE_OBJEKTOV(i).START_P = aas
+                    UP.POLE_OBJEKTOV(i).START_P = OPACNY_BOD_L
                     UP.POLE_OBJEKTOV(i).END_P = COMMON_POINT
                 End If
 
                 If UP.POLE_OBJEKTOV(i + 1).JE_L Then
                     UP.POLE_OBJEKTOV(i + 1).START_P = COMMON_POINT
-                    UP.POLE_OBJEKTOV(i + 1).END_P = aas_R
+                    UP.POLE_OBJEKTOV(i + 1).END_P = OPACNY_BOD_R
                 End If
                 If UP.POLE_OBJEKTOV(i + 1).JE_K Then
                     UP.POLE_OBJEKTOV(i + 1).START_P = COMMON_POINT
-                    UP.POLE_OBJEKTOV(i + 1).END_P = aas_R
+                    UP.POLE_OBJEKTOV(i + 1).END_P = OPACNY_BOD_R
                 End If
 
 
                 If UP.POLE_OBJEKTOV(i).JE_L Then
-                    Dim AS3T0 As B = PARAMETER_L_X1Y1(UP.POLE_OBJEKTOV(i).L)
-                    Dim AS3T1 As B = PARAMETER_L_X2Y2(UP.POLE_OBJEKTOV(i).L)
+                    Dim ULOZENY_X1Y1 As B = PARAMETER_L_X1Y1(UP.POLE_OBJEKTOV(i).L)
+                    Dim ULOZENY_X2Y2 As B = PARAMETER_L_X2Y2(UP.POLE_OBJEKTOV(i).L)
 
                     ' A line whose stored X1Y1/X2Y2 do not already run START_P to END_P is passed
                     ' through PREVRAT_PRIAMKU. Arcs have no such step.
-                    Dim PARSER As Boolean = BODY_POROVNAJ_CI_SU_V_TOLERNACII(AS3T0, UP.POLE_OBJEKTOV(i).START_P, 0.001) And BODY_POROVNAJ_CI_SU_V_TOLERNACII(AS3T1, UP.POLE_OBJEKTOV(i).END_P, 0.001)
-                    If PARSER = True Then
+                    Dim UZ_ORIENTOVANA As Boolean = BODY_POROVNAJ_CI_SU_V_TOLERNACII(ULOZENY_X1Y1, UP.POLE_OBJEKTOV(i).START_P, 0.001) And BODY_POROVNAJ_CI_SU_V_TOLERNACII(ULOZENY_X2Y2, UP.POLE_OBJEKTOV(i).END_P, 0.001)
+                    If UZ_ORIENTOVANA = True Then
                         'a nemusis to nic robit 
                     Else
                         UP.POLE_OBJEKTOV(i).L = PREVRAT_PRIAMKU(UP.POLE_OBJEKTOV(i).L)
@@ -347,11 +347,11 @@ Partial Public Class Form1
                 End If
 
                 If UP.POLE_OBJEKTOV(i + 1).JE_L Then
-                    Dim AS3T0 As B = PARAMETER_L_X1Y1(UP.POLE_OBJEKTOV(i + 1).L)
-                    Dim AS3T1 As B = PARAMETER_L_X2Y2(UP.POLE_OBJEKTOV(i + 1).L)
+                    Dim ULOZENY_X1Y1 As B = PARAMETER_L_X1Y1(UP.POLE_OBJEKTOV(i + 1).L)
+                    Dim ULOZENY_X2Y2 As B = PARAMETER_L_X2Y2(UP.POLE_OBJEKTOV(i + 1).L)
 
-                    Dim PARSER As Boolean = BODY_POROVNAJ_CI_SU_V_TOLERNACII(AS3T0, UP.POLE_OBJEKTOV(i + 1).START_P, 0.001) And BODY_POROVNAJ_CI_SU_V_TOLERNACII(AS3T1, UP.POLE_OBJEKTOV(i + 1).END_P, 0.001)
-                    If PARSER = True Then
+                    Dim UZ_ORIENTOVANA As Boolean = BODY_POROVNAJ_CI_SU_V_TOLERNACII(ULOZENY_X1Y1, UP.POLE_OBJEKTOV(i + 1).START_P, 0.001) And BODY_POROVNAJ_CI_SU_V_TOLERNACII(ULOZENY_X2Y2, UP.POLE_OBJEKTOV(i + 1).END_P, 0.001)
+                    If UZ_ORIENTOVANA = True Then
                         'A nemusis to nic robit
                     Else
                         UP.POLE_OBJEKTOV(i + 1).L = PREVRAT_PRIAMKU(UP.POLE_OBJEKTOV(i + 1).L)
