@@ -404,8 +404,8 @@ Partial Public Class Form1
 
         '1. prvy objekt zacina v najdenom bode a konci na konci tvoriaceho prvku
 
-        Dim LLLLL1 As USECKA
-        Dim LLLLL2 As USECKA
+        Dim USECKA_SKRATENA As USECKA
+        Dim USECKA_OBRATENA As USECKA
         Dim Y_UHOL As Double
 
         ' The second part gets one slot for the trimmed split element plus one for each
@@ -417,26 +417,26 @@ Partial Public Class Form1
         If DD1 <> 0 Then
             If P.POLE_OBJEKTOV(VYSLEDOK.INDEX_PRVKU_PROFILU_NA_KTOROM_JE_BOD).JE_L = True Then
 
-                LLLLL2.Nazov = "Tvoriaci_prvok_l"
+                USECKA_OBRATENA.Nazov = "Tvoriaci_prvok_l"
                 ' The line is built reversed, from the original end back toward the start, DD1
                 ' long. Its far end is therefore the point.
-                LLLLL2.X1 = P.POLE_OBJEKTOV(VYSLEDOK.INDEX_PRVKU_PROFILU_NA_KTOROM_JE_BOD).END_P.X
-                LLLLL2.Y1 = P.POLE_OBJEKTOV(VYSLEDOK.INDEX_PRVKU_PROFILU_NA_KTOROM_JE_BOD).END_P.Y
-                LLLLL2.X2 = P.POLE_OBJEKTOV(VYSLEDOK.INDEX_PRVKU_PROFILU_NA_KTOROM_JE_BOD).START_P.X
-                LLLLL2.Y2 = P.POLE_OBJEKTOV(VYSLEDOK.INDEX_PRVKU_PROFILU_NA_KTOROM_JE_BOD).START_P.Y
+                USECKA_OBRATENA.X1 = P.POLE_OBJEKTOV(VYSLEDOK.INDEX_PRVKU_PROFILU_NA_KTOROM_JE_BOD).END_P.X
+                USECKA_OBRATENA.Y1 = P.POLE_OBJEKTOV(VYSLEDOK.INDEX_PRVKU_PROFILU_NA_KTOROM_JE_BOD).END_P.Y
+                USECKA_OBRATENA.X2 = P.POLE_OBJEKTOV(VYSLEDOK.INDEX_PRVKU_PROFILU_NA_KTOROM_JE_BOD).START_P.X
+                USECKA_OBRATENA.Y2 = P.POLE_OBJEKTOV(VYSLEDOK.INDEX_PRVKU_PROFILU_NA_KTOROM_JE_BOD).START_P.Y
 
-                Y_UHOL = uhol_vektora_v_rovine360(LLLLL2)
+                Y_UHOL = uhol_vektora_v_rovine360(USECKA_OBRATENA)
 
-                LLLLL1.Nazov = "Vysledny_upraveny_L"
-                LLLLL1.X1 = LLLLL2.X1
-                LLLLL1.Y1 = LLLLL2.Y1
-                LLLLL1.X2 = LLLLL2.X1 + COS_ALFA_ZMENENY(Y_UHOL, DD1)
-                LLLLL1.Y2 = LLLLL2.Y1 + SIN_ALFA_ZMENENY(Y_UHOL, DD1)
+                USECKA_SKRATENA.Nazov = "Vysledny_upraveny_L"
+                USECKA_SKRATENA.X1 = USECKA_OBRATENA.X1
+                USECKA_SKRATENA.Y1 = USECKA_OBRATENA.Y1
+                USECKA_SKRATENA.X2 = USECKA_OBRATENA.X1 + COS_ALFA_ZMENENY(Y_UHOL, DD1)
+                USECKA_SKRATENA.Y2 = USECKA_OBRATENA.Y1 + SIN_ALFA_ZMENENY(Y_UHOL, DD1)
 
                 ' The ends are swapped back so the element runs from the point to the original
                 ' end, keeping the path direction.
-                P_VYSLEDOK.POLE_OBJEKTOV(0).START_P = PARAMETER_L_X2Y2(LLLLL1)
-                P_VYSLEDOK.POLE_OBJEKTOV(0).END_P = PARAMETER_L_X1Y1(LLLLL1)
+                P_VYSLEDOK.POLE_OBJEKTOV(0).START_P = PARAMETER_L_X2Y2(USECKA_SKRATENA)
+                P_VYSLEDOK.POLE_OBJEKTOV(0).END_P = PARAMETER_L_X1Y1(USECKA_SKRATENA)
 
                 P_VYSLEDOK.POLE_OBJEKTOV(0).JE_L = True
                 P_VYSLEDOK.POLE_OBJEKTOV(0).JE_K = False
@@ -459,27 +459,27 @@ Partial Public Class Form1
             If P.POLE_OBJEKTOV(VYSLEDOK.INDEX_PRVKU_PROFILU_NA_KTOROM_JE_BOD).JE_K = True Then
 
                 'podla stredu kruznice, koncoveho bodu a smeru
-                Dim SKAA As B
+                Dim STRED_KRUZNICE As B
                 Dim PP As B
-                Dim NNNNN As B
+                Dim KONCOVY_BOD_K As B
                 Dim SMERR As SMER_HOD_RUC
-                SKAA = PARAMETER_C_STRED_KRUZNICE(P.POLE_OBJEKTOV(VYSLEDOK.INDEX_PRVKU_PROFILU_NA_KTOROM_JE_BOD).K)
-                NNNNN = P.POLE_OBJEKTOV(VYSLEDOK.INDEX_PRVKU_PROFILU_NA_KTOROM_JE_BOD).END_P
+                STRED_KRUZNICE = PARAMETER_C_STRED_KRUZNICE(P.POLE_OBJEKTOV(VYSLEDOK.INDEX_PRVKU_PROFILU_NA_KTOROM_JE_BOD).K)
+                KONCOVY_BOD_K = P.POLE_OBJEKTOV(VYSLEDOK.INDEX_PRVKU_PROFILU_NA_KTOROM_JE_BOD).END_P
                 ' Start and end are passed swapped because the arc is rebuilt from END_P
                 ' backwards. The direction must match that reversed walk.
                 SMERR = INTERPOLACIA_SMER_HOD_RUC(P.POLE_OBJEKTOV(VYSLEDOK.INDEX_PRVKU_PROFILU_NA_KTOROM_JE_BOD).K, P.POLE_OBJEKTOV(VYSLEDOK.INDEX_PRVKU_PROFILU_NA_KTOROM_JE_BOD).END_P, P.POLE_OBJEKTOV(VYSLEDOK.INDEX_PRVKU_PROFILU_NA_KTOROM_JE_BOD).START_P)
-                Dim KREH As KRUH
+                Dim K_SKRATENA As KRUH
                 Dim T As Boolean
                 T = SMERR.ad
-                KREH = KRUZNICA_START_BODOM_A_STREDOM(NNNNN, SKAA, True, T, DD1)
+                K_SKRATENA = KRUZNICA_START_BODOM_A_STREDOM(KONCOVY_BOD_K, STRED_KRUZNICE, True, T, DD1)
 
-                ' The new arc's start is its end opposite NNNNN, which is the point.
-                P_VYSLEDOK.POLE_OBJEKTOV(0).START_P = OPACNY_BOD_VYBERU_K(NNNNN, KREH)
-                P_VYSLEDOK.POLE_OBJEKTOV(0).END_P = NNNNN
+                ' The new arc's start is its end opposite KONCOVY_BOD_K, which is the point.
+                P_VYSLEDOK.POLE_OBJEKTOV(0).START_P = OPACNY_BOD_VYBERU_K(KONCOVY_BOD_K, K_SKRATENA)
+                P_VYSLEDOK.POLE_OBJEKTOV(0).END_P = KONCOVY_BOD_K
 
                 P_VYSLEDOK.POLE_OBJEKTOV(0).JE_K = True
                 P_VYSLEDOK.POLE_OBJEKTOV(0).JE_L = False
-                P_VYSLEDOK.POLE_OBJEKTOV(0).K = KREH
+                P_VYSLEDOK.POLE_OBJEKTOV(0).K = K_SKRATENA
 
                 P_VYSLEDOK.POLE_OBJEKTOV(0).NORMALA_LEFT = OPRAV_NORMALU_K(P_VYSLEDOK.POLE_OBJEKTOV(0).K, P.POLE_OBJEKTOV(VYSLEDOK.INDEX_PRVKU_PROFILU_NA_KTOROM_JE_BOD).NORMALA_LEFT)
                 P_VYSLEDOK.POLE_OBJEKTOV(0).NORMALA_RIGHT = OPRAV_NORMALU_K(P_VYSLEDOK.POLE_OBJEKTOV(0).K, P.POLE_OBJEKTOV(VYSLEDOK.INDEX_PRVKU_PROFILU_NA_KTOROM_JE_BOD).NORMALA_RIGHT)
@@ -515,11 +515,9 @@ Partial Public Class Form1
         Return VYSLEDOK
     End Function
     Public Function ZVYSOK_PO_DELENI(ByVal CITATEL As Double, ByVal MENOVATEL As Double) As Double
-        Dim Z As Double
         ' Mod on Doubles gives a fractional remainder with the dividend's sign: 7.5 Mod 2 =
         ' 1.5 and -7.5 Mod 2 = -1.5. A zero divisor gives NaN, not an exception.
-        Z = CITATEL Mod MENOVATEL
-        Return Z
+        Return CITATEL Mod MENOVATEL
     End Function
     Private Sub Panel_GRID_SETTING_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Panel_GRID_SETTING.Click, DefinovaťToolStripMenuItem.Click
         ' Both branches clear the active instructions. Only when the grid-setting form flag is
