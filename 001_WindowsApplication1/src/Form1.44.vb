@@ -95,11 +95,11 @@ Partial Public Class Form1
     Dim LINEARNY_SECTOR_START_P_CENTER As Double = uhol_vektora_v_rovine360(CENTER_C, START_P)
     If DLZKOU_UHLOM = True Then
       ' This divides the full circle length by 100, so it is the length of one hundredth of the
-      ' circle, not of one degree. The next two lines turn the arc length into hundredths and then
+      ' circle. The next two lines turn the arc length into hundredths and then
       ' into degrees. Example: if the full length is 100, an arc length of 25 gives 25 hundredths,
       ' and 3.6 * 25 = 90 degrees.
-      Dim DLZKA_1stupedeKruhu As Double = DLZKA_CELY_KRUH / 100.0#
-      Dim POCET_VYPOCITANY As Double = DLZKA_UHOL / DLZKA_1stupedeKruhu
+      Dim DLZKA_STOTINY_KRUHU As Double = DLZKA_CELY_KRUH / 100.0#
+      Dim POCET_VYPOCITANY As Double = DLZKA_UHOL / DLZKA_STOTINY_KRUHU
       Dim UHOL_KRESLENY As Double = 3.6 * POCET_VYPOCITANY
       If SMER_HOD_RUC = True Then
         ' For a clockwise arc the start point is the far end of the sweep. The stored start is the
