@@ -593,7 +593,7 @@ Partial Public Class Form1
     Public Function NAJDLHSI_OBJEKT_PROFILU_IBA_KRUZNICA_INDEX(ByVal P() As OBJEKTY_PROFILU) As Integer
         Dim VYSLEDOK As Integer = 0
         Dim DLZKY(P.Length - 1) As TYP_INDEX_DLZKA_STR
-        Dim USECKY() As PREMENNA_A_INDEX
+        Dim KRUZNICE() As PREMENNA_A_INDEX
 
         For A_1 As Integer = 0 To P.Length - 1
 
@@ -613,25 +613,25 @@ Partial Public Class Form1
             End If
         Next
 
-        ReDim USECKY(-1)
+        ReDim KRUZNICE(-1)
 
         For A1 As Integer = 0 To DLZKY.Length - 1
             If DLZKY(A1).JE_K = True Then
-                ReDim Preserve USECKY(USECKY.Length - 1 + 1)
-                USECKY(USECKY.Length - 1).PREMENNA = DLZKY(A1).DLZKA
-                USECKY(USECKY.Length - 1).INDEX = DLZKY(A1).INDEX
+                ReDim Preserve KRUZNICE(KRUZNICE.Length - 1 + 1)
+                KRUZNICE(KRUZNICE.Length - 1).PREMENNA = DLZKY(A1).DLZKA
+                KRUZNICE(KRUZNICE.Length - 1).INDEX = DLZKY(A1).INDEX
             End If
         Next
 
-        USECKY = TRIEDIT_PODLA_VELKOSTI_DLZOK(USECKY)
-        VYSLEDOK = USECKY(USECKY.Length - 1).INDEX
+        KRUZNICE = TRIEDIT_PODLA_VELKOSTI_DLZOK(KRUZNICE)
+        VYSLEDOK = KRUZNICE(KRUZNICE.Length - 1).INDEX
         Return VYSLEDOK
     End Function
 
     Public Function NAJKRATSI_OBJEKT_PROFILU_IBA_KRUZNICA_INDEX(ByVal P() As OBJEKTY_PROFILU) As Integer
         Dim VYSLEDOK As Integer = 0
         Dim DLZKY(P.Length - 1) As TYP_INDEX_DLZKA_STR
-        Dim USECKY() As PREMENNA_A_INDEX
+        Dim KRUZNICE() As PREMENNA_A_INDEX
 
         For A_1 As Integer = 0 To P.Length - 1
 
@@ -651,18 +651,18 @@ Partial Public Class Form1
             End If
         Next
 
-        ReDim USECKY(-1)
+        ReDim KRUZNICE(-1)
 
         For A1 As Integer = 0 To DLZKY.Length - 1
             If DLZKY(A1).JE_K = True Then
-                ReDim Preserve USECKY(USECKY.Length - 1 + 1)
-                USECKY(USECKY.Length - 1).PREMENNA = DLZKY(A1).DLZKA
-                USECKY(USECKY.Length - 1).INDEX = DLZKY(A1).INDEX
+                ReDim Preserve KRUZNICE(KRUZNICE.Length - 1 + 1)
+                KRUZNICE(KRUZNICE.Length - 1).PREMENNA = DLZKY(A1).DLZKA
+                KRUZNICE(KRUZNICE.Length - 1).INDEX = DLZKY(A1).INDEX
             End If
         Next
 
-        USECKY = TRIEDIT_PODLA_VELKOSTI_DLZOK(USECKY)
-        VYSLEDOK = USECKY(0).INDEX
+        KRUZNICE = TRIEDIT_PODLA_VELKOSTI_DLZOK(KRUZNICE)
+        VYSLEDOK = KRUZNICE(0).INDEX
         Return VYSLEDOK
     End Function
 #End Region
