@@ -127,10 +127,10 @@ Partial Public Class Form1
                     ' and CInt then throws an OverflowException.
                     Dim POCET_ZABEROV As Integer = CInt(Math.Truncate(POTREBNA_HLBKA_Z / UBYTOK))
 
-                    Dim Cislo01 As Boolean = False
+                    Dim PARNY_POCET_ZABEROV As Boolean = False
                     '---NASTAVENIE ZOSTATKU AK JE KONIEC STLPCA V PARNE ALEBO NEPARNE POCTE-----
-                    If PARNE_NEPARNE(POCET_ZABEROV) = True Then Cislo01 = True
-                    If PARNE_NEPARNE(POCET_ZABEROV) = False Then Cislo01 = False
+                    If PARNE_NEPARNE(POCET_ZABEROV) = True Then PARNY_POCET_ZABEROV = True
+                    If PARNE_NEPARNE(POCET_ZABEROV) = False Then PARNY_POCET_ZABEROV = False
                     '-----------------------------------------------------------------------------
                     Dim DLZKA_PROFILU01 As Double = DLZKA_PROFI1 / 100
                     Dim ZABER01 As Double = UBYTOK / 100
@@ -147,7 +147,7 @@ Partial Public Class Form1
                         ' Even count: the forward profile is split at the remainder length, its
                         ' two parts are joined, and the reversed objects from
                         ' POLE_OBJEKTOV_OSTAVAJUCICH1 are appended.
-                        If Cislo01 = True Then
+                        If PARNY_POCET_ZABEROV = True Then
 
                             Dim VPRAVO1 As OBJEKTY_PROFILU() = EXTRAHUJ_OBJEKTY_PROFILU_Z_UNIVERZALNEHO_PROFILU(
                             BOD_NA_PROFILE(KOPIA_PROFILU(DRAZKA(DRAZKA.Length - 1)), POTREBNA_DLZKA_PROFILU).UPRAVENY_PROFIL_OD_ZACIATKU)
@@ -165,7 +165,7 @@ Partial Public Class Form1
                         End If
 
                         '---NASTAVENIE ZOSTATKU AK JE KONIEC STLPCA V PARNE ALEBO NEPARNE POCTE-----
-                        If Cislo01 = False Then
+                        If PARNY_POCET_ZABEROV = False Then
 
                             Dim VPRAVO1 As OBJEKTY_PROFILU() = EXTRAHUJ_OBJEKTY_PROFILU_Z_UNIVERZALNEHO_PROFILU(
                             BOD_NA_PROFILE(UNIVERZALNY_PROFIL_Z_POLA_OBJEKTOV(DRAZKA(DRAZKA.Length - 1).POLE_OBJEKTOV_OSTAVAJUCICH1), POTREBNA_DLZKA_PROFILU).UPRAVENY_PROFIL_OD_ZACIATKU)
