@@ -445,16 +445,16 @@ Gotovo:
         For i1 = 0 To KRUZNICE_BEZ_ID.Length - 1 Step 1
             KRUZNICE_BEZ_ID(i1).ID = POLE_ID_JEDINECNE(i1)
         Next
-        Dim Pocet_Bod_S_BUNKU_A As Integer
+        Dim POVODNA_DLZKA As Integer
         ' The old length is captured first because ReDim changes KRUZNICA.Length.
-        Pocet_Bod_S_BUNKU_A = KRUZNICA.Length
+        POVODNA_DLZKA = KRUZNICA.Length
 
         ' The new upper bound is old length - 1 + count. For 3 circles plus 2 new ones it is 4, so
         ' the new circles land at indices 3 and 4.
         ReDim Preserve KRUZNICA(KRUZNICA.Length - 1 + KRUZNICE_BEZ_ID.Length)
 
         For i1 = 0 To KRUZNICE_BEZ_ID.Length - 1 Step 1
-            KRUZNICA(Pocet_Bod_S_BUNKU_A + i1) = KRUZNICE_BEZ_ID(i1)
+            KRUZNICA(POVODNA_DLZKA + i1) = KRUZNICE_BEZ_ID(i1)
         Next
         Me.Cursor = Cursors.Arrow
     End Sub
@@ -469,14 +469,14 @@ Gotovo:
             PRIAMKY_BEZ_ID(i1).ID = POLE_ID_JEDINECNE(i1)
         Next
 
-        Dim Pocet_Bod_S_BUNKU_A As Integer
-        Pocet_Bod_S_BUNKU_A = PRIAMKA.Length
+        Dim POVODNA_DLZKA As Integer
+        POVODNA_DLZKA = PRIAMKA.Length
 
         ' For 3 lines plus 2 new ones the upper bound becomes 4.
         ReDim Preserve PRIAMKA(PRIAMKA.Length - 1 + PRIAMKY_BEZ_ID.Length)
 
         For i1 = 0 To PRIAMKY_BEZ_ID.Length - 1 Step 1
-            PRIAMKA(Pocet_Bod_S_BUNKU_A + i1) = PRIAMKY_BEZ_ID(i1)
+            PRIAMKA(POVODNA_DLZKA + i1) = PRIAMKY_BEZ_ID(i1)
         Next
         Me.Cursor = Cursors.Arrow
     End Sub
@@ -490,14 +490,14 @@ Gotovo:
         For i1 = 0 To BODY_BEZ_ID.Length - 1 Step 1
             BODY_BEZ_ID(i1).ID = POLE_ID_JEDINECNE(i1)
         Next
-        Dim Pocet_Bod_S_BUNKU_A As Integer
+        Dim POVODNA_DLZKA As Integer
         ' Must be read before the ReDim below, which changes BOD.Length.
-        Pocet_Bod_S_BUNKU_A = BOD.Length
+        POVODNA_DLZKA = BOD.Length
 
         ReDim Preserve BOD(BOD.Length - 1 + BODY_BEZ_ID.Length)
 
         For i1 = 0 To BODY_BEZ_ID.Length - 1 Step 1
-            BOD(Pocet_Bod_S_BUNKU_A + i1) = BODY_BEZ_ID(i1)
+            BOD(POVODNA_DLZKA + i1) = BODY_BEZ_ID(i1)
         Next
         Me.Cursor = Cursors.Arrow
     End Sub
