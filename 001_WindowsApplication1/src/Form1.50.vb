@@ -14,12 +14,12 @@ Partial Public Class Form1
     Public PREKLAD_DEFINICIA_BODU_PARAMETRAMI_MSG_NEPLATNA_HODNOTA_Y As String
 
     Public Function PRIAMKY_Z_BODOV(ByVal P() As B, ByVal NAZOV_PRE_PRIEMKY As String, ByVal TC As TYP_CIARY, ByVal PRIAMKA_MEDZI_PRVYM_A_POSLEDNYM As Boolean) As USECKA()
-        Dim FU As New List(Of USECKA)
+        Dim USECKY As New List(Of USECKA)
         ' At least two points are needed. Otherwise the message is shown and an empty array is
         ' returned.
         If (P.Length - 1) < 1 Then
             MsgBox("Malý pocet vstupných bodov! Je potreba aspon 2!  p=  " & CStr(P.Length))
-            Return FU.ToArray
+            Return USECKY.ToArray
         End If
         Dim PRIAMKA_PRVA As New USECKA
         PRIAMKA_PRVA.Nazov = ""
@@ -30,7 +30,7 @@ Partial Public Class Form1
         PRIAMKA_PRVA.FARBA = TC.FARBA
         PRIAMKA_PRVA.Hrubka_Ciary = TC.HRUBKA
         PRIAMKA_PRVA.Typ_Ciary = TC.STYL
-        FU.Add(PRIAMKA_PRVA)
+        USECKY.Add(PRIAMKA_PRVA)
 
         ' The first segment is built above, so index 0 is skipped to avoid adding it twice. For
         ' example, 4 points give 3 segments, or 4 when closed.
@@ -47,7 +47,7 @@ Partial Public Class Form1
             PRIAMKA_predosla.FARBA = TC.FARBA
             PRIAMKA_predosla.Hrubka_Ciary = TC.HRUBKA
             PRIAMKA_predosla.Typ_Ciary = TC.STYL
-            FU.Add(PRIAMKA_predosla)
+            USECKY.Add(PRIAMKA_predosla)
 
         Next
 
@@ -62,10 +62,10 @@ Partial Public Class Form1
             PRIAMKA_POSLEDNA.FARBA = TC.FARBA
             PRIAMKA_POSLEDNA.Hrubka_Ciary = TC.HRUBKA
             PRIAMKA_POSLEDNA.Typ_Ciary = TC.STYL
-            FU.Add(PRIAMKA_POSLEDNA)
+            USECKY.Add(PRIAMKA_POSLEDNA)
         End If
 
-        Return FU.ToArray
+        Return USECKY.ToArray
     End Function
 
 
@@ -227,9 +227,9 @@ Partial Public Class Form1
             ' Each full pass is two 180 degree arcs that each drop half a step, so one whole turn
             ' drops exactly UBYTOK_NA_ZABER. For example, START_Z 0, step 2 and I = 3 give Z
             ' values 4, 5 and 6 below the start.
-            Dim RFF As Double = VYSKY_HLBKY.START_Z - (VYSKY_HLBKY.UBYTOK_NA_ZABER * (I - 1))   '1 zaber realizovany naraz cely s musim spatnym vyjdenim (1.bod z BIN !!)
-            OUTPUT(OUTPUT.Length - 1).START_P_Z_VALUE = RFF
-            OUTPUT(OUTPUT.Length - 1).END_P_Z_VALUE = RFF - (VYSKY_HLBKY.UBYTOK_NA_ZABER / 2)
+            Dim Z_ZACIATKU_ZABERU As Double = VYSKY_HLBKY.START_Z - (VYSKY_HLBKY.UBYTOK_NA_ZABER * (I - 1))   '1 zaber realizovany naraz cely s musim spatnym vyjdenim (1.bod z BIN !!)
+            OUTPUT(OUTPUT.Length - 1).START_P_Z_VALUE = Z_ZACIATKU_ZABERU
+            OUTPUT(OUTPUT.Length - 1).END_P_Z_VALUE = Z_ZACIATKU_ZABERU - (VYSKY_HLBKY.UBYTOK_NA_ZABER / 2)
 
             ReDim Preserve OUTPUT(OUTPUT.Length - 1 + 1)
             OUTPUT(OUTPUT.Length - 1).JE_K = True                                       '2. zaber cely bez predosuvu
@@ -240,9 +240,9 @@ Partial Public Class Form1
             OUTPUT(OUTPUT.Length - 1).END_P = OPACNY_BOD_VYBERU_K(OUTPUT(OUTPUT.Length - 1).START_P, K_STRED_POLOR_S_PRESAHOM_SPIRALY_2)
             ' The second half-turn starts at the Z where the first one ended, so the helix has no
             ' vertical jump between halves.
-            Dim RF As Double = OUTPUT(OUTPUT.Length - 2).END_P_Z_VALUE
-            OUTPUT(OUTPUT.Length - 1).START_P_Z_VALUE = RF
-            OUTPUT(OUTPUT.Length - 1).END_P_Z_VALUE = RF - (VYSKY_HLBKY.UBYTOK_NA_ZABER / 2)
+            Dim Z_KONCA_PRVEHO_OBLUKU As Double = OUTPUT(OUTPUT.Length - 2).END_P_Z_VALUE
+            OUTPUT(OUTPUT.Length - 1).START_P_Z_VALUE = Z_KONCA_PRVEHO_OBLUKU
+            OUTPUT(OUTPUT.Length - 1).END_P_Z_VALUE = Z_KONCA_PRVEHO_OBLUKU - (VYSKY_HLBKY.UBYTOK_NA_ZABER / 2)
         Next
 
 
@@ -251,12 +251,12 @@ Partial Public Class Form1
             ' The remainder arc keeps the same pitch as a full turn: it sweeps 360 degrees times
             ' the remainder over the step. For example, a remainder of 0.5 with a step of 2 gives
             ' a 90 degree arc.
-            Dim RR As Double = 360 * (HU.ZVYSOK_DELENIA / VYSKY_HLBKY.UBYTOK_NA_ZABER)
+            Dim UHOL_ZVYSKU As Double = 360 * (HU.ZVYSOK_DELENIA / VYSKY_HLBKY.UBYTOK_NA_ZABER)
 
             ReDim Preserve OUTPUT(OUTPUT.Length - 1 + 1)
             OUTPUT(OUTPUT.Length - 1).JE_L = False
             OUTPUT(OUTPUT.Length - 1).JE_K = True
-            OUTPUT(OUTPUT.Length - 1).K = KRUZNICA_START_BODOM_A_STREDOM(B_START, P, False, SMER_HOD_RUC, RR)
+            OUTPUT(OUTPUT.Length - 1).K = KRUZNICA_START_BODOM_A_STREDOM(B_START, P, False, SMER_HOD_RUC, UHOL_ZVYSKU)
             OUTPUT(OUTPUT.Length - 1).START_P = B_START
             OUTPUT(OUTPUT.Length - 1).END_P = OPACNY_BOD_VYBERU_K(OUTPUT(OUTPUT.Length - 1).START_P, OUTPUT(OUTPUT.Length - 1).K)
 
@@ -271,12 +271,12 @@ Partial Public Class Form1
         ' START_Z.
         If (HU.POCET_CELYCH_ZABEROV = 0) And (HU.ZVYSOK_DELENIA <> 0) Then
 
-            Dim RR As Double = 360 * (HU.ZVYSOK_DELENIA / VYSKY_HLBKY.UBYTOK_NA_ZABER)
+            Dim UHOL_ZVYSKU As Double = 360 * (HU.ZVYSOK_DELENIA / VYSKY_HLBKY.UBYTOK_NA_ZABER)
 
             ReDim Preserve OUTPUT(OUTPUT.Length - 1 + 1)
             OUTPUT(OUTPUT.Length - 1).JE_L = False
             OUTPUT(OUTPUT.Length - 1).JE_K = True
-            OUTPUT(OUTPUT.Length - 1).K = KRUZNICA_START_BODOM_A_STREDOM(B_START, P, False, SMER_HOD_RUC, RR)
+            OUTPUT(OUTPUT.Length - 1).K = KRUZNICA_START_BODOM_A_STREDOM(B_START, P, False, SMER_HOD_RUC, UHOL_ZVYSKU)
             OUTPUT(OUTPUT.Length - 1).START_P = B_START
             OUTPUT(OUTPUT.Length - 1).END_P = OPACNY_BOD_VYBERU_K(OUTPUT(OUTPUT.Length - 1).START_P, OUTPUT(OUTPUT.Length - 1).K)
 
@@ -308,39 +308,39 @@ Partial Public Class Form1
         OUTPUT(OUTPUT.Length - 1).END_P_Z_VALUE = VYSKY_HLBKY.CIELOVA_Z
 
         If S_STARTOM_ZO_STREDU = True Then      'zapricinuje, ze rezna hlava prejde dva krat po rovnakej trajektorii 
-            Dim LNSC As New OBJEKTY_PROFILU
-            LNSC.JE_K = False
-            LNSC.JE_L = True
-            LNSC.START_P = P
-            LNSC.END_P = OUTPUT(0).START_P
-            LNSC.START_P_Z_VALUE = OUTPUT(0).START_P_Z_VALUE
-            LNSC.END_P_Z_VALUE = OUTPUT(0).START_P_Z_VALUE
-            LNSC.K = Nothing
-            LNSC.L = PRIAMKA_Z_DVOCH_BODOV(LNSC.START_P, LNSC.END_P)
-            LNSC.NORMALA_LEFT = Nothing
-            LNSC.NORMALA_RIGHT = Nothing
-            LNSC.ZAREZANIA_WAVE = Nothing
+            Dim SPOJNICA_SO_STREDOM As New OBJEKTY_PROFILU
+            SPOJNICA_SO_STREDOM.JE_K = False
+            SPOJNICA_SO_STREDOM.JE_L = True
+            SPOJNICA_SO_STREDOM.START_P = P
+            SPOJNICA_SO_STREDOM.END_P = OUTPUT(0).START_P
+            SPOJNICA_SO_STREDOM.START_P_Z_VALUE = OUTPUT(0).START_P_Z_VALUE
+            SPOJNICA_SO_STREDOM.END_P_Z_VALUE = OUTPUT(0).START_P_Z_VALUE
+            SPOJNICA_SO_STREDOM.K = Nothing
+            SPOJNICA_SO_STREDOM.L = PRIAMKA_Z_DVOCH_BODOV(SPOJNICA_SO_STREDOM.START_P, SPOJNICA_SO_STREDOM.END_P)
+            SPOJNICA_SO_STREDOM.NORMALA_LEFT = Nothing
+            SPOJNICA_SO_STREDOM.NORMALA_RIGHT = Nothing
+            SPOJNICA_SO_STREDOM.ZAREZANIA_WAVE = Nothing
             ' The line is prepended after all arcs exist, so OUTPUT(0) here is still the first
             ' descent arc. The line stays at that arc's start Z.
-            OUTPUT = PRIPOJ_JEDEN_OBJEKT_PROFILU_NA_ZACIATOK_POLA_OBJEKTOV_PROFILU(OUTPUT, LNSC)
+            OUTPUT = PRIPOJ_JEDEN_OBJEKT_PROFILU_NA_ZACIATOK_POLA_OBJEKTOV_PROFILU(OUTPUT, SPOJNICA_SO_STREDOM)
 
         End If
 
         If S_NAVRATOM_DO_STREDU = True Then
-            Dim LNSC As New OBJEKTY_PROFILU
-            LNSC.JE_K = False
-            LNSC.JE_L = True
-            LNSC.START_P = OUTPUT(OUTPUT.Length - 1).END_P
-            LNSC.END_P = P
-            LNSC.START_P_Z_VALUE = OUTPUT(OUTPUT.Length - 1).END_P_Z_VALUE
-            LNSC.END_P_Z_VALUE = OUTPUT(OUTPUT.Length - 1).END_P_Z_VALUE
-            LNSC.K = Nothing
-            LNSC.L = PRIAMKA_Z_DVOCH_BODOV(LNSC.START_P, LNSC.END_P)
-            LNSC.NORMALA_LEFT = Nothing
-            LNSC.NORMALA_RIGHT = Nothing
-            LNSC.ZAREZANIA_WAVE = Nothing
+            Dim SPOJNICA_SO_STREDOM As New OBJEKTY_PROFILU
+            SPOJNICA_SO_STREDOM.JE_K = False
+            SPOJNICA_SO_STREDOM.JE_L = True
+            SPOJNICA_SO_STREDOM.START_P = OUTPUT(OUTPUT.Length - 1).END_P
+            SPOJNICA_SO_STREDOM.END_P = P
+            SPOJNICA_SO_STREDOM.START_P_Z_VALUE = OUTPUT(OUTPUT.Length - 1).END_P_Z_VALUE
+            SPOJNICA_SO_STREDOM.END_P_Z_VALUE = OUTPUT(OUTPUT.Length - 1).END_P_Z_VALUE
+            SPOJNICA_SO_STREDOM.K = Nothing
+            SPOJNICA_SO_STREDOM.L = PRIAMKA_Z_DVOCH_BODOV(SPOJNICA_SO_STREDOM.START_P, SPOJNICA_SO_STREDOM.END_P)
+            SPOJNICA_SO_STREDOM.NORMALA_LEFT = Nothing
+            SPOJNICA_SO_STREDOM.NORMALA_RIGHT = Nothing
+            SPOJNICA_SO_STREDOM.ZAREZANIA_WAVE = Nothing
             ' The return line stays at the depth where the last arc ended.
-            OUTPUT = PRIPOJ_JEDEN_OBJEKT_PROFILU_NA_KONIEC_POLA_OBJEKTOV_PROFILU(OUTPUT, LNSC)
+            OUTPUT = PRIPOJ_JEDEN_OBJEKT_PROFILU_NA_KONIEC_POLA_OBJEKTOV_PROFILU(OUTPUT, SPOJNICA_SO_STREDOM)
         End If
 
         ' Flags are set only after both optional lines are added, so "first" and "last" refer to
