@@ -262,30 +262,30 @@ Partial Public Class Form1
     ''' ReDim Preserve on them. The other fields get their defaults.
     ''' </summary>
     Function PRAZDNY_PROFIL(ByVal NAZOV As String) As UNIVERZALNY_PROFIL_STR
-        Dim HLADNÝ_PROFIL As UNIVERZALNY_PROFIL_STR
+        Dim VYSLEDOK As UNIVERZALNY_PROFIL_STR
 
-        ReDim Preserve HLADNÝ_PROFIL.POLE_OBJEKTOV(-1)
-        ReDim Preserve HLADNÝ_PROFIL.POLE_OBJEKTOV_OSTAVAJUCICH1(-1)
-        ReDim Preserve HLADNÝ_PROFIL.POLE_OBJEKTOV_OSTAVAJUCICH2(-1)
-        ReDim Preserve HLADNÝ_PROFIL.POLE_OBJEKTOV_OSTAVAJUCICH3(-1)
-        HLADNÝ_PROFIL.NAZOV = NAZOV
-        HLADNÝ_PROFIL.DLZKA_PROFILU = Nothing
-        HLADNÝ_PROFIL.INF = Nothing
-        HLADNÝ_PROFIL.NABEH = Nothing
-        HLADNÝ_PROFIL.NABEHOVY_NORMALOVY_VEKTOR = Nothing
-        HLADNÝ_PROFIL.NABEHOVY_VEKTOR = Nothing
-        HLADNÝ_PROFIL.SITUACIA = Nothing
-        HLADNÝ_PROFIL.STARTOVACI_BOD = Nothing
-        HLADNÝ_PROFIL.UKONCENY = Nothing
-        HLADNÝ_PROFIL.UZATVORENY = Nothing
-        HLADNÝ_PROFIL.UZLY = Nothing
-        HLADNÝ_PROFIL.VYBEH = Nothing
-        HLADNÝ_PROFIL.VYBEHOVY_NORMALOVY_VEKTOR = Nothing
-        HLADNÝ_PROFIL.VYBEHOVY_VEKTOR = Nothing
-        HLADNÝ_PROFIL.TYP_NABEHU = Nothing
-        HLADNÝ_PROFIL.VYSKY_Z = Nothing
+        ReDim Preserve VYSLEDOK.POLE_OBJEKTOV(-1)
+        ReDim Preserve VYSLEDOK.POLE_OBJEKTOV_OSTAVAJUCICH1(-1)
+        ReDim Preserve VYSLEDOK.POLE_OBJEKTOV_OSTAVAJUCICH2(-1)
+        ReDim Preserve VYSLEDOK.POLE_OBJEKTOV_OSTAVAJUCICH3(-1)
+        VYSLEDOK.NAZOV = NAZOV
+        VYSLEDOK.DLZKA_PROFILU = Nothing
+        VYSLEDOK.INF = Nothing
+        VYSLEDOK.NABEH = Nothing
+        VYSLEDOK.NABEHOVY_NORMALOVY_VEKTOR = Nothing
+        VYSLEDOK.NABEHOVY_VEKTOR = Nothing
+        VYSLEDOK.SITUACIA = Nothing
+        VYSLEDOK.STARTOVACI_BOD = Nothing
+        VYSLEDOK.UKONCENY = Nothing
+        VYSLEDOK.UZATVORENY = Nothing
+        VYSLEDOK.UZLY = Nothing
+        VYSLEDOK.VYBEH = Nothing
+        VYSLEDOK.VYBEHOVY_NORMALOVY_VEKTOR = Nothing
+        VYSLEDOK.VYBEHOVY_VEKTOR = Nothing
+        VYSLEDOK.TYP_NABEHU = Nothing
+        VYSLEDOK.VYSKY_Z = Nothing
 
-        Return HLADNÝ_PROFIL
+        Return VYSLEDOK
     End Function
 
     ''' <summary>
@@ -318,12 +318,12 @@ Partial Public Class Form1
         Dim NABEH3 As OBJEKTY_PROFILU
         Dim STRED3 As B
         Dim VYBEH3 As OBJEKTY_PROFILU
-        Dim KRK As KRUH
-        Dim BBB As B
-        Dim PPP As USECKA
-        Dim kkk As KRUH
-        Dim vvv As B
-        Dim PPP_VYBEH As USECKA
+        Dim KRUZNICA_NABEHU As KRUH
+        Dim BOD_NABEHU As B
+        Dim PRIAMKA_NABEHU As USECKA
+        Dim KRUZNICA_VYBEHU As KRUH
+        Dim BOD_VYBEHU As B
+        Dim PRIAMKA_VYBEHU As USECKA
 
 
         ReDim Preserve VYSTUP.POLE_OBJEKTOV(-1)
@@ -425,13 +425,13 @@ Partial Public Class Form1
         If PARAMETRE_OBJEKTU_WAVE.NABEH_ZAP = True Then
             If PARAMETRE_OBJEKTU_WAVE.NABEH_PLYNULO = True Then
 
-                ' The lead-in arc is given PREVRAT_JUMPER of the direction, while the lead-out at
-                ' 413 gets the direction as is.
-                KRK = KRUZNICA_START_BODOM_A_STREDOM(SMER, NABEH, False, PREVRAT_JUMPER(PARAMETRE_OBJEKTU_WAVE.SMER_HOD_RUC), 90)
-                KRK.farba_ciary = Color.Red
+                ' The lead-in arc is given PREVRAT_JUMPER of the direction, while the lead-out
+                ' below gets the direction as is.
+                KRUZNICA_NABEHU = KRUZNICA_START_BODOM_A_STREDOM(SMER, NABEH, False, PREVRAT_JUMPER(PARAMETRE_OBJEKTU_WAVE.SMER_HOD_RUC), 90)
+                KRUZNICA_NABEHU.farba_ciary = Color.Red
                 NABEH3.JE_K = True
                 NABEH3.JE_L = False
-                NABEH3.K = KRK
+                NABEH3.K = KRUZNICA_NABEHU
                 NABEH3.END_P = SMER
                 ' The other end of the arc is taken as its start, so the lead-in finishes exactly
                 ' where the main arc begins.
@@ -448,14 +448,14 @@ Partial Public Class Form1
                 ' The straight lead-in point lies NABEH_PARAMETER1 back from SMER, against the
                 ' direction of L.
                 ROTACNA_VZDIALENOST = uhol_vektora_v_rovine360(L) + 180
-                BBB = BOD_V_ROVINE(SMER, PARAMETRE_OBJEKTU_WAVE.NABEH_PARAMETER1, ROTACNA_VZDIALENOST)
-                PPP = PRIAMKA_Z_DVOCH_BODOV(BBB, SMER)
-                PPP.FARBA = Color.Red
+                BOD_NABEHU = BOD_V_ROVINE(SMER, PARAMETRE_OBJEKTU_WAVE.NABEH_PARAMETER1, ROTACNA_VZDIALENOST)
+                PRIAMKA_NABEHU = PRIAMKA_Z_DVOCH_BODOV(BOD_NABEHU, SMER)
+                PRIAMKA_NABEHU.FARBA = Color.Red
 
 
                 NABEH3.JE_K = False
                 NABEH3.JE_L = True
-                NABEH3.L = PPP
+                NABEH3.L = PRIAMKA_NABEHU
                 NABEH3.START_P = PARAMETER_L_X1Y1(NABEH3.L)
                 NABEH3.END_P = PARAMETER_L_X2Y2(NABEH3.L)
 
@@ -477,12 +477,12 @@ Partial Public Class Form1
         Pc = STRED3
         If PARAMETRE_OBJEKTU_WAVE.VYBEH_ZAP = True Then
             If PARAMETRE_OBJEKTU_WAVE.VYBEH_PLYNULO = True Then
-                kkk = KRUZNICA_START_BODOM_A_STREDOM(STRED3, VYBEH, False, PARAMETRE_OBJEKTU_WAVE.SMER_HOD_RUC, 90)
-                kkk.farba_ciary = Color.Blue
+                KRUZNICA_VYBEHU = KRUZNICA_START_BODOM_A_STREDOM(STRED3, VYBEH, False, PARAMETRE_OBJEKTU_WAVE.SMER_HOD_RUC, 90)
+                KRUZNICA_VYBEHU.farba_ciary = Color.Blue
 
                 VYBEH3.JE_K = True
                 VYBEH3.JE_L = False
-                VYBEH3.K = kkk
+                VYBEH3.K = KRUZNICA_VYBEHU
                 VYBEH3.START_P = STRED3
                 VYBEH3.END_P = OPACNY_BOD_VYBERU_K(VYBEH3.START_P, VYBEH3.K)
 
@@ -493,13 +493,13 @@ Partial Public Class Form1
             If PARAMETRE_OBJEKTU_WAVE.VYBEH_PLYNULO = False Then
                 ' The straight lead-out also goes against the direction of L, from STRED3.
                 ROTACNA_VZDIALENOST1 = uhol_vektora_v_rovine360(L) + 180
-                vvv = BOD_V_ROVINE(STRED3, PARAMETRE_OBJEKTU_WAVE.VYBEH_PARAMETER1, ROTACNA_VZDIALENOST1)
-                PPP_VYBEH = PRIAMKA_Z_DVOCH_BODOV(STRED3, vvv)
-                PPP_VYBEH.FARBA = Color.Blue
+                BOD_VYBEHU = BOD_V_ROVINE(STRED3, PARAMETRE_OBJEKTU_WAVE.VYBEH_PARAMETER1, ROTACNA_VZDIALENOST1)
+                PRIAMKA_VYBEHU = PRIAMKA_Z_DVOCH_BODOV(STRED3, BOD_VYBEHU)
+                PRIAMKA_VYBEHU.FARBA = Color.Blue
 
                 VYBEH3.JE_K = False
                 VYBEH3.JE_L = True
-                VYBEH3.L = PPP_VYBEH
+                VYBEH3.L = PRIAMKA_VYBEHU
                 VYBEH3.START_P = PARAMETER_L_X1Y1(VYBEH3.L)
                 VYBEH3.END_P = PARAMETER_L_X2Y2(VYBEH3.L)
                 Pc = VYBEH3.END_P
