@@ -74,18 +74,18 @@ Partial Public Class Form1
                     ' count even if the split points miss them.
                     Dim VYSTUP_ROZDELIT_OBLUK As VYSTUP_ROZDELENIA_OBLUKU = PARAMETER_C_ROZBIT_NA_PRVKY(UNIVERZALNY_PROFIL(INDEX_PROFILU).POLE_OBJEKTOV(x).K, 36, 1)
                     Dim uZOZNAM_BODOV() As B = VYSTUP_ROZDELIT_OBLUK.BODY
-                    Dim uCaleNadorty(1) As B
-                    uCaleNadorty(0) = PARAMETER_C_START_P(UNIVERZALNY_PROFIL(INDEX_PROFILU).POLE_OBJEKTOV(x).K)
-                    uCaleNadorty(1) = PARAMETER_C_END_P(UNIVERZALNY_PROFIL(INDEX_PROFILU).POLE_OBJEKTOV(x).K)
+                    Dim uKONCOVE_BODY(1) As B
+                    uKONCOVE_BODY(0) = PARAMETER_C_START_P(UNIVERZALNY_PROFIL(INDEX_PROFILU).POLE_OBJEKTOV(x).K)
+                    uKONCOVE_BODY(1) = PARAMETER_C_END_P(UNIVERZALNY_PROFIL(INDEX_PROFILU).POLE_OBJEKTOV(x).K)
 
                     'prenesenie vstupov do pola uBODY 
                     For i = 0 To uZOZNAM_BODOV.Length - 1
                         ReDim Preserve uBODY(uBODY.Length - 1 + 1)
                         uBODY(uBODY.Length - 1) = uZOZNAM_BODOV(i)
                     Next
-                    For i = 0 To uCaleNadorty.Length - 1
+                    For i = 0 To uKONCOVE_BODY.Length - 1
                         ReDim Preserve uBODY(uBODY.Length - 1 + 1)
-                        uBODY(uBODY.Length - 1) = uCaleNadorty(i)
+                        uBODY(uBODY.Length - 1) = uKONCOVE_BODY(i)
                     Next
 
                 End If
