@@ -174,10 +174,8 @@ Partial Public Class Form1
         If KONIEC = False Then
             NOVY_NAZOV_NULOVEHO_BODU = POSLEDNY & "001"
         Else
-            Dim PLATNE_CISLO As String
             ' Only the first run of digits is used; later runs are ignored. A run longer than the
             ' Integer range makes Integer.Parse throw OverflowException.
-            PLATNE_CISLO = Integer.Parse(POSLEDNY.Substring(INDEX, POCET_PRVKOV))
             Dim NOVY_CISLO As Integer
             NOVY_CISLO = Integer.Parse(POSLEDNY.Substring(INDEX, POCET_PRVKOV)) + 1
             ' The found digits are parsed and the next number is padded with zeros to the run's
@@ -239,8 +237,6 @@ Partial Public Class Form1
         If KONIEC = False Then
             NOVY_NAZOV_POHLADU = POSLEDNY & "001"
         Else
-            Dim PLATNE_CISLO As String
-            PLATNE_CISLO = Integer.Parse(POSLEDNY.Substring(INDEX, POCET_PRVKOV))
             Dim NOVY_CISLO As Integer
             NOVY_CISLO = Integer.Parse(POSLEDNY.Substring(INDEX, POCET_PRVKOV)) + 1
             ' This uses the same first-digit-run rule as NOVY_NAZOV_NULOVEHO_BODU, so "V001" gives
@@ -279,8 +275,6 @@ Partial Public Class Form1
             Next K
         Next J
 
-        Dim profil() As UNIVERZALNY_PROFIL_STR
-        profil = VYSLEDNY_PROFIL
 
 
         Dim DRUH_OPERACIE As Double
@@ -342,7 +336,7 @@ Partial Public Class Form1
         CISLO_PRERUSENIA = POSTUP(POSTUP_INDEX).OPERACIE_FREZA(OPERACIA_INDEX).CELE_CISLO(2)
         ' Lead-in uses slots 11 to 14 and lead-out uses slots 15 to 18, in the same order: angle,
         ' arc radius, length, perpendicular approach.
-        ZAVED_INSTRUKCIU_PROFILOVANIE = PROFILOVANIE_Z_PROFILU(profil, DRUH_OPERACIE, UHOL_FREZY, SMER_FREZY, NATACANIE_ROZMER, SPINDLE_SMER, SPINDLE_OTACKY, SPINDLE_ZAPNUTE, NABEH, VYBEH, POSUV_OD_HRANY, POSUVOV_RYCHLOSTI_POMER, DRUH_PRISTROJA, VYSKY_HLBKY, TYPY_NABEH_A_VYBEH, PRERUSENE, CISLO_PRERUSENIA)
+        ZAVED_INSTRUKCIU_PROFILOVANIE = PROFILOVANIE_Z_PROFILU(VYSLEDNY_PROFIL, DRUH_OPERACIE, UHOL_FREZY, SMER_FREZY, NATACANIE_ROZMER, SPINDLE_SMER, SPINDLE_OTACKY, SPINDLE_ZAPNUTE, NABEH, VYBEH, POSUV_OD_HRANY, POSUVOV_RYCHLOSTI_POMER, DRUH_PRISTROJA, VYSKY_HLBKY, TYPY_NABEH_A_VYBEH, PRERUSENE, CISLO_PRERUSENIA)
 
     End Function
 
@@ -368,8 +362,6 @@ Partial Public Class Form1
             Next K
         Next J
 
-        Dim profil() As UNIVERZALNY_PROFIL_STR
-        profil = VYSLEDNY_PROFIL
 
         'Parametre :
         Dim NUL_BOD As POCIATOK_FREZOVANIA
@@ -397,7 +389,7 @@ Partial Public Class Form1
         SPINDLE_SMER = POSTUP(POSTUP_INDEX).OPERACIE_FREZA(OPERACIA_INDEX).PREPINAC(1)
         RADIANY = POSTUP(POSTUP_INDEX).OPERACIE_FREZA(OPERACIA_INDEX).PREPINAC(2)
 
-        ZAVED_INSTRUKCIU_FREZOVAT_ROVINU = RIADKY_Z_PROFILU(profil, NUL_BOD, UHOL_FREZY, PLOCHA_Z, SIRKA_PREJAZDU, POSUV, UHLOVA_POZICIA, POCET_PREJAZDOV, SPINDLE_OTACKY, SPINDLE_SMER, RADIANY)
+        ZAVED_INSTRUKCIU_FREZOVAT_ROVINU = RIADKY_Z_PROFILU(VYSLEDNY_PROFIL, NUL_BOD, UHOL_FREZY, PLOCHA_Z, SIRKA_PREJAZDU, POSUV, UHLOVA_POZICIA, POCET_PREJAZDOV, SPINDLE_OTACKY, SPINDLE_SMER, RADIANY)
 
     End Function
 
@@ -424,8 +416,6 @@ Partial Public Class Form1
             Next K
         Next J
 
-        Dim profil() As UNIVERZALNY_PROFIL_STR
-        profil = VYSLEDNY_PROFIL
 
 
         Dim DRUH_DRAZKY As Integer
@@ -455,7 +445,7 @@ Partial Public Class Form1
         VYSKA_HLBKA.CIELOVA_Z = POSTUP(POSTUP_INDEX).OPERACIE_FREZA(OPERACIA_INDEX).PLAVAJUCE_CISLO(2)
         VYSKA_HLBKA.UBYTOK_NA_ZABER = POSTUP(POSTUP_INDEX).OPERACIE_FREZA(OPERACIA_INDEX).PLAVAJUCE_CISLO(3)
 
-        ZAVED_INSTRUKCIU_DRAZKA_OBYC = DRAZKA_Z_PROFILU(profil, NATACANIE_ROZMER, DRUH_DRAZKY, SMER_DRAZKY, UHOL_DRAZKY, SIRKA_DRAZKY, VYSKA_HLBKA)
+        ZAVED_INSTRUKCIU_DRAZKA_OBYC = DRAZKA_Z_PROFILU(VYSLEDNY_PROFIL, NATACANIE_ROZMER, DRUH_DRAZKY, SMER_DRAZKY, UHOL_DRAZKY, SIRKA_DRAZKY, VYSKA_HLBKA)
 
     End Function
 
