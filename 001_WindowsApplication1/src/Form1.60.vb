@@ -371,10 +371,10 @@ Partial Public Class Form1
     ''' 5.00005 against 5 with tolerance 0.0001 gives True.
     ''' </summary>
     Function BODY_POROVNAJ_IBA_X_ZLOZKU(ByVal P_A As B, ByVal P_B As B, ByVal TOLERANCIA As Double) As Boolean
-        Dim ROZDIEL_SUR_Y_A_B As Double = P_B.X - P_A.X
-        If ROZDIEL_SUR_Y_A_B = 0 Then Return True
-        If ROZDIEL_SUR_Y_A_B < 0 Then ROZDIEL_SUR_Y_A_B = ROZDIEL_SUR_Y_A_B * -1
-        If ROZDIEL_SUR_Y_A_B <= TOLERANCIA Then Return True Else Return False
+        Dim ROZDIEL_SUR_X_A_B As Double = P_B.X - P_A.X
+        If ROZDIEL_SUR_X_A_B = 0 Then Return True
+        If ROZDIEL_SUR_X_A_B < 0 Then ROZDIEL_SUR_X_A_B = ROZDIEL_SUR_X_A_B * -1
+        If ROZDIEL_SUR_X_A_B <= TOLERANCIA Then Return True Else Return False
     End Function
     ''' <summary>
     ''' Same rule as BODY_POROVNAJ_IBA_X_ZLOZKU, applied to Y.
