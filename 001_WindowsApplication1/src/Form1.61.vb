@@ -478,10 +478,8 @@ Partial Public Class Form1
     End Function
 
     Function CISLO(ByVal X As Double) As String
-        Dim RET As String = ""
         ' The value gets three decimals with the current culture's separator, so 12.3456 gives
         ' "12.346" and 2 gives "2.000" or "2,000".
-        RET = String.Format("{0:0.000}", X)
-        Return RET
+        Return String.Format("{0:0.000}", X)
     End Function
 End Class
