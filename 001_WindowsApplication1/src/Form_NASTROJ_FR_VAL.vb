@@ -89,19 +89,19 @@ Public Class Form_NASTROJ_FR_VAL
         ' Add mode never changes the flag, so only one of the two branches runs.
         If (Form1.FORMULAR_NASTROJ_FR_VAL_UPRAVA = True) Then
 
-            Dim ddd As Integer = Form_POSTUP.ComboBox_POSTUP.SelectedIndex
+            Dim index_postupu As Integer = Form_POSTUP.ComboBox_POSTUP.SelectedIndex
 
             ' Writes into the arrays made when the operation was added, without resizing.
             ' PLAVAJUCE_CISLO must already hold two elements.
-            Form1.POSTUP(ddd).OPERACIE_FREZA(Form1.FORMULAR_NASTROJ_FR_VAL_UPRAVA_INDEX).OPERACIA = 2
-            Form1.POSTUP(ddd).OPERACIE_FREZA(Form1.FORMULAR_NASTROJ_FR_VAL_UPRAVA_INDEX).RETAZEC(0) = Me.TextBox_popis.Text
-            Form1.POSTUP(ddd).OPERACIE_FREZA(Form1.FORMULAR_NASTROJ_FR_VAL_UPRAVA_INDEX).CELE_CISLO(0) = Me.NumericUpDown_POZICIA.Value
-            Form1.POSTUP(ddd).OPERACIE_FREZA(Form1.FORMULAR_NASTROJ_FR_VAL_UPRAVA_INDEX).PLAVAJUCE_CISLO(0) = Me.NumericUpDown_PRIEMER.Value
-            Form1.POSTUP(ddd).OPERACIE_FREZA(Form1.FORMULAR_NASTROJ_FR_VAL_UPRAVA_INDEX).PLAVAJUCE_CISLO(1) = Me.NumericUpDown_radius.Value
+            Form1.POSTUP(index_postupu).OPERACIE_FREZA(Form1.FORMULAR_NASTROJ_FR_VAL_UPRAVA_INDEX).OPERACIA = 2
+            Form1.POSTUP(index_postupu).OPERACIE_FREZA(Form1.FORMULAR_NASTROJ_FR_VAL_UPRAVA_INDEX).RETAZEC(0) = Me.TextBox_popis.Text
+            Form1.POSTUP(index_postupu).OPERACIE_FREZA(Form1.FORMULAR_NASTROJ_FR_VAL_UPRAVA_INDEX).CELE_CISLO(0) = Me.NumericUpDown_POZICIA.Value
+            Form1.POSTUP(index_postupu).OPERACIE_FREZA(Form1.FORMULAR_NASTROJ_FR_VAL_UPRAVA_INDEX).PLAVAJUCE_CISLO(0) = Me.NumericUpDown_PRIEMER.Value
+            Form1.POSTUP(index_postupu).OPERACIE_FREZA(Form1.FORMULAR_NASTROJ_FR_VAL_UPRAVA_INDEX).PLAVAJUCE_CISLO(1) = Me.NumericUpDown_radius.Value
             Dim smer_otacania_uprava As Boolean = False
             If (Me.ComboBox_OTACANIE_VRETENA.SelectedIndex = 0) Then smer_otacania_uprava = True
             If (Me.ComboBox_OTACANIE_VRETENA.SelectedIndex = 1) Then smer_otacania_uprava = False
-            Form1.POSTUP(ddd).OPERACIE_FREZA(Form1.FORMULAR_NASTROJ_FR_VAL_UPRAVA_INDEX).PREPINAC(0) = smer_otacania_uprava
+            Form1.POSTUP(index_postupu).OPERACIE_FREZA(Form1.FORMULAR_NASTROJ_FR_VAL_UPRAVA_INDEX).PREPINAC(0) = smer_otacania_uprava
 
             ' Starting from Nothing means that with no selection all four cooling flags stay
             ' False.
@@ -111,7 +111,7 @@ Public Class Form_NASTROJ_FR_VAL
             If (Me.ComboBox_CHLADENIE.SelectedIndex = 2) Then chladenie_uprava.ZIADNE = False : chladenie_uprava.VODA = False : chladenie_uprava.VZDUCH = True : chladenie_uprava.VNUTORNE = False
             If (Me.ComboBox_CHLADENIE.SelectedIndex = 3) Then chladenie_uprava.ZIADNE = False : chladenie_uprava.VODA = False : chladenie_uprava.VZDUCH = False : chladenie_uprava.VNUTORNE = True
 
-            Form1.POSTUP(ddd).OPERACIE_FREZA(Form1.FORMULAR_NASTROJ_FR_VAL_UPRAVA_INDEX).CHLADENIE = chladenie_uprava
+            Form1.POSTUP(index_postupu).OPERACIE_FREZA(Form1.FORMULAR_NASTROJ_FR_VAL_UPRAVA_INDEX).CHLADENIE = chladenie_uprava
 
         End If
 

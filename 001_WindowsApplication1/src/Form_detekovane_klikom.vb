@@ -807,9 +807,9 @@ Public Class Form_detekovane_klikom
                 End With
                 ' The attach routine takes an array, so the single circle is wrapped in a
                 ' one-element array.
-                Dim xxxk(0) As Form1.KRUH
-                xxxk(0) = kru
-                Form1.PRIPOJ_KRUZNICE_S_AUTENTICKYMI_ID_DO_KRUZNIC(xxxk)
+                Dim kruhy_na_pripojenie(0) As Form1.KRUH
+                kruhy_na_pripojenie(0) = kru
+                Form1.PRIPOJ_KRUZNICE_S_AUTENTICKYMI_ID_DO_KRUZNIC(kruhy_na_pripojenie)
             End If
             If Form_n_hran.CheckBox_externa_k.Checked = True Then
                 Dim kru As Form1.KRUH
@@ -826,9 +826,9 @@ Public Class Form_detekovane_klikom
                     ' midpoint parameter; otherwise it is built like the inner one.
                     .Polomer = Form1.DLZKA_USECKY(Form1.FORMULAR_N_UHOLNIK_STRED_BOD, Form1.PARAMETER_L_X1Y1(Form1.FORMULAR_N_UHOLNIK_OBJEKT(0)))
                 End With
-                Dim xxxk(0) As Form1.KRUH
-                xxxk(0) = kru
-                Form1.PRIPOJ_KRUZNICE_S_AUTENTICKYMI_ID_DO_KRUZNIC(xxxk)
+                Dim kruhy_na_pripojenie(0) As Form1.KRUH
+                kruhy_na_pripojenie(0) = kru
+                Form1.PRIPOJ_KRUZNICE_S_AUTENTICKYMI_ID_DO_KRUZNIC(kruhy_na_pripojenie)
             End If
             '==============================================
             Form1.Panel_n_uholnik.BackgroundImage = Form1.DRAW_N_HRAN_ON
