@@ -316,28 +316,20 @@ Partial Public Class Form1
     End Function
 
     Function SINUS_X(ByVal ABSOLUTNA_HODNOTA, ByVal X) As Double
-        Dim UHOL As Double
         ' The result is in degrees. Asin returns -90 to 90, and the Acos variants return 0 to 180.
         ' The ratio must lie between -1 and 1, or the result is NaN.
-        UHOL = Math.Asin(X / (ABSOLUTNA_HODNOTA)) * (180 / Math.PI)
-        Return UHOL
+        Return Math.Asin(X / (ABSOLUTNA_HODNOTA)) * (180 / Math.PI)
     End Function
     Function SINUS_Y(ByVal ABSOLUTNA_HODNOTA, ByVal Y) As Double
-        Dim UHOL As Double
-        UHOL = Math.Asin(Y / (ABSOLUTNA_HODNOTA)) * (180 / Math.PI)
-        Return UHOL
+        Return Math.Asin(Y / (ABSOLUTNA_HODNOTA)) * (180 / Math.PI)
     End Function
 
     Function COS_X(ByVal ABSOLUTNA_HODNOTA, ByVal X) As Double
-        Dim UHOL As Double
-        UHOL = Math.Acos(X / (ABSOLUTNA_HODNOTA)) * (180 / Math.PI)
-        Return UHOL
+        Return Math.Acos(X / (ABSOLUTNA_HODNOTA)) * (180 / Math.PI)
     End Function
 
     Function COS_Y(ByVal ABSOLUTNA_HODNOTA, ByVal Y) As Double
-        Dim UHOL As Double
-        UHOL = Math.Acos(Y / (ABSOLUTNA_HODNOTA)) * (180 / Math.PI)
-        Return UHOL
+        Return Math.Acos(Y / (ABSOLUTNA_HODNOTA)) * (180 / Math.PI)
     End Function
 
     ''' <summary>
