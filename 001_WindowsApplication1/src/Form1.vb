@@ -304,10 +304,9 @@ Partial Public Class Form1
         Me.KeyPreview = True
 
 
-        Dim nazovprocesu As Process = Process.GetCurrentProcess
         ' High priority applies to the whole process and all its threads, not just this form, for
         ' as long as the process runs.
-        nazovprocesu.PriorityClass = ProcessPriorityClass.High
+        Process.GetCurrentProcess.PriorityClass = ProcessPriorityClass.High
         ' POSUVNIK_STROMU starts as an 18 x 10 rectangle at the origin.
         POSUVNIK_STROMU.X = 0
         POSUVNIK_STROMU.Y = 0

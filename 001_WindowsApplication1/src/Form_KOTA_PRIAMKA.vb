@@ -31,8 +31,7 @@ Public Class Form_KOTA_PRIAMKA
             If CheckBox_pozicia_mysi.Checked = True Then
                 ' The mouse position is read only at this call, so the preview moves only when
                 ' AKTUALIZUJ_KOTU runs again.
-                Dim B As Form1.B = Form1.SKUTOCNY_YX_Z_PANELU
-                PRIAMKA_KOTA.UMIESTNENIE_P = B
+                PRIAMKA_KOTA.UMIESTNENIE_P = Form1.SKUTOCNY_YX_Z_PANELU
             End If
             ' The result is kept in Form1 so the main form can draw the preview.
             Form1.FORMULAR_KOTOVACI_PRVOK_PRIAMKA_VYSLEDOK = Form1.KOTA_PRIAMKA_GRAFIKA(PRIAMKA_KOTA.PRIMARNA_L, PRIAMKA_KOTA.UMIESTNENIE_P, TYP)
@@ -126,8 +125,7 @@ Public Class Form_KOTA_PRIAMKA
             PRIAMKA_KOTA.TYP = TYP
             If CheckBox_pozicia_mysi.Checked = False Then PRIAMKA_KOTA.UMIESTNENIE_P = Form1.FORMULAR_KOTOVACI_PRVOK_PRIAMKA_UMIESTNENIE_KOTY_BOD
             If CheckBox_pozicia_mysi.Checked = True Then
-                Dim B As Form1.B = Form1.SKUTOCNY_YX_Z_PANELU
-                PRIAMKA_KOTA.UMIESTNENIE_P = B
+                PRIAMKA_KOTA.UMIESTNENIE_P = Form1.SKUTOCNY_YX_Z_PANELU
             End If
 
 

@@ -17,8 +17,7 @@ Public Class Form_KOTA_PRIEMEROVA
             ' When the box is checked, the mouse position read at this moment overrides any picked
             ' point.
             If CheckBox_pozicia_mysi.Checked Then
-                Dim pom As Form1.B = Form1.SKUTOCNY_YX_Z_PANELU
-                P.UMIESTNENIE_P = pom
+                P.UMIESTNENIE_P = Form1.SKUTOCNY_YX_Z_PANELU
             End If
             ' The preview goes only into VYSLEDOK. KOTA is not changed until Ok.
             Form1.FORMULAR_KOTOVACI_PRVOK_PRIEMER_VYSLEDOK = Form1.KOTA_PRIEMERU_GRAFIKA(P.K, P.UMIESTNENIE_P)
@@ -69,8 +68,7 @@ Public Class Form_KOTA_PRIEMEROVA
                 P.UMIESTNENIE_P = Form1.FORMULAR_KOTOVACI_PRVOK_PRIEMER_UMIESTNENIE_KOTY_BOD
             End If
             If CheckBox_pozicia_mysi.Checked Then
-                Dim pom As Form1.B = Form1.SKUTOCNY_YX_Z_PANELU
-                P.UMIESTNENIE_P = pom
+                P.UMIESTNENIE_P = Form1.SKUTOCNY_YX_Z_PANELU
             End If
 
             ' Growing by one: Length - 1 + 1 equals the old Length, which becomes the new upper

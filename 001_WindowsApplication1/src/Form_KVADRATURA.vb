@@ -745,8 +745,7 @@ Public Class Form_KVADRATURA
 
     Private Sub Panel_html_export_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Panel_html_export.Click
 
-        Dim txtTemp As String = Form1.tvorba_html(Form1.FORMULAR_KVADRATURA_POLOTOVAR_POLYGONY, Form1.FORMULAR_KVADRATURA_VYSTUP_POLYGONY, Form1.FORMULAR_KVADRATURA_NEUMIESTNENE_POLYGON, Form1.FORMULAR_KVADRATURA_POLOTOVAR, Form1.FORMULAR_KVADRATURA_DIEL, Form1.FORMULAR_KVADRATURA_NEUMIESTNENE)
-        Form1.SaveAndOpenHtml(txtTemp)
+        Form1.SaveAndOpenHtml(Form1.tvorba_html(Form1.FORMULAR_KVADRATURA_POLOTOVAR_POLYGONY, Form1.FORMULAR_KVADRATURA_VYSTUP_POLYGONY, Form1.FORMULAR_KVADRATURA_NEUMIESTNENE_POLYGON, Form1.FORMULAR_KVADRATURA_POLOTOVAR, Form1.FORMULAR_KVADRATURA_DIEL, Form1.FORMULAR_KVADRATURA_NEUMIESTNENE))
 
     End Sub
 
@@ -826,8 +825,7 @@ Public Class Form_KVADRATURA
         opf.DefaultExt = "slxkvad"
         opf.AddExtension = True
         If opf.ShowDialog() = Windows.Forms.DialogResult.OK Then
-            Dim fileOutput As String = output_final
-            System.IO.File.WriteAllText(opf.FileName, fileOutput, System.Text.Encoding.UTF8)
+            System.IO.File.WriteAllText(opf.FileName, output_final, System.Text.Encoding.UTF8)
         End If
 
     End Sub

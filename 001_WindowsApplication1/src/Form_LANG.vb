@@ -74,8 +74,7 @@ Public Class Form_LANG
         Dim My_NAME_LANG As String = SKRATKY_JAZYKOV(ListBox1.SelectedIndex)
         pom = Application.StartupPath & Path.DirectorySeparatorChar & "SILEXDATA" & Path.DirectorySeparatorChar & "LANG" & Path.DirectorySeparatorChar & "PREVIEWS" & Path.DirectorySeparatorChar
         Dim cesta As String = pom + My_NAME_LANG
-        Dim readText As String = File.ReadAllText(cesta)
-        RichTextBox1.Text = readText
+        RichTextBox1.Text = File.ReadAllText(cesta)
     End Sub
 
     Private Sub ListBox1_DrawItem(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DrawItemEventArgs) Handles ListBox1.DrawItem

@@ -53,10 +53,8 @@ Public Class Form_OPERACIE_FREZOVAT_ROVINU
                 plynule_napojenie_riadkov = False
             End If
 
-            Dim vystup = Form1.RIADKY_Z_PROFILU(profil_vstup, nul_bod, uhol, hlbka_zaberu, percenta, nabeh, vybeh, kratky_prejazd, optimalne, rozdelit_na_zony, plynule_napojenie_riadkov)
-
             ' The result is stored before KRESLIC so that the redraw sees the new rows.
-            Form1.FORMULAR_OPERACIA_FREZOVAT_ROVINU_PROFILY_VYSTUP = vystup
+            Form1.FORMULAR_OPERACIA_FREZOVAT_ROVINU_PROFILY_VYSTUP = Form1.RIADKY_Z_PROFILU(profil_vstup, nul_bod, uhol, hlbka_zaberu, percenta, nabeh, vybeh, kratky_prejazd, optimalne, rozdelit_na_zony, plynule_napojenie_riadkov)
             Form1.KRESLIC()
             Me.Cursor = Cursors.Arrow
         End If

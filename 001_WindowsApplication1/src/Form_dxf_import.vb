@@ -405,8 +405,7 @@ Public Class Form_dxf_import
     Public Sub AKTUALIZUJ_FUNKCIU_DXF()
         Me.Cursor = Cursors.WaitCursor
         If Form1.FORMULAR_IMPORT_DXF_VSETKO_PRIPRAVENE = True Then
-            Dim sfilepath As String = CESTA
-            Form1.ParseDxf(sfilepath)
+            Form1.ParseDxf(CESTA)
             Form1.FORMULAR_IMPORT_DXF_IMPORTED_DATA_FOR_VIEW_PORT = Form1.SEPARACIA_VRSTIEV(Form1.DXF_IMPORT_STR)
             ListBox1.Items().Clear()
             For I = 0 To Form1.FORMULAR_IMPORT_DXF_IMPORTED_DATA_FOR_VIEW_PORT.Length() - 1

@@ -92,8 +92,7 @@ Public Class Form_zarezat_po_spirale_a_rozist
                 ' The result is stored on Form1 before KRESLIC runs, so the redraw shows the new
                 ' path and Button2 later saves this same result. Swapping the two lines would draw
                 ' the previous output.
-                Dim vystup As Form1.ZAREZANIE_SPIRALA_A_ROZIDENIE_STR = Form1.ZAREZAT_PO_SPIRALE_A_ROZIST(par)
-                Form1.FORMULAR_ZAREZAT_PO_SPIRALE_A_ROZIST_VYSTUP = vystup
+                Form1.FORMULAR_ZAREZAT_PO_SPIRALE_A_ROZIST_VYSTUP = Form1.ZAREZAT_PO_SPIRALE_A_ROZIST(par)
                 Form1.KRESLIC()
             End If
         End If
