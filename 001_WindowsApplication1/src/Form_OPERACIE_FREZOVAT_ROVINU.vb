@@ -28,9 +28,9 @@ Public Class Form_OPERACIE_FREZOVAT_ROVINU
             Dim nul_bod = Form1.POSTUP(Form_POSTUP.ComboBox_POSTUP.SelectedIndex).NUL_BOD
 
             Dim uhol = NumericUpDown_uhol_riadkov.Value
-            ' Despite its name, this variable holds the tool diameter. It is the fourth argument
-            ' of RIADKY_Z_PROFILU, the same as at 950.
-            Dim hlbka_zaberu = NumericUpDown_priemer_nastroja.Value
+            ' The tool diameter is the fourth argument of RIADKY_Z_PROFILU, which sets the row
+            ' spacing as a percentage of it.
+            Dim priemer_nastroja = NumericUpDown_priemer_nastroja.Value
             ' Per the designer this is a whole number from 1 to 100 (Minimum 1, default Maximum
             ' 100, no decimal places).
             Dim percenta = NumericUpDown_roztec_riadkov_percenta.Value
@@ -54,7 +54,7 @@ Public Class Form_OPERACIE_FREZOVAT_ROVINU
             End If
 
             ' The result is stored before KRESLIC so that the redraw sees the new rows.
-            Form1.FORMULAR_OPERACIA_FREZOVAT_ROVINU_PROFILY_VYSTUP = Form1.RIADKY_Z_PROFILU(profil_vstup, nul_bod, uhol, hlbka_zaberu, percenta, nabeh, vybeh, kratky_prejazd, optimalne, rozdelit_na_zony, plynule_napojenie_riadkov)
+            Form1.FORMULAR_OPERACIA_FREZOVAT_ROVINU_PROFILY_VYSTUP = Form1.RIADKY_Z_PROFILU(profil_vstup, nul_bod, uhol, priemer_nastroja, percenta, nabeh, vybeh, kratky_prejazd, optimalne, rozdelit_na_zony, plynule_napojenie_riadkov)
             Form1.KRESLIC()
             Me.Cursor = Cursors.Arrow
         End If
@@ -186,7 +186,7 @@ Public Class Form_OPERACIE_FREZOVAT_ROVINU
             Dim index As Integer = Form_POSTUP.ComboBox_POSTUP.SelectedIndex
             ' The array grows by one: with 3 entries (0..2) the upper bound becomes 3, and the new
             ' entry is at Length - 1 = 3. Every following line reaches it through Length - 1, so
-            ' nothing may resize OPERACIE_FREZA before 850.
+            ' nothing may resize OPERACIE_FREZA before PROFILY is stored below.
             ReDim Preserve Form1.POSTUP(index).OPERACIE_FREZA(Form1.POSTUP(index).OPERACIE_FREZA.Length - 1 + 1) 'zväčšenie o 1 prvok
 
             ' The edit branch writes the same code 20; the two must stay equal.
@@ -275,12 +275,12 @@ Public Class Form_OPERACIE_FREZOVAT_ROVINU
 
             ' The rows are recomputed from the current fields rather than taken from the preview
             ' array, so they are stored even when the preview never ran. This needs
-            ' FORMULAR_OPERACIA_FREZOVAT_ROVINU_LISTBOX_ITEMS_ADDED, so it must come before 852
-            ' empties it.
+            ' FORMULAR_OPERACIA_FREZOVAT_ROVINU_LISTBOX_ITEMS_ADDED, so it must come before the
+            ' ReDim below empties it.
             Form1.POSTUP(index).OPERACIE_FREZA(Form1.POSTUP(index).OPERACIE_FREZA.Length - 1).PROFILY = Me.ULOZ_INSTRUKCIU_RIADKY_Z_PROFILU_POSTUP 'profily pre tvorbu cesty začiatok-koniec
 
             ' FormClosing empties these again; clearing them here also keeps them empty for the
-            ' OBNOV_LISTBOX_POSTUP call at 940.
+            ' OBNOV_LISTBOX_POSTUP call further down.
             ReDim Preserve Form1.FORMULAR_OPERACIA_FREZOVAT_ROVINU_LISTBOX_ITEMS_ADDED(-1)
             ReDim Preserve Form1.MINI_SIPKA(-1)
         End If
@@ -372,7 +372,8 @@ Public Class Form_OPERACIE_FREZOVAT_ROVINU
 
 
             Form1.POSTUP(index).OPERACIE_FREZA(index_prikazu).CELE_CISLO(0) = NumericUpDown_otacky_s.Value
-            ' As at 850, this must run before the picked profiles are cleared on the next line.
+            ' As in the add branch, this must run before the picked profiles are cleared on the
+            ' next line.
             Form1.POSTUP(index).OPERACIE_FREZA(index_prikazu).PROFILY = Me.ULOZ_INSTRUKCIU_RIADKY_Z_PROFILU_POSTUP
             ReDim Preserve Form1.FORMULAR_OPERACIA_FREZOVAT_ROVINU_LISTBOX_ITEMS_ADDED(-1)
             ReDim Preserve Form1.MINI_SIPKA(-1)
@@ -394,7 +395,7 @@ Public Class Form_OPERACIE_FREZOVAT_ROVINU
         Dim nul_bod = Form1.POSTUP(Form_POSTUP.ComboBox_POSTUP.SelectedIndex).NUL_BOD
 
         Dim uhol = NumericUpDown_uhol_riadkov.Value
-        Dim hlbka_zaberu = NumericUpDown_priemer_nastroja.Value
+        Dim priemer_nastroja = NumericUpDown_priemer_nastroja.Value
         Dim percenta = NumericUpDown_roztec_riadkov_percenta.Value
         Dim nabeh = NumericUpDown_nabeh.Value
         Dim vybeh = NumericUpDown_vybeh.Value
@@ -411,7 +412,7 @@ Public Class Form_OPERACIE_FREZOVAT_ROVINU
             CheckBox_napojenie_plynulo.Enabled = False
             plynule_napojenie_riadkov = False
         End If
-        Return Form1.RIADKY_Z_PROFILU(profil_vstup, nul_bod, uhol, hlbka_zaberu, percenta, nabeh, vybeh, kratky_prejazd, optimalne, rozdelit_na_zony, plynule_napojenie_riadkov)
+        Return Form1.RIADKY_Z_PROFILU(profil_vstup, nul_bod, uhol, priemer_nastroja, percenta, nabeh, vybeh, kratky_prejazd, optimalne, rozdelit_na_zony, plynule_napojenie_riadkov)
 
     End Function
 

@@ -80,7 +80,7 @@ Public Class Form_draha_RIADKY_Z_PROFILU
             ' the same order as that array.
             NB = Form1.NULOVY_BOD(ComboBox1.SelectedIndex)
             Dim UHOL_RIADKOV As Double
-            Dim ZAKRIVENIE As Double
+            Dim PRIEMER_NASTROJA As Double
             Dim JEMNOST_PRETRAVOVANIA As Double
             Dim NABEH As Double
             Dim VYBEH As Double
@@ -91,7 +91,7 @@ Public Class Form_draha_RIADKY_Z_PROFILU
 
             UHOL_RIADKOV = NumericUpDown_uhol_riadkov.Value
             ' The tool diameter field allows 0.05 to 1000.
-            ZAKRIVENIE = NumericUpDown_priemer_nastroja.Value
+            PRIEMER_NASTROJA = NumericUpDown_priemer_nastroja.Value
             ' Passed as the raw percentage (1 to 10000), not a fraction: 80 stays 80, not 0.8.
             JEMNOST_PRETRAVOVANIA = NumericUpDown_roztec_riadkov_percenta.Value
             NABEH = NumericUpDown_nabeh.Value
@@ -112,7 +112,7 @@ Public Class Form_draha_RIADKY_Z_PROFILU
             End If
 
             Dim A() As Form1.UNIVERZALNY_PROFIL_STR
-            A = Form1.RIADKY_Z_PROFILU(Form1.FORMULAR_DRAHA_Z_PROFILU_LISTBOX_ITEMS_ADDED, NB, UHOL_RIADKOV, ZAKRIVENIE, JEMNOST_PRETRAVOVANIA, NABEH, VYBEH, KRATKY_PREJAZD_UHOL, OPTIMALIZOVAT, UCELIT_NA_ZONY, NAPOJENIE_PLYNULO)
+            A = Form1.RIADKY_Z_PROFILU(Form1.FORMULAR_DRAHA_Z_PROFILU_LISTBOX_ITEMS_ADDED, NB, UHOL_RIADKOV, PRIEMER_NASTROJA, JEMNOST_PRETRAVOVANIA, NABEH, VYBEH, KRATKY_PREJAZD_UHOL, OPTIMALIZOVAT, UCELIT_NA_ZONY, NAPOJENIE_PLYNULO)
             ' The stored output is what Ok later adds as profiles.
             Form1.FORMULAR_DRAHA_Z_PROFILU_VYSTUP = A
             Form1.KRESLIC()
