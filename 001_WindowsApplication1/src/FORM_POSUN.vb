@@ -211,10 +211,10 @@ Public Class Form_POSUN
                 ' Originals are looked up by ID after the copies have been added, so their indices
                 ' match the arrays as they are now. Deletion runs separately per type, on the P, L
                 ' and K index sets.
-                Dim OMKD As Form1.INDEXI_OBJEKTOV = Form1.INDEXI_OBJEKTOV_PODLA_ID(Form1.FORMULAR_POSUNUTIE_OBJEKTY_ID)
-                Form1.BOD = Form1.VYMAZ_BODY(Form1.BOD, OMKD.P)
-                Form1.PRIAMKA = Form1.VYMAZ_USEKCKI(Form1.PRIAMKA, OMKD.L)
-                Form1.KRUZNICA = Form1.VYMAZ_KRUZNICE(Form1.KRUZNICA, OMKD.K)
+                Dim indexi_objektov As Form1.INDEXI_OBJEKTOV = Form1.INDEXI_OBJEKTOV_PODLA_ID(Form1.FORMULAR_POSUNUTIE_OBJEKTY_ID)
+                Form1.BOD = Form1.VYMAZ_BODY(Form1.BOD, indexi_objektov.P)
+                Form1.PRIAMKA = Form1.VYMAZ_USEKCKI(Form1.PRIAMKA, indexi_objektov.L)
+                Form1.KRUZNICA = Form1.VYMAZ_KRUZNICE(Form1.KRUZNICA, indexi_objektov.K)
             End If
             ' Closing raises FormClosed, which calls ZRUS_VSETKY_INSTRUKCIE on both OK and Cancel.
             Me.Close()

@@ -850,10 +850,7 @@ Public Class Form_KVADRATURA
 
             For i = 0 To temp.Length - 1
 
-                Dim itemBUSK As String = temp(i)
-
-
-                Dim extrahuj = Form_OpenFile.EXTRAHUJ_PREMENNE("{", "}", itemBUSK)
+                Dim extrahuj = Form_OpenFile.EXTRAHUJ_PREMENNE("{", "}", temp(i))
 
 
                 ' The first {...} field selects the record type. Records with any other value are
