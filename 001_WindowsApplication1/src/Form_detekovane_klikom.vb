@@ -922,7 +922,7 @@ Public Class Form_detekovane_klikom
         ' element to read then.
         If e.Index = -1 Then Exit Sub
         Dim popis As String
-        Dim copy As String
+        Dim suradnica_x As String
         Dim ID As String
 
         e.DrawBackground()
@@ -958,16 +958,16 @@ Public Class Form_detekovane_klikom
 
         ' Coordinates are shown unrounded through implicit conversion, in the current culture's
         ' number format. For example, 1/3 shows as "X=: 0.333333333333333".
-        copy = "X=: " & Form1.DEFINICIA_BODU_KLIKOM_POLE_BODOV_V_LIST_BOXE(e.Index).X
+        suradnica_x = "X=: " & Form1.DEFINICIA_BODU_KLIKOM_POLE_BODOV_V_LIST_BOXE(e.Index).X
 
-        e.Graphics.DrawString(copy, _
+        e.Graphics.DrawString(suradnica_x, _
                               pismo, _
                               Brushes.Black, _
                               e.Bounds.X + 20, _
                               e.Bounds.Y + 12)
-        Dim ddd As String
-        ddd = ("Y=: " & Form1.DEFINICIA_BODU_KLIKOM_POLE_BODOV_V_LIST_BOXE(e.Index).Y)
-        e.Graphics.DrawString(ddd, _
+        Dim suradnica_y As String
+        suradnica_y = ("Y=: " & Form1.DEFINICIA_BODU_KLIKOM_POLE_BODOV_V_LIST_BOXE(e.Index).Y)
+        e.Graphics.DrawString(suradnica_y, _
                         pismo, _
                         Brushes.Black, _
                         e.Bounds.X + 20, _
