@@ -151,10 +151,8 @@ Public Class Form_GRID_SETTING
     End Sub
 
     Private Sub Panel_mriezka_farba(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Panel_farba_gridu.Click
-        Dim nova_farba As Color
         If ColorDialog_grid.ShowDialog = Windows.Forms.DialogResult.OK Then
-            nova_farba = ColorDialog_grid.Color
-            Panel_farba_gridu.BackColor = nova_farba
+            Panel_farba_gridu.BackColor = ColorDialog_grid.Color
 
             AKTUALIZUJ_NAHLAD_GRIDU()
         End If

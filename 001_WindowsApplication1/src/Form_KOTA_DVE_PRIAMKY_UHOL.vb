@@ -49,11 +49,9 @@ Public Class Form_KOTA_DVE_PRIAMKY_UHOL
                 temp.UMIESTNENIE_P = FORM1.FORMULAR_KOTOVACI_PRVOK_DVE_PRIAMKY_UHOL_UMIESTNENIE_KOTY_BOD
             End If
             If Me.CheckBox_pozicia_mysi.Checked Then
-                Dim POZICIA As Form1.B
                 ' The mouse position is read at call time, so the preview follows it only when
                 ' this method is called again.
-                POZICIA = FORM1.SKUTOCNY_YX_Z_PANELU
-                temp.UMIESTNENIE_P = POZICIA
+                temp.UMIESTNENIE_P = FORM1.SKUTOCNY_YX_Z_PANELU
             End If
             ' Only stores a preview; nothing is added to the drawing until OK.
             FORM1.FORMULAR_KOTOVACI_PRVOK_DVE_PRIAMKY_UHOL_VYSLEDOK = FORM1.KOTA_DVE_PRIAMKY_OBLUKOVA_GRAFIKA(temp.PRIMARNA_L, temp.SEKUNDARNA_L, temp.UMIESTNENIE_P, temp_typ)
@@ -123,9 +121,7 @@ Public Class Form_KOTA_DVE_PRIAMKY_UHOL
                 temp.UMIESTNENIE_P = FORM1.FORMULAR_KOTOVACI_PRVOK_DVE_PRIAMKY_UHOL_UMIESTNENIE_KOTY_BOD
             End If
             If Me.CheckBox_pozicia_mysi.Checked Then
-                Dim POZICIA As Form1.B
-                POZICIA = FORM1.SKUTOCNY_YX_Z_PANELU
-                temp.UMIESTNENIE_P = POZICIA
+                temp.UMIESTNENIE_P = FORM1.SKUTOCNY_YX_Z_PANELU
             End If
             ' Grows the drawing's dimension array by one and fills the new last slot; the earlier
             ' entries are kept by Preserve.

@@ -33,11 +33,9 @@ Public Class Form_KOTA_OBLUKOVA_KRUZNICA
                 VYSLEDNA_KOTA.UMIESTNENIE_P = Form1.FORMULAR_KOTOVACI_PRVOK_OBLUKOVY_UMIESTNENIE_KOTY_BOD
             End If
             If (CheckBox_pozicia_mysi.Checked = True) Then
-                Dim poloha As Form1.B
                 ' The mouse position is read only at call time, so the preview does not follow the
                 ' mouse by itself.
-                poloha = Form1.SKUTOCNY_YX_Z_PANELU
-                VYSLEDNA_KOTA.UMIESTNENIE_P = poloha
+                VYSLEDNA_KOTA.UMIESTNENIE_P = Form1.SKUTOCNY_YX_Z_PANELU
             End If
 
             ' Only the preview is updated here. Nothing is added to the drawing.
@@ -135,9 +133,7 @@ Public Class Form_KOTA_OBLUKOVA_KRUZNICA
                 VYSLEDNA_KOTA.UMIESTNENIE_P = Form1.FORMULAR_KOTOVACI_PRVOK_OBLUKOVY_UMIESTNENIE_KOTY_BOD
             End If
             If (CheckBox_pozicia_mysi.Checked = True) Then
-                Dim poloha As Form1.B
-                poloha = Form1.SKUTOCNY_YX_Z_PANELU
-                VYSLEDNA_KOTA.UMIESTNENIE_P = poloha
+                VYSLEDNA_KOTA.UMIESTNENIE_P = Form1.SKUTOCNY_YX_Z_PANELU
             End If
 
             ' Grows the array by one. With 3 entries (0..2) the new upper bound is 3, and the

@@ -256,9 +256,7 @@ Public Class Form_KVADRATURA
 
                 Dim temp As New List(Of Form1.POLYGON)
                 For i = 0 To Form1.FORMULAR_KVADRATURA_VYSTUP.Length - 1
-                    Dim ptemp As Form1.POLYGON
-                    ptemp = Form1.UtvarNaPolygon(Form1.FORMULAR_KVADRATURA_VYSTUP(i), Form1.FORMULAR_KVADRATURA_POLOTOVAR, 20)
-                    temp.Add(ptemp)
+                    temp.Add(Form1.UtvarNaPolygon(Form1.FORMULAR_KVADRATURA_VYSTUP(i), Form1.FORMULAR_KVADRATURA_POLOTOVAR, 20))
                 Next
                 Form1.FORMULAR_KVADRATURA_VYSTUP_POLYGONY = temp.ToArray
 
