@@ -59,12 +59,12 @@ Public Class Form2_Uecky_zbodov
 
 
     ''' <summary>
-    ''' Copies the source points into BODY_NACITANE. DLZKA_POLA is an upper bound, not a count: 4
-    ''' gives five slots, so X needs at least five elements.
+    ''' Copies the source points into BODY_NACITANE, indices 0 to POSLEDNY_INDEX: 4 gives five
+    ''' slots, so X needs at least five elements.
     ''' </summary>
-    Public Sub VKLADAJ(ByVal DLZKA_POLA As Integer, ByVal X() As Form1.B)
+    Public Sub VKLADAJ(ByVal POSLEDNY_INDEX As Integer, ByVal X() As Form1.B)
 
-        ReDim Preserve BODY_NACITANE(DLZKA_POLA)
+        ReDim Preserve BODY_NACITANE(POSLEDNY_INDEX)
 
         For i = 0 To BODY_NACITANE.Length - 1
             BODY_NACITANE(i) = X(i)

@@ -42,10 +42,10 @@ Public Class Form4
     End Sub
 
 
-    Public Sub VKLADAJ_USECKY_PRE_PRIESECNIK(ByVal DLZKA_POLA As Integer, ByVal X() As Form1.USECKA)
-        ' DLZKA_POLA is the upper bound, not the count. DLZKA_POLA = 2 gives three elements and
-        ' copies X(0) to X(2), so X must hold at least DLZKA_POLA + 1 items.
-        ReDim Preserve PRIESECNIK_USECKY_NACITANE(0 To DLZKA_POLA)
+    Public Sub VKLADAJ_USECKY_PRE_PRIESECNIK(ByVal POSLEDNY_INDEX As Integer, ByVal X() As Form1.USECKA)
+        ' POSLEDNY_INDEX = 2 gives three elements and copies X(0) to X(2), so X must hold at
+        ' least POSLEDNY_INDEX + 1 items.
+        ReDim Preserve PRIESECNIK_USECKY_NACITANE(0 To POSLEDNY_INDEX)
         For i = 0 To PRIESECNIK_USECKY_NACITANE.Length - 1
             PRIESECNIK_USECKY_NACITANE(i) = X(i)
         Next

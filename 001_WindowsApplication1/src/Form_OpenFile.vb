@@ -541,7 +541,7 @@ KONIEC:
     Public Function EXTRAHUJ_PREMENNE(ByVal START_CHAR As String, ByVal END_CHAR As String, ByVal INPUT_STRING As String) As String()
         ' Vystupom je pole nazvov spatiel
         Dim INDEX_START As Integer
-        Dim INDEX_END As Integer
+        Dim DLZKA_TEXTU As Integer
         Dim V_1(-1) As String
         If START_CHAR = END_CHAR Then
             MsgBox("Chybné zadanie vymedzovača start a end!")
@@ -610,10 +610,9 @@ KONIEC:
 
                         If STR_D_1(i).INDEX + START_CHAR.Length <= STR_D_2(ii).INDEX Then
                             INDEX_START = STR_D_1(i).INDEX + START_CHAR.Length
-                            ' INDEX_END is the length of the inner text, not an end position.
-                            INDEX_END = STR_D_2(ii).INDEX - INDEX_START
+                            DLZKA_TEXTU = STR_D_2(ii).INDEX - INDEX_START
                             ReDim Preserve extrahovane_pole(extrahovane_pole.Length - 1 + 1)
-                            extrahovane_pole(extrahovane_pole.Length - 1) = INPUT_STRING.Substring(INDEX_START, INDEX_END)
+                            extrahovane_pole(extrahovane_pole.Length - 1) = INPUT_STRING.Substring(INDEX_START, DLZKA_TEXTU)
                             Exit For
                         End If
                     End If
