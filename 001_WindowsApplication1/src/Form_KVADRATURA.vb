@@ -256,9 +256,7 @@ Public Class Form_KVADRATURA
 
                 Dim temp As New List(Of Form1.POLYGON)
                 For i = 0 To Form1.FORMULAR_KVADRATURA_VYSTUP.Length - 1
-                    Dim ptemp As Form1.POLYGON
-                    ptemp = Form1.UtvarNaPolygon(Form1.FORMULAR_KVADRATURA_VYSTUP(i), Form1.FORMULAR_KVADRATURA_POLOTOVAR, 20)
-                    temp.Add(ptemp)
+                    temp.Add(Form1.UtvarNaPolygon(Form1.FORMULAR_KVADRATURA_VYSTUP(i), Form1.FORMULAR_KVADRATURA_POLOTOVAR, 20))
                 Next
                 Form1.FORMULAR_KVADRATURA_VYSTUP_POLYGONY = temp.ToArray
 
@@ -745,8 +743,7 @@ Public Class Form_KVADRATURA
 
     Private Sub Panel_html_export_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Panel_html_export.Click
 
-        Dim txtTemp As String = Form1.tvorba_html(Form1.FORMULAR_KVADRATURA_POLOTOVAR_POLYGONY, Form1.FORMULAR_KVADRATURA_VYSTUP_POLYGONY, Form1.FORMULAR_KVADRATURA_NEUMIESTNENE_POLYGON, Form1.FORMULAR_KVADRATURA_POLOTOVAR, Form1.FORMULAR_KVADRATURA_DIEL, Form1.FORMULAR_KVADRATURA_NEUMIESTNENE)
-        Form1.SaveAndOpenHtml(txtTemp)
+        Form1.SaveAndOpenHtml(Form1.tvorba_html(Form1.FORMULAR_KVADRATURA_POLOTOVAR_POLYGONY, Form1.FORMULAR_KVADRATURA_VYSTUP_POLYGONY, Form1.FORMULAR_KVADRATURA_NEUMIESTNENE_POLYGON, Form1.FORMULAR_KVADRATURA_POLOTOVAR, Form1.FORMULAR_KVADRATURA_DIEL, Form1.FORMULAR_KVADRATURA_NEUMIESTNENE))
 
     End Sub
 
@@ -826,8 +823,7 @@ Public Class Form_KVADRATURA
         opf.DefaultExt = "slxkvad"
         opf.AddExtension = True
         If opf.ShowDialog() = Windows.Forms.DialogResult.OK Then
-            Dim fileOutput As String = output_final
-            System.IO.File.WriteAllText(opf.FileName, fileOutput, System.Text.Encoding.UTF8)
+            System.IO.File.WriteAllText(opf.FileName, output_final, System.Text.Encoding.UTF8)
         End If
 
     End Sub
@@ -852,10 +848,7 @@ Public Class Form_KVADRATURA
 
             For i = 0 To temp.Length - 1
 
-                Dim itemBUSK As String = temp(i)
-
-
-                Dim extrahuj = Form_OpenFile.EXTRAHUJ_PREMENNE("{", "}", itemBUSK)
+                Dim extrahuj = Form_OpenFile.EXTRAHUJ_PREMENNE("{", "}", temp(i))
 
 
                 ' The first {...} field selects the record type. Records with any other value are

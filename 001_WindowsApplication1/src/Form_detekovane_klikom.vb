@@ -807,9 +807,9 @@ Public Class Form_detekovane_klikom
                 End With
                 ' The attach routine takes an array, so the single circle is wrapped in a
                 ' one-element array.
-                Dim xxxk(0) As Form1.KRUH
-                xxxk(0) = kru
-                Form1.PRIPOJ_KRUZNICE_S_AUTENTICKYMI_ID_DO_KRUZNIC(xxxk)
+                Dim kruhy_na_pripojenie(0) As Form1.KRUH
+                kruhy_na_pripojenie(0) = kru
+                Form1.PRIPOJ_KRUZNICE_S_AUTENTICKYMI_ID_DO_KRUZNIC(kruhy_na_pripojenie)
             End If
             If Form_n_hran.CheckBox_externa_k.Checked = True Then
                 Dim kru As Form1.KRUH
@@ -826,9 +826,9 @@ Public Class Form_detekovane_klikom
                     ' midpoint parameter; otherwise it is built like the inner one.
                     .Polomer = Form1.DLZKA_USECKY(Form1.FORMULAR_N_UHOLNIK_STRED_BOD, Form1.PARAMETER_L_X1Y1(Form1.FORMULAR_N_UHOLNIK_OBJEKT(0)))
                 End With
-                Dim xxxk(0) As Form1.KRUH
-                xxxk(0) = kru
-                Form1.PRIPOJ_KRUZNICE_S_AUTENTICKYMI_ID_DO_KRUZNIC(xxxk)
+                Dim kruhy_na_pripojenie(0) As Form1.KRUH
+                kruhy_na_pripojenie(0) = kru
+                Form1.PRIPOJ_KRUZNICE_S_AUTENTICKYMI_ID_DO_KRUZNIC(kruhy_na_pripojenie)
             End If
             '==============================================
             Form1.Panel_n_uholnik.BackgroundImage = Form1.DRAW_N_HRAN_ON
@@ -922,7 +922,7 @@ Public Class Form_detekovane_klikom
         ' element to read then.
         If e.Index = -1 Then Exit Sub
         Dim popis As String
-        Dim copy As String
+        Dim suradnica_x As String
         Dim ID As String
 
         e.DrawBackground()
@@ -958,16 +958,16 @@ Public Class Form_detekovane_klikom
 
         ' Coordinates are shown unrounded through implicit conversion, in the current culture's
         ' number format. For example, 1/3 shows as "X=: 0.333333333333333".
-        copy = "X=: " & Form1.DEFINICIA_BODU_KLIKOM_POLE_BODOV_V_LIST_BOXE(e.Index).X
+        suradnica_x = "X=: " & Form1.DEFINICIA_BODU_KLIKOM_POLE_BODOV_V_LIST_BOXE(e.Index).X
 
-        e.Graphics.DrawString(copy, _
+        e.Graphics.DrawString(suradnica_x, _
                               pismo, _
                               Brushes.Black, _
                               e.Bounds.X + 20, _
                               e.Bounds.Y + 12)
-        Dim ddd As String
-        ddd = ("Y=: " & Form1.DEFINICIA_BODU_KLIKOM_POLE_BODOV_V_LIST_BOXE(e.Index).Y)
-        e.Graphics.DrawString(ddd, _
+        Dim suradnica_y As String
+        suradnica_y = ("Y=: " & Form1.DEFINICIA_BODU_KLIKOM_POLE_BODOV_V_LIST_BOXE(e.Index).Y)
+        e.Graphics.DrawString(suradnica_y, _
                         pismo, _
                         Brushes.Black, _
                         e.Bounds.X + 20, _
