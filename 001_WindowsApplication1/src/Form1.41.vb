@@ -406,10 +406,10 @@ Partial Public Class Form1
             End If
 
             If UP.POLE_OBJEKTOV(i).JE_K = True Then
-                ' The direction flag ad swaps the True/False argument of NORMALA_C, so RIGHT and
+                ' The direction flag V_SMERE_HOD_RUC swaps the True/False argument of NORMALA_C, so RIGHT and
                 ' LEFT stay relative to the walking direction; their length is half the radius.
                 Dim SMERxHODxRUC As SMER_HOD_RUC = INTERPOLACIA_SMER_HOD_RUC(UP.POLE_OBJEKTOV(i).K, UP.POLE_OBJEKTOV(i).START_P, UP.POLE_OBJEKTOV(i).END_P)
-                If SMERxHODxRUC.ad = True Then
+                If SMERxHODxRUC.V_SMERE_HOD_RUC = True Then
 
                     UP.POLE_OBJEKTOV(i).NORMALA_RIGHT = NORMALA_C(UP.POLE_OBJEKTOV(i).K, UP.POLE_OBJEKTOV(i).K.Polomer / 2.0, True)
                     UP.POLE_OBJEKTOV(i).NORMALA_LEFT = NORMALA_C(UP.POLE_OBJEKTOV(i).K, UP.POLE_OBJEKTOV(i).K.Polomer / 2.0, False)

@@ -218,7 +218,7 @@ Partial Public Class Form1
             SMER_HOD_RUC = INTERPOLACIA_SMER_HOD_RUC(P.POLE_OBJEKTOV(INDEX_TVORIACEHO_PRVKU).K, P.POLE_OBJEKTOV(INDEX_TVORIACEHO_PRVKU).START_P, P.POLE_OBJEKTOV(INDEX_TVORIACEHO_PRVKU).END_P)
             ' The radial angle UHOL_STARTU - D2 gives the point. For a clockwise arc the left
             ' normal points outward along the radius and the right normal inward.
-            If SMER_HOD_RUC.AD = True Then
+            If SMER_HOD_RUC.V_SMERE_HOD_RUC = True Then
 
                 VYSLEDOK.P.X = STRED_K.X + COS_ALFA_ZMENENY(UHOL_STARTU - D2, P.POLE_OBJEKTOV(INDEX_TVORIACEHO_PRVKU).K.Polomer)
                 VYSLEDOK.P.Y = STRED_K.Y + SIN_ALFA_ZMENENY(UHOL_STARTU - D2, P.POLE_OBJEKTOV(INDEX_TVORIACEHO_PRVKU).K.Polomer)
@@ -470,7 +470,7 @@ Partial Public Class Form1
                 SMERR = INTERPOLACIA_SMER_HOD_RUC(P.POLE_OBJEKTOV(VYSLEDOK.INDEX_PRVKU_PROFILU_NA_KTOROM_JE_BOD).K, P.POLE_OBJEKTOV(VYSLEDOK.INDEX_PRVKU_PROFILU_NA_KTOROM_JE_BOD).END_P, P.POLE_OBJEKTOV(VYSLEDOK.INDEX_PRVKU_PROFILU_NA_KTOROM_JE_BOD).START_P)
                 Dim K_SKRATENA As KRUH
                 Dim T As Boolean
-                T = SMERR.ad
+                T = SMERR.V_SMERE_HOD_RUC
                 K_SKRATENA = KRUZNICA_START_BODOM_A_STREDOM(KONCOVY_BOD_K, STRED_KRUZNICE, True, T, DD1)
 
                 ' The new arc's start is its end opposite KONCOVY_BOD_K, which is the point.

@@ -502,7 +502,7 @@ Partial Public Class Form1
                         If j = BIX(k).INDEX_V_POLY_BODOV Then
 
                             ReDim Preserve PRI(PRI.Length - 1 + 1)
-                            SMER_HOD_RUC = INTERPOLACIA_SMER_HOD_RUC(CV(CV.Length - 1).POLE_OBJEKTOV(j).K, CV(CV.Length - 1).POLE_OBJEKTOV(j).START_P, CV(CV.Length - 1).POLE_OBJEKTOV(j).END_P).AD
+                            SMER_HOD_RUC = INTERPOLACIA_SMER_HOD_RUC(CV(CV.Length - 1).POLE_OBJEKTOV(j).K, CV(CV.Length - 1).POLE_OBJEKTOV(j).START_P, CV(CV.Length - 1).POLE_OBJEKTOV(j).END_P).V_SMERE_HOD_RUC
                             Dim ALFA As Double
                             ' ALFA is the angle from the arc centre to the station. The end point
                             ' is turned 90 degrees from it, with the sign set by the arc

@@ -530,7 +530,7 @@ Partial Public Class Form1
 
         'smerove sipky 
         'obidva typy obecne
-        If TYP_ROTACIE_OBLUKA.ad = True Then
+        If TYP_ROTACIE_OBLUKA.V_SMERE_HOD_RUC = True Then
             'sipka obluku merajuceho sa prvku
             GRAFIKA_KOTY_OBLUKOVEJ.VEKTOR_SIPKY1 = KOLMICA(PRIAMKA_Z_DVOCH_BODOV(STRED, PARAMETER_L_X2Y2(GRAFIKA_KOTY_OBLUKOVEJ.USECKA1)), False, True, False, False, False, False, 20, 0, 1)
             GRAFIKA_KOTY_OBLUKOVEJ.VEKTOR_SIPKY1.FARBA = Color.Red
@@ -541,7 +541,7 @@ Partial Public Class Form1
 
         ' In both rotation directions the arrows are 20-unit perpendiculars at the outer ends of
         ' the extension lines; only the last KOLMICA argument is swapped between the two arrows.
-        If TYP_ROTACIE_OBLUKA.ad = False Then
+        If TYP_ROTACIE_OBLUKA.V_SMERE_HOD_RUC = False Then
             'sipka oblukupevneho prvku
             GRAFIKA_KOTY_OBLUKOVEJ.VEKTOR_SIPKY1 = KOLMICA(PRIAMKA_Z_DVOCH_BODOV(STRED, PARAMETER_L_X2Y2(GRAFIKA_KOTY_OBLUKOVEJ.USECKA1)), False, True, False, False, False, False, 20, 0, 0)
             GRAFIKA_KOTY_OBLUKOVEJ.VEKTOR_SIPKY1.FARBA = Color.Red

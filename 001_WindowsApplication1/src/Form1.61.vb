@@ -66,15 +66,15 @@ Partial Public Class Form1
         RET.KOTA.farba_ciary = Color.Red
 
         ' The two arrows get opposite final KOLMICA arguments, 1 and 0, and the pair swaps with
-        ' SMER.ad. The arrowheads therefore follow the direction found from P to its opposite
+        ' SMER.V_SMERE_HOD_RUC. The arrowheads therefore follow the direction found from P to its opposite
         ' point.
-        If SMER.ad = True Then
+        If SMER.V_SMERE_HOD_RUC = True Then
             RET.VEKTOR_SIPKY1 = KOLMICA(PRIAMKA_Z_DVOCH_BODOV(SK, PARAMETER_L_X2Y2(RET.USECKA1)), False, True, False, False, False, False, 20, 0, 1)
             RET.VEKTOR_SIPKY1.FARBA = Color.Red
             RET.VEKTOR_SIPKY2 = KOLMICA(PRIAMKA_Z_DVOCH_BODOV(SK, PARAMETER_L_X2Y2(RET.USECKA2)), False, True, False, False, False, False, 20, 0, 0)
             RET.VEKTOR_SIPKY2.FARBA = Color.Blue
         End If
-        If SMER.ad = False Then
+        If SMER.V_SMERE_HOD_RUC = False Then
             RET.VEKTOR_SIPKY1 = KOLMICA(PRIAMKA_Z_DVOCH_BODOV(SK, PARAMETER_L_X2Y2(RET.USECKA1)), False, True, False, False, False, False, 20, 0, 0)
             RET.VEKTOR_SIPKY1.FARBA = Color.Red
             RET.VEKTOR_SIPKY2 = KOLMICA(PRIAMKA_Z_DVOCH_BODOV(SK, PARAMETER_L_X2Y2(RET.USECKA2)), False, True, False, False, False, False, 20, 0, 1)
@@ -459,13 +459,13 @@ Partial Public Class Form1
         End If
         RET.KOTA.farba_ciary = Color.Red
 
-        If SMER.ad = True Then
+        If SMER.V_SMERE_HOD_RUC = True Then
             RET.VEKTOR_SIPKY1 = KOLMICA(PRIAMKA_Z_DVOCH_BODOV(SK, PARAMETER_L_X2Y2(RET.USECKA1)), False, True, False, False, False, False, 20, 0, 1)
             RET.VEKTOR_SIPKY1.FARBA = Color.Red
             RET.VEKTOR_SIPKY2 = KOLMICA(PRIAMKA_Z_DVOCH_BODOV(SK, PARAMETER_L_X2Y2(RET.USECKA2)), False, True, False, False, False, False, 20, 0, 0)
             RET.VEKTOR_SIPKY2.FARBA = Color.Blue
         End If
-        If SMER.ad = False Then
+        If SMER.V_SMERE_HOD_RUC = False Then
             RET.VEKTOR_SIPKY1 = KOLMICA(PRIAMKA_Z_DVOCH_BODOV(SK, PARAMETER_L_X2Y2(RET.USECKA1)), False, True, False, False, False, False, 20, 0, 0)
             RET.VEKTOR_SIPKY1.FARBA = Color.Red
             RET.VEKTOR_SIPKY2 = KOLMICA(PRIAMKA_Z_DVOCH_BODOV(SK, PARAMETER_L_X2Y2(RET.USECKA2)), False, True, False, False, False, False, 20, 0, 1)

@@ -85,16 +85,16 @@ Partial Public Class Form1
         End If
         GRAFIKA.KOTA.farba_ciary = Color.Red
 
-        ' The winding flag ad swaps which extension line gets 1 and which gets 0 as KOLMICA's last
+        ' The winding flag V_SMERE_HOD_RUC swaps which extension line gets 1 and which gets 0 as KOLMICA's last
         ' argument.
-        If SMER_HODINOVE_RUCICKY.ad = True Then
+        If SMER_HODINOVE_RUCICKY.V_SMERE_HOD_RUC = True Then
             GRAFIKA.VEKTOR_SIPKY1 = KOLMICA(PRIAMKA_Z_DVOCH_BODOV(SP, PARAMETER_L_X2Y2(GRAFIKA.USECKA1)), False, True, False, False, False, False, 20, 0, 1)
             GRAFIKA.VEKTOR_SIPKY1.FARBA = Color.Red
             GRAFIKA.VEKTOR_SIPKY2 = KOLMICA(PRIAMKA_Z_DVOCH_BODOV(SP, PARAMETER_L_X2Y2(GRAFIKA.USECKA2)), False, True, False, False, False, False, 20, 0, 0)
             GRAFIKA.VEKTOR_SIPKY2.FARBA = Color.Blue
         End If
 
-        If SMER_HODINOVE_RUCICKY.ad = False Then
+        If SMER_HODINOVE_RUCICKY.V_SMERE_HOD_RUC = False Then
             GRAFIKA.VEKTOR_SIPKY1 = KOLMICA(PRIAMKA_Z_DVOCH_BODOV(SP, PARAMETER_L_X2Y2(GRAFIKA.USECKA1)), False, True, False, False, False, False, 20, 0, 0)
             GRAFIKA.VEKTOR_SIPKY1.FARBA = Color.Red
             GRAFIKA.VEKTOR_SIPKY2 = KOLMICA(PRIAMKA_Z_DVOCH_BODOV(SP, PARAMETER_L_X2Y2(GRAFIKA.USECKA2)), False, True, False, False, False, False, 20, 0, 1)

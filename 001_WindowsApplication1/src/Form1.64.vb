@@ -163,7 +163,7 @@ Partial Public Class Form1
         ' This direction is reused below for every sector arc, and PREVRAT_JUMPER flips it for the
         ' sectors that start on the other boundary.
         SMER_OBLUKA_LS = INTERPOLACIA_SMER_HOD_RUC(KRUZNICA1, BODA, BODB)
-        Dim PS2 As Boolean = SMER_OBLUKA_LS.ad
+        Dim PS2 As Boolean = SMER_OBLUKA_LS.V_SMERE_HOD_RUC
 
         'teraz nasleduju pomocne kruznice------------------------------------------------------------------------------------------------------------------------------------------------
         Dim UHOL_OBLUKA As Double

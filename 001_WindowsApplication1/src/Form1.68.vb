@@ -103,21 +103,21 @@ Partial Public Class Form1
 
         ' L1 and L2 are the two points at plus and minus the dot product angle from the start.
         ' Which one equals BOD decides whether the sweep is that angle or its complement. For
-        ' example, with the start at 0 degrees and an angle of 90, ad True puts L1 at 90 and L2 at
+        ' example, with the start at 0 degrees and an angle of 90, V_SMERE_HOD_RUC True puts L1 at 90 and L2 at
         ' -90. A target at 90 then gives a sweep of 270, and a target at -90 gives 90.
-        If SMER.ad = True Then
+        If SMER.V_SMERE_HOD_RUC = True Then
             L1 = BOD_V_ROVINE(PARAMETER_C_STRED_KRUZNICE(K), K.Polomer, UHOL_START_P + UHOL_SKALARNY_SUCIN)
             L2 = BOD_V_ROVINE(PARAMETER_C_STRED_KRUZNICE(K), K.Polomer, UHOL_START_P - UHOL_SKALARNY_SUCIN)
             If BODY_POROVNAJ_CI_SU_V_TOLERNACII(BOD, L1, 0.001) = True Then
                 OBLUK_START_BODOM_A_CIELOVYM_BODOM = KRUZNICA_START_BODOM_A_STREDOM(ST_P, _
-                PARAMETER_C_STRED_KRUZNICE(K), False, SMER.ad, 360 - UHOL_SKALARNY_SUCIN)
+                PARAMETER_C_STRED_KRUZNICE(K), False, SMER.V_SMERE_HOD_RUC, 360 - UHOL_SKALARNY_SUCIN)
                 OBLUK_START_BODOM_A_CIELOVYM_BODOM.farba_ciary = Color.Red
                 OBLUK_START_BODOM_A_CIELOVYM_BODOM.hrubka_ciary = 1
                 OBLUK_START_BODOM_A_CIELOVYM_BODOM.typ_ciary = Drawing2D.DashStyle.Solid
                 Exit Function
             ElseIf BODY_POROVNAJ_CI_SU_V_TOLERNACII(BOD, L2, 0.001) = True Then
                 OBLUK_START_BODOM_A_CIELOVYM_BODOM = KRUZNICA_START_BODOM_A_STREDOM(ST_P, _
-                PARAMETER_C_STRED_KRUZNICE(K), False, SMER.ad, UHOL_SKALARNY_SUCIN)
+                PARAMETER_C_STRED_KRUZNICE(K), False, SMER.V_SMERE_HOD_RUC, UHOL_SKALARNY_SUCIN)
                 OBLUK_START_BODOM_A_CIELOVYM_BODOM.farba_ciary = Color.Red
                 OBLUK_START_BODOM_A_CIELOVYM_BODOM.hrubka_ciary = 1
                 OBLUK_START_BODOM_A_CIELOVYM_BODOM.typ_ciary = Drawing2D.DashStyle.Solid
@@ -127,19 +127,19 @@ Partial Public Class Form1
 
         ' For the other direction the two candidates swap signs, so a match on L1 still means the
         ' long sweep of 360 minus the angle.
-        If SMER.ad = False Then
+        If SMER.V_SMERE_HOD_RUC = False Then
             L1 = BOD_V_ROVINE(PARAMETER_C_STRED_KRUZNICE(K), K.Polomer, UHOL_START_P - UHOL_SKALARNY_SUCIN)
             L2 = BOD_V_ROVINE(PARAMETER_C_STRED_KRUZNICE(K), K.Polomer, UHOL_START_P + UHOL_SKALARNY_SUCIN)
             If BODY_POROVNAJ_CI_SU_V_TOLERNACII(BOD, L1, 0.001) = True Then
                 OBLUK_START_BODOM_A_CIELOVYM_BODOM = KRUZNICA_START_BODOM_A_STREDOM(ST_P, _
-                PARAMETER_C_STRED_KRUZNICE(K), False, SMER.ad, 360 - UHOL_SKALARNY_SUCIN)
+                PARAMETER_C_STRED_KRUZNICE(K), False, SMER.V_SMERE_HOD_RUC, 360 - UHOL_SKALARNY_SUCIN)
                 OBLUK_START_BODOM_A_CIELOVYM_BODOM.farba_ciary = Color.Red
                 OBLUK_START_BODOM_A_CIELOVYM_BODOM.hrubka_ciary = 1
                 OBLUK_START_BODOM_A_CIELOVYM_BODOM.typ_ciary = Drawing2D.DashStyle.Solid
                 Exit Function
             ElseIf BODY_POROVNAJ_CI_SU_V_TOLERNACII(BOD, L2, 0.001) = True Then
                 OBLUK_START_BODOM_A_CIELOVYM_BODOM = KRUZNICA_START_BODOM_A_STREDOM(ST_P, _
-                PARAMETER_C_STRED_KRUZNICE(K), False, SMER.ad, UHOL_SKALARNY_SUCIN)
+                PARAMETER_C_STRED_KRUZNICE(K), False, SMER.V_SMERE_HOD_RUC, UHOL_SKALARNY_SUCIN)
                 OBLUK_START_BODOM_A_CIELOVYM_BODOM.farba_ciary = Color.Red
                 OBLUK_START_BODOM_A_CIELOVYM_BODOM.hrubka_ciary = 1
                 OBLUK_START_BODOM_A_CIELOVYM_BODOM.typ_ciary = Drawing2D.DashStyle.Solid

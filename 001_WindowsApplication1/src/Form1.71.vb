@@ -121,9 +121,9 @@ Partial Public Class Form1
         PLUS_MINUS_K1 = False
 
         ' K1's direction is read from the shared point back to its far end, against the order the
-        ' profile runs (K1 far end, corner, K2 far end). So here AD True grows the radius, while
+        ' profile runs (K1 far end, corner, K2 far end). So here V_SMERE_HOD_RUC True grows the radius, while
         ' for K2 the same flag shrinks it.
-        If SMER_HOD_RUC1.AD = True Then
+        If SMER_HOD_RUC1.V_SMERE_HOD_RUC = True Then
 
             Dim PRIEMER_K1_PLUS As Double
             PRIEMER_K1_PLUS = K1.Polomer + ODSADENIE
@@ -143,7 +143,7 @@ Partial Public Class Form1
 
 
         ' No positivity check here; a non-positive radius is caught by the test after A_STRANA below.
-        If SMER_HOD_RUC1.AD = False Then
+        If SMER_HOD_RUC1.V_SMERE_HOD_RUC = False Then
             EKV_K1.Polomer = K1.Polomer - ODSADENIE
             PLUS_MINUS_K1 = False
         End If
@@ -161,8 +161,8 @@ Partial Public Class Form1
         PLUS_MINUS_K2 = False
 
         ' Mirror of the K1 rule: K2's direction is read from the shared point forward along the
-        ' profile, so AD True shrinks the radius.
-        If SMER_HOD_RUC2.AD = True Then
+        ' profile, so V_SMERE_HOD_RUC True shrinks the radius.
+        If SMER_HOD_RUC2.V_SMERE_HOD_RUC = True Then
             EKV_K2.Polomer = K2.Polomer - ODSADENIE
             PLUS_MINUS_K2 = False
         End If
@@ -171,7 +171,7 @@ Partial Public Class Form1
         Dim ROHOVA_PRIAMKA As USECKA
 
 
-        If SMER_HOD_RUC2.AD = False Then
+        If SMER_HOD_RUC2.V_SMERE_HOD_RUC = False Then
 
             Dim PRIEMER_K2_PLUS As Double
             PRIEMER_K2_PLUS = K2.Polomer + ODSADENIE
@@ -332,10 +332,10 @@ Partial Public Class Form1
             If A_STRANA <= 0 Or B_STRANA <= 0 Then
                 Return RESULT_PROFIL
             End If
-            If SMER_HOD_RUC1.AD = True And SMER_HOD_RUC2.AD = False Then
+            If SMER_HOD_RUC1.V_SMERE_HOD_RUC = True And SMER_HOD_RUC2.V_SMERE_HOD_RUC = False Then
                 Dim BOD_PRIAMKY_A As B
                 ' Ray from K1's center at GAMA off the center line. The sign is minus when the two
-                ' AD flags differ and plus when they match. The K2 rays below use the opposite
+                ' V_SMERE_HOD_RUC flags differ and plus when they match. The K2 rays below use the opposite
                 ' sign because they start from the reversed line, so both rays meet at the corner
                 ' circle's center.
                 BOD_PRIAMKY_A = BOD_V_ROVINE(PARAMETER_C_STRED_KRUZNICE(K1), A_STRANA, GAMA_STRED - C.GAMA)
@@ -343,7 +343,7 @@ Partial Public Class Form1
                 ROHOVA_PRIAMKA_P1.FARBA = Color.Pink
             End If
 
-            If SMER_HOD_RUC1.AD = True And SMER_HOD_RUC2.AD = True Then
+            If SMER_HOD_RUC1.V_SMERE_HOD_RUC = True And SMER_HOD_RUC2.V_SMERE_HOD_RUC = True Then
                 Dim BOD_PRIAMKY_A As B
                 BOD_PRIAMKY_A = BOD_V_ROVINE(PARAMETER_C_STRED_KRUZNICE(K1), A_STRANA, GAMA_STRED + C.GAMA)
                 ROHOVA_PRIAMKA_P1 = PRIAMKA_Z_DVOCH_BODOV(PARAMETER_C_STRED_KRUZNICE(K1), BOD_PRIAMKY_A)
@@ -351,7 +351,7 @@ Partial Public Class Form1
             End If
 
 
-            If SMER_HOD_RUC1.AD = False And SMER_HOD_RUC2.AD = False Then
+            If SMER_HOD_RUC1.V_SMERE_HOD_RUC = False And SMER_HOD_RUC2.V_SMERE_HOD_RUC = False Then
                 Dim BOD_PRIAMKY_A As B
                 BOD_PRIAMKY_A = BOD_V_ROVINE(PARAMETER_C_STRED_KRUZNICE(K1), A_STRANA, GAMA_STRED + C.GAMA)
                 ROHOVA_PRIAMKA_P1 = PRIAMKA_Z_DVOCH_BODOV(PARAMETER_C_STRED_KRUZNICE(K1), BOD_PRIAMKY_A)
@@ -359,7 +359,7 @@ Partial Public Class Form1
             End If
 
 
-            If SMER_HOD_RUC1.AD = False And SMER_HOD_RUC2.AD = True Then
+            If SMER_HOD_RUC1.V_SMERE_HOD_RUC = False And SMER_HOD_RUC2.V_SMERE_HOD_RUC = True Then
                 Dim BOD_PRIAMKY_A As B
                 BOD_PRIAMKY_A = BOD_V_ROVINE(PARAMETER_C_STRED_KRUZNICE(K1), A_STRANA, GAMA_STRED - C.GAMA)
                 ROHOVA_PRIAMKA_P1 = PRIAMKA_Z_DVOCH_BODOV(PARAMETER_C_STRED_KRUZNICE(K1), BOD_PRIAMKY_A)
@@ -367,7 +367,7 @@ Partial Public Class Form1
             End If
 
 
-            If SMER_HOD_RUC1.AD = True And SMER_HOD_RUC2.AD = False Then
+            If SMER_HOD_RUC1.V_SMERE_HOD_RUC = True And SMER_HOD_RUC2.V_SMERE_HOD_RUC = False Then
                 Dim BOD_PRIAMKY_A As B
                 BOD_PRIAMKY_A = BOD_V_ROVINE(PARAMETER_C_STRED_KRUZNICE(K2), B_STRANA, GAMA_STRED + 180 + C.BETA)
                 ROHOVA_PRIAMKA_P2 = PRIAMKA_Z_DVOCH_BODOV(PARAMETER_C_STRED_KRUZNICE(K2), BOD_PRIAMKY_A)
@@ -375,7 +375,7 @@ Partial Public Class Form1
             End If
 
 
-            If SMER_HOD_RUC1.AD = True And SMER_HOD_RUC2.AD = True Then
+            If SMER_HOD_RUC1.V_SMERE_HOD_RUC = True And SMER_HOD_RUC2.V_SMERE_HOD_RUC = True Then
                 Dim BOD_PRIAMKY_A As B
                 BOD_PRIAMKY_A = BOD_V_ROVINE(PARAMETER_C_STRED_KRUZNICE(K2), B_STRANA, GAMA_STRED + 180 - C.BETA)
                 ROHOVA_PRIAMKA_P2 = PRIAMKA_Z_DVOCH_BODOV(PARAMETER_C_STRED_KRUZNICE(K2), BOD_PRIAMKY_A)
@@ -383,7 +383,7 @@ Partial Public Class Form1
             End If
 
 
-            If SMER_HOD_RUC1.AD = False And SMER_HOD_RUC2.AD = False Then
+            If SMER_HOD_RUC1.V_SMERE_HOD_RUC = False And SMER_HOD_RUC2.V_SMERE_HOD_RUC = False Then
                 Dim BOD_PRIAMKY_A As B
                 BOD_PRIAMKY_A = BOD_V_ROVINE(PARAMETER_C_STRED_KRUZNICE(K2), B_STRANA, GAMA_STRED + 180 - C.BETA)
                 ROHOVA_PRIAMKA_P2 = PRIAMKA_Z_DVOCH_BODOV(PARAMETER_C_STRED_KRUZNICE(K2), BOD_PRIAMKY_A)
@@ -391,7 +391,7 @@ Partial Public Class Form1
             End If
 
 
-            If SMER_HOD_RUC1.AD = False And SMER_HOD_RUC2.AD = True Then
+            If SMER_HOD_RUC1.V_SMERE_HOD_RUC = False And SMER_HOD_RUC2.V_SMERE_HOD_RUC = True Then
                 Dim BOD_PRIAMKY_A As B
                 BOD_PRIAMKY_A = BOD_V_ROVINE(PARAMETER_C_STRED_KRUZNICE(K2), B_STRANA, GAMA_STRED + 180 + C.BETA)
                 ROHOVA_PRIAMKA_P2 = PRIAMKA_Z_DVOCH_BODOV(PARAMETER_C_STRED_KRUZNICE(K2), BOD_PRIAMKY_A)

@@ -86,7 +86,7 @@ Partial Public Class Form1
             ' Example: radius 10 and ODSADENIE 2 give 8 here and 12 in the other branch. A radius
             ' of 2 or less would collapse, so the user is told and nothing is returned.
             ' KRUH_RIGHT_PRIAMA records that K1 shrank.
-            If SMER_K1.HOD_RUC = True Then 'test zachovania ci smer hodinovych ruciciek u objektou K1 bol zachovaný  v pripade ze ano tak posunieme smerom k nemu-smerom do stredu a  inak naopak
+            If SMER_K1.V_SMERE_HOD_RUC = True Then 'test zachovania ci smer hodinovych ruciciek u objektou K1 bol zachovaný  v pripade ze ano tak posunieme smerom k nemu-smerom do stredu a  inak naopak
                 VZDIALENOST_K1_NOVY_VRCHOL = K1.Polomer - ODSADENIE
 
                 If VZDIALENOST_K1_NOVY_VRCHOL <= 0 Then 'detekujeme  zapornu vzdialenost  nove vytvoreneho polomeru ktory by bol ciastocne v zapornej casti suradnicovej sustavy
@@ -100,7 +100,7 @@ Partial Public Class Form1
 
             End If
 
-            If SMER_K1.HOD_RUC = False Then
+            If SMER_K1.V_SMERE_HOD_RUC = False Then
                 ROZSIRENE_K1.Polomer = K1.Polomer + ODSADENIE
                 KRUH_RIGHT_PRIAMA = False
             End If
@@ -126,12 +126,12 @@ Partial Public Class Form1
 
             ' This mirrors the K1 rule: a clockwise K2 grows, while a counterclockwise K2 shrinks
             ' and sets KRUH_LEFT_PRIAMA. The same zero-radius guard applies.
-            If SMER_K2.HOD_RUC = True Then 'test zachovania ci smer hodinovych ruciciek u objektu K2 bol zachovaný  v pripade ze ano tak posunieme smerom od neho-smerom von z kruznice a  inak naopak
+            If SMER_K2.V_SMERE_HOD_RUC = True Then 'test zachovania ci smer hodinovych ruciciek u objektu K2 bol zachovaný  v pripade ze ano tak posunieme smerom od neho-smerom von z kruznice a  inak naopak
                 ROZSIRENE_K2.Polomer = K2.Polomer + ODSADENIE
                 KRUH_LEFT_PRIAMA = False
             End If
 
-            If SMER_K2.HOD_RUC = False Then
+            If SMER_K2.V_SMERE_HOD_RUC = False Then
                 VZDIALENOST_K2_NOVY_VRCHOL = K2.Polomer - ODSADENIE
 
                 If VZDIALENOST_K2_NOVY_VRCHOL <= 0 Then 'detekujeme  zapornu vzdialenost  nove vytvoreneho polomeru ktory by bol ciastocne v zapornej casti suradnicovej sustavy
@@ -272,31 +272,31 @@ Partial Public Class Form1
             ' When the two directions differ, K1's ray turns by +GAMA and K2's by -BETA; when they
             ' match, both signs flip. Either way both rays land on the same side of the center
             ' line and meet at the corner arc's center.
-            If SMER_K1.HOD_RUC = True And SMER_K2.HOD_RUC = False Then
+            If SMER_K1.V_SMERE_HOD_RUC = True And SMER_K2.V_SMERE_HOD_RUC = False Then
                 EKV_K1 = PRIAMKA_Z_DVOCH_BODOV(PARAMETER_C_STRED_KRUZNICE(K1), BOD_V_ROVINE(PARAMETER_C_STRED_KRUZNICE(K1), VZDIALENOST_K1_NOVY_VRCHOL, UHOL_SPOLOC_VRCHOL_START_P + VYSLEDOK_TROJUHOLNIK.GAMA))
                 EKV_K1.FARBA = Color.Pink
 
             End If
 
-            If SMER_K1.HOD_RUC = True And SMER_K2.HOD_RUC = True Then
+            If SMER_K1.V_SMERE_HOD_RUC = True And SMER_K2.V_SMERE_HOD_RUC = True Then
                 EKV_K1 = PRIAMKA_Z_DVOCH_BODOV(PARAMETER_C_STRED_KRUZNICE(K1), BOD_V_ROVINE(PARAMETER_C_STRED_KRUZNICE(K1), VZDIALENOST_K1_NOVY_VRCHOL, UHOL_SPOLOC_VRCHOL_START_P - VYSLEDOK_TROJUHOLNIK.GAMA))
                 EKV_K1.FARBA = Color.Pink
 
             End If
 
-            If SMER_K1.HOD_RUC = False And SMER_K2.HOD_RUC = False Then
+            If SMER_K1.V_SMERE_HOD_RUC = False And SMER_K2.V_SMERE_HOD_RUC = False Then
                 EKV_K1 = PRIAMKA_Z_DVOCH_BODOV(PARAMETER_C_STRED_KRUZNICE(K1), BOD_V_ROVINE(PARAMETER_C_STRED_KRUZNICE(K1), VZDIALENOST_K1_NOVY_VRCHOL, UHOL_SPOLOC_VRCHOL_START_P - VYSLEDOK_TROJUHOLNIK.GAMA))
                 EKV_K1.FARBA = Color.Pink
 
             End If
 
-            If SMER_K1.HOD_RUC = False And SMER_K2.HOD_RUC = True Then
+            If SMER_K1.V_SMERE_HOD_RUC = False And SMER_K2.V_SMERE_HOD_RUC = True Then
                 EKV_K1 = PRIAMKA_Z_DVOCH_BODOV(PARAMETER_C_STRED_KRUZNICE(K1), BOD_V_ROVINE(PARAMETER_C_STRED_KRUZNICE(K1), VZDIALENOST_K1_NOVY_VRCHOL, UHOL_SPOLOC_VRCHOL_START_P + VYSLEDOK_TROJUHOLNIK.GAMA))
                 EKV_K1.FARBA = Color.Pink
 
             End If
 
-            If SMER_K1.HOD_RUC = True And SMER_K2.HOD_RUC = False Then
+            If SMER_K1.V_SMERE_HOD_RUC = True And SMER_K2.V_SMERE_HOD_RUC = False Then
                 ' Starting from the center-line angle plus 180 points from K2's center back toward
                 ' K1 before the turn by BETA.
                 EKV_K2 = PRIAMKA_Z_DVOCH_BODOV(PARAMETER_C_STRED_KRUZNICE(K2), BOD_V_ROVINE(PARAMETER_C_STRED_KRUZNICE(K2), VZDIALENOST_K2_NOVY_VRCHOL, UHOL_SPOLOC_VRCHOL_START_P + 180 - VYSLEDOK_TROJUHOLNIK.BETA))
@@ -304,21 +304,21 @@ Partial Public Class Form1
 
             End If
 
-            If SMER_K1.HOD_RUC = True And SMER_K2.HOD_RUC = True Then
+            If SMER_K1.V_SMERE_HOD_RUC = True And SMER_K2.V_SMERE_HOD_RUC = True Then
                 EKV_K2 = PRIAMKA_Z_DVOCH_BODOV(PARAMETER_C_STRED_KRUZNICE(K2), BOD_V_ROVINE(PARAMETER_C_STRED_KRUZNICE(K2), VZDIALENOST_K2_NOVY_VRCHOL, UHOL_SPOLOC_VRCHOL_START_P + 180 + VYSLEDOK_TROJUHOLNIK.BETA))
                 EKV_K2.FARBA = Color.Purple
 
             End If
 
 
-            If SMER_K1.HOD_RUC = False And SMER_K2.HOD_RUC = False Then
+            If SMER_K1.V_SMERE_HOD_RUC = False And SMER_K2.V_SMERE_HOD_RUC = False Then
                 EKV_K2 = PRIAMKA_Z_DVOCH_BODOV(PARAMETER_C_STRED_KRUZNICE(K2), BOD_V_ROVINE(PARAMETER_C_STRED_KRUZNICE(K2), VZDIALENOST_K2_NOVY_VRCHOL, UHOL_SPOLOC_VRCHOL_START_P + 180 + VYSLEDOK_TROJUHOLNIK.BETA))
                 EKV_K2.FARBA = Color.Purple
 
             End If
 
 
-            If SMER_K1.HOD_RUC = False And SMER_K2.HOD_RUC = True Then
+            If SMER_K1.V_SMERE_HOD_RUC = False And SMER_K2.V_SMERE_HOD_RUC = True Then
                 EKV_K2 = PRIAMKA_Z_DVOCH_BODOV(PARAMETER_C_STRED_KRUZNICE(K2), BOD_V_ROVINE(PARAMETER_C_STRED_KRUZNICE(K2), VZDIALENOST_K2_NOVY_VRCHOL, UHOL_SPOLOC_VRCHOL_START_P + 180 - VYSLEDOK_TROJUHOLNIK.BETA))
                 EKV_K2.FARBA = Color.Purple
 

@@ -280,14 +280,14 @@ Partial Public Class Form1
         TS_PRVY = X.POLE_OBJEKTOV(0).START_P
         PC1 = PARAMETER_C_CENTER_P(X.POLE_OBJEKTOV(0).K)
         PC2 = X.POLE_OBJEKTOV(0).END_P
-        ' SMER_OBLUKA.ad selects the offset side passed to EKVIDISTANTA_KRUH and whether the
+        ' SMER_OBLUKA.V_SMERE_HOD_RUC selects the offset side passed to EKVIDISTANTA_KRUH and whether the
         ' endpoint radius grows or shrinks. The right-hand variant uses the opposite choice for
-        ' each value of ad.
+        ' each value of V_SMERE_HOD_RUC.
         SMER_OBLUKA = INTERPOLACIA_SMER_HOD_RUC(X.POLE_OBJEKTOV(0).K, X.POLE_OBJEKTOV(0).START_P, X.POLE_OBJEKTOV(0).END_P)
 
         Dim KRU As KRUH
-        If SMER_OBLUKA.ad = True Then KRU = EKVIDISTANTA_KRUH(X.POLE_OBJEKTOV(0).K, ODSADENIE, False)
-        If SMER_OBLUKA.ad = False Then KRU = EKVIDISTANTA_KRUH(X.POLE_OBJEKTOV(0).K, ODSADENIE, True)
+        If SMER_OBLUKA.V_SMERE_HOD_RUC = True Then KRU = EKVIDISTANTA_KRUH(X.POLE_OBJEKTOV(0).K, ODSADENIE, False)
+        If SMER_OBLUKA.V_SMERE_HOD_RUC = False Then KRU = EKVIDISTANTA_KRUH(X.POLE_OBJEKTOV(0).K, ODSADENIE, True)
 
         ReDim Preserve Profil.POLE_OBJEKTOV(0)
         Profil.POLE_OBJEKTOV(0).JE_K = True
@@ -299,27 +299,27 @@ Partial Public Class Form1
         ' endpoints. The new endpoints sit on those same rays at the shifted radius.
         U = uhol_vektora_v_rovine360(PARAMETER_C_STRED_KRUZNICE(X.POLE_OBJEKTOV(0).K), X.POLE_OBJEKTOV(0).START_P)
         Dim TS_DRUHY As B
-        ' Example: with Polomer 50 and ODSADENIE 5, ad True places the new start at radius 55 and
-        ' ad False at 45.
-        If SMER_OBLUKA.ad = True Then TS_DRUHY = BOD_V_ROVINE(PARAMETER_C_STRED_KRUZNICE(X.POLE_OBJEKTOV(0).K), X.POLE_OBJEKTOV(0).K.Polomer + ODSADENIE, U)
-        If SMER_OBLUKA.ad = False Then TS_DRUHY = BOD_V_ROVINE(PARAMETER_C_STRED_KRUZNICE(X.POLE_OBJEKTOV(0).K), X.POLE_OBJEKTOV(0).K.Polomer - ODSADENIE, U)
+        ' Example: with Polomer 50 and ODSADENIE 5, V_SMERE_HOD_RUC True places the new start at radius 55 and
+        ' V_SMERE_HOD_RUC False at 45.
+        If SMER_OBLUKA.V_SMERE_HOD_RUC = True Then TS_DRUHY = BOD_V_ROVINE(PARAMETER_C_STRED_KRUZNICE(X.POLE_OBJEKTOV(0).K), X.POLE_OBJEKTOV(0).K.Polomer + ODSADENIE, U)
+        If SMER_OBLUKA.V_SMERE_HOD_RUC = False Then TS_DRUHY = BOD_V_ROVINE(PARAMETER_C_STRED_KRUZNICE(X.POLE_OBJEKTOV(0).K), X.POLE_OBJEKTOV(0).K.Polomer - ODSADENIE, U)
 
         V = uhol_vektora_v_rovine360(PARAMETER_C_STRED_KRUZNICE(X.POLE_OBJEKTOV(0).K), X.POLE_OBJEKTOV(0).END_P)
         Dim TS_TRETI As B
-        If SMER_OBLUKA.ad = True Then TS_TRETI = BOD_V_ROVINE(PARAMETER_C_STRED_KRUZNICE(X.POLE_OBJEKTOV(0).K), X.POLE_OBJEKTOV(0).K.Polomer + ODSADENIE, V)
-        If SMER_OBLUKA.ad = False Then TS_TRETI = BOD_V_ROVINE(PARAMETER_C_STRED_KRUZNICE(X.POLE_OBJEKTOV(0).K), X.POLE_OBJEKTOV(0).K.Polomer - ODSADENIE, V)
+        If SMER_OBLUKA.V_SMERE_HOD_RUC = True Then TS_TRETI = BOD_V_ROVINE(PARAMETER_C_STRED_KRUZNICE(X.POLE_OBJEKTOV(0).K), X.POLE_OBJEKTOV(0).K.Polomer + ODSADENIE, V)
+        If SMER_OBLUKA.V_SMERE_HOD_RUC = False Then TS_TRETI = BOD_V_ROVINE(PARAMETER_C_STRED_KRUZNICE(X.POLE_OBJEKTOV(0).K), X.POLE_OBJEKTOV(0).K.Polomer - ODSADENIE, V)
 
 
         Profil.POLE_OBJEKTOV(0).START_P = TS_DRUHY
         Profil.POLE_OBJEKTOV(0).END_P = TS_TRETI
 
         ' The normals are computed from the new K, so they must follow its assignment. Which side
-        ' counts as left or right also flips with ad.
-        If SMER_OBLUKA.ad = True Then Profil.POLE_OBJEKTOV(0).NORMALA_LEFT = NORMALA_C(Profil.POLE_OBJEKTOV(0).K, 20, False)
-        If SMER_OBLUKA.ad = True Then Profil.POLE_OBJEKTOV(0).NORMALA_RIGHT = NORMALA_C(Profil.POLE_OBJEKTOV(0).K, 20, True)
+        ' counts as left or right also flips with V_SMERE_HOD_RUC.
+        If SMER_OBLUKA.V_SMERE_HOD_RUC = True Then Profil.POLE_OBJEKTOV(0).NORMALA_LEFT = NORMALA_C(Profil.POLE_OBJEKTOV(0).K, 20, False)
+        If SMER_OBLUKA.V_SMERE_HOD_RUC = True Then Profil.POLE_OBJEKTOV(0).NORMALA_RIGHT = NORMALA_C(Profil.POLE_OBJEKTOV(0).K, 20, True)
 
-        If SMER_OBLUKA.ad = False Then Profil.POLE_OBJEKTOV(0).NORMALA_LEFT = NORMALA_C(Profil.POLE_OBJEKTOV(0).K, 20, True)
-        If SMER_OBLUKA.ad = False Then Profil.POLE_OBJEKTOV(0).NORMALA_RIGHT = NORMALA_C(Profil.POLE_OBJEKTOV(0).K, 20, False)
+        If SMER_OBLUKA.V_SMERE_HOD_RUC = False Then Profil.POLE_OBJEKTOV(0).NORMALA_LEFT = NORMALA_C(Profil.POLE_OBJEKTOV(0).K, 20, True)
+        If SMER_OBLUKA.V_SMERE_HOD_RUC = False Then Profil.POLE_OBJEKTOV(0).NORMALA_RIGHT = NORMALA_C(Profil.POLE_OBJEKTOV(0).K, 20, False)
         Return Profil
 
     End Function
@@ -374,10 +374,10 @@ Partial Public Class Form1
         SMER_OBLUKA = INTERPOLACIA_SMER_HOD_RUC(X.POLE_OBJEKTOV(0).K, X.POLE_OBJEKTOV(0).START_P, X.POLE_OBJEKTOV(0).END_P)
 
         Dim KRU As KRUH
-        ' This mirrors the left-hand variant: ad True passes True here and shrinks the radius by
+        ' This mirrors the left-hand variant: V_SMERE_HOD_RUC True passes True here and shrinks the radius by
         ' ODSADENIE.
-        If SMER_OBLUKA.ad = True Then KRU = EKVIDISTANTA_KRUH(X.POLE_OBJEKTOV(0).K, ODSADENIE, True)
-        If SMER_OBLUKA.ad = False Then KRU = EKVIDISTANTA_KRUH(X.POLE_OBJEKTOV(0).K, ODSADENIE, False)
+        If SMER_OBLUKA.V_SMERE_HOD_RUC = True Then KRU = EKVIDISTANTA_KRUH(X.POLE_OBJEKTOV(0).K, ODSADENIE, True)
+        If SMER_OBLUKA.V_SMERE_HOD_RUC = False Then KRU = EKVIDISTANTA_KRUH(X.POLE_OBJEKTOV(0).K, ODSADENIE, False)
 
         ReDim Preserve Profil.POLE_OBJEKTOV(0)
         Profil.POLE_OBJEKTOV(0).JE_K = True
@@ -387,24 +387,24 @@ Partial Public Class Form1
 
         U = uhol_vektora_v_rovine360(PARAMETER_C_STRED_KRUZNICE(X.POLE_OBJEKTOV(0).K), X.POLE_OBJEKTOV(0).START_P)
         Dim TS_DRUHY As B
-        ' Example: with Polomer 50 and ODSADENIE 5, ad True gives radius 45 and ad False gives 55.
-        If SMER_OBLUKA.ad = True Then TS_DRUHY = BOD_V_ROVINE(PARAMETER_C_STRED_KRUZNICE(X.POLE_OBJEKTOV(0).K), X.POLE_OBJEKTOV(0).K.Polomer - ODSADENIE, U)
-        If SMER_OBLUKA.ad = False Then TS_DRUHY = BOD_V_ROVINE(PARAMETER_C_STRED_KRUZNICE(X.POLE_OBJEKTOV(0).K), X.POLE_OBJEKTOV(0).K.Polomer + ODSADENIE, U)
+        ' Example: with Polomer 50 and ODSADENIE 5, V_SMERE_HOD_RUC True gives radius 45 and V_SMERE_HOD_RUC False gives 55.
+        If SMER_OBLUKA.V_SMERE_HOD_RUC = True Then TS_DRUHY = BOD_V_ROVINE(PARAMETER_C_STRED_KRUZNICE(X.POLE_OBJEKTOV(0).K), X.POLE_OBJEKTOV(0).K.Polomer - ODSADENIE, U)
+        If SMER_OBLUKA.V_SMERE_HOD_RUC = False Then TS_DRUHY = BOD_V_ROVINE(PARAMETER_C_STRED_KRUZNICE(X.POLE_OBJEKTOV(0).K), X.POLE_OBJEKTOV(0).K.Polomer + ODSADENIE, U)
 
         V = uhol_vektora_v_rovine360(PARAMETER_C_STRED_KRUZNICE(X.POLE_OBJEKTOV(0).K), X.POLE_OBJEKTOV(0).END_P)
         Dim TS_TRETI As B
-        If SMER_OBLUKA.ad = True Then TS_TRETI = BOD_V_ROVINE(PARAMETER_C_STRED_KRUZNICE(X.POLE_OBJEKTOV(0).K), X.POLE_OBJEKTOV(0).K.Polomer - ODSADENIE, V)
-        If SMER_OBLUKA.ad = False Then TS_TRETI = BOD_V_ROVINE(PARAMETER_C_STRED_KRUZNICE(X.POLE_OBJEKTOV(0).K), X.POLE_OBJEKTOV(0).K.Polomer + ODSADENIE, V)
+        If SMER_OBLUKA.V_SMERE_HOD_RUC = True Then TS_TRETI = BOD_V_ROVINE(PARAMETER_C_STRED_KRUZNICE(X.POLE_OBJEKTOV(0).K), X.POLE_OBJEKTOV(0).K.Polomer - ODSADENIE, V)
+        If SMER_OBLUKA.V_SMERE_HOD_RUC = False Then TS_TRETI = BOD_V_ROVINE(PARAMETER_C_STRED_KRUZNICE(X.POLE_OBJEKTOV(0).K), X.POLE_OBJEKTOV(0).K.Polomer + ODSADENIE, V)
 
 
         Profil.POLE_OBJEKTOV(0).START_P = TS_DRUHY
         Profil.POLE_OBJEKTOV(0).END_P = TS_TRETI
 
-        If SMER_OBLUKA.ad = True Then Profil.POLE_OBJEKTOV(0).NORMALA_LEFT = NORMALA_C(Profil.POLE_OBJEKTOV(0).K, 20, False)
-        If SMER_OBLUKA.ad = True Then Profil.POLE_OBJEKTOV(0).NORMALA_RIGHT = NORMALA_C(Profil.POLE_OBJEKTOV(0).K, 20, True)
+        If SMER_OBLUKA.V_SMERE_HOD_RUC = True Then Profil.POLE_OBJEKTOV(0).NORMALA_LEFT = NORMALA_C(Profil.POLE_OBJEKTOV(0).K, 20, False)
+        If SMER_OBLUKA.V_SMERE_HOD_RUC = True Then Profil.POLE_OBJEKTOV(0).NORMALA_RIGHT = NORMALA_C(Profil.POLE_OBJEKTOV(0).K, 20, True)
 
-        If SMER_OBLUKA.ad = False Then Profil.POLE_OBJEKTOV(0).NORMALA_LEFT = NORMALA_C(Profil.POLE_OBJEKTOV(0).K, 20, True)
-        If SMER_OBLUKA.ad = False Then Profil.POLE_OBJEKTOV(0).NORMALA_RIGHT = NORMALA_C(Profil.POLE_OBJEKTOV(0).K, 20, False)
+        If SMER_OBLUKA.V_SMERE_HOD_RUC = False Then Profil.POLE_OBJEKTOV(0).NORMALA_LEFT = NORMALA_C(Profil.POLE_OBJEKTOV(0).K, 20, True)
+        If SMER_OBLUKA.V_SMERE_HOD_RUC = False Then Profil.POLE_OBJEKTOV(0).NORMALA_RIGHT = NORMALA_C(Profil.POLE_OBJEKTOV(0).K, 20, False)
 
         Return Profil
 

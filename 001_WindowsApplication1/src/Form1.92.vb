@@ -647,11 +647,11 @@ Partial Public Class Form1
 
                             Dim VYPOCITANY_BOD_ As B = New Form1.B
 
-                            If SMER_OBLUKA_X.ad Then
+                            If SMER_OBLUKA_X.V_SMERE_HOD_RUC Then
                                 VYPOCITANY_BOD_ = BOD_V_ROVINE(STRED_OBLUKA, POLOMER_OBLUKA, UHOL_VEKTORA_OBLUKA_START - UHOL_KROK)
                             End If
 
-                            If SMER_OBLUKA_X.ad = Not True Then
+                            If SMER_OBLUKA_X.V_SMERE_HOD_RUC = Not True Then
                                 VYPOCITANY_BOD_ = BOD_V_ROVINE(STRED_OBLUKA, POLOMER_OBLUKA, UHOL_VEKTORA_OBLUKA_START + UHOL_KROK)
                             End If
 

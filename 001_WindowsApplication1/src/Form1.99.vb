@@ -910,33 +910,6 @@ Partial Public Class Form1
         ''' </summary>
         Dim V_SMERE_HOD_RUC As Boolean
         Dim PROTISMER_HOD_RUC As Boolean
-        ''' <summary>
-        ''' AD, HOD_RUC, SMER and PROZMERNE_HODIN_RUC_CLOCKWISE are the names the callers use for
-        ''' V_SMERE_HOD_RUC, the clockwise flag.
-        ''' </summary>
-        Property AD As Boolean
-            Get
-                Return V_SMERE_HOD_RUC
-            End Get
-            Set(ByVal value As Boolean)
-                V_SMERE_HOD_RUC = value
-            End Set
-        End Property
-        ReadOnly Property HOD_RUC As Boolean
-            Get
-                Return V_SMERE_HOD_RUC
-            End Get
-        End Property
-        ReadOnly Property SMER As Boolean
-            Get
-                Return V_SMERE_HOD_RUC
-            End Get
-        End Property
-        ReadOnly Property PROZMERNE_HODIN_RUC_CLOCKWISE As Boolean
-            Get
-                Return V_SMERE_HOD_RUC
-            End Get
-        End Property
     End Structure
 
     Public Structure SMER_NORMALY

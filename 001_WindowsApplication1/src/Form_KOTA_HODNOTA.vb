@@ -181,7 +181,7 @@ Public Class Form_KOTA_HODNOTA
                     Dim stred_kruznice As Form1.B = Form1.PARAMETER_C_STRED_KRUZNICE(Form1.KRUZNICA(Form1.INDEX_KRUZNICE_PODLA_ID(ID_kruznice)))
                     Dim opacny_bod_K As Form1.B = Form1.OPACNY_BOD_VYBERU_K(start_bod, Form1.KRUZNICA(Form1.INDEX_KRUZNICE_PODLA_ID(ID_kruznice)))
                     Dim interpolované_data As Form1.SMER_HOD_RUC = Form1.INTERPOLACIA_SMER_HOD_RUC(Form1.KRUZNICA(Form1.INDEX_KRUZNICE_PODLA_ID(ID_kruznice)), Form1.KOTOVANIE_VSTUPNE_DATA.BODY(0), opacny_bod_K)
-                    Dim smer As Boolean = interpolované_data.SMER
+                    Dim smer As Boolean = interpolované_data.V_SMERE_HOD_RUC
 
 
                     ' Form1.KOTOVANIE_UHLU_KRUZNICE_TYP selects what the value means. Types 0 and
@@ -256,7 +256,7 @@ Public Class Form_KOTA_HODNOTA
                     Dim stred_kruznice As Form1.B = Form1.PARAMETER_C_STRED_KRUZNICE(Form1.KRUZNICA(Form1.INDEX_KRUZNICE_PODLA_ID(ID_kruznice)))
                     Dim opacny_bod_K As Form1.B = Form1.OPACNY_BOD_VYBERU_K(start_bod, Form1.KRUZNICA(Form1.INDEX_KRUZNICE_PODLA_ID(ID_kruznice)))
                     Dim interpolované_data As Form1.SMER_HOD_RUC = Form1.INTERPOLACIA_SMER_HOD_RUC(Form1.KRUZNICA(Form1.INDEX_KRUZNICE_PODLA_ID(ID_kruznice)), Form1.KOTOVANIE_VSTUPNE_DATA.BODY(0), opacny_bod_K)
-                    Dim smer As Boolean = interpolované_data.SMER
+                    Dim smer As Boolean = interpolované_data.V_SMERE_HOD_RUC
 
 
                     If Form1.KOTOVANIE_UHLU_KRUZNICE_TYP = 0 Then

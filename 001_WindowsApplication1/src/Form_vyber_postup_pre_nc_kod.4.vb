@@ -117,11 +117,11 @@ Partial Public Class Form_vyber_postup_pre_nc_kod
                                                                                          OBJEKT_PROFILU.START_P, _
                                                                                          OBJEKT_PROFILU.END_P)
 
-                Dim cislo_nc_kodu As Boolean = SMER_NC_KODU.ad
+                Dim cislo_nc_kodu As Boolean = SMER_NC_KODU.V_SMERE_HOD_RUC
 
                 Dim txt_nc_kod As String = ""
 
-                ' When .ad is True the smer_hod_ruc text box is used, otherwise the
+                ' When .V_SMERE_HOD_RUC is True the smer_hod_ruc text box is used, otherwise the
                 ' protismer_hod_ruc one.
                 If cislo_nc_kodu = True Then
                     txt_nc_kod = Form_NASTAVENIA.TextBox_fanuc_kruhova_interpolacia_smer_hod_ruc.Text
@@ -185,7 +185,7 @@ Partial Public Class Form_vyber_postup_pre_nc_kod
                                                                                              OBJEKT_PROFILU.START_P, _
                                                                                              OBJEKT_PROFILU.END_P)
 
-                    Dim cislo_nc_kodu As Boolean = SMER_NC_KODU.ad
+                    Dim cislo_nc_kodu As Boolean = SMER_NC_KODU.V_SMERE_HOD_RUC
 
 
                     Dim txt_nc_kod As String = ""
@@ -249,7 +249,7 @@ Partial Public Class Form_vyber_postup_pre_nc_kod
                                                                                              OBJEKT_PROFILU.END_P)
 
 
-                    Dim cislo_nc_kodu As Boolean = SMER_NC_KODU.ad
+                    Dim cislo_nc_kodu As Boolean = SMER_NC_KODU.V_SMERE_HOD_RUC
 
                     Dim txt_nc_kod As String = ""
 

@@ -20,7 +20,7 @@ Partial Public Class Form_vyber_postup_pre_nc_kod
         ' The turning direction comes from the profile's own arc and points before the zero-point
         ' transform. Only the written coordinates are transformed.
         Dim smerHodinRuc As Form1.SMER_HOD_RUC = Form1.INTERPOLACIA_SMER_HOD_RUC(OBJEKT_PROFILU.K, OBJEKT_PROFILU.START_P, OBJEKT_PROFILU.END_P)
-        Dim SMER As Boolean = smerHodinRuc.SMER
+        Dim SMER As Boolean = smerHodinRuc.V_SMERE_HOD_RUC
 
         'STRED OBLOUKA KOTY
         Dim STRED As Form1.B = Form1.TRANSFORMUJ_BOD_PODLA_NUL_BODU(Form1.PARAMETER_C_STRED_KRUZNICE(OBJEKT_PROFILU.K), NUL_BOD)

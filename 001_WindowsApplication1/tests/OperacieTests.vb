@@ -188,7 +188,7 @@ Public Class OperacieTests
         Assert.Equal(10.0, Z, 3)
         Assert.Equal(2.5, Z / UHOL * 360, 3)
         ' pravy vnutorny zavit zhora nadol: v smere hodinovych ruciciek
-        Assert.True(F.INTERPOLACIA_SMER_HOD_RUC(DRAHA.POLE_OBJEKTOV(1).K, DRAHA.POLE_OBJEKTOV(1).START_P, DRAHA.POLE_OBJEKTOV(1).END_P).AD)
+        Assert.True(F.INTERPOLACIA_SMER_HOD_RUC(DRAHA.POLE_OBJEKTOV(1).K, DRAHA.POLE_OBJEKTOV(1).START_P, DRAHA.POLE_OBJEKTOV(1).END_P).V_SMERE_HOD_RUC)
         ZAVEDENA_JE_ROVNAKA(F.ZAVED_INSTRUKCIU_FREZUJ_ZAVIT(0, 1))
     End Sub
 
