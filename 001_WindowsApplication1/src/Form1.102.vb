@@ -89,13 +89,13 @@ Partial Public Class Form1
     ''' OPTIMALNE striedá smer riadkov a spaja ich do jednej drahy, ak je prejazd medzi nimi kratsi
     ''' ako KRATKY_PREJAZD (PLYNULE oblukom); ROZDELIT_NA_ZONY spracuje kazdu suvislu oblast zvlast.
     ''' </summary>
-    Public Function RIADKY_Z_PROFILU(ByVal PROFIL_VSTUP() As UNIVERZALNY_PROFIL_STR, ByVal NUL_BOD As POCIATOK_FREZOVANIA, ByVal UHOL As Double, ByVal HLBKA_ZABERU As Double, ByVal PERCENTA As Double, ByVal NABEH As Double, ByVal VYBEH As Double, ByVal KRATKY_PREJAZD As Double, ByVal OPTIMALNE As Boolean, ByVal ROZDELIT_NA_ZONY As Boolean, ByVal PLYNULE_NAPOJENIE_RIADKOV As Boolean) As UNIVERZALNY_PROFIL_STR()
+    Public Function RIADKY_Z_PROFILU(ByVal PROFIL_VSTUP() As UNIVERZALNY_PROFIL_STR, ByVal NUL_BOD As POCIATOK_FREZOVANIA, ByVal UHOL As Double, ByVal PRIEMER_NASTROJA As Double, ByVal PERCENTA As Double, ByVal NABEH As Double, ByVal VYBEH As Double, ByVal KRATKY_PREJAZD As Double, ByVal OPTIMALNE As Boolean, ByVal ROZDELIT_NA_ZONY As Boolean, ByVal PLYNULE_NAPOJENIE_RIADKOV As Boolean) As UNIVERZALNY_PROFIL_STR()
         Dim VYSTUP(-1) As UNIVERZALNY_PROFIL_STR
         FORMULAR_DRAHA_Z_PROFILU_P = Nothing
         ReDim Preserve FORMULAR_DRAHA_Z_PROFILU_P.RIADKY_MEDZI_USECKAMI_POLOTOVARU(-1)
         ReDim Preserve FORMULAR_DRAHA_Z_PROFILU_P.PRIESECNIKY_PROFILOV_A_RIADKOV(-1)
 
-        Dim KROK As Double = HLBKA_ZABERU * PERCENTA / 100
+        Dim KROK As Double = PRIEMER_NASTROJA * PERCENTA / 100
         If PROFIL_VSTUP Is Nothing OrElse PROFIL_VSTUP.Length = 0 OrElse KROK <= 0 Then Return VYSTUP
         If OPTIMALNE = False Then PLYNULE_NAPOJENIE_RIADKOV = False
 
@@ -544,7 +544,7 @@ Partial Public Class Form1
         End If
         If O.JE_K = True Then
             Dim RADIALNY As Double = uhol_vektora_v_rovine360(PARAMETER_C_STRED_KRUZNICE(O.K), BOD_O)
-            If INTERPOLACIA_SMER_HOD_RUC(O.K, O.START_P, O.END_P).AD = True Then Return RADIALNY - 90
+            If INTERPOLACIA_SMER_HOD_RUC(O.K, O.START_P, O.END_P).V_SMERE_HOD_RUC = True Then Return RADIALNY - 90
             Return RADIALNY + 90
         End If
         Return uhol_vektora_v_rovine360(O.START_P, O.END_P)

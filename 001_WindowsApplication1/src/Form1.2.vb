@@ -24,7 +24,7 @@ Partial Public Class Form1
     Public kruznice_vlozenie() As KRUH
     Public formular_vlozenie_ekvidistanty_usecky As Boolean
     Public farba_ekvidistanty_usecky_pre_vlozenie As Color
-    Public uepv() As USECKA_ROZSIRENA_O_NORMALU
+    Public ekvidistanta_vybrane_usecky() As USECKA_ROZSIRENA_O_NORMALU
     Public ekvidistanta_tc As DashStyle
     Public ekvidistanta_usecky_hrubka_ciary As Integer
     Public ekvidistanta_usecky_nazov As String
@@ -215,11 +215,11 @@ Partial Public Class Form1
     End Sub
 
     Private Sub Button14_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        Form4.ShowDialog()
+        Form_PRIESECNIK_USECIEK.ShowDialog()
     End Sub
 
     Public Sub PRIESECNIK_BOD_VKLADAJ_PRIAMKY()
-        Form4.VKLADAJ_USECKY_PRE_PRIESECNIK(PRIAMKA.Length - 1, PRIAMKA)
+        Form_PRIESECNIK_USECIEK.VKLADAJ_USECKY_PRE_PRIESECNIK(PRIAMKA.Length - 1, PRIAMKA)
     End Sub
 
     Public Function priesecnik(ByVal x1 As Double, ByVal y1 As Double, ByVal x2 As Double, ByVal y2 As Double, ByVal x3 As Double, _
@@ -382,7 +382,7 @@ Partial Public Class Form1
         Form3_Vloz_bod.Show()
     End Sub
     Private Sub StrihaťToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles StrihaťToolStripMenuItem.Click
-        Form4.ShowDialog()
+        Form_PRIESECNIK_USECIEK.ShowDialog()
     End Sub
     Private Sub ZDvochBodovToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ZDvochBodovToolStripMenuItem.Click
         formular_aktivny_vloz_usecka = True
@@ -467,11 +467,11 @@ Partial Public Class Form1
     End Sub
 
     Private Sub OdsadiťToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OdsadiťToolStripMenuItem.Click
-        Form6.ShowDialog()
+        Form_EKVIDISTANTA_USECIEK.ShowDialog()
     End Sub
     Public Sub NACITAJ_PRIAMKY_PRE_EKVIISTANTU_DO_RoSIRENYCH_USECIEK()
         Dim ROZSIRENE_USECKY(-1) As USECKA_ROZSIRENA_O_NORMALU
-        ' Entry i mirrors PRIAMKA(i), so indexes in the list Form6 receives match PRIAMKA. Every
+        ' Entry i mirrors PRIAMKA(i), so indexes in the list Form_EKVIDISTANTA_USECIEK receives match PRIAMKA. Every
         ' line starts inactive with both normal directions enabled.
         ReDim Preserve ROZSIRENE_USECKY(PRIAMKA.Length - 1)
         Dim i As Integer
@@ -488,7 +488,7 @@ Partial Public Class Form1
             ROZSIRENE_USECKY(i).NORMALA.SMER_A = True
             ROZSIRENE_USECKY(i).NORMALA.SMER_B = True
         Next i
-        Form6.ZAPIS_ROZSIRENE(ROZSIRENE_USECKY)
+        Form_EKVIDISTANTA_USECIEK.ZAPIS_ROZSIRENE(ROZSIRENE_USECKY)
     End Sub
 
     Public Function uhol_vektora_v_rovine(ByVal x1 As Double, ByVal y1 As Double, ByVal x2 As Double, ByVal y2 As Double) As Double
@@ -516,10 +516,10 @@ Partial Public Class Form1
     End Sub
 
     Public Sub ZAPIS_VYBRANE_USECKY_EKVIDISTANTY(ByVal X() As USECKA_ROZSIRENA_O_NORMALU)
-        uepv = X
+        ekvidistanta_vybrane_usecky = X
     End Sub
 
-    Public Function uenb(ByVal x1 As Double, ByVal y1 As Double, ByVal x2 As Double, ByVal y2 As Double, ByVal r As Double) As USECKA
+    Public Function EKVIDISTANTA_USECKY_AB(ByVal x1 As Double, ByVal y1 As Double, ByVal x2 As Double, ByVal y2 As Double, ByVal r As Double) As USECKA
         Dim U, XEi, YEi As Double
         Dim uh As USECKA
         ' Passing differences doubles the vector, so the angle is taken from 2*(x1-x2, y1-y2),

@@ -4,13 +4,13 @@ Partial Public Class Form1
     Public POSUVNIK_STROMU_MYS_NA_POSUVNIKU, POSUVNIK_STROMU_MYS_STLACENA As Boolean
     Public ROTACIA_ROTOVANIE As Boolean
 #Region "ekvidista"
-    Public uepo As Double
+    Public ekvidistanta_usecky_odsadenie As Double
 
     ''' <summary>
     ''' Builds a copy of the segment shifted sideways by r and styled with the current offset-line
     ''' settings.
     ''' </summary>
-    Public Function uenb2(ByVal x1 As Double, ByVal y1 As Double, ByVal x2 As Double, ByVal y2 As Double, ByVal r As Double) As USECKA
+    Public Function EKVIDISTANTA_USECKY_BA(ByVal x1 As Double, ByVal y1 As Double, ByVal x2 As Double, ByVal y2 As Double, ByVal r As Double) As USECKA
         Dim E1 As USECKA
         Dim E3 As Double
         Dim uhol As Double
@@ -80,7 +80,7 @@ Partial Public Class Form1
         Return bod
     End Function
     Public Sub EKVIDISTANTE_USECKY_ZMEN_ODSADENIE(ByVal X As Double)
-        uepo = X
+        ekvidistanta_usecky_odsadenie = X
     End Sub
     Public Sub ekvidistanta_typ_ciary_prevezmi(ByVal x As Drawing2D.DashStyle)
         ekvidistanta_tc = x
@@ -150,13 +150,13 @@ Partial Public Class Form1
         Form_vloz_usecky.ZAPIS(PRIAMKA)
 
     End Sub
-    Public RMPVU() As ZAOBLENY_ROH
+    Public ZAOBLENE_ROHY_MEDZI_PRIAMKAMI() As ZAOBLENY_ROH
 
     Public Sub PREVEZMI_USECKY_Z_FORM8_DO_FORM1_RMU(ByVal x As ZAOBLENY_ROH())
-        ' The assignment below makes RMPVU refer to the caller's array itself, not a copy, so
+        ' The assignment below makes ZAOBLENE_ROHY_MEDZI_PRIAMKAMI refer to the caller's array itself, not a copy, so
         ' later changes made through x show up here. A Nothing argument throws at x.Length.
-        ReDim Preserve RMPVU(x.Length - 1)
-        RMPVU = x
+        ReDim Preserve ZAOBLENE_ROHY_MEDZI_PRIAMKAMI(x.Length - 1)
+        ZAOBLENE_ROHY_MEDZI_PRIAMKAMI = x
 
     End Sub
 

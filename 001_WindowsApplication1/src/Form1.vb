@@ -1203,8 +1203,8 @@ Partial Public Class Form1
         ReDim Preserve kruznice_vlozenie(-1)
 
         formular_vlozenie_ekvidistanty_usecky = False
-        ReDim Preserve uepv(-1)
-        uepo = 25
+        ReDim Preserve ekvidistanta_vybrane_usecky(-1)
+        ekvidistanta_usecky_odsadenie = 25
         ekvidistanta_tc = DashStyle.Solid
         farba_ekvidistanty_usecky_pre_vlozenie = Color.Yellow
         ekvidistanta_usecky_hrubka_ciary = 1
@@ -1217,7 +1217,7 @@ Partial Public Class Form1
         nazov_upravenych_prvkov_radius_medzi_useckami = "zaoblene usecky001"
         velkost_zaoblenia_prvkov_radius_medzi_useckami = 10
 
-        ReDim Preserve RMPVU(-1)
+        ReDim Preserve ZAOBLENE_ROHY_MEDZI_PRIAMKAMI(-1)
         vlozenie_radiusu_iba3_uzavrete_prvky = False
 
         selektovanie_useciek_formular = False

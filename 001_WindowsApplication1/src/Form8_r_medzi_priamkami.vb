@@ -164,14 +164,14 @@ Public Class Form8_r_medzi_priamkami
         Else
             If USECKY_VYBRANE_V_LISTBOXE.Length = 0 Then
                 ReDim Preserve NOVE_OBJEKTY_PRE_VLOZENIE(-1)
-                ReDim Preserve Form1.RMPVU(-1)
+                ReDim Preserve Form1.ZAOBLENE_ROHY_MEDZI_PRIAMKAMI(-1)
                 GoTo KONIEC
             Else
                 Dim P1, P2, P3, P4, P5, P6 As Form1.USECKA
                 ' A single line has no joint: an empty corner list is sent and Form1 only redraws.
                 If USECKY_VYBRANE_V_LISTBOXE.Length = 1 Then
                     Form1.ZAPIS_PREMENNU_UZAVRETE_3_ZAOBLENE_PRVKY(False)
-                    ReDim Preserve Form1.RMPVU(0)
+                    ReDim Preserve Form1.ZAOBLENE_ROHY_MEDZI_PRIAMKAMI(0)
                     ReDim Preserve NOVE_OBJEKTY_PRE_VLOZENIE(-1)
                     Form1.PREVEZMI_USECKY_Z_FORM8_DO_FORM1_RMU(NOVE_OBJEKTY_PRE_VLOZENIE)
 
@@ -182,7 +182,7 @@ Public Class Form8_r_medzi_priamkami
                 ' three corners.
                 If USECKY_VYBRANE_V_LISTBOXE.Length - 1 = 1 And CheckBox_uzatvorit1.Checked = True Then
                     Form1.ZAPIS_PREMENNU_UZAVRETE_3_ZAOBLENE_PRVKY(True)
-                    ReDim Preserve Form1.RMPVU(2)
+                    ReDim Preserve Form1.ZAOBLENE_ROHY_MEDZI_PRIAMKAMI(2)
                     ReDim Preserve NOVE_OBJEKTY_PRE_VLOZENIE(2)
                     Form1.ZAPIS_PREMENNU_UZAVRETE_3_ZAOBLENE_PRVKY(True)
 
@@ -407,7 +407,7 @@ PREKRESLI:
             ' On error the preview arrays are emptied and ODOSLI is skipped, so Form1 only
             ' redraws.
             ReDim Preserve NOVE_OBJEKTY_PRE_VLOZENIE(-1)
-            ReDim Preserve Form1.RMPVU(-1)
+            ReDim Preserve Form1.ZAOBLENE_ROHY_MEDZI_PRIAMKAMI(-1)
             ReDim Preserve OSTRIHANE_PRIAMKY(-1)
             GoTo KONIEC
         End If
@@ -871,7 +871,7 @@ FINISH:
     ''' </summary>
     Public Sub PROCEDURA_RESETUJ_NASTAVENIE_FROMULARU()
         Form1.formular_vlozenie_radiusu_medzi_usecky = False
-        ReDim Preserve Form1.RMPVU(-1)
+        ReDim Preserve Form1.ZAOBLENE_ROHY_MEDZI_PRIAMKAMI(-1)
         ReDim Preserve USECKY_PRE_VLOZENIE_Z_FORM_VLOZ_USECKY(-1)
         ReDim Preserve USECKY_VYBRANE_V_LISTBOXE(-1)
         ReDim Preserve USECKY_VYBRANE_V_LISTBOXE_Z(-1)

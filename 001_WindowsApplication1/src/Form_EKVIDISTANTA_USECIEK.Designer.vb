@@ -1,5 +1,5 @@
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
-Partial Class Form6
+Partial Class Form_EKVIDISTANTA_USECIEK
     Inherits System.Windows.Forms.Form
 
     'Form overrides dispose to clean up the component list.
@@ -210,7 +210,7 @@ Partial Class Form6
         Me.Button5.Text = "Button5"
         Me.Button5.UseVisualStyleBackColor = True
         '
-        'Form6
+        'Form_EKVIDISTANTA_USECIEK
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(7.0!, 14.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
@@ -236,7 +236,7 @@ Partial Class Form6
         Me.Font = New System.Drawing.Font("Courier New", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(238, Byte))
         Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedToolWindow
         Me.MaximizeBox = False
-        Me.Name = "Form6"
+        Me.Name = "Form_EKVIDISTANTA_USECIEK"
         Me.Text = "Ekvidistanta ku priamke"
         CType(Me.NumericUpDown_odsadenie, System.ComponentModel.ISupportInitialize).EndInit()
         CType(Me.NumericUpDown_hrubka_ciary, System.ComponentModel.ISupportInitialize).EndInit()

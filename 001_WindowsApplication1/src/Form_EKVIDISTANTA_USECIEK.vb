@@ -4,7 +4,7 @@ Imports System.Drawing.Drawing2D
 ''' kept in step: each change of selection, direction, offset or colour rebuilds the selected set
 ''' and redraws.
 ''' </summary>
-Public Class Form6
+Public Class Form_EKVIDISTANTA_USECIEK
     ''' <summary>
     ''' All loaded segments. List item i always shows element i, so the list must be refilled
     ''' whenever this array is reordered or resized.
@@ -66,7 +66,7 @@ Public Class Form6
         ' Setting these values fires their ValueChanged handlers. Each value must lie within the
         ' control's range: offset 0.001 to 10000, thickness 1 to 100. Otherwise the setter throws.
         NumericUpDown_hrubka_ciary.Value = Form1.ekvidistanta_usecky_hrubka_ciary
-        NumericUpDown_odsadenie.Value = Form1.uepo
+        NumericUpDown_odsadenie.Value = Form1.ekvidistanta_usecky_odsadenie
 
         TextBox_nazov_ekv_usecky.Text = Form1.ekvidistanta_usecky_nazov
 
@@ -101,24 +101,24 @@ Public Class Form6
         ' duplicates.
         ReDim Preserve EKVIDISTANTA_USECKY_PRE_VLOZENIE(-1)
         For Each x In EKVIDISTATA_USECKY_VYSELEKTOVANE
-            ' AB uses uenb and BA uses uenb2. A segment yields 0, 1 or 2 lines, e.g. three active
+            ' AB uses EKVIDISTANTA_USECKY_AB and BA uses EKVIDISTANTA_USECKY_BA. A segment yields 0, 1 or 2 lines, e.g. three active
             ' segments, two with both directions and one with AB only, give 5 lines.
             If x.NORMALA.SMER_A = True Then
 
                 If EKVIDISTANTA_USECKY_PRE_VLOZENIE.Length = 0 Then
 
                     ReDim Preserve EKVIDISTANTA_USECKY_PRE_VLOZENIE(0)
-                    EKVIDISTANTA_USECKY_PRE_VLOZENIE(0) = Form1.uenb(x.X1, x.Y1, x.X2, x.Y2, NumericUpDown_odsadenie.Value)
+                    EKVIDISTANTA_USECKY_PRE_VLOZENIE(0) = Form1.EKVIDISTANTA_USECKY_AB(x.X1, x.Y1, x.X2, x.Y2, NumericUpDown_odsadenie.Value)
                 Else
                     If EKVIDISTANTA_USECKY_PRE_VLOZENIE Is Nothing Then
                         ReDim Preserve EKVIDISTANTA_USECKY_PRE_VLOZENIE(0)
-                        EKVIDISTANTA_USECKY_PRE_VLOZENIE(0) = Form1.uenb(x.X1, x.Y1, x.X2, x.Y2, NumericUpDown_odsadenie.Value)
+                        EKVIDISTANTA_USECKY_PRE_VLOZENIE(0) = Form1.EKVIDISTANTA_USECKY_AB(x.X1, x.Y1, x.X2, x.Y2, NumericUpDown_odsadenie.Value)
                     Else
                         If EKVIDISTANTA_USECKY_PRE_VLOZENIE.Length > 0 Then
                             ' Grows by one slot: a length of 2 becomes indices 0..2, and index 2
                             ' takes the new line.
                             ReDim Preserve EKVIDISTANTA_USECKY_PRE_VLOZENIE(EKVIDISTANTA_USECKY_PRE_VLOZENIE.Length)
-                            EKVIDISTANTA_USECKY_PRE_VLOZENIE(EKVIDISTANTA_USECKY_PRE_VLOZENIE.Length - 1) = Form1.uenb(x.X1, x.Y1, x.X2, x.Y2, NumericUpDown_odsadenie.Value)
+                            EKVIDISTANTA_USECKY_PRE_VLOZENIE(EKVIDISTANTA_USECKY_PRE_VLOZENIE.Length - 1) = Form1.EKVIDISTANTA_USECKY_AB(x.X1, x.Y1, x.X2, x.Y2, NumericUpDown_odsadenie.Value)
                         Else
 
                         End If
@@ -133,15 +133,15 @@ Public Class Form6
                 If EKVIDISTANTA_USECKY_PRE_VLOZENIE.Length = 0 Then
 
                     ReDim Preserve EKVIDISTANTA_USECKY_PRE_VLOZENIE(0)
-                    EKVIDISTANTA_USECKY_PRE_VLOZENIE(0) = Form1.uenb2(x.X1, x.Y1, x.X2, x.Y2, NumericUpDown_odsadenie.Value)
+                    EKVIDISTANTA_USECKY_PRE_VLOZENIE(0) = Form1.EKVIDISTANTA_USECKY_BA(x.X1, x.Y1, x.X2, x.Y2, NumericUpDown_odsadenie.Value)
                 Else
                     If EKVIDISTANTA_USECKY_PRE_VLOZENIE Is Nothing Then
                         ReDim Preserve EKVIDISTANTA_USECKY_PRE_VLOZENIE(0)
-                        EKVIDISTANTA_USECKY_PRE_VLOZENIE(0) = Form1.uenb2(x.X1, x.Y1, x.X2, x.Y2, NumericUpDown_odsadenie.Value)
+                        EKVIDISTANTA_USECKY_PRE_VLOZENIE(0) = Form1.EKVIDISTANTA_USECKY_BA(x.X1, x.Y1, x.X2, x.Y2, NumericUpDown_odsadenie.Value)
                     Else
                         If EKVIDISTANTA_USECKY_PRE_VLOZENIE.Length > 0 Then
                             ReDim Preserve EKVIDISTANTA_USECKY_PRE_VLOZENIE(EKVIDISTANTA_USECKY_PRE_VLOZENIE.Length)
-                            EKVIDISTANTA_USECKY_PRE_VLOZENIE(EKVIDISTANTA_USECKY_PRE_VLOZENIE.Length - 1) = Form1.uenb2(x.X1, x.Y1, x.X2, x.Y2, NumericUpDown_odsadenie.Value)
+                            EKVIDISTANTA_USECKY_PRE_VLOZENIE(EKVIDISTANTA_USECKY_PRE_VLOZENIE.Length - 1) = Form1.EKVIDISTANTA_USECKY_BA(x.X1, x.Y1, x.X2, x.Y2, NumericUpDown_odsadenie.Value)
                         Else
 
                         End If
@@ -370,7 +370,7 @@ Public Class Form6
         Next
         If EKVIDISTATA_USECKY_VYSELEKTOVANE.Length = -1 Or EKVIDISTATA_USECKY_VYSELEKTOVANE Is Nothing Then
 
-            ReDim Preserve Form1.uepv(-1)
+            ReDim Preserve Form1.ekvidistanta_vybrane_usecky(-1)
 
             Return
         End If

@@ -1,5 +1,5 @@
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
-Partial Class Form4
+Partial Class Form_PRIESECNIK_USECIEK
     Inherits System.Windows.Forms.Form
 
     'Form overrides dispose to clean up the component list.
@@ -146,7 +146,7 @@ Partial Class Form4
         Me.Button4.Text = "Zrušiť výber"
         Me.Button4.UseVisualStyleBackColor = True
         '
-        'Form4
+        'Form_PRIESECNIK_USECIEK
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(7.0!, 14.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
@@ -159,7 +159,7 @@ Partial Class Form4
         Me.Font = New System.Drawing.Font("Courier New", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(238, Byte))
         Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedToolWindow
         Me.MaximizeBox = False
-        Me.Name = "Form4"
+        Me.Name = "Form_PRIESECNIK_USECIEK"
         Me.Text = "Priesecnik medzi dvoma useckami"
         Me.GroupBox1.ResumeLayout(False)
         Me.GroupBox1.PerformLayout()

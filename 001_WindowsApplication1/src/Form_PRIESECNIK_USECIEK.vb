@@ -1,4 +1,4 @@
-Public Class Form4
+Public Class Form_PRIESECNIK_USECIEK
 
     ''' <summary>
     ''' Holds all segments shown in the list; element i belongs to list item i.

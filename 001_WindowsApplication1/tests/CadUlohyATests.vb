@@ -552,7 +552,7 @@ Public Class CadUlohyATests
             PRIDAJ(USECKA(0, 0, 40, 40, "A"), USECKA(0, 40, 40, 0, "B"))
             V_MODALNOM(Sub() F.StrihaťToolStripMenuItem.PerformClick(),
                        Sub()
-                           Dim D = WindowsApplication1.My.MyProject.Forms.Form4
+                           Dim D = WindowsApplication1.My.MyProject.Forms.Form_PRIESECNIK_USECIEK
                            D.RadioButton_vloz_body.Checked = True
                            D.ListBox1.SetSelected(0, True)
                            D.ListBox1.SetSelected(1, True)
@@ -697,7 +697,7 @@ Public Class CadUlohyATests
             PRIDAJ(USECKA(0, 0, 40, 0, "A"))
             V_MODALNOM(Sub() F.OdsadiťToolStripMenuItem.PerformClick(),
                        Sub()
-                           Dim D = WindowsApplication1.My.MyProject.Forms.Form6
+                           Dim D = WindowsApplication1.My.MyProject.Forms.Form_EKVIDISTANTA_USECIEK
                            D.NumericUpDown_odsadenie.Value = 5
                            D.ListBox1.SelectedIndex = 0
                            UDALOST(D.Button3, "OnClick")
