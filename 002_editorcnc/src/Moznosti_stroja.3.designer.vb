@@ -1,4 +1,0 @@
-Partial Class Moznosti_stroja
-    Inherits System.Windows.Forms.Form
-
-End Class
