@@ -18,7 +18,7 @@ Public Class Form_EKVIDISTANTA_USECIEK
     ''' Offset lines built on OK, one per checked direction of each active segment.
     ''' </summary>
     Public EKVIDISTANTA_USECKY_PRE_VLOZENIE() As Form1.USECKA
-    Private Sub Form6_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub Form_EKVIDISTANTA_USECIEK_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Form1.ZMEN_PREMENNU_FORMULAR_EKVIDISTANTA_USEKCY(True)
 
 
@@ -403,14 +403,14 @@ Public Class Form_EKVIDISTANTA_USECIEK
         Next
     End Sub
 
-    Private Sub Form6_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
+    Private Sub Form_EKVIDISTANTA_USECIEK_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
         ' Runs on every way of closing, including the window button, so the preview flag cannot
         ' stay set.
         Form1.ZMEN_PREMENNU_FORMULAR_EKVIDISTANTA_USEKCY(False)
         Form1.KRESLIC()
     End Sub
 
-    Private Sub Form6_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+    Private Sub Form_EKVIDISTANTA_USECIEK_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         Form1.KRESLIC()
 
     End Sub

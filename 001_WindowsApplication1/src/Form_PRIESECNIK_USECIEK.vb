@@ -15,7 +15,7 @@ Public Class Form_PRIESECNIK_USECIEK
     ''' </summary>
     Dim PRIESECNIK_VARIANTA As Integer = 0
 
-    Private Sub Form4_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub Form_PRIESECNIK_USECIEK_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         ' Form1's intersection colour starts as the panel's designer colour, so the swatch and the
         ' drawing agree on opening.
         Call Form1.ZMEN_PREMENNU_FARBA_PRIESECNIKU(panel_farba_priesecniku.BackColor)
@@ -425,12 +425,12 @@ Public Class Form_PRIESECNIK_USECIEK
     ''' This runs on every close path, including the title-bar close button, so the active flag is
     ''' always reset.
     ''' </summary>
-    Private Sub Form4_FormClosed(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
+    Private Sub Form_PRIESECNIK_USECIEK_FormClosed(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
         Call Form1.ZMEN_PREMENNU_FORM_AKTIVNY_PRIESECNIK(False)
         Call Form1.KRESLIC()
     End Sub
 
-    Private Sub Form4_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+    Private Sub Form_PRIESECNIK_USECIEK_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         Call Form1.KRESLIC()
     End Sub
 
