@@ -398,7 +398,7 @@ Partial Public Class Form1
 
                 If BODY_POROVNAJ_CI_SU_V_TOLERNACII(BOD_1, BOD_2, 0.001) = True Then TEST_SAME_GEOMETRY = True
 
-                If TEST_SAME_PARAMETERS = True Or TEST_SAME_GEOMETRY = True Then
+                If TEST_SAME_PARAMETERS = True Xor TEST_SAME_GEOMETRY = True Then
                     ReDim Preserve HODNOTY_INDEXOV(HODNOTY_INDEXOV.Length - 1 + 1)
                     HODNOTY_INDEXOV(HODNOTY_INDEXOV.Length - 1) = A
                 End If

@@ -270,7 +270,7 @@ Partial Public Class Form_vyber_postup_pre_nc_kod
                         NC_KOD_OBLUK = CISLO_RIADKU(RIADOK) + " " + txt_nc_kod + " " + NC_KOD_VZTAHUJUCI_SA_KOREKCIU + " " + _
                                                                      Form_NASTAVENIA.TextBox_fanuc_posuv.Text + Form1.CISLO(POSUV) + _
                                                                      " X" + Form1.CISLO(TRANSFORMOVANY_BOD_K.X) + " Y" + Form1.CISLO(TRANSFORMOVANY_BOD_K.Y) + _
-                                                                     " I" + Form1.CISLO(I_CISLO) + " J" + Form1.CISLO(J_CISLO) + " K" + Form1.CISLO(K_CISLO) + " " + _
+                                                                     " I" + Form1.CISLO(I_CISLO) + " J" + Form1.CISLO(J_CISLO) + " Z" + Form1.CISLO(K_CISLO) + " " + _
                                                                      Environment.NewLine
 
                     End If

@@ -105,4 +105,15 @@ Public Class GeometriaTests
         Assert.Equal({0.0, 1.0, 2.0}, OBLUKY.Select(Function(K) K.X).ToArray())
     End Sub
 
+    <Fact>
+    Sub Zlucenie_kruznic_nahradi_kruznicu_s_rovnakym_ID_alebo_stredom_a_rovnaku_necha_raz()
+        Dim VLOZENE = {OBLUK(0, 0, 1, 0, 360), OBLUK(5, 0, 1, 0, 360), OBLUK(9, 0, 1, 0, 360)}
+        VLOZENE(1).ID = 1 : VLOZENE(2).ID = 2
+        ' rovnaka kruznica (ID aj stred), posunuta s ID 1 a nova
+        Dim PRIDAVANE = {OBLUK(0, 0, 1, 0, 360), OBLUK(6, 0, 1, 0, 360), OBLUK(20, 0, 1, 0, 360)}
+        PRIDAVANE(1).ID = 1 : PRIDAVANE(2).ID = 3
+        Dim VYSLEDOK = F.ODSTRAN_DUPLICITNE_K(VLOZENE, PRIDAVANE)
+        Assert.Equal({0.0, 9.0, 6.0, 20.0}, VYSLEDOK.Select(Function(K) K.X).ToArray())
+    End Sub
+
 End Class

@@ -171,6 +171,18 @@ Public Class NcKodTests
         Next
         Assert.Contains(" X30.000 Y20.000 Z-3.000", PROGRAM)
         Assert.Equal({"M05", "M09", "M30", "%"}, R.Skip(R.Length - 4).Select(Function(X) X.Substring(X.IndexOf(" ") + 1)).ToArray())
+
+        ' oblúk nad 180 stupnov s I J a s korekciou ma hlbku v slove Z
+        Dim N = WindowsApplication1.My.MyProject.Forms.Form_NASTAVENIA
+        N.RadioButton_vacsi_ako_180_ij.Checked = True
+        Try
+            Dim OBLUK_270 As New Form1.OBJEKTY_PROFILU With {.JE_K = True, .K = OBLUK(0, 0, 10, 0, 270), .START_P = BOD(10, 0), .END_P = BOD(0, -10)}
+            Dim NUL_BOD As New Form1.POCIATOK_FREZOVANIA With {.SMER = BOD(1, 0)}
+            Assert.Contains(" I-10.000 J0.000 Z-3.000 ", V.RIADOK_INTERPOLACIE_FANUC("1", OBLUK_270, NUL_BOD, 100, -3, True, True, 3, False))
+        Finally
+            N.RadioButton_vacsi_ako_180_xyr.Checked = True
+            N.RadioButton_vacsi_ako_180_ij.Checked = False
+        End Try
     End Sub
 
     <Fact>
