@@ -23,6 +23,7 @@ Partial Public Class Form1
         'kreslenie
         ' vypis vsetkych bodov
         For i As Integer = 0 To WorldPoint.Length - 1
+            If IsPointInFront(WorldPoint(i)) = False Then Continue For
             ProjectPoint(WorldPoint(i), X3, Y3, NewWidth, NewHeight)
             Gr.FillEllipse(Brushes.Red, X3 - 4, Y3 - 4, 8, 8)
             Dim TextSize As New SizeF
@@ -36,12 +37,14 @@ Partial Public Class Form1
 
         ' vykresli body bodydrahy
         For i As Integer = 0 To BODYDRAHY.Count - 1
+            If IsPointInFront(BODYDRAHY(i)) = False Then Continue For
             ProjectPoint(BODYDRAHY(i), X3, Y3, NewWidth, NewHeight)
             Gr.FillEllipse(Brushes.Red, X3 - 1, Y3 - 1, 2, 2)
         Next
 
         ' vskrslit pozicie mysky
         For i As Integer = 0 To MOUSE_POINTS.Count - 1
+            If IsPointInFront(MOUSE_POINTS(i)) = False Then Continue For
             ProjectPoint(MOUSE_POINTS(i), X3, Y3, NewWidth, NewHeight)
 
             Gr.DrawEllipse(New Pen(Brushes.White, 4), X3 - 8, Y3 - 8, 16, 16)     ' vnútri
@@ -367,6 +370,7 @@ Partial Public Class Form1
         Dim screenX As Single
         Dim screenY As Single
 
+        If IsPointInFront(point3D) = False Then Return False
         ProjectPoint(point3D, screenX, screenY, panelWidth, panelHeight)
 
         ' Skontroluj, či je myš v okruhu tolerancePx od priemetu

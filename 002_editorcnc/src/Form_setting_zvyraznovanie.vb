@@ -17,6 +17,11 @@ Public Class Form_setting_zvyraznovanie
     ''' </summary>
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
 
+        If TextBox_nazov.Text = "" Then
+            MsgBox("Nastavenie musí mať meno!")
+            Exit Sub
+        End If
+
         Dim startPath = Application.StartupPath & Path.DirectorySeparatorChar & "SILEXDATA" & Path.DirectorySeparatorChar & "FRMSETTING_HIGHLIGHTING" & Path.DirectorySeparatorChar
         Dim files As New List(Of String)
         For Each s As String In Directory.GetFiles(startPath)

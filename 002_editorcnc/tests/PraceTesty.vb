@@ -272,6 +272,13 @@ Public Class PraceTesty
                               d.Button5.PerformClick()
                               Assert.Contains(Editor.Spravy, Function(s) s.StartsWith("Nieje možné upraviť"))
 
+                              ' prazdne meno pri pridani ukaze spravu programu a nic nezapise
+                              Dim subory = Directory.GetFiles(priecinok).Length
+                              d.Button1.PerformClick()
+                              Assert.Contains(Editor.Spravy, Function(s) s.StartsWith("Nastavenie musí mať meno"))
+                              Assert.Equal(subory, Directory.GetFiles(priecinok).Length)
+                              Assert.Equal(f.HI_AR.Length, d.ListBox1.Items.Count)
+
                               d.Button3.PerformClick()
                               Assert.False(d.Visible)
                               Assert.Equal(Color.Lime.ToArgb(), f.RETAZEC(0).RIADOK(3).FARBA_TEXTU.ToArgb())
@@ -391,13 +398,13 @@ Public Class PraceTesty
     End Sub
 
     <Fact>
-    Sub Vrtacie_cykly_G81_a_G83_maju_styri_useky_s_vrtanim_do_hlbky()
+    Sub Vrtacie_cykly_G81_az_G84_maju_styri_useky_s_vrtanim_do_hlbky()
         Editor.Spusti(Sub()
                           Dim f = Editor.Okno()
-                          Editor.Otvor(f, "G0 X0 Y0 Z50", "G81 X10 Y0 Z-5 R2 F80", "G83 X20 Y0 Z-8 R2 Q2")
+                          Editor.Otvor(f, "G0 X0 Y0 Z50", "G81 X10 Y0 Z-5 R2 F80", "G83 X20 Y0 Z-8 R2 Q2", "G82 X30 Y0 Z-6 R2 P100", "G84 X40 Y0 Z-7 R2")
                           Dim n = Editor.G54()
                           Dim draha As editor_cnc.Line3D() = Editor.Pole(f, "TOOLPATH")
-                          For Each cyklus In {New With {.Riadok = 1, .X = 10.0, .Z = -5.0}, New With {.Riadok = 2, .X = 20.0, .Z = -8.0}}
+                          For Each cyklus In {New With {.Riadok = 1, .X = 10.0, .Z = -5.0}, New With {.Riadok = 2, .X = 20.0, .Z = -8.0}, New With {.Riadok = 3, .X = 30.0, .Z = -6.0}, New With {.Riadok = 4, .X = 40.0, .Z = -7.0}}
                               Dim c = cyklus
                               Dim koncy = draha.Where(Function(l) l.LINE = c.Riadok).Select(Function(l) l.Z2 - n(2)).ToArray()
                               Assert.Equal({50.0, 2.0, c.Z, 2.0}, koncy)
@@ -457,6 +464,12 @@ Public Class PraceTesty
                               Editor.Udalost(v, "OnPaint", New PaintEventArgs(g, v.ClientRectangle))
                           End Using
                           Assert.Equal(kreslenia + 1, Editor.Pole(f, "POCET_KRESLENI"))
+
+                          ' bod za kamerou nie je blizko kliku v rohu (0, 0)
+                          Dim kamera As editor_cnc.Point3D = Editor.Pole(f, "CameraPos")
+                          Dim terc As editor_cnc.Point3D = Editor.Pole(f, "CameraTarget")
+                          Dim za As New editor_cnc.Point3D(2 * kamera.X - terc.X, 2 * kamera.Y - terc.Y, 2 * kamera.Z - terc.Z)
+                          Assert.False(f.IsMouseNearProjectedPoint(0, 0, za, v.Width, v.Height))
                       End Sub)
     End Sub
 
