@@ -13,7 +13,8 @@ Public Class Form_setting_zvyraznovanie
     End Sub
 
     ''' <summary>
-    ''' Adds a rule only if no file in the folder has exactly the name in TextBox_nazov.
+    ''' Adds a rule only if TextBox_nazov holds a name and no file in the folder has exactly that
+    ''' name.
     ''' </summary>
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
 
